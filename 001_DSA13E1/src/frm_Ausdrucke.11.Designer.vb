@@ -1,0 +1,56 @@
+Partial Class frm_Ausdrucke
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chk_PK_ohne_Tel_und_Mail_drucken As System.Windows.Forms.CheckBox
+    Friend WithEvents grp_Sammellaufzettel_BJS As System.Windows.Forms.GroupBox
+    Friend WithEvents rdb_SamLfz_BJS_Sprung As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_SamLfz_BJS_Kugel As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_SamLfz_BJS_Laufen As System.Windows.Forms.RadioButton
+    Friend WithEvents lbl_Modus As System.Windows.Forms.Label
+    Friend WithEvents grp_Sammellaufzettel_DIN4 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdb_SamLfz_SprungWurf As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_SamLfz_Stoss As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_SamLfz_Turnen As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_SamLfz_Laufen As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_SamLfz_Schwimmen As System.Windows.Forms.RadioButton
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Anzahl_Verbessern As System.Windows.Forms.Label
+    Friend WithEvents chk_GruppenPK_als_Laufzettel As System.Windows.Forms.CheckBox
+    Friend WithEvents rdb_SamLfz_BJS_alle_Disziplinen As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdb_Ordnung_Leistung As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_Ordnung_alpha As System.Windows.Forms.RadioButton
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents xWert As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents xStartNr As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rdb_Ordnung_StartNr As System.Windows.Forms.RadioButton
+    Friend WithEvents btn_Startnummerliste As System.Windows.Forms.Button
+    Friend WithEvents btn_Riegenliste As System.Windows.Forms.Button
+    Friend WithEvents btn_Serie_Kinder_Wertungskarte As System.Windows.Forms.Button
+    Friend WithEvents chk_Druckvorschau_Laufzettel As System.Windows.Forms.CheckBox
+    Friend WithEvents rdb_Ordnung_Alter As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_Ordnung_Riegen As System.Windows.Forms.RadioButton
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents chk_Duplexdruck As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Druckvorschau_BJS As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Mögliche_Disziplinen_mit_Urkunden As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_Prüfdatum As System.Windows.Forms.Button
+    Friend WithEvents btn_Prüfdatum_drucken As System.Windows.Forms.Button
+    Friend WithEvents grp_Prüfdatum As System.Windows.Forms.GroupBox
+    Friend WithEvents btn_Prüfdatum_schließen As System.Windows.Forms.Button
+    Friend WithEvents DaGr_Prüfdatum As System.Windows.Forms.DataGridView
+    Friend WithEvents chk_Ergebnislisten_mit_Prüferdaten As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_Serie_SN As System.Windows.Forms.Button
+    Friend WithEvents lbl_Auswahl As System.Windows.Forms.Label
+    Friend WithEvents btn_Serie_Startnummern As System.Windows.Forms.Button
+    Friend WithEvents grp_Startnummern_drucken As System.Windows.Forms.GroupBox
+    Friend WithEvents tb_Startnummer_bis As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents tb_Startnummer_von As System.Windows.Forms.TextBox
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents RectangleShape2 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents btn_StartNr_ok As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,49 @@
+Partial Class frm_Ausdrucke
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btn_ohneUrkunde As System.Windows.Forms.Button
+    Friend WithEvents btn_Startlisten As System.Windows.Forms.Button
+    Friend WithEvents btn_Bestenliste As System.Windows.Forms.Button
+    Friend WithEvents btn_Serie_Laufzettel_A4_quer As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents DaGr_Namen As System.Windows.Forms.DataGridView
+    Friend WithEvents btn_Serie_Prüfkarten As System.Windows.Forms.Button
+    Friend WithEvents grp_Startlisten As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_SL_drucken_überschrift As System.Windows.Forms.Label
+    Friend WithEvents btn_Schließen_Startlisten As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdb_50mBahn As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_25mBahn As System.Windows.Forms.RadioButton
+    Friend WithEvents grp_Behinderten As System.Windows.Forms.GroupBox
+    Friend WithEvents rdb_behinderteDS As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_nicht_behinderteDS As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_alle_DS As System.Windows.Forms.RadioButton
+    Friend WithEvents btn_Startlisten_Druckvorschau As System.Windows.Forms.Button
+    Friend WithEvents btn_Startlisten_Drucken As System.Windows.Forms.Button
+    Friend WithEvents lbl_gewählteDisziplin As System.Windows.Forms.Label
+    Friend WithEvents cmd_Hilfe As System.Windows.Forms.Button
+    Friend WithEvents btn_Serie_Leistungsnachweis As System.Windows.Forms.Button
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ShapeContainer2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents RectangleShape3 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents btn_Laufzettel_Satz_drucken As System.Windows.Forms.Button
+    Friend WithEvents btn_Serie_Datensätze As System.Windows.Forms.Button
+    Friend WithEvents grp_Filter_Sparte_Gruppe As System.Windows.Forms.GroupBox
+    Friend WithEvents rdb_Filter_Gruppe1 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_Filter_Sparten As System.Windows.Forms.RadioButton
+    Friend WithEvents grp_Serie_Datensatz As System.Windows.Forms.GroupBox
+    Friend WithEvents Grp_Bestenliste_anzeigen As System.Windows.Forms.GroupBox
+    Friend WithEvents btn_Bestenliste_Drucken As System.Windows.Forms.Button
+    Friend WithEvents btn_Bestenliste_schließen As System.Windows.Forms.Button
+    Friend WithEvents DaGr_Bestenliste As System.Windows.Forms.DataGridView
+    Friend WithEvents lbl_Anzahl_DS_im_Grid As System.Windows.Forms.Label
+    Friend WithEvents btn_Reset_Grid_Erwerber As System.Windows.Forms.Button
+    Friend WithEvents tb_drucken_bis_Platz As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Anzahl As System.Windows.Forms.Label
+    Friend WithEvents btn_Sammellaufzettel As System.Windows.Forms.Button
+    Friend WithEvents btn_Bericht_Urkunden As System.Windows.Forms.Button
+    Friend WithEvents grp_Prüfkarten As System.Windows.Forms.GroupBox
+    Friend WithEvents RectangleShape4 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents rdb_Familienmitglieder_alle As System.Windows.Forms.RadioButton
+End Class

@@ -1,0 +1,53 @@
+Partial Class frm_Ausdrucke
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btn_Serie_Laufzettel_A4_hoch As System.Windows.Forms.Button
+    Friend WithEvents grp_Bestenliste As System.Windows.Forms.GroupBox
+    Friend WithEvents lst_Disziplinen_Bestenliste As System.Windows.Forms.ListBox
+    Friend WithEvents lbl_Mehrfachauswahl_möglich As System.Windows.Forms.Label
+    Friend WithEvents grp_Bedingungen As System.Windows.Forms.GroupBox
+    Friend WithEvents rdb_Bedingungen_M As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_Bedingungen_W As System.Windows.Forms.RadioButton
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents chk_Druckvorschau As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_Bedingungen_drucken_schließen As System.Windows.Forms.Button
+    Friend WithEvents btn_BedingungenDrucken_Jugend As System.Windows.Forms.Button
+    Friend WithEvents btn_BedingungenDrucken_Erw As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents lbl_GesperrteDS As System.Windows.Forms.Label
+    Friend WithEvents btn_möglicheDisziplinen As System.Windows.Forms.Button
+    Friend WithEvents DaGr_Gruppe1 As System.Windows.Forms.DataGridView
+    Friend WithEvents DaGr_Gruppe2 As System.Windows.Forms.DataGridView
+    Friend WithEvents DaGr_Gruppe3 As System.Windows.Forms.DataGridView
+    Friend WithEvents DaGr_Gruppe4 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents chk_Kurzstrecke_Laufen_zweimal As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_alle_gemachten_Disziplinen As System.Windows.Forms.Button
+    Friend WithEvents DaGr_Serie As System.Windows.Forms.DataGridView
+    Friend WithEvents DSaa As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Nachnamen As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Datum As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btn_Bericht_bicolor As System.Windows.Forms.Button
+    Friend WithEvents btn_Bericht_Familien As System.Windows.Forms.Button
+    Friend WithEvents grp_Riegeneinteilung As System.Windows.Forms.GroupBox
+    Friend WithEvents tb_Riege As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents rdb_Riege_integrieren As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_neueRiege As System.Windows.Forms.RadioButton
+    Friend WithEvents btn_Startlisten_markieren As System.Windows.Forms.Button
+    Friend WithEvents rdb_Filter_Gruppe2 As System.Windows.Forms.RadioButton
+    Friend WithEvents DaGr_DisziplinDrucken As System.Windows.Forms.DataGridView
+    Friend WithEvents ColorDialog1 As ColorDialog
+    Friend WithEvents chk_Unterschrift_Prüfer As CheckBox
+    Friend WithEvents rdb_Familien_mit_Urkunden As RadioButton
+    Friend WithEvents chk_Familienmitglieder_mitUrkunde As CheckBox
+    Friend WithEvents grp_Bedingen_Beh As GroupBox
+End Class

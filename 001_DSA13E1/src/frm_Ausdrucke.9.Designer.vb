@@ -1,0 +1,49 @@
+Partial Class frm_Ausdrucke
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rdb_M_BI As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_W_BI As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_M_A As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_W_A As System.Windows.Forms.RadioButton
+    Friend WithEvents btn_Beh_Erw_drucken As System.Windows.Forms.Button
+    Friend WithEvents btn_Beh_Jugend_drucken As System.Windows.Forms.Button
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents chk_AK25 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_AK24 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_AK23 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Startliste_bei_Druckvorschau_erstellen As System.Windows.Forms.CheckBox
+    Friend WithEvents grp_EinstellungenStartlisten As System.Windows.Forms.GroupBox
+    Friend WithEvents grp_Sammellaufzettel_DSA As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdb_Sammelliste_ohneUrkunde As RadioButton
+    Friend WithEvents rdb_Sammelliste_AlleErwerber As RadioButton
+    Friend WithEvents grp_Filter_Startlisten As GroupBox
+    Friend WithEvents rdb_SL_alle_Erwerber As RadioButton
+    Friend WithEvents rdb_SL_ohne_Gold As RadioButton
+    Friend WithEvents rdb_SL_ohne_Gruppe As RadioButton
+    Friend WithEvents btn_Serie_MK_prüfkarte As Button
+    Friend WithEvents rdb_GIV As RadioButton
+    Friend WithEvents rdb_W_GIII As RadioButton
+    Friend WithEvents rdb_W_GII As RadioButton
+    Friend WithEvents rdb_W_GI As RadioButton
+    Friend WithEvents rdb_W_FIII As RadioButton
+    Friend WithEvents rdb_W_FII As RadioButton
+    Friend WithEvents rdb_W_FI As RadioButton
+    Friend WithEvents rdb_W_EII As RadioButton
+    Friend WithEvents rdb_W_EI As RadioButton
+    Friend WithEvents rdb_W_DII As RadioButton
+    Friend WithEvents rdb_W_DI As RadioButton
+    Friend WithEvents rdb_W_CII As RadioButton
+    Friend WithEvents rdb_W_CI As RadioButton
+    Friend WithEvents rdb_W_BII As RadioButton
+    Friend WithEvents rdb_M_K As RadioButton
+    Friend WithEvents rdb_M_J As RadioButton
+    Friend WithEvents rdb_M_I As RadioButton
+    Friend WithEvents rdb_M_HIV As RadioButton
+    Friend WithEvents rdb_M_HIII As RadioButton
+    Friend WithEvents rdb_M_HII As RadioButton
+    Friend WithEvents rdb_M_HI As RadioButton
+    Friend WithEvents rdb_M_GIV As RadioButton
+    Friend WithEvents rdb_M_GIII As RadioButton
+    Friend WithEvents rdb_M_GII As RadioButton
+End Class

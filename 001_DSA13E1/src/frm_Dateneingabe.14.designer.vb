@@ -1,0 +1,51 @@
+Partial Class frm_Dateneingabe
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btn_MK_Prüfkarte_drucken As Button
+    Friend WithEvents Label51 As Label
+    Friend WithEvents lbl_MK_Gesamtpunkte As Label
+    Friend WithEvents chk_MK_Metall_Gold As CheckBox
+    Friend WithEvents chk_MK_Metall_Silber As CheckBox
+    Friend WithEvents Label54 As Label
+    Friend WithEvents chk_MK_Metall_Bronze As CheckBox
+    Friend WithEvents chk_MK_Stoff_Gold As CheckBox
+    Friend WithEvents chk_MK_Stoff_Silber As CheckBox
+    Friend WithEvents Label53 As Label
+    Friend WithEvents chk_MK_Stoff_Bronze As CheckBox
+    Friend WithEvents Label55 As Label
+    Friend WithEvents tb_EMail_Fußzeile2 As TextBox
+    Friend WithEvents Label56 As Label
+    Friend WithEvents tb_EMail_Fußzeile1 As TextBox
+    Friend WithEvents chk_EMail_Fußzeilen As CheckBox
+    Friend WithEvents chk_Familie_markiert As CheckBox
+    Friend WithEvents btn_ESC As Button
+    Friend WithEvents VerbessernAufNEINSetzenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents grp_BJS As GroupBox
+    Friend WithEvents lbl_BJS_Gesamtpunkte As Label
+    Friend WithEvents Label60 As Label
+    Friend WithEvents btn_BJS_Urkunde_drucken As Button
+    Friend WithEvents lbl_BJS_PKTE_Ehrenurkunde As Label
+    Friend WithEvents Label59 As Label
+    Friend WithEvents lbl_BJS_PKTE_Urkunde As Label
+    Friend WithEvents Label58 As Label
+    Friend WithEvents DaGr_BJS As DataGridView
+    Friend WithEvents mtb_BJS_Wert As MaskedTextBox
+    Friend WithEvents btn_BJS_Datensatz As Button
+    Friend WithEvents chk_BJS_Druckvorschau As CheckBox
+    Friend WithEvents lbl_BJS_erzielte_Urkunde As Label
+    Friend WithEvents rdb_Familienwertung_Eltern As RadioButton
+    Friend WithEvents rdb_Familienwertung_Großeltern As RadioButton
+    Friend WithEvents rdb_Familienwertung_Kind As RadioButton
+    Friend WithEvents Label57 As Label
+    Friend WithEvents btn_BJS_Laufzettel_drucken As Button
+    Friend WithEvents btn_Hilfe_BJS As Button
+    Friend WithEvents lbl_BJS_ohneRiege As Label
+    Friend WithEvents cbo_Gruppe2 As ComboBox
+    Friend WithEvents Label62 As Label
+    Friend WithEvents lbl_Gruppe2_add As Label
+    Friend WithEvents Label63 As Label
+    Friend WithEvents btn_BJS_Werte_löschen As Button
+    Friend WithEvents Label43 As Label
+    Friend WithEvents btn_Hilfe_tauschen As Button
+    Friend WithEvents btn_Brief As Button
+End Class

@@ -1,0 +1,54 @@
+Partial Class frm_Dateneingabe
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grp_Brief As System.Windows.Forms.GroupBox
+    Friend WithEvents btn_Brief_schließen As System.Windows.Forms.Button
+    Friend WithEvents btn_Brief_drucken As System.Windows.Forms.Button
+    Friend WithEvents tb_Brief_Text1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents tb_umbennen As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Umbennen As System.Windows.Forms.Label
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents tb_Brief_text2 As System.Windows.Forms.TextBox
+    Friend WithEvents btn_Hilfe_Brief As System.Windows.Forms.Button
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdb_Brief_Anrede_ohne As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_Brief_Anrede_formell As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_Brief_Anrede_persönlich As System.Windows.Forms.RadioButton
+    Friend WithEvents lbl_Info_Adressdaten As System.Windows.Forms.Label
+    Friend WithEvents rdb_rechnung As System.Windows.Forms.RadioButton
+    Friend WithEvents tb_Brief_Rechnung As System.Windows.Forms.TextBox
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdb_Brief_Rechnung As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_Brief As System.Windows.Forms.RadioButton
+    Friend WithEvents chk_Brief_mit_Konto As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Brief_fehlende_Disziplinen As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_Brief_unterschrift As System.Windows.Forms.Button
+    Friend WithEvents lbl_Brief_Ansprechpartner As System.Windows.Forms.Label
+    Friend WithEvents grp_Brief_Unterschrift As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_Brief_Unterschrift_nutzen As System.Windows.Forms.CheckBox
+    Friend WithEvents picBox_Prüfer_Unterschrift As System.Windows.Forms.PictureBox
+    Friend WithEvents btn_Brief_Unterschrift_Reset As System.Windows.Forms.Button
+    Friend WithEvents btn_BJS_Riegeneinteilung_löschen As System.Windows.Forms.Button
+    Friend WithEvents btn_Serienbrief_drucken As System.Windows.Forms.Button
+    Friend WithEvents lbl_Brief_in_Druck As System.Windows.Forms.Label
+    Friend WithEvents btn_Serienbrief_stoppen As System.Windows.Forms.Button
+    Friend WithEvents picBox_Familienurkunde As System.Windows.Forms.PictureBox
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents lbl_EMail_Anrede_löschen As System.Windows.Forms.Label
+    Friend WithEvents cbo_Email_Anreden As System.Windows.Forms.ComboBox
+    Friend WithEvents chk_Mail_Anrede As System.Windows.Forms.CheckBox
+    Friend WithEvents tb_Mail_Text1 As System.Windows.Forms.TextBox
+    Friend WithEvents chk_Mail_Anrede_Vorname As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Mail_Anrede_Nachname As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Mail_Anrede_offiziell As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Mail_Textfeld1 As System.Windows.Forms.CheckBox
+    Friend WithEvents lbl_Mail_Text1_4 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Mail_Text1_3 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Mail_Text1_2 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Mail_Text1_1 As System.Windows.Forms.Label
+End Class

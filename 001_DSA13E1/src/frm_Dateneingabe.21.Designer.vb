@@ -1,0 +1,50 @@
+Partial Class frm_Dateneingabe
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents yDS As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents yGruppe As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents yStufe As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents yDisziplin As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents yWert As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents yDatum As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents yPrüfer As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents yAbnahmeOrt As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents yBemerkung As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents grp_behindert_prozent As GroupBox
+    Friend WithEvents chk_Beh_Gutachten As CheckBox
+    Friend WithEvents chk_Beh_Endopass As CheckBox
+    Friend WithEvents tb_Beh_GradBedinderung As TextBox
+    Friend WithEvents Label46 As Label
+    Friend WithEvents xPlatz As DataGridViewTextBoxColumn
+    Friend WithEvents xDisziplin As DataGridViewTextBoxColumn
+    Friend WithEvents xLeistung As DataGridViewTextBoxColumn
+    Friend WithEvents xPunkte As DataGridViewTextBoxColumn
+    Friend WithEvents xaktiv As DataGridViewTextBoxColumn
+    Friend WithEvents xGrp As DataGridViewTextBoxColumn
+    Friend WithEvents SportwerteLöschenAbDatumToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents rdb_SNr_drucken As RadioButton
+    Friend WithEvents lbl_StartNr_Einzug As Label
+    Friend WithEvents StartNrGedrucktLöschenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents btn_Spezial As Button
+    Friend WithEvents AlleAdressdatenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents grp_Urkunden_wählen As GroupBox
+    Friend WithEvents btn_Urkunden_wählen_schließen As Button
+    Friend WithEvents PicBox_Urkunde_Dradavik_MK As PictureBox
+    Friend WithEvents PicBox_Urkunde_ALROVIK_Sporti As PictureBox
+    Friend WithEvents chk_Urkunden_für_Tabelle_drucken As CheckBox
+    Friend WithEvents chk_Urkunden_direkt_drucken As CheckBox
+    Friend WithEvents PicBox_Wertunkskarte_ALROVIK_Sporti As PictureBox
+    Friend WithEvents chk_MK_direkt_drucken As CheckBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents PicBox_Urkunde_ALROVIK_MK_2022 As PictureBox
+    Friend WithEvents btn_MK_Laufzettel_drucken As Button
+    Friend WithEvents btn_Gutachten_drucken As Button
+    Friend WithEvents chk_Fotosperre As CheckBox
+    Friend WithEvents chk_nur_Fotosperre As CheckBox
+    Friend WithEvents btn_Druckereinstellunge As Button
+    Friend WithEvents PageSetupDialog1 As PageSetupDialog
+    Friend WithEvents chk_Ausdruck_A4_zentriert As CheckBox
+    Friend WithEvents grp_Prüfer_für_BJS As GroupBox
+    Friend WithEvents DaGr_Prüfer_für_BJS As DataGridView
+End Class

@@ -1,0 +1,51 @@
+Partial Class frm_Einstellungen
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btn_zurück As System.Windows.Forms.Button
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents TrackBarAnzahlSicherungen As System.Windows.Forms.TrackBar
+    Friend WithEvents lbl_AnzahlSicherungen As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btn_Sicherungspfad_Wählen As System.Windows.Forms.Button
+    Friend WithEvents lbl_Sicherungspfad As System.Windows.Forms.Label
+    Friend WithEvents btn_Hilfe As System.Windows.Forms.Button
+    Friend WithEvents chk_LogIn As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_Druckenkalibrierung As System.Windows.Forms.Button
+    Friend WithEvents chk_Jugendkostenfrei_LSB As System.Windows.Forms.CheckBox
+    Friend WithEvents tb_Kostenpauschale_Mitglieder_erw As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents grp_Abnahmeorte As System.Windows.Forms.GroupBox
+    Friend WithEvents lst_Abnahmeorte_Einstellungen As System.Windows.Forms.ListBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btn_Abnahmeort_löschen As System.Windows.Forms.Button
+    Friend WithEvents btn_Abnahmeort_speichern As System.Windows.Forms.Button
+    Friend WithEvents tb_Abnahmeort As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Info_Bedienung_Grid As System.Windows.Forms.Label
+    Friend WithEvents tb_KostenPauschale_Gäste_erw As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents chk_Mitglieder_kostenfrei As System.Windows.Forms.CheckBox
+    Friend WithEvents btn_Fernwartung As Button
+    Friend WithEvents chk_Anhang_Gruppenprüfliste As CheckBox
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents lbl_Datenverzeichnis As Label
+    Friend WithEvents btn_Datenverzeichnis_wählen As Button
+    Friend WithEvents Label7 As Label
+    Friend WithEvents chk_Netzwerk As CheckBox
+    Friend WithEvents lbl_Info_Netzwerk As Label
+    Friend WithEvents chk_interneID_auf_PK As CheckBox
+    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents lbl_NO_PlusVersion As Label
+    Friend WithEvents DaGr_PLUS_Vereine As DataGridView
+    Friend WithEvents btn_PLUS_Intialisieren As Button
+    Friend WithEvents btn_Drucke As Button
+    Friend WithEvents PrintPreviewDialog1 As PrintPreviewDialog
+    Friend WithEvents FolderBrowserDialog1 As FolderBrowserDialog
+    Friend WithEvents grp_PLUS_Eingabefelder As GroupBox
+    Friend WithEvents tb_PLUS_OrgNummer As TextBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents btn_NeuerDatensatz As Button
+End Class

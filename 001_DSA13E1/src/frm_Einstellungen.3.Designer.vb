@@ -1,0 +1,51 @@
+Partial Class frm_Einstellungen
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btn_PLUS_DatensatzLöschen As System.Windows.Forms.Button
+    Friend WithEvents btn_Speichern As System.Windows.Forms.Button
+    Friend WithEvents tb_PLUS_Bemerkung As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents tb_PLUS_OrgName As System.Windows.Forms.TextBox
+    Friend WithEvents tb_PLUS_DOSB_ID As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Hilfe_Plusversion As System.Windows.Forms.Label
+    Friend WithEvents ProgBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents tb_PLUS_Adresse As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents tb_Kosten_Urkunde As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents btn_neueingabe_abbrechen As System.Windows.Forms.Button
+    Friend WithEvents lbl_PLUS_byOrgForm As System.Windows.Forms.Label
+    Friend WithEvents lst_PLUS_byOrgForm As System.Windows.Forms.ListBox
+    Friend WithEvents lbl_PLUS_Status As System.Windows.Forms.Label
+    Friend WithEvents grp_Funktionen As System.Windows.Forms.GroupBox
+    Friend WithEvents btn_Urkundendatei_erstellen As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents ProgBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents btn_Urkundenkonfiguration As System.Windows.Forms.Button
+    Friend WithEvents chk_Abzeichen_bestellen As System.Windows.Forms.CheckBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents tb_Schwimmort As System.Windows.Forms.TextBox
+    Friend WithEvents grp_BJS_Einstellungen As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_Kugel6 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Kugel5 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Kugel4 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Kugel3 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Wurfball As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Schleuderball As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Schlagball As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Hochsprung As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Weitsprung As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_3000 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_2000 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_1000 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_800 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_100m As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_75m As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_50m As System.Windows.Forms.CheckBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents grp_Entwickler As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_AlteDatensicherungen_einlesen As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,53 @@
+Partial Class frm_Einstellungen
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label16 As Label
+    Friend WithEvents tb_BJS_minAlter As TextBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents dtp_BJS_Datum As DateTimePicker
+    Friend WithEvents Label62 As Label
+    Friend WithEvents btn_BJS_neueDatei_bilden As Button
+    Friend WithEvents btn_Hilfe_BJS As Button
+    Friend WithEvents btn_BJS_Datei_löschen As Button
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents RectangleShape4 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents RectangleShape3 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents RectangleShape2 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents RectangleShape1 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents chk_BJS_nur1_3_aufUrkunden As CheckBox
+    Friend WithEvents tb_Name_in_Datensicherung As TextBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents grp_Familienwertung As GroupBox
+    Friend WithEvents tb_Alter_Kind As TextBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents lbl_Hilfe_Familienwertung As Label
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents rdb_Fam_zweiUrkunden As RadioButton
+    Friend WithEvents rdb_Fam_dreiUrkunden As RadioButton
+    Friend WithEvents Label21 As Label
+    Friend WithEvents grp_Zeitmessung As GroupBox
+    Friend WithEvents rdb_Zeitmessung_elektronisch_BJS As RadioButton
+    Friend WithEvents rdb_Zeitmessung_Hand_BJS As RadioButton
+    Friend WithEvents tb_BJS_maxAlter As TextBox
+    Friend WithEvents btn_Erstbefüllung As Button
+    Friend WithEvents btn_Datenintegration As Button
+    Friend WithEvents Label25 As Label
+    Friend WithEvents lbl_Info As Label
+    Friend WithEvents chk_Sportfest As CheckBox
+    Friend WithEvents chk_BJS_Urkunde_mit_Sportwerten As CheckBox
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents chk_MK_Überschrift_nutzen As CheckBox
+    Friend WithEvents tb_MK_Überschrift As TextBox
+    Friend WithEvents chk_Werbung_drucken As CheckBox
+    Friend WithEvents chk_Urkundendruck_freigeben As CheckBox
+    Friend WithEvents chk_TeilnehmerUrkundendruck_freigeben As CheckBox
+    Friend WithEvents Label26 As Label
+    Friend WithEvents DT_Datum_Ausdrucke As DateTimePicker
+    Friend WithEvents grp_Auswahl_Disziplinen As GroupBox
+    Friend WithEvents DaGr_Gruppe4 As DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn11 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn12 As DataGridViewTextBoxColumn
+    Friend WithEvents DaGr_Gruppe3 As DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn9 As DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,52 @@
+Partial Class frm_Hauptmenü
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents btn_Logo_Löschen As System.Windows.Forms.Button
+    Friend WithEvents grp_Modus As System.Windows.Forms.GroupBox
+    Friend WithEvents rdb_MK_Modus As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_BJS_Modus As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_DSA_Modus As System.Windows.Forms.RadioButton
+    Friend WithEvents chk_Logo_Quadrat As System.Windows.Forms.CheckBox
+    Friend WithEvents tb_Konto As System.Windows.Forms.TextBox
+    Friend WithEvents tb_BLZ As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents tb_Bank As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Info_Lizenz As System.Windows.Forms.Label
+    Friend WithEvents btn_Selber_Suchen As System.Windows.Forms.Button
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents cbo_KSB As System.Windows.Forms.ComboBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents grp_Info As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_OS As System.Windows.Forms.Label
+    Friend WithEvents lbl_User As System.Windows.Forms.Label
+    Friend WithEvents lbl_Programmpfad As System.Windows.Forms.Label
+    Friend WithEvents lbl_Sicherungspfad As System.Windows.Forms.Label
+    Friend WithEvents btn_EMail As System.Windows.Forms.Button
+    Friend WithEvents lbl_Info_ProgrammStatus As System.Windows.Forms.Label
+    Friend WithEvents grp_Mehrkampf As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_MK_speichern As System.Windows.Forms.Label
+    Friend WithEvents grp_MK_Auswahl As System.Windows.Forms.GroupBox
+    Friend WithEvents rdb_MK4 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_MK3 As System.Windows.Forms.RadioButton
+    Friend WithEvents lbl_MK_neu As System.Windows.Forms.Label
+    Friend WithEvents rdb_MK10 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_MK9 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_MK7 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdb_MK5 As System.Windows.Forms.RadioButton
+    Friend WithEvents MonthCalendar_MK As System.Windows.Forms.MonthCalendar
+    Friend WithEvents lst_Mehrkampf As System.Windows.Forms.ListBox
+    Friend WithEvents LinkLabel6 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Internetverbindung As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel7 As System.Windows.Forms.LinkLabel
+    Friend WithEvents grp_Rechnungsadresse As System.Windows.Forms.GroupBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents tb_Weg As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents tb_Ort As System.Windows.Forms.TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents tb_PLZ As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,53 @@
+Partial Class frm_Hauptmenü
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btn_Ende As Button
+    Friend WithEvents btn_Einstellungen As Button
+    Friend WithEvents cbo_Drucker As ComboBox
+    Friend WithEvents btn_Freischaltung As Button
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents RectangleShape1 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents lbl_Programm As Label
+    Friend WithEvents btn_Restaurieren As Button
+    Friend WithEvents Grp_Restaurieren As GroupBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents LstBox_Restauration_PC As ListBox
+    Friend WithEvents lbl_Protokolle As Label
+    Friend WithEvents btn_zurück_Restaurieren As Button
+    Friend WithEvents ProgBar As ProgressBar
+    Friend WithEvents btn_PCnachSicherungen_durchsuchen As Button
+    Friend WithEvents lb_Gefunden As Label
+    Friend WithEvents lbl_letzteRestauration As Label
+    Friend WithEvents PrintFehlerbericht As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintPreviewDialog1 As PrintPreviewDialog
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents PrintGraphic As System.Drawing.Printing.PrintDocument
+    Friend WithEvents btn_Kundendaten As Button
+    Friend WithEvents grp_Kundendaten As GroupBox
+    Friend WithEvents btn_schließen_Kundendaten As Button
+    Friend WithEvents Label3 As Label
+    Friend WithEvents tb_Organisation As TextBox
+    Friend WithEvents cbo_LSB As ComboBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents tb_Name As TextBox
+    Friend WithEvents tb_EMail_Ansprechpartner As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents tb_Fax As TextBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents tb_Telefon As TextBox
+    Friend WithEvents cmd_Hilfe As Button
+    Friend WithEvents btn_Suche_beenden As Button
+    Friend WithEvents Label12 As Label
+    Friend WithEvents ToolTip2 As ToolTip
+    Friend WithEvents btn_Update As Button
+    Friend WithEvents btn_Dateneingabe As Button
+    Friend WithEvents grp_OrgForm As GroupBox
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents ToolStripStatusDatenweg As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusVersion As ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusDS As ToolStripStatusLabel
+    Friend WithEvents rdb_Sonstiges As RadioButton
+    Friend WithEvents rdb_BW As RadioButton
+    Friend WithEvents rdb_Schule As RadioButton
+End Class

@@ -1,0 +1,62 @@
+Partial Class frm_StartlistenEingabe
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btn_zurück As System.Windows.Forms.Button
+    Friend WithEvents cmd_Hilfe As System.Windows.Forms.Button
+    Friend WithEvents btn_alleStartlisten_löschen As System.Windows.Forms.Button
+    Friend WithEvents DaGr_Startlisten As System.Windows.Forms.DataGridView
+    Friend WithEvents DaGr_Erwerber As System.Windows.Forms.DataGridView
+    Friend WithEvents DaGr_Prüfer As System.Windows.Forms.DataGridView
+
+    Friend WithEvents Gruppe As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Kürzel As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Nachname As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents lbl_Püfer As System.Windows.Forms.Label
+    Friend WithEvents lbl_Info As System.Windows.Forms.Label
+    Friend WithEvents btn_eineStartliste_löschen As System.Windows.Forms.Button
+    Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents grp_Eingabe As System.Windows.Forms.GroupBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Gold As System.Windows.Forms.Label
+    Friend WithEvents lbl_Silber As System.Windows.Forms.Label
+    Friend WithEvents lbl_Bronze As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents btn_Fertig As System.Windows.Forms.Button
+    Friend WithEvents Mtb_Eingabe As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents lst_Abnahmeorte_SL As System.Windows.Forms.ListBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Abnahmeort As System.Windows.Forms.Label
+    Friend WithEvents lbl_Abnahmeort_wählen As System.Windows.Forms.Label
+    Friend WithEvents DaGr_BJS As System.Windows.Forms.DataGridView
+    Friend WithEvents DaGr_BJS_Wertung As System.Windows.Forms.DataGridView
+    Friend WithEvents lbl_Abnahmeort_Schwimmen As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents tb_suchen As TextBox
+    Friend WithEvents lbl_Name As Label
+    Friend WithEvents lbl_Disziplin As Label
+    Friend WithEvents btn_Wert_löschen As Button
+    Friend WithEvents xxNr As DataGridViewTextBoxColumn
+    Friend WithEvents xxDisziplin As DataGridViewTextBoxColumn
+    Friend WithEvents xxWert As DataGridViewTextBoxColumn
+    Friend WithEvents xxPunkte As DataGridViewTextBoxColumn
+    Friend WithEvents xxGrp As DataGridViewTextBoxColumn
+    Friend WithEvents btn_Drucken_Übersicht_SL As Button
+    Friend WithEvents PrintPreviewDialog1 As PrintPreviewDialog
+    Friend WithEvents rdb_Grp1 As RadioButton
+    Friend WithEvents rdb_Grp2 As RadioButton
+    Friend WithEvents Label7 As Label
+    Friend WithEvents lbl_Info_behindert As Label
+    Friend WithEvents DaSa As DataGridViewTextBoxColumn
+    Friend WithEvents xStartNr As DataGridViewTextBoxColumn
+    Friend WithEvents xAK As DataGridViewTextBoxColumn
+    Friend WithEvents xKlasse As DataGridViewTextBoxColumn
+    Friend WithEvents xGrp1 As DataGridViewTextBoxColumn
+    Friend WithEvents xGrp2 As DataGridViewTextBoxColumn
+    Friend WithEvents xNachnamen As DataGridViewTextBoxColumn
+    Friend WithEvents xUrkunde As DataGridViewTextBoxColumn
+    Friend WithEvents xUrkGrp As DataGridViewTextBoxColumn
+    Friend WithEvents xWert As DataGridViewTextBoxColumn
+    Friend WithEvents xStatus As DataGridViewTextBoxColumn
+End Class
