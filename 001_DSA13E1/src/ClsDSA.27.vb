@@ -436,7 +436,7 @@ Partial Public Class ClsDSA
     Sub Prüfer_einlesen_2(ByVal Ziel As String)
         Dim I As Integer
         If System.IO.File.Exists(Ziel & "Prüfer_1.txt") Then
-            Dim Periodentabelle As IO.StreamReader =
+            Dim Periodentabelle As System.IO.StreamReader =
             My.Computer.FileSystem.OpenTextFileReader(Ziel &
                                         "Prüfer_1.txt",
                                 System.Text.Encoding.Default)
@@ -492,7 +492,7 @@ Partial Public Class ClsDSA
     Sub Prüfer_einlesen_3(ByVal Ziel As String)
         Dim I As Integer
         If System.IO.File.Exists(Ziel & "Prüfer_1.txt") Then
-            Dim Periodentabelle As IO.StreamReader =
+            Dim Periodentabelle As System.IO.StreamReader =
             My.Computer.FileSystem.OpenTextFileReader(Ziel &
                                         "Prüfer_1.txt",
                                 System.Text.Encoding.Default)

@@ -144,7 +144,7 @@ Partial Public Class ClsDSA
 
 
     Public Sub BemerkungenBestellung_einlesen(Pfad As String)
-        If System.IO.File.Exists(Pfad & "Bemerkungenbestellung.txt") Then
+        If System.IO.File.Exists(Pfad & "BemerkungenBestellung.txt") Then
             Dim objReader As StreamReader = Nothing
             Dim buffer As String
 
@@ -468,7 +468,37 @@ Partial Public Class ClsDSA
     End Sub
 
     Public Sub Preise_einlesen(Pfad As String, Preisliste As String)
-        Return
+        ' Eine Zeile je Preis: Urkunde Erw., Urkunde+Abz. Jugend, Abzeichen, Bandschnalle, Abz. bicolor, Bandschnalle bicolor
+        If System.IO.File.Exists(Pfad & Preisliste) Then
+            Dim objReader As StreamReader = Nothing
+            Try
+                objReader = My.Computer.FileSystem.OpenTextFileReader(Pfad & Preisliste, System.Text.Encoding.Default)
+                With objReader
+                    Preise.Urkunde_Erw = CDbl(.ReadLine)
+                    Preise.Urkunde_Jug = CDbl(.ReadLine)
+                    Preise.AbzBrSiGo = CDbl(.ReadLine)
+                    Preise.BandschnalleBrSiGo = CDbl(.ReadLine)
+                    Preise.AbzBicolor = CDbl(.ReadLine)
+                    Preise.BandschnalleBicolor = CDbl(.ReadLine)
+                    .Close()
+                End With
+            Catch Ex As Exception
+                Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+                Beep()
+                MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Preise einlesen...")
+            Finally
+                If objReader IsNot Nothing Then objReader.Close()
+            End Try
+        Else
+            ' Preise DOSB ab 2024
+            Preise.Urkunde_Erw = 3
+            Preise.Urkunde_Jug = 1.25
+            Preise.AbzBrSiGo = 1
+            Preise.BandschnalleBrSiGo = 3
+            Preise.AbzBicolor = 3
+            Preise.BandschnalleBicolor = 4
+            Preise_speichern(Pfad, Preisliste)
+        End If
 
     End Sub
     Public Sub DemoDruck(e As System.Drawing.Printing.PrintPageEventArgs, quer As Boolean, Werbung As Boolean)

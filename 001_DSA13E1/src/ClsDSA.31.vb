@@ -176,7 +176,7 @@ Partial Public Class ClsDSA
         ' today. "Yes" appends minute and second to all three paths, so a run at 12:05:09 turns
         ' "Export_X.csv" into "Export_X-5-9.csv". "No" keeps the paths, and the files are then
         ' overwritten. "Cancel" ends the run.
-        If IO.File.Exists(Pfad_Kontrolldatei) Then
+        If System.IO.File.Exists(Pfad_Kontrolldatei) Then
             Beep()
             Antwort = MessageBox.Show("WICHTIG   WICHTIG   WICHTIG" & Start.lf2 &
                                "Sie haben heute bereits mindestens eine Urkundendatei erstellt." & Start.lf2 &
@@ -212,7 +212,7 @@ Partial Public Class ClsDSA
             Exit Sub
         End If
         '=================================================
-        Dim swUrkunde As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Start.Pfad_Urkundendatei, False, System.Text.Encoding.UTF8)
+        Dim swUrkunde As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Start.Pfad_Urkundendatei, False, System.Text.Encoding.UTF8)
         '-------------------------------------------------------------------------------
         Dim Postleitzahl As String = ""
         Dim Ort As String
@@ -317,7 +317,7 @@ Partial Public Class ClsDSA
         swUrkunde.WriteLine("ID;Sportler ID;Alte Sportler ID;Geschlecht;Titel;Vorname;Nachname;Geburtsdatum;E-Mail;Behinderungsklasse;Postleitzahl;Ort;Strasse;Anzahl abgelegter Sportabzeichen;Sportabzeichen Jahr;Gesamtergebnis;Disziplin 1 - ID;Disziplin 1 - Datum;Disziplin 1 - Leistung;Disziplin 1 - Ergebnis;Disziplin 2 - ID;Disziplin 2 - Datum;Disziplin 2 - Leistung;Disziplin 2 - Ergebnis;Disziplin 3 - ID;Disziplin 3 - Datum;Disziplin 3 - Leistung;Disziplin 3 - Ergebnis;Disziplin 4 - ID;Disziplin 4 - Datum;Disziplin 4 - Leistung;Disziplin 4 - Ergebnis;Schwimmnachweis;Ende Gueltigkeitsjahr Schwimmnachweis;")
         ' The control file is opened only after the export header is written, and both writers
         ' stay open until the loop ends or a check fails.
-        Dim swUrkunde_mit_Disziplin As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Pfad_Kontrolldatei, False, System.Text.Encoding.UTF8)
+        Dim swUrkunde_mit_Disziplin As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Pfad_Kontrolldatei, False, System.Text.Encoding.UTF8)
         swUrkunde_mit_Disziplin.WriteLine(CStr(Start.DSA.akt_Jahr) & ";" & "DOSB-ID " & CStr(ID) & ";" & "VereinsNr.:  " & VNr & ";  " & Start.Kundendaten.LSB & ";  " & Start.Kundendaten.KSB & ";" & Organisation & ";")
         swUrkunde_mit_Disziplin.WriteLine("ID;Sportler ID;Alte Sportler ID;Geschlecht;Titel;Vorname;Nachname;Geburtsdatum;E-Mail;Behinderungsklasse;Postleitzahl;Ort;Strasse;Anzahl abgelegter Sportabzeichen;Sportabzeichen Jahr;Gesamtergebnis;Disziplin 1 - Name;Disziplin 1 - Datum;Disziplin 1 - Leistung;Disziplin 1 - Ergebnis;Disziplin 2 - Name;Disziplin 2 - Datum;Disziplin 2 - Leistung;Disziplin 2 - Ergebnis;Disziplin 3 - Name;Disziplin 3 - Datum;Disziplin 3 - Leistung;Disziplin 3 - Ergebnis;Disziplin 4 - Name;Disziplin 4 - Datum;Disziplin 4 - Leistung;Disziplin 4 - Ergebnis;Schwimmnachweis;Ende Gueltigkeitsjahr Schwimmnachweis;")
         '------------------------------------------------------------------------
@@ -678,7 +678,7 @@ Partial Public Class ClsDSA
         System.Windows.Forms.Application.DoEvents()
         ' Zipping runs only if the export file exists. It uses the password from
         ' Start.strPasswort_zip_LSB.
-        If IO.File.Exists(Start.Pfad_Urkundendatei) Then
+        If System.IO.File.Exists(Start.Pfad_Urkundendatei) Then
             Zipper.zippen_UrkundenDatei(Start.Pfad_Urkundendatei, strZipDatei, Start.strPasswort_zip_LSB)
         End If
         '******************************************************************************************************************************************************************

@@ -27,9 +27,8 @@ Partial Public Class frm_Ausdrucke
             rdb_alleAKs.Checked = True
             For zelle = 0 To DaGr_Anzeige.RowCount - 1
                 If .Rows(zelle).Selected = True Then             '2018-09-21 
-                    With Start
-                        For DS As Integer = 0 To .DSA.maxDimDaten
-                            With .Erwerber(DS)
+                        For DS As Integer = 0 To Start.DSA.maxDimDaten
+                            With Start.Erwerber(DS)
                                 ' byFilterModus_Gruppe chooses the compared field: 0 Sparte, 1
                                 ' Gruppe1, 2 Gruppe2, 3 Riege number as text. Any other value
                                 ' keeps s1 from before.
@@ -51,7 +50,6 @@ Partial Public Class frm_Ausdrucke
                                 End If
                             End With
                         Next
-                    End With
 
                     mehrfachauswahl += 1
 
@@ -185,19 +183,17 @@ Partial Public Class frm_Ausdrucke
 
     Private Sub btn_Serie_Prüfkarten_MouseUp(sender As Object, e As MouseEventArgs) _
                                                     Handles btn_Serie_Prüfkarten.MouseUp
-        With Start
             ' Without rights the handler exits before setting code 2, so the previous document
             ' code stays in effect.
-            If .Einstellungen.LogIn = True And .flag_Supernutzer = False Then
-                MsgBox("Sie haben keine Berechtigung zur Erstellung" & .lf2 &
+            If Start.Einstellungen.LogIn = True And Start.flag_Supernutzer = False Then
+                MsgBox("Sie haben keine Berechtigung zur Erstellung" & Start.lf2 &
                        " - einer Urkundendatei" & vbLf &
                        " - Einzelprüfkarte" & vbLf &
-                       " - Gruppenprüfkarte" & .lf2 &
+                       " - Gruppenprüfkarte" & Start.lf2 &
                        "Wenden Sie sich an Ihren Programmadministrator.",
-                       vbExclamation + vbOKOnly, .strPI)
+                       vbExclamation + vbOKOnly, Start.strPI)
                 Exit Sub
             End If
-        End With
 
         rdb_PK_erstellen.Checked = False
         rdb_PK_Orginal_drucken.Checked = False
@@ -444,29 +440,28 @@ Partial Public Class frm_Ausdrucke
                 For zelle = 0 To .Rows.Count - 1
                     Start.DS = CInt(DaGr_Namen(0, zelle).Value)
                     flag = False
-                    With Start
-                        Select Case .bySeriendruckDokumente
+                        Select Case Start.bySeriendruckDokumente
                             ' Laufzettel
                             '   2017-03-13
                             Case 1, 10
                                 ' A never-printed date is DateTime's default. Under the short "d"
                                 ' format and a German culture it prints as "01.01.0001", and it is
                                 ' then shown blank.
-                                Dim s = .Erwerber(.DS).dtLaufzettelgedruckt.ToString("d")
+                                Dim s = Start.Erwerber(Start.DS).dtLaufzettelgedruckt.ToString("d")
                                 If s = "01.01.0001" Then s = ""
                                 ' Both radio buttons are cleared when a run-card button is
                                 ' pressed, so no rows are added until one of them is checked.
                                 If rdb_LF_normal.Checked = True Then
-                                    DaGr_Serie.Rows.Add(.DS, .Erwerber(.DS).Nachname & ", " &
-                                                        .Erwerber(.DS).Vorname, s)
+                                    DaGr_Serie.Rows.Add(Start.DS, Start.Erwerber(Start.DS).Nachname & ", " &
+                                                        Start.Erwerber(Start.DS).Vorname, s)
                                 End If
                                 If rdb_LF_erw_LK.Checked = True Then
                                     ' The adult run-card variant lists only participants older
                                     ' than 17 whose byBehindert is 0.
-                                    If Start.Erwerber(.DS).intAlter > 17 And
-                                                         Start.Erwerber(.DS).byBehindert = 0 Then
-                                        DaGr_Serie.Rows.Add(.DS, .Erwerber(.DS).Nachname & ", " &
-                                                         .Erwerber(.DS).Vorname, s)
+                                    If Start.Erwerber(Start.DS).intAlter > 17 And
+                                                         Start.Erwerber(Start.DS).byBehindert = 0 Then
+                                        DaGr_Serie.Rows.Add(Start.DS, Start.Erwerber(Start.DS).Nachname & ", " &
+                                                         Start.Erwerber(Start.DS).Vorname, s)
                                     End If
                                 End If
 
@@ -476,35 +471,35 @@ Partial Public Class frm_Ausdrucke
                                 ' Comparing a date with Nothing tests for DateTime's default, so
                                 ' only participants with no test card, certificate file or printed
                                 ' certificate are listed.
-                                If .Erwerber(.DS).dtPrüfkartegedruckt = Nothing And
-                                    .Erwerber(.DS).dtUrkundendatei_geschrieben = Nothing And
-                                    .Erwerber(.DS).dtUrkundegedruckt = Nothing Then
-                                    DaGr_Serie.Rows.Add(.DS, .Erwerber(.DS).Nachname & ", " &
-                                                             .Erwerber(.DS).Vorname)
+                                If Start.Erwerber(Start.DS).dtPrüfkartegedruckt = Nothing And
+                                    Start.Erwerber(Start.DS).dtUrkundendatei_geschrieben = Nothing And
+                                    Start.Erwerber(Start.DS).dtUrkundegedruckt = Nothing Then
+                                    DaGr_Serie.Rows.Add(Start.DS, Start.Erwerber(Start.DS).Nachname & ", " &
+                                                             Start.Erwerber(Start.DS).Vorname)
                                 End If
 
                             ' Urkunden und Urkundendaten
                             '   2017-02-28
                             Case 3
                                 If Start.flag_Sportivationstag = True Then
-                                    DaGr_Serie.Rows.Add(.DS, .Erwerber(.DS).Nachname & ", " &
-                                                     .Erwerber(.DS).Vorname)
+                                    DaGr_Serie.Rows.Add(Start.DS, Start.Erwerber(Start.DS).Nachname & ", " &
+                                                     Start.Erwerber(Start.DS).Vorname)
                                 Else
                                     ' Outside a Sportivationstag, only unprinted certificates with
                                     ' byUrkunde 1, 2 or 3 are listed; LSBNr 5 also requires a
                                     ' valid certificate number.
-                                    If .Erwerber(.DS).dtUrkundegedruckt = Nothing And
-                                                             .Erwerber(.DS).byUrkunde > 0 And
-                                                             .Erwerber(.DS).byUrkunde < 4 Then
+                                    If Start.Erwerber(Start.DS).dtUrkundegedruckt = Nothing And
+                                                             Start.Erwerber(Start.DS).byUrkunde > 0 And
+                                                             Start.Erwerber(Start.DS).byUrkunde < 4 Then
                                         ' 2017-03-15
-                                        If .LSBNr = 5 Then
-                                            If Start.ClassDSA.FuncUrkundennummer_prüfen(.Erwerber(.DS).UrkNr) = True Then
-                                                DaGr_Serie.Rows.Add(.DS, .Erwerber(.DS).Nachname & ", " &
-                                                                     .Erwerber(.DS).Vorname)
+                                        If Start.LSBNr = 5 Then
+                                            If Start.ClassDSA.FuncUrkundennummer_prüfen(Start.Erwerber(Start.DS).UrkNr) = True Then
+                                                DaGr_Serie.Rows.Add(Start.DS, Start.Erwerber(Start.DS).Nachname & ", " &
+                                                                     Start.Erwerber(Start.DS).Vorname)
                                             End If
                                         Else
-                                            DaGr_Serie.Rows.Add(.DS, .Erwerber(.DS).Nachname & ", " &
-                                                                     .Erwerber(.DS).Vorname)
+                                            DaGr_Serie.Rows.Add(Start.DS, Start.Erwerber(Start.DS).Nachname & ", " &
+                                                                     Start.Erwerber(Start.DS).Vorname)
                                         End If
                                     End If
                                 End If
@@ -525,10 +520,10 @@ Partial Public Class frm_Ausdrucke
                                                 ' it is compared with DS through implicit
                                                 ' conversion, and flag stops a second row for the
                                                 ' same participant.
-                                                If (.DS = data(0)) And Not flag Then
-                                                    DaGr_Serie.Rows.Add(.DS, .Erwerber(.DS).Nachname &
+                                                If (Start.DS = data(0)) And Not flag Then
+                                                    DaGr_Serie.Rows.Add(Start.DS, Start.Erwerber(Start.DS).Nachname &
                                                                         ", " &
-                                                                        .Erwerber(.DS).Vorname, "-")
+                                                                        Start.Erwerber(Start.DS).Vorname, "-")
                                                     flag = True
                                                 End If
                                             End If
@@ -543,8 +538,8 @@ Partial Public Class frm_Ausdrucke
                                 ' Datenblatt ( Dokumneten-Loader als Maßstab)
                                 '   2020-10-10
                             Case 6, 11, 12
-                                DaGr_Serie.Rows.Add(.DS, .Erwerber(.DS).Nachname & ", " &
-                                                         .Erwerber(.DS).Vorname)
+                                DaGr_Serie.Rows.Add(Start.DS, Start.Erwerber(Start.DS).Nachname & ", " &
+                                                         Start.Erwerber(Start.DS).Vorname)
 
                             Case 13
                                 With Start.Erwerber(Start.DS)
@@ -606,14 +601,13 @@ Partial Public Class frm_Ausdrucke
                             Case 17     ' MK-Urkunde
                                 ' MK certificates are listed only on a Sportivationstag and only
                                 ' with more than 0 total points.
-                                If .flag_Sportivationstag = True Then
-                                    If .int_BJS_GesamtPunkte(.DS) > 0 Then
-                                        DaGr_Serie.Rows.Add(.DS, .Erwerber(.DS).Nachname & ", " &
-                                                     .Erwerber(.DS).Vorname)
+                                If Start.flag_Sportivationstag = True Then
+                                    If Start.int_BJS_GesamtPunkte(Start.DS) > 0 Then
+                                        DaGr_Serie.Rows.Add(Start.DS, Start.Erwerber(Start.DS).Nachname & ", " &
+                                                     Start.Erwerber(Start.DS).Vorname)
                                     End If
                                 End If
                         End Select
-                    End With
                 Next
 
             End If

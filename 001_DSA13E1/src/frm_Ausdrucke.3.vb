@@ -29,7 +29,7 @@ Partial Public Class frm_Ausdrucke
         End Select
     End Function
 
-    Private Sub NurZahlen1_9_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub NurZahlen1_9_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles tb_Anzahl_Ausdrucke_Laufzettel.KeyPress
         e.KeyChar = ClassProgs.FuncCheckEingabeKey(e.KeyChar, "Zahlen1-9")
     End Sub
 

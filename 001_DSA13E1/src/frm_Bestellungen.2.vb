@@ -49,10 +49,10 @@ Partial Public Class frm_Bestellungen
                 ' This stays False only when no row is visible.
                 flag_StatusBestellungen_Change = True
 
-                ' When set, this pass writes today's date into grid column 6 and marks the stored
+                ' When set, this pass writes today's date into grid column 8 and marks the stored
                 ' order as ordered, so printing changes data as well as drawing.
                 If flag_Dokument_Drucken Then
-                    DaGr_Bestellungen(6, iY).Value = Today
+                    DaGr_Bestellungen(8, iY).Value = Today
                     Bestellungen(DS).dtBestelltam = Today
                     Bestellungen(DS).Bestellt = True
                 End If

@@ -63,9 +63,9 @@ Partial Public Class frm_Bestellungen
                 ' Beim Drucken gleich Datum setzen
                 If flag_Dokument_Drucken = True Then
                     ' With flag_Dokument_Drucken set, each visible row is marked as ordered today,
-                    ' in grid column 6 and in the record. This happens before the PDF is built, so
+                    ' in grid column 8 and in the record. This happens before the PDF is built, so
                     ' if drawing or saving throws later, the rows stay marked without a file.
-                    DaGr_Bestellungen.Item(6, i).Value = Date.Today
+                    DaGr_Bestellungen.Item(8, i).Value = Date.Today
                     Bestellungen(DS).dtBestelltam = Date.Today
                     Bestellungen(DS).Bestellt = True
 
@@ -284,11 +284,12 @@ Partial Public Class frm_Bestellungen
 
         ' XFont funktioniert nur über GDI+ Schriften
         ' XFont kommt immer erst nach Konstruktor
-        Dim xf_00 As New XFont("Arial", 12, XFontStyle.Bold)
-        Dim xf_01 As New XFont("Arial", 12, XFontStyle.Regular)
+        If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then PdfSharp.Fonts.GlobalFontSettings.FontResolver = New PdfSharp.Snippets.Font.FailsafeFontResolver()
+        Dim xf_00 As New XFont("Arial", 12, XFontStyleEx.Bold)
+        Dim xf_01 As New XFont("Arial", 12, XFontStyleEx.Regular)
 
-        Dim xf_03 As New XFont("Courier new", 10, XFontStyle.Regular)
-        Dim xf_04 As New XFont("Courier new", 9, XFontStyle.Regular)
+        Dim xf_03 As New XFont("Courier new", 10, XFontStyleEx.Regular)
+        Dim xf_04 As New XFont("Courier new", 9, XFontStyleEx.Regular)
 
         ' Rand_oben is an absolute distance in points. Rand_links and the Spalte values are
         ' fractions of the page width, multiplied by Width on each draw.

@@ -6,11 +6,11 @@ Partial Public Class frm_Bestellungen
     ''' Type-ahead search: each typed key is appended in upper case and the grid scrolls to the
     ''' first participant whose name starts with the term. Backspace, Enter and Escape add nothing.
     ''' </summary>
-    Private Sub tb_Suchen_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub tb_Suchen_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tb_Suchen.KeyPress
         Select Case e.KeyChar
             Case ControlChars.Back
             Case ControlChars.Cr
-            Case ControlChars.Escape
+            Case Chr(27)
             Case Else
 
                 With DaGr_Bestellungen
@@ -45,7 +45,7 @@ Partial Public Class frm_Bestellungen
     ''' Payment and forecast views exclude each other, so this always switches the forecast view off
     ''' first.
     ''' </summary>
-    Private Sub btn_Zahlungseingang_Click(sender As Object, e As EventArgs)
+    Private Sub btn_Zahlungseingang_Click(sender As Object, e As EventArgs) Handles btn_Zahlungseingang.Click
 
         With btn_Prognose
             flag_Prognose = False
@@ -72,7 +72,7 @@ Partial Public Class frm_Bestellungen
     End Sub
 
 
-    Private Sub chk_Gast_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chk_Gast_CheckedChanged(sender As Object, e As EventArgs) Handles chk_Gast.CheckedChanged
         ' The flag must be stored before the total is recalculated, which is passed only DS.
         Erwerber(DS).flag_Gast = chk_Gast.Checked
         GesamtBestellsumme_DS_berechnen(DS)
@@ -82,7 +82,7 @@ Partial Public Class frm_Bestellungen
 
     End Sub
 
-    Private Sub rdb_Gruppe1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rdb_Gruppe1_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_Gruppe1.CheckedChanged
         If rdb_Gruppe1.Checked = True Then
             ' Column 5 is fixed by position, so reordering columns renames the wrong header.
             DaGr_Bestellungen.Columns(5).HeaderText = "Gruppe 1"

@@ -138,7 +138,7 @@ Partial Public Class frm_Dateneingabe
 	End Sub
 
 
-	Private Sub btn_Gruppe_Löschen_MouseUp(sender As Object, e As MouseEventArgs)
+	Private Sub btn_Gruppe_Löschen_MouseUp(sender As Object, e As MouseEventArgs) Handles btn_Gruppe_Löschen.MouseUp
 
 		' Gruppe 0 means no group is chosen, so there is nothing to clear.
 		If Gruppe = 0 Then Exit Sub
@@ -374,7 +374,7 @@ Partial Public Class frm_Dateneingabe
 		End With
 	End Sub
 
-	Private Sub chk_Gast_CheckedChanged(sender As Object, e As EventArgs)
+	Private Sub chk_Gast_CheckedChanged(sender As Object, e As EventArgs) Handles chk_Gast.Click
 		' The guest flag is stored before the grid row is rebuilt and the order total is
 		' recalculated for this record.
 		Erwerber(DS).flag_Gast = chk_Gast.Checked
@@ -389,7 +389,7 @@ Partial Public Class frm_Dateneingabe
 	''' The wide view moves the table left to x = 4 and widens it by 542. Example: with
 	''' sizeDaGr_Erwerber = 600 it is 1142 wide.
 	''' </summary>
-	Private Sub btn_Tabelle_Groß_MouseUp(sender As Object, e As MouseEventArgs)
+	Private Sub btn_Tabelle_Groß_MouseUp(sender As Object, e As MouseEventArgs) Handles btn_Tabelle_Groß.MouseUp
 		With DaGr_Erwerber
 			.Location = New Drawing.Point(4, 50)
 			.Size = New Drawing.Size(sizeDaGr_Erwerber + 542, 301)
@@ -405,7 +405,7 @@ Partial Public Class frm_Dateneingabe
 	''' The narrow view puts the table back at x = 542 with its base width. The height stays 301 in
 	''' both views.
 	''' </summary>
-	Private Sub btn_Tabelle_klein_MouseUp(sender As Object, e As MouseEventArgs)
+	Private Sub btn_Tabelle_klein_MouseUp(sender As Object, e As MouseEventArgs) Handles btn_Tabelle_klein.MouseUp
 		With DaGr_Erwerber
 			.Location = New Drawing.Point(542, 50)
 			.Size = New Drawing.Size(sizeDaGr_Erwerber, 301)

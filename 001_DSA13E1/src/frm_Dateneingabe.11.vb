@@ -12,7 +12,7 @@ Partial Public Class frm_Dateneingabe
     ''' then one line per visible participant. Nothing is written until the user has accepted
     ''' the info prompt, chosen a path and confirmed it.
     ''' </summary>
-    Private Sub AlleDatenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AlleDatenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AlleDatenToolStripMenuItem.Click
         ' An empty grid ends here, before any prompt or file dialog appears.
         If DaGr_Erwerber.RowCount = 0 Then
             Exit Sub
@@ -43,7 +43,7 @@ Partial Public Class frm_Dateneingabe
         ' row branch matches.
         If eintrag <> DialogResult.Cancel Then
             Dim Pfad As String
-            Dim Datei As IO.StreamWriter
+            Dim Datei As System.IO.StreamWriter
             Dim strAbnahme(4) As String
             Dim strGeburt, strAlter As String
             Dim strOrt As String = ""

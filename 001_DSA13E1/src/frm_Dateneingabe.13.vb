@@ -8,7 +8,7 @@ Partial Public Class frm_Dateneingabe
 
 
     ' =========================================  Import von DANIS
-    Private Sub Schülerdaten_DanisToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub Schülerdaten_DanisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DANISToolStripMenuItem.Click
 
         If MessageBox.Show("Diese Funktion liest Schülerdaten aus einer .csv Datei ein," & vbLf &
                            "die aus Ihrem Schulverwaltungsprogramm DANIS erstellt wurde." & lf2 &
@@ -323,7 +323,7 @@ Partial Public Class frm_Dateneingabe
         btn_zurück.PerformClick()
     End Sub
 
-    Private Sub Schülerdaten_Schülerkartei(sender As Object, e As MouseEventArgs)
+    Private Sub Schülerdaten_Schülerkartei(sender As Object, e As MouseEventArgs) Handles SchülerkarteiToolStripMenuItem.MouseUp
         MessageBox.Show("unterstütze Importfunktion noch nicht verfügbar." & lf2 &
             "Informieren Sie sich bitte über HILFE über die manuelle Erzeugung der benötigten Importdatei",
                         "Programmaninformation",

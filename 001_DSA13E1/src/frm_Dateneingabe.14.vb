@@ -10,7 +10,7 @@ Partial Public Class frm_Dateneingabe
     ''' badge count, 10 last certificate year or date, 11 swimming proof valid-until year, 12
     ''' gender.
     ''' </summary>
-    Private Sub ManuellEstellteImportdatei(sender As Object, e As MouseEventArgs)
+    Private Sub ManuellEstellteImportdatei(sender As Object, e As MouseEventArgs) Handles ManuellEstellteImportdateiToolStripMenuItem.MouseUp
         Dim strMyFileImportName As String = ""
         Dim Antwort As DialogResult = Windows.Forms.DialogResult.Yes
         Dim i As Integer

@@ -80,7 +80,7 @@ Partial Class frm_Dateneingabe
     End Sub
 
 #Region "Familien"
-    Private Sub tb_Famile_Leave(sender As Object, e As EventArgs)
+    Private Sub tb_Famile_Leave(sender As Object, e As EventArgs) Handles tb_Familie.Leave
         With Erwerber(DS)
             If tb_Familie.Text = "" Or tb_Familie.Text = " " Or tb_Familie.Text = "  " Then
                 tb_Familie.BackColor = Color.White
@@ -185,7 +185,7 @@ Partial Class frm_Dateneingabe
         End With
         tb_Familie.BackColor = Color.White
     End Sub
-    Private Sub tb_Famile_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub tb_Famile_MouseUp(sender As Object, e As MouseEventArgs) Handles tb_Familie.MouseUp
         zwby_Familie = Erwerber(DS).byFamilie
         With tb_Familie
             .BackColor = Color.Yellow
@@ -283,11 +283,11 @@ Partial Class frm_Dateneingabe
 #End Region
 
 #Region "Letzte Urkunden Nr."
-    Private Sub tb_Letzte_UrkNr_Leave(sender As Object, e As EventArgs)
+    Private Sub tb_Letzte_UrkNr_Leave(sender As Object, e As EventArgs) Handles tb_Letzte_UrkNr.Leave
         tb_Letzte_UrkNr.BackColor = Color.White
         Erwerber(DS).letzteUrkNr = tb_Letzte_UrkNr.Text
     End Sub
-    Private Sub tb_Letzte_UrkNr_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub tb_Letzte_UrkNr_MouseUp(sender As Object, e As MouseEventArgs) Handles tb_Letzte_UrkNr.MouseUp
         tb_Letzte_UrkNr.BackColor = Color.Yellow
         tb_Letzte_UrkNr.SelectAll()
     End Sub

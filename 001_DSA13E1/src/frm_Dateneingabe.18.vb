@@ -3,7 +3,7 @@ Imports DSA13_E1.Start
 Partial Public Class frm_Dateneingabe
     Inherits System.Windows.Forms.Form
 
-    Private Sub erbessernAufJASetzenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub erbessernAufJASetzenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VerbessernAufJASetzenToolStripMenuItem.Click
         'Alle Erwerber die noch keine Urkunde in Gold haben, werden auf "Erwerber will sich verbessern gesetzt"
         Dim DS, Anzahl As Integer
         If MsgBox("Soll für ALLE Erwerber/innen," & vbLf &
@@ -66,7 +66,7 @@ Partial Public Class frm_Dateneingabe
 
     End Sub
 
-    Private Sub tb_Nachname_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub tb_Nachname_Validating(sender As Object, e As CancelEventArgs) Handles tb_Nachname.Validating
         If Trim(tb_Nachname.Text) = "" Then
             tb_Nachname.BackColor = Color.Yellow
             Beep()
@@ -77,7 +77,7 @@ Partial Public Class frm_Dateneingabe
         End If
     End Sub
 
-    Private Sub grp_Sportwerte_Click(sender As Object, e As EventArgs)
+    Private Sub grp_Sportwerte_Click(sender As Object, e As EventArgs) Handles grp_Sportwerte.Click
         Gruppen_Reset()
     End Sub
 

@@ -5,7 +5,7 @@ Partial Public Class frm_Dateneingabe
 
 #Region "Druckroutinen"
 
-    Private Sub btn_Drucken_Ausführen_Click(sender As Object, e As EventArgs)
+    Private Sub btn_Drucken_Ausführen_Click(sender As Object, e As EventArgs) Handles btn_Drucken_Ausführen.Click
         ' Document 2 needs the super user when login is on. Refusing it here returns before
         ' anything is printed or any date is stamped.
         If byDruckdokument = 2 Then
@@ -84,7 +84,7 @@ Partial Public Class frm_Dateneingabe
         End If
 
     End Sub
-    Private Sub Adressenliste(sender As Object, e As EventArgs)
+    Private Sub Adressenliste(sender As Object, e As EventArgs) Handles rdb_Adressenliste.CheckedChanged
         If rdb_Adressenliste.Checked = True Then
 
             DruckHandler_löschen()
@@ -235,7 +235,7 @@ Partial Public Class frm_Dateneingabe
 
     Private fn As Integer, fo As Integer, fp As String 'Hilfszählvariable für NL-Datagrid
 
-    Private Sub Datenliste(sender As Object, e As EventArgs)
+    Private Sub Datenliste(sender As Object, e As EventArgs) Handles rdb_Datenliste.CheckedChanged
         If rdb_Datenliste.Checked = True Then
             DruckHandler_löschen()
             btn_Drucken_Ausführen.Enabled = True
@@ -375,7 +375,7 @@ Partial Public Class frm_Dateneingabe
     Private fs As String 'Hilfszählvariable für NL-Datagrid
 
 
-    Private Sub rdb_ErgebnisListe_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rdb_ErgebnisListe_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_ErgebnisListe.CheckedChanged
         If rdb_ErgebnisListe.Checked = True Then
             DruckHandler_löschen()
             btn_Drucken_Ausführen.Enabled = True

@@ -359,7 +359,7 @@ Partial Public Class frm_Dateneingabe
 
 
     '   v3.50
-    Private Sub btn_MK_Prüfer_wählen_Click(sender As Object, e As EventArgs)
+    Private Sub btn_MK_Prüfer_wählen_Click(sender As Object, e As EventArgs) Handles btn_MK_Prüfer_wählen.Click
 
 
         MsgBox("Wählen Sie im nächsten Bild einen Prüfer direkt aus der Tabelle," & vbLf & "der die Mehrkampfkarte unterschreibt.", MsgBoxStyle.Information, strPI)

@@ -1441,7 +1441,7 @@ Partial Public Class frm_Dateneingabe
                 MsgBox("" & nr & " BJS Daten wurden übernommen", vbOKOnly, "Datenintegration BJS")
             End If
         End If
-        Dim di As New IO.DirectoryInfo(ProgVariablen.PfadDaten & CStr(DSA.akt_Jahr))
+        Dim di As New System.IO.DirectoryInfo(ProgVariablen.PfadDaten & CStr(DSA.akt_Jahr))
         Dim diar1 = di.GetFiles()
         Dim dra As FileInfo
         lbl_Info_Aktion.Visible = True

@@ -385,7 +385,7 @@ Partial Public Class frm_Dateneingabe
         lbl_Info_Aktion.Text = ""
     End Sub
 
-    Private Sub btn_bezeichnung_umbennen_Click(sender As Object, e As EventArgs)
+    Private Sub btn_bezeichnung_umbennen_Click(sender As Object, e As EventArgs) Handles btn_Bezeichnung_umbennen.Click
         ' The unchanged check compares the untrimmed text, but the trimmed text is what gets
         ' stored. Both sides are trimmed when records are matched.
         If strOrganisation = tb_umbennen.Text Or tb_umbennen.Text = "" Then Exit Sub
@@ -486,7 +486,7 @@ Partial Public Class frm_Dateneingabe
         If tb_umbennen.Text = "" Then Exit Sub
     End Sub
 
-    Private Sub btn_Sparte_tauschen_schließen_Click(sender As Object, e As EventArgs)
+    Private Sub btn_Sparte_tauschen_schließen_Click(sender As Object, e As EventArgs) Handles btn_Sparte_tauschen_schließen.Click
         Flag_ReOrganisation = False
         byVerschiebemodus = 0
         UmOrganisieren_Reset()

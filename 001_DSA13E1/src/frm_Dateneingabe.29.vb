@@ -3,7 +3,7 @@ Imports DSA13_E1.ClassLeistungsdaten
 Partial Public Class frm_Dateneingabe
     Inherits Form
 
-    Private Sub daGr_Sparte_click(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub daGr_Sparte_click(sender As Object, e As DataGridViewCellEventArgs) Handles DaGr_Sparte.CellClick
         DaGr_Gruppe1.ClearSelection()
         DaGr_Gruppe2.ClearSelection()
         ' The reset clears strOrganisation and disables every move button, so it must run before
@@ -755,7 +755,7 @@ Partial Public Class frm_Dateneingabe
         End Select
     End Sub
 
-    Private Sub lbl_Ausdrucke_Info_schließen_Click(sender As Object, e As EventArgs)
+    Private Sub lbl_Ausdrucke_Info_schließen_Click(sender As Object, e As EventArgs) Handles lbl_Ausdrucke_Info_schließen.Click
         grp_Auswahl_Disziplinen_Jahr.Visible = False
     End Sub
 

@@ -33,7 +33,7 @@ Partial Public Class frm_Dateneingabe
         e.HasMorePages = False    'wird später benötigt, jetzt schon mal mit drücken
     End Sub
 
-    Private Sub btn_Umschlag_C4_Click(sender As Object, e As EventArgs)
+    Private Sub btn_Umschlag_C4_Click(sender As Object, e As EventArgs) Handles btn_Umschlag_C4.Click
 
         ' AddHandler adds to the handlers already on PD.PrintPage instead of replacing them. Any
         ' handler left from an earlier selection would run as well unless it is removed before
@@ -281,7 +281,7 @@ Partial Public Class frm_Dateneingabe
 
     End Sub
 
-    Private Sub rdb_alle_Disziplinen_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub rdb_alle_Disziplinen_MouseUp(sender As Object, e As MouseEventArgs) Handles rdb_alle_Disziplinen.MouseUp
 
         DruckHandler_löschen()
         btn_Drucken_Ausführen.Enabled = True
@@ -455,7 +455,7 @@ Partial Public Class frm_Dateneingabe
     End Sub
 
 
-    Private Sub Laufzettel_drucken(sender As Object, e As EventArgs)
+    Private Sub Laufzettel_drucken(sender As Object, e As EventArgs) Handles rdb_Laufzettel.Click, rdb_Laufzettel_A4_hoch.Click, rdb_Datensatz.Click
 
         btn_Drucken_Ausführen.Enabled = True
         btn_Druckvorschau.Enabled = True
@@ -522,7 +522,7 @@ Partial Public Class frm_Dateneingabe
 
     End Sub
 
-    Private Sub Drucken_Familienwertung(sender As Object, e As EventArgs)
+    Private Sub Drucken_Familienwertung(sender As Object, e As EventArgs) Handles rdb_Familienwertung.Click
 
         btn_Drucken_Ausführen.Enabled = True
         btn_Druckvorschau.Enabled = True
@@ -539,7 +539,7 @@ Partial Public Class frm_Dateneingabe
 
     End Sub
 
-    Private Sub rdb_Familien_Meldebogen_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rdb_Familien_Meldebogen_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_Familien_Meldebogen.Click
         btn_Drucken_Ausführen.Enabled = True
         btn_Druckvorschau.Enabled = True
         DruckHandler_löschen()
@@ -570,7 +570,7 @@ Partial Public Class frm_Dateneingabe
 
     End Sub
 
-    Private Sub Drucken_Urkunde(sender As Object, e As EventArgs)
+    Private Sub Drucken_Urkunde(sender As Object, e As EventArgs) Handles rdb_Urkunde_drucken.Click
         'Start.DSAModus:
         ' 0=Prgrammstart
         ' 1=Prüfkarte

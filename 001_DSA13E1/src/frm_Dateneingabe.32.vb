@@ -625,7 +625,7 @@ Partial Public Class frm_Dateneingabe
 
     End Sub
 
-    Private Sub DaGr_Prüfer_für_BJS_CellContentClick(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub DaGr_Prüfer_für_BJS_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DaGr_Prüfer_für_BJS.CellContentClick
 
     End Sub
 End Class

@@ -469,7 +469,7 @@ Partial Public Class frm_Dateneingabe
         frm_Bestellungen.GesamtBestellsumme_DS_berechnen(DS)
     End Sub
 
-    Private Sub ManuellErstellteSchülerImportdateiToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ManuellErstellteSchülerImportdateiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ManuellErstellteSchülerImportdateiToolStripMenuItem.Click
 
     End Sub
 

@@ -6,7 +6,7 @@ Imports PdfSharp.Pdf
 Partial Public Class frm_Dateneingabe
     Inherits System.Windows.Forms.Form
 
-    Private Sub ExportdateiFürDSAdigitalToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ExportdateiFürDSAdigitalToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportdateiFürDSAdigitalToolStripMenuItem.Click
         If DaGr_Erwerber.RowCount = 0 Then Exit Sub
 
 

@@ -8,7 +8,7 @@ Imports System.Drawing.Printing
 Partial Public Class frm_Dateneingabe
     Inherits System.Windows.Forms.Form
 
-    Private Sub Schwimmnachweise_drucken(sender As Object, e As EventArgs)
+    Private Sub Schwimmnachweise_drucken(sender As Object, e As EventArgs) Handles rdb_schwimmnachweis.Click, rdb_Schwimmnachweis_blanko.Click
         ' Swimming certificates print only when the active year equals the first entry of the main
         ' menu's year list. Otherwise both radio buttons are cleared so no print mode stays
         ' selected.
@@ -79,7 +79,7 @@ Partial Public Class frm_Dateneingabe
 
     End Sub
 
-    Private Sub btn_Behindert_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub btn_Behindert_MouseUp(sender As Object, e As MouseEventArgs) Handles btn_Behindert.MouseUp
         With Erwerber(DS)
             ' In BJS mode the button toggles between class 0 and class 1 ("A"). ImageIndex 4 marks
             ' disabled and 5 marks not disabled.
@@ -191,7 +191,7 @@ Partial Public Class frm_Dateneingabe
         End With
     End Sub
 
-    Private Sub Sperren_öffnen(sender As Object, e As EventArgs)
+    Private Sub Sperren_öffnen(sender As Object, e As EventArgs) Handles btn_Sperren_bearbeiten.Click
         Dim frm_Sperren_Neu As frm_Sperren
         Hintergrund_freigeben()
         grp_Ausdrucke.Visible = False
@@ -237,7 +237,7 @@ Partial Public Class frm_Dateneingabe
 
     End Sub
 
-    Private Sub btn_DatensatzLöschen_Click(sender As Object, e As EventArgs)
+    Private Sub btn_DatensatzLöschen_Click(sender As Object, e As EventArgs) Handles btn_DatensatzLöschen.Click
         Gruppen_Reset()
         If DSA.flag_DSA_Modus = True Then
             Hintergrund_freigeben()
@@ -338,7 +338,7 @@ Partial Public Class frm_Dateneingabe
         End With
     End Sub
 
-    Private Sub btn_NeuerDatensatz_Click(sender As Object, e As EventArgs)
+    Private Sub btn_NeuerDatensatz_Click(sender As Object, e As EventArgs) Handles btn_NeuerDatensatz.Click
         ' The year check is skipped when flag_Programmierfunktion_eingeschaltet is set.
         If flag_Programmierfunktion_eingeschaltet = False Then
             If DSA.akt_Jahr <> CStr(CType(frm_Hauptmenü, frm_Hauptmenü).Lst_Jahre.Items(0)) Then
@@ -436,7 +436,7 @@ Partial Public Class frm_Dateneingabe
 
     End Sub
 
-    Private Sub btn_Neueingabe_Abbruch_Click(sender As Object, e As EventArgs)
+    Private Sub btn_Neueingabe_Abbruch_Click(sender As Object, e As EventArgs) Handles btn_Neueingabe_Abbruch.Click
         Me.Enabled = True
         flag_PersDaten_Change = False
         cbo_Ort.TabStop = False

@@ -17,7 +17,7 @@ Partial Public Class frm_Dateneingabe
     ''' writes three logs: names not found, differing classes and improved values. Each log is
     ''' offered for viewing, or deleted when empty.
     ''' </summary>
-    Private Sub BJS_OnlinePortal_Click(sender As Object, e As EventArgs)
+    Private Sub BJS_OnlinePortal_Click(sender As Object, e As EventArgs) Handles BJS_ToolStripMenuItem.Click
         If MessageBox.Show("Diese Funktion liest bessere Sportwerte aus der Bestenliste vom Onlineportal:" & Start.lf2 & """www.Bundesjugendspiele.de""" & Start.lf2 & "ein." & Start.lf2 & "Diese Bestenliste, die als .pdf Datei exportiert wird," & vbLf & "muss erst mit einem Konvertierungsprogramm in eine .csv Datei umgewandelt werden." & Start.lf2 & "Im nächsten Schritt wählen Sie bitte die Datei, die eingelesen werden soll." & Start.lf2 & "Funktion fortsetzen?", strPA, MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, Nothing, ProgVariablen.PfadHilfedatei, HelpNavigator.TopicId, "84") = vbNo Then Exit Sub
 
         Dim Pfad_Dateiname As String = ""

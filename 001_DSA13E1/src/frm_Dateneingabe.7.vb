@@ -16,7 +16,7 @@ Partial Public Class frm_Dateneingabe
     ''' the local record, can rebuild the badge history, and writes a discrepancy log. The log
     ''' is kept only when something was found.
     ''' </summary>
-    Private Sub Rückgabedatei_DOSB_einlesen(sender As Object, e As EventArgs)
+    Private Sub Rückgabedatei_DOSB_einlesen(sender As Object, e As EventArgs) Handles RückmeldungVomKSBSSBRSBEinlesenToolStripMenuItem.Click
         If flag_Vollversion = False Then
             MsgBox("Diese Funktion ist in der DEMO-Version" & lf2 & "gesperrt.", MsgBoxStyle.Exclamation, strPI)
             Exit Sub

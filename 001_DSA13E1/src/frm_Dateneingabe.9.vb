@@ -359,7 +359,7 @@ Partial Public Class frm_Dateneingabe
 #End Region '--------------------------------------------------------
 
 #Region "Schwimmnachweis"
-    Private Sub btn_Schwimmnachweis_löschen_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btn_Schwimmnachweis_löschen_Click(sender As System.Object, e As System.EventArgs) Handles btn_Schwimmnachweis_löschen.Click
         Beep()
         ' DefaultButton2 makes No the default, so pressing Enter does not delete.
         If MsgBox("Der Schwimmnachweis ist gültig." & lf2 & "Schwimmnachweis wirklich löschen?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, strPI) = MsgBoxResult.No Then
@@ -390,7 +390,7 @@ Partial Public Class frm_Dateneingabe
             .SelectionStart = 0
         End With
     End Sub
-    Private Sub mTB_SchwimmnachweisDatum_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub mTB_SchwimmnachweisDatum_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles mTB_SchwimmnachweisDatum.Validating
 
         mTB_SchwimmnachweisDatum.BackColor = Color.White
 
@@ -490,14 +490,14 @@ Partial Public Class frm_Dateneingabe
         End If
     End Sub
 
-    Private Sub mTB_SchwimmnachweisDatum_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub mTB_SchwimmnachweisDatum_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles mTB_SchwimmnachweisDatum.MouseUp
         Gruppen_Reset()
 
         mTB_SchwimmnachweisDatum.BackColor = Color.Yellow
         mTB_SchwimmnachweisDatum.SelectAll()
     End Sub
 
-    Private Sub cbo_Schwimmnachweis_Enter(sender As Object, e As System.EventArgs)
+    Private Sub cbo_Schwimmnachweis_Enter(sender As Object, e As System.EventArgs) Handles lst_SN.Enter
         Dim Maske As String
 
 
@@ -590,10 +590,10 @@ Partial Public Class frm_Dateneingabe
     Private Sub lbl_Info_BJS_Werteeingabe_Click(sender As System.Object, e As System.EventArgs) Handles lbl_Info_BJS_Werteeingabe.Click
         Hilfe_anzeigen("122")
     End Sub
-    Private Sub lbl_Info_Adresse_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub lbl_Info_Adresse_Click(sender As System.Object, e As System.EventArgs) Handles lbl_Info_Adresse.Click
         Hilfe_anzeigen("55")
     End Sub
-    Private Sub lbl_Info_verbessern_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub lbl_Info_verbessern_Click(sender As System.Object, e As System.EventArgs) Handles lbl_Info_verbessern.Click
         Hilfe_anzeigen("98")
     End Sub
     Private Sub lbl_Info_Schwimmnachwesi_Click(sender As System.Object, e As System.EventArgs) Handles lbl_Info_Schwimmnachwesi.Click
@@ -603,10 +603,10 @@ Partial Public Class frm_Dateneingabe
     Private Sub lbl_Info_behinderte_Click_1(sender As System.Object, e As System.EventArgs) Handles lbl_Info_behinderte.Click
         Hilfe_anzeigen("Behinderte")
     End Sub
-    Private Sub lbl_Info_Verbandsabzeichen_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub lbl_Info_Verbandsabzeichen_Click(sender As System.Object, e As System.EventArgs) Handles lbl_Info_Verbandsabzeichen.Click
         Hilfe_anzeigen("95")
     End Sub
-    Private Sub lbl_Info_alle_Disziplinen_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub lbl_Info_alle_Disziplinen_Click(sender As System.Object, e As System.EventArgs) Handles lbl_Info_alle_Disziplinen.Click
         Hilfe_anzeigen("97")
     End Sub
     Private Sub lbl_Info_Ausgleichsdisziplin_Click(sender As System.Object, e As System.EventArgs) Handles lbl_Info_Ausgleichsdisziplin.Click

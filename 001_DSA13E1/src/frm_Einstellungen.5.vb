@@ -266,6 +266,8 @@ Partial Public Class frm_Einstellungen
         With tb_Kosten_Urkunde
             .BackColor = Color.White
             .Text = Format(CDbl(.Text), "0.00 €")
+            Preise.Urkunde_Erw = CDbl(.Text)
+            ClassDSA.Preise_speichern(ProgVariablen.PfadDaten, "Preise.txt")
             ' Processes pending messages so the reformatted text is painted before the
             ' recalculation runs.
             Application.DoEvents()

@@ -321,7 +321,7 @@ Partial Public Class frm_Riegen
         btn_zurück.PerformClick()
 
     End Sub
-    Private Sub rdb_Riegen_Alter_Klasse_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rdb_Riegen_Alter_Klasse_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_Riegen_Alter_Klasse.CheckedChanged
 
         If Not DSA.flag_BJS_Modus And rdb_Riegen_Alter_Klasse.Checked Then
             MsgBox("Diese Funktion ist nur im Bundesjugendspiele Modus verfügbar")

@@ -243,7 +243,7 @@ Partial Public Class frm_StartlistenEingabe
         End With
     End Sub
 
-    Private Sub Urkunde_prüfen(dsUrk As Integer)
+    Friend Sub Urkunde_prüfen(dsUrk As Integer)
         Dim Summe As Byte
 
         With Sportwerte(dsUrk)

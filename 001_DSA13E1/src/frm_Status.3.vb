@@ -349,7 +349,7 @@ Partial Public Class frm_Status
         End If
     End Sub
 
-    Private Sub btn_Riegenverwaltung_Click(sender As Object, e As EventArgs)
+    Private Sub btn_Riegenverwaltung_Click(sender As Object, e As EventArgs) Handles btn_Riegenverwaltung_DSA.Click, btn_Riegenverwaltung_BJS.Click
 
         DruckHandler_löschen()
         lbl_Moment.Visible = True

@@ -490,7 +490,7 @@ Partial Public Class frm_Status
             ProgressBar1.Visible = False
         End With
     End Sub
-    Private Sub btn_Riegen_löschen_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btn_Riegen_löschen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Riegen_löschen_DSA.Click, btn_Riegen_löschen_BJS.Click
         ' With a filter set, only the squad number of visible rows is cleared and the squad file
         ' stays.
         If MsgBox("Soll die Riege aus der angezeigten Tabelle gelöscht werden?",

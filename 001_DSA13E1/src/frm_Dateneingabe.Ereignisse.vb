@@ -1,0 +1,914 @@
+Imports System.ComponentModel
+Imports System.Drawing.Printing
+
+Partial Public Class frm_Dateneingabe
+    Inherits System.Windows.Forms.Form
+
+#Region "Laden / zurück"
+    ''' <summary>
+    ''' Bereitet die Maske vor: Listen füllen, Disziplinentabellen lesen, Tabelle füllen und den
+    ''' ersten Datensatz zeigen.
+    ''' </summary>
+    Private Sub frm_Dateneingabe_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Cursor = Cursors.WaitCursor
+        flag_Datensatz_setzen = True
+        btn_ESC.CausesValidation = False
+        btn_zurück.CausesValidation = False
+        btn_Neueingabe_Abbruch.CausesValidation = False
+        sizeDaGr_Erwerber = DaGr_Erwerber.Width
+        With DaGr_Erwerber
+            .SelectionMode = DataGridViewSelectionMode.FullRowSelect
+            .MultiSelect = False
+            .RowHeadersVisible = False
+        End With
+
+        Listen_füllen()
+
+        ToolStripStatusDatenweg.Text = ProgVariablen.PfadDSA_Jahr
+        ToolStripStatusNutzer.Text = strLoginNutzer
+        If Vorgabe_Abnahmedatum = "" Then Vorgabe_Abnahmedatum = Now.ToString("dd.MM.")
+        If Vorgabe_Abnahmeort = "" Then Vorgabe_Abnahmeort = Kundendaten.Ort
+        cbo_Prüfer.Text = Vorgabe_Prüfer
+
+        DaGr_Disziplinen_füllen()
+        ClassDSA.Anzahl_Sperren_feststellen()
+        flag_Datensatz_setzen = False
+
+        GridErwerber_füllen()
+        If DaGr_Erwerber.RowCount > 0 Then
+            Zeile_DaGr_Erwerber_wählen()
+            If DaGr_Erwerber.SelectedRows.Count = 0 Then
+                Zeile_DaGr_Erwerber = 0
+                DS = CInt(DaGr_Erwerber.Item(0, 0).Value)
+                DaGr_Erwerber.Rows(0).Selected = True
+            End If
+        Else
+            ' Ohne Datensätze wird gleich die Neueingabe angeboten.
+            btn_NeuerDatensatz.BackColor = Color.Yellow
+        End If
+        flag_DS_Zwischenspeichern = True
+        Datensatz_setzen()
+        Gruppen_Reset()
+        Familien_prüfen()
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub Listen_füllen()
+        cbo_Sparte.Items.Clear()
+        For i = 0 To DSA.maxSparten
+            cbo_Sparte.Items.Add(strSparten(i))
+        Next
+        cbo_Gruppe1.Items.Clear()
+        For i = 0 To DSA.maxGruppe1
+            cbo_Gruppe1.Items.Add(strGruppe1(i))
+        Next
+        cbo_Gruppe2.Items.Clear()
+        For i = 0 To DSA.maxGruppe2
+            cbo_Gruppe2.Items.Add(strGruppe2(i))
+        Next
+        cbo_Land.Items.Clear()
+        For i = 0 To DSA.maxLänder
+            cbo_Land.Items.Add(strLänder(i))
+        Next
+        lst_Abnahmeorte_Dateneingabe.Items.Clear()
+        cbo_Ort.Items.Clear()
+        For i = 0 To maxAbnahmeorte
+            lst_Abnahmeorte_Dateneingabe.Items.Add(Abnahmeorte(i))
+            cbo_Ort.Items.Add(Abnahmeorte(i))
+        Next
+        cbo_Prüfer.Items.Clear()
+        DaGr_Prüfer.Rows.Clear()
+        For i = 0 To DSA.maxPrüfer
+            cbo_Prüfer.Items.Add(Prüfer(i).Kürzel)
+            DaGr_Prüfer.Rows.Add(Prüfer(i).Kürzel, Prüfer(i).Name, Prüfer(i).Verein, "")
+        Next
+        lst_SN.Items.Clear()
+        lst_SN.Items.AddRange({"200m in 11 Minuten", "50m ohne Zeitlimit", "15 Minuten Dauerschwimmen"})
+        cbo_Drucker.Items.Clear()
+        Try
+            For Each Dr As String In PrinterSettings.InstalledPrinters
+                cbo_Drucker.Items.Add(Dr)
+            Next
+        Catch ex As Exception
+        End Try
+        cbo_Drucker.Text = frm_Hauptmenü.cbo_Drucker.Text
+    End Sub
+
+    ''' <summary>
+    ''' Speichert alles und kehrt ins Hauptmenü zurück.
+    ''' </summary>
+    Private Sub btn_zurück_Click(sender As Object, e As EventArgs) Handles btn_zurück.Click
+        If flag_Neueingabe Then btn_Neueingabe_Abbruch_Click(sender, e)
+        Gruppen_Reset()
+        DruckHandler_löschen()
+        With ClassDSA
+            .Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
+            .Sportwerte_speichern(ProgVariablen.PfadDSA_Jahr)
+            .Bestellungen_speichern(ProgVariablen.PfadDSA_Jahr)
+        End With
+        DaGr_Disziplinen_speichern()
+        flag_PersDaten_Change = False
+        flag_Sportwerte_Change = False
+        Me.Hide()
+        frm_Hauptmenü.Show()
+        frm_Hauptmenü.BringToFront()
+    End Sub
+
+    Private Sub btn_ESC_Click(sender As Object, e As EventArgs) Handles btn_ESC.Click
+        ' Bricht die Eingabe der Gruppe ab und zeigt den gespeicherten Stand.
+        Gruppen_Reset()
+        Datensatz_Sportwerte_setzen()
+    End Sub
+#End Region
+
+#Region "Tabelle / Suchen"
+    Private Sub DaGr_Erwerber_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DaGr_Erwerber.CellClick
+        If e.RowIndex < 0 Or flag_Neueingabe Then Exit Sub
+        Gruppen_Reset()
+        Zeile_DaGr_Erwerber = e.RowIndex
+        DS = CInt(DaGr_Erwerber.Item(0, e.RowIndex).Value)
+        flag_DS_Zwischenspeichern = True
+        Datensatz_setzen()
+        Familien_prüfen()
+    End Sub
+
+    Private Sub DaGr_Erwerber_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DaGr_Erwerber.ColumnHeaderMouseClick
+        Spalte_Grid_erwerber = e.ColumnIndex
+        lbl_Spalte_Sortierung.Text = DaGr_Erwerber.Columns(e.ColumnIndex).HeaderText
+        Zeile_DaGr_Erwerber_wählen()
+    End Sub
+
+    Private Sub tb_Suchen_TextChanged(sender As Object, e As EventArgs) Handles tb_Suchen.TextChanged
+        If flag_Datensatz_setzen Then Exit Sub
+        strSuchbegriff = Trim(tb_Suchen.Text)
+        strSuchbegriff_Filter = strSuchbegriff
+        GridErwerber_füllen()
+        btn_Reset_Grid_Erwerber.BackColor = IIf(strSuchbegriff = "", Color.WhiteSmoke, Color.LightGreen)
+        If DaGr_Erwerber.RowCount > 0 Then
+            Zeile_DaGr_Erwerber = 0
+            DS = CInt(DaGr_Erwerber.Item(0, 0).Value)
+            DaGr_Erwerber.Rows(0).Selected = True
+            Datensatz_setzen()
+        End If
+    End Sub
+
+    Private Sub btn_Reset_Grid_Erwerber_Click(sender As Object, e As EventArgs) Handles btn_Reset_Grid_Erwerber.Click
+        GridErwerber_Reset()
+    End Sub
+
+    Private Sub lbl_Info_Bedienung_Grid_Click(sender As Object, e As EventArgs) Handles lbl_Info_Bedienung_Grid.Click
+        Hilfe_anzeigen("Tabelle")
+    End Sub
+#End Region
+
+#Region "Neuer Datensatz"
+    ''' <summary>
+    ''' Prüft Nachname und Geburtsdatum, übernimmt die Felder, setzt Alter und AK und speichert.
+    ''' </summary>
+    Private Sub btn_Neueingabe_speichern_Click(sender As Object, e As EventArgs) Handles btn_Neueingabe_speichern.Click
+        If Trim(tb_Nachname.Text) = "" Or tb_Nachname.Text.Contains("|") Then
+            tb_Nachname.BackColor = Color.Yellow
+            Beep()
+            MsgBox("Ein Nachname ist zwingend erforderlich", MsgBoxStyle.Critical, strPI)
+            tb_Nachname.Focus()
+            Exit Sub
+        End If
+        If Not FuncGeburtstag_prüfen(tb_Geburtstag.Text) Then
+            tb_Geburtstag.BackColor = Color.Yellow
+            tb_Geburtstag.Focus()
+            Exit Sub
+        End If
+        Personendaten_übernehmen()
+        With Erwerber(DS)
+            .Flag_DS_gelöscht = False
+            .dtÄnderung = Now
+            .Nutzer = strLoginNutzer
+            .byaktiv = 1
+            .byGesperrt = 0
+        End With
+        Alter_setzen()
+        DSA.belegtDaten += 1
+        Vorgabe_Sparte = cbo_Sparte.Text
+        Vorgabe_Gruppe1 = cbo_Gruppe1.Text
+        Vorgabe_Gruppe2 = cbo_Gruppe2.Text
+        With ClassDSA
+            .Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
+            .Sportwerte_speichern(ProgVariablen.PfadDSA_Jahr)
+            .Bestellungen_speichern(ProgVariablen.PfadDSA_Jahr)
+        End With
+        Dim neuerDS As Integer = DS
+        ' Die Abbruch-Routine stellt die Maske wieder her; der Datensatz bleibt gespeichert.
+        zwDS = neuerDS
+        Neueingabe_beenden()
+        DS = neuerDS
+        GridErwerber_Reset()
+        flag_DS_Zwischenspeichern = True
+        Datensatz_setzen()
+        Familien_prüfen()
+    End Sub
+
+    ''' <summary>
+    ''' Maske nach der Neueingabe zurücksetzen (wie btn_Neueingabe_Abbruch_Click, ohne Löschen).
+    ''' </summary>
+    Private Sub Neueingabe_beenden()
+        flag_Neueingabe = False
+        flag_PersDaten_Change = False
+        cbo_Ort.TabStop = False
+        tb_Weg.TabStop = False
+        tb_Telefon.TabStop = False
+        tb_EMail.TabStop = False
+        cbo_Sparte.TabStop = False
+        cbo_Gruppe1.TabStop = False
+        cbo_Gruppe2.TabStop = False
+        WeitereFunktionenToolStripMenuItem.Enabled = True
+        If DSA.flag_DSA_Modus = True Then
+            DatenImportExportToolStripMenuItem.Enabled = True
+            DatenübernahmeAusBundesjugendspielenToolStripMenuItem.Enabled = True
+            DatenintegrationToolStripMenuItem.Enabled = True
+        End If
+        grp_Sportwerte.Enabled = True
+        grp_SchalterNeueingabe.Visible = False
+        grp_Schalter.Enabled = True
+        DaGr_Erwerber.Visible = True
+        tb_Nachname.BackColor = Color.White
+        tb_Geburtstag.BackColor = Color.White
+        btn_NeuerDatensatz.BackColor = Color.WhiteSmoke
+    End Sub
+
+    Private Function FuncGeburtstag_prüfen(ByVal Text As String) As Boolean
+        If IsDate(Text) AndAlso CDate(Text).Year > 1900 AndAlso CDate(Text) <= Now Then Return True
+        Beep()
+        MsgBox("Kein gültiges Geburtsdatum (TT.MM.JJJJ)", MsgBoxStyle.Critical, strPI)
+        Return False
+    End Function
+
+    Private Sub Personendaten_übernehmen()
+        With Erwerber(DS)
+            .Nachname = Trim(tb_Nachname.Text)
+            .Vorname = Trim(tb_Vorname.Text)
+            .Titel = cbo_Anrede.Text
+            .dtGeburt = CDate(tb_Geburtstag.Text)
+            .Sparte = Trim(cbo_Sparte.Text)
+            .Gruppe1 = Trim(cbo_Gruppe1.Text)
+            .Gruppe2 = Trim(cbo_Gruppe2.Text)
+            .Ort = Trim(cbo_Ort.Text)
+            .Weg = Trim(tb_Weg.Text)
+            .Telefon = Trim(tb_Telefon.Text)
+            .EMail = Trim(tb_EMail.Text)
+            .Land = cbo_Land.Text
+            .Bemerkung = tb_Bemerkung.Text
+            .Bemerkung_intern = tb_Bemerkung_intern.Text
+            .Klasse = Trim(tb_Klasse.Text)
+            If .Sparte = "" Then .Sparte = "Ohne Zuordnung"
+            If .Gruppe1 = "" Then .Gruppe1 = "Ohne Gruppe"
+            If .Gruppe2 = "" Then .Gruppe2 = "Ohne Gruppe"
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Alter = DSA-Jahr minus Geburtsjahr, daraus AK (ClsDSA.ByAK_feststellen/StrAK_feststellen).
+    ''' </summary>
+    Private Sub Alter_setzen()
+        With Erwerber(DS)
+            .intAlter = DSA.akt_Jahr - .dtGeburt.Year
+            .byAK = ClassDSA.ByAK_feststellen(.intAlter)
+            .AK = ClassDSA.StrAK_feststellen(.byAK, .byGeschlecht)
+            lb_Alter.Text = .intAlter
+            lbl_AK.Text = .AK
+        End With
+        ClassDSA.Wertedatei_zum_DS_setzen(DS)
+    End Sub
+#End Region
+
+#Region "Personendaten"
+    Private Sub Personenfeld_Enter(sender As Object, e As EventArgs) Handles tb_Vorname.Enter, tb_Geburtstag.Enter, cbo_Sparte.Enter,
+            cbo_Gruppe1.Enter, cbo_Gruppe2.Enter, cbo_Ort.Enter, tb_Weg.Enter, tb_Telefon.Enter, tb_EMail.Enter, cbo_Land.Enter,
+            tb_Bemerkung.Enter, tb_Bemerkung_intern.Enter, tb_Klasse.Enter, tb_ID_DOSB.Enter, tb_ID_DSA.Enter, tb_UrkNr.Enter,
+            tb_Nachname.Enter, cbo_Anrede.Enter
+        CType(sender, Control).BackColor = Color.Yellow
+    End Sub
+
+    ''' <summary>
+    ''' Verlassen eines Personenfeldes: Wert in Erwerber(DS) übernehmen (nicht während der
+    ''' Neueingabe, dort speichert btn_Neueingabe_speichern).
+    ''' </summary>
+    Private Sub Personenfeld_Leave(sender As Object, e As EventArgs) Handles tb_Nachname.Leave, tb_Vorname.Leave, cbo_Sparte.Leave,
+            cbo_Gruppe1.Leave, cbo_Gruppe2.Leave, cbo_Ort.Leave, tb_Weg.Leave, tb_Telefon.Leave, tb_EMail.Leave, cbo_Land.Leave,
+            tb_Bemerkung.Leave, tb_Bemerkung_intern.Leave, tb_Klasse.Leave, tb_UrkNr.Leave, cbo_Anrede.Leave, tb_ID_DSA.Leave
+        CType(sender, Control).BackColor = Color.White
+        If flag_Neueingabe Or flag_Datensatz_setzen Then Exit Sub
+        If Erwerber(DS).Nachname = "|" Then Exit Sub
+        With Erwerber(DS)
+            Dim alt As String = .Nachname & .Vorname & .Titel & .Sparte & .Gruppe1 & .Gruppe2 & .Ort & .Weg & .Telefon & .EMail & .Land & .Bemerkung & .Bemerkung_intern & .Klasse & .UrkNr & .strID_DOSB
+            If Trim(tb_Nachname.Text) <> "" Then .Nachname = Trim(tb_Nachname.Text)
+            .Vorname = Trim(tb_Vorname.Text)
+            .Titel = cbo_Anrede.Text
+            .Sparte = Trim(cbo_Sparte.Text)
+            .Gruppe1 = Trim(cbo_Gruppe1.Text)
+            .Gruppe2 = Trim(cbo_Gruppe2.Text)
+            .Ort = Trim(cbo_Ort.Text)
+            .Weg = Trim(tb_Weg.Text)
+            .Telefon = Trim(tb_Telefon.Text)
+            .EMail = Trim(tb_EMail.Text)
+            .Land = cbo_Land.Text
+            .Bemerkung = tb_Bemerkung.Text
+            .Bemerkung_intern = tb_Bemerkung_intern.Text
+            .Klasse = Trim(tb_Klasse.Text)
+            .UrkNr = Trim(tb_UrkNr.Text)
+            .strID_DOSB = Trim(tb_ID_DSA.Text)
+            If alt <> .Nachname & .Vorname & .Titel & .Sparte & .Gruppe1 & .Gruppe2 & .Ort & .Weg & .Telefon & .EMail & .Land & .Bemerkung & .Bemerkung_intern & .Klasse & .UrkNr & .strID_DOSB Then
+                Datensatz_Change_prüfen()
+            End If
+        End With
+    End Sub
+
+    Private Sub tb_Klasse_Click(sender As Object, e As EventArgs) Handles tb_Klasse.Click
+        tb_Klasse.SelectAll()
+    End Sub
+
+    ''' <summary>
+    ''' Geburtsdatum: Alter und Altersklasse folgen; die Sportwerte bleiben, ihre Stufen werden
+    ''' mit den Werten der neuen AK neu bestimmt.
+    ''' </summary>
+    Private Sub tb_Geburtstag_Leave(sender As Object, e As EventArgs) Handles tb_Geburtstag.Leave
+        tb_Geburtstag.BackColor = Color.White
+        If flag_Datensatz_setzen Then Exit Sub
+        If tb_Geburtstag.Text = "" Then Exit Sub
+        If Not FuncGeburtstag_prüfen(tb_Geburtstag.Text) Then
+            tb_Geburtstag.BackColor = Color.Yellow
+            Exit Sub
+        End If
+        If flag_Neueingabe Then
+            Erwerber(DS).dtGeburt = CDate(tb_Geburtstag.Text)
+            Alter_setzen()
+            Exit Sub
+        End If
+        If Erwerber(DS).Nachname = "|" Then Exit Sub
+        If Erwerber(DS).dtGeburt = CDate(tb_Geburtstag.Text) Then Exit Sub
+        Erwerber(DS).dtGeburt = CDate(tb_Geburtstag.Text)
+        Alter_setzen()
+        Stufen_neu_bestimmen()
+        Datensatz_Change_prüfen()
+    End Sub
+
+    ''' <summary>
+    ''' Geschlecht wechseln (0 = W, 1 = M): AK-Text und Stufen folgen der anderen Tabelle.
+    ''' </summary>
+    Private Sub btn_Geschlecht_Click(sender As Object, e As EventArgs) Handles btn_Geschlecht.Click
+        If Erwerber(DS).Nachname = "|" And Not flag_Neueingabe Then Exit Sub
+        With Erwerber(DS)
+            If .byGeschlecht = 1 Then .byGeschlecht = 0 Else .byGeschlecht = 1
+            If .byGeschlecht = 1 Then btn_Geschlecht.ImageKey = "mann_48x48.ico" Else btn_Geschlecht.ImageKey = "frau_48x48.ico"
+            .AK = ClassDSA.StrAK_feststellen(.byAK, .byGeschlecht)
+            lbl_AK.Text = .AK
+        End With
+        If flag_Neueingabe Then Exit Sub
+        Stufen_neu_bestimmen()
+        Datensatz_Change_prüfen()
+    End Sub
+
+    ''' <summary>
+    ''' Bestimmt die Stufen der vier Gruppen mit den Werten des Datensatzes neu (wie die
+    ''' Datenüberprüfung) und danach die Urkunde.
+    ''' </summary>
+    Private Sub Stufen_neu_bestimmen()
+        If Not DSA.flag_DSA_Modus Then Exit Sub
+        ClassDSA.Wertedatei_zum_DS_setzen(DS)
+        With Sportwerte(DS)
+            .byStufe1 = FuncStufe_neu(.Disziplin1, .Wert1, .intDisziplinNr1, .byStufe1)
+            .byStufe2 = FuncStufe_neu(.Disziplin2, .Wert2, .intDisziplinNr2, .byStufe2)
+            .byStufe3 = FuncStufe_neu(.Disziplin3, .Wert3, .intDisziplinNr3, .byStufe3)
+            .byStufe4 = FuncStufe_neu(.Disziplin4, .Wert4, .intDisziplinNr4, .byStufe4)
+        End With
+        Urkunde_prüfen(DS)
+        Datensatz_Sportwerte_setzen()
+    End Sub
+
+    Private Function FuncStufe_neu(ByVal Disziplin As String, ByVal Wert As String, ByVal Nr As Integer, ByVal Stufe As Byte) As Byte
+        If Disziplin = "" Or Wert = "Ausgl." Then Return Stufe
+        If Nr Mod 100 >= 50 And Nr Mod 100 < 99 Then Return 3
+        ClassDSA.Daten_Disziplin_setzen(Disziplin)
+        If strBronze = "x" Then Return Stufe
+        Return ClassDSA.FuncStufe_Gruppe_erfüllt_prüfen(Wert)
+    End Function
+
+    Private Sub btn_Sperre_Click(sender As Object, e As EventArgs) Handles btn_Sperre.Click
+        If Erwerber(DS).Nachname = "|" Then Exit Sub
+        With Erwerber(DS)
+            If .byGesperrt = 1 Then .byGesperrt = 0 Else .byGesperrt = 1
+            If DSA.flag_DSA_Modus Then .byDSAgesperrt = .byGesperrt
+            If DSA.flag_BJS_Modus Then .byBJSgesperrt = .byGesperrt
+            If DSA.flag_MK_Modus Then .byMKgesperrt = .byGesperrt
+            If .byGesperrt = 1 Then btn_Sperre.ImageKey = "gesperrt48.ico" Else btn_Sperre.ImageKey = "frei48.ico"
+        End With
+        ClassDSA.Anzahl_Sperren_feststellen()
+        Datensatz_Change_prüfen()
+    End Sub
+
+    Private Sub chk_Personen_CheckedChanged(sender As Object, e As EventArgs) Handles chk_Datenweitergabesperre.CheckedChanged,
+            chk_Fotosperre.CheckedChanged, chk_Beh_Gutachten.CheckedChanged, chk_Beh_Endopass.Click
+        If flag_Datensatz_setzen Or Erwerber(DS).Nachname = "|" Then Exit Sub
+        With Erwerber(DS)
+            .flag_Datenweitergabesperre = chk_Datenweitergabesperre.Checked
+            .flag_Fotosperre = chk_Fotosperre.Checked
+            .flag_beh_Gutachten = chk_Beh_Gutachten.Checked
+            .flag_beh_EndoPass = chk_Beh_Endopass.Checked
+        End With
+        Datensatz_Change_prüfen()
+    End Sub
+
+    Private Sub tb_Zahl_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tb_ID_DOSB.KeyPress, tb_Riege.KeyPress, tb_StartNr.KeyPress
+        ' Nur Ziffern und Rücktaste
+        If Not Char.IsDigit(e.KeyChar) And e.KeyChar <> ChrW(8) Then e.Handled = True
+    End Sub
+
+    Private Sub tb_ID_DOSB_Leave(sender As Object, e As EventArgs) Handles tb_ID_DOSB.Leave
+        tb_ID_DOSB.BackColor = Color.White
+        If flag_Datensatz_setzen Or Erwerber(DS).Nachname = "|" Then Exit Sub
+        Erwerber(DS).intID_DOSB = CInt(Val(tb_ID_DOSB.Text))
+        Datensatz_Change_prüfen()
+    End Sub
+
+    Private Sub tb_Riege_MouseUp(sender As Object, e As MouseEventArgs) Handles tb_Riege.MouseUp, tb_StartNr.MouseDown
+        CType(sender, TextBox).BackColor = Color.Yellow
+        CType(sender, TextBox).SelectAll()
+    End Sub
+
+    Private Sub tb_Riege_Leave(sender As Object, e As EventArgs) Handles tb_Riege.Leave
+        tb_Riege.BackColor = Color.White
+        If flag_Datensatz_setzen Or Erwerber(DS).Nachname = "|" Then Exit Sub
+        ' intRiege wird als Byte gespeichert (höchstens 255)
+        If Val(tb_Riege.Text) > 255 Then tb_Riege.Text = "255"
+        Erwerber(DS).intRiege = CInt(Val(tb_Riege.Text))
+        Datensatz_Change_prüfen()
+    End Sub
+
+    Private Sub tb_StartNr_Validating(sender As Object, e As CancelEventArgs) Handles tb_StartNr.Validating
+        tb_StartNr.BackColor = Color.White
+        If flag_Datensatz_setzen Or Erwerber(DS).Nachname = "|" Then Exit Sub
+        Dim Nr As Integer = CInt(Val(tb_StartNr.Text))
+        If Nr > 0 Then
+            For i = 0 To DSA.maxDimDaten
+                If i <> DS And Erwerber(i).Nachname <> "|" And Erwerber(i).intStNr = Nr Then
+                    Beep()
+                    MsgBox("Die Startnummer " & Nr & " ist schon vergeben an" & lf2 & Erwerber(i).Nachname & ", " & Erwerber(i).Vorname, MsgBoxStyle.Exclamation, strPI)
+                    e.Cancel = True
+                    Exit Sub
+                End If
+            Next
+        End If
+        Erwerber(DS).intStNr = Nr
+        Datensatz_Change_prüfen()
+    End Sub
+
+    Private Sub lbl_Gruppe_add_Click(sender As Object, e As EventArgs) Handles lbl_Sparte_add.Click, lbl_Gruppe1_add.Click, lbl_Gruppe2_add.Click
+        ' Fügt den Text des Feldes der Auswahlliste hinzu.
+        Dim cbo As ComboBox = cbo_Sparte
+        If sender Is lbl_Gruppe1_add Then cbo = cbo_Gruppe1
+        If sender Is lbl_Gruppe2_add Then cbo = cbo_Gruppe2
+        Dim s As String = Trim(cbo.Text)
+        If s = "" Or cbo.Items.Contains(s) Then Exit Sub
+        cbo.Items.Add(s)
+        If cbo Is cbo_Sparte Then
+            DSA.maxSparten += 1
+            strSparten(DSA.maxSparten) = s
+            ClassDSA.Sparten_speichern(ProgVariablen.PfadDaten)
+        ElseIf cbo Is cbo_Gruppe1 Then
+            DSA.maxGruppe1 += 1
+            strGruppe1(DSA.maxGruppe1) = s
+            ClassDSA.Gruppe1_speichern(ProgVariablen.PfadDaten)
+        Else
+            DSA.maxGruppe2 += 1
+            strGruppe2(DSA.maxGruppe2) = s
+            ClassDSA.Gruppe2_speichern(ProgVariablen.PfadDaten)
+        End If
+    End Sub
+
+    Private Sub lbl_Ort_add_Click(sender As Object, e As EventArgs) Handles lbl_Ort_add.Click
+        ' "-": Ort aus der Auswahlliste löschen
+        If cbo_Ort.SelectedIndex < 0 Then Exit Sub
+        cbo_Ort.Items.RemoveAt(cbo_Ort.SelectedIndex)
+    End Sub
+
+    Private Sub lbl_Hilfe_Click(sender As Object, e As EventArgs) Handles lbl_Hilfe_DOSB_ID.Click, lbl_Hilfe_familienwertung.Click,
+            lbl_Info_Adressdaten.Click, cmd_Hilfe_behindert.Click, btn_Hilfe_Brief.Click, btn_Hilfe_tauschen.Click, Label72.Click,
+            HilfeToolStripMenuItem.Click, HilfeFürDieseFunktionToolStripMenuItem.Click
+        Dim Thema As String = "Dateneingabe"
+        If sender Is lbl_Hilfe_familienwertung Then Thema = "67"
+        If sender Is lbl_Info_Adressdaten Then Thema = "55"
+        If sender Is cmd_Hilfe_behindert Then Thema = "Behinderte"
+        If sender Is lbl_Hilfe_DOSB_ID Then Thema = "DOSB"
+        If sender Is btn_Hilfe_Brief Then Thema = "Brief"
+        If sender Is Label72 Then Thema = "E-Mail"
+        Hilfe_anzeigen(Thema)
+    End Sub
+#End Region
+
+#Region "Sportwerte je Gruppe"
+    ''' <summary>
+    ''' Gruppe wählen: die Disziplinen der Gruppe, die für Geschlecht und AK zugelassen sind,
+    ''' werden zur Auswahl gezeigt.
+    ''' </summary>
+    Private Sub lbl_Gruppe_Click(sender As Object, e As EventArgs) Handles lbl_Gruppe1.Click, lbl_Gruppe2.Click, lbl_Gruppe3.Click, lbl_Gruppe4.Click,
+            lbl_Disziplin1.Click, lbl_Disziplin2.Click, lbl_Disziplin3.Click, lbl_Disziplin4.Click
+        Dim Gr As Byte
+        If sender Is lbl_Gruppe1 Or sender Is lbl_Disziplin1 Then Gr = 1
+        If sender Is lbl_Gruppe2 Or sender Is lbl_Disziplin2 Then Gr = 2
+        If sender Is lbl_Gruppe3 Or sender Is lbl_Disziplin3 Then Gr = 3
+        If sender Is lbl_Gruppe4 Or sender Is lbl_Disziplin4 Then Gr = 4
+        Gruppe_wählen(Gr)
+    End Sub
+
+    Private Sub Gruppe_wählen(ByVal Gr As Byte)
+        If flag_Neueingabe Or Erwerber(DS).Nachname = "|" Then Exit Sub
+        If Not DSA.flag_DSA_Modus Then Exit Sub
+        Gruppen_Reset()
+        Gruppe = Gr
+        flag_Sportwerte_Eingabe = True
+        ClassDSA.Wertedatei_zum_DS_setzen(DS)
+        Dim GS As Byte = Erwerber(DS).byGeschlecht
+        lst_Disziplinen.Items.Clear()
+        For d = 0 To maxDisziplinen(GS)
+            If byGruppe(GS, d) = Gr And strSportDisziplin(GS, d) <> "" And strSportDisziplin(GS, d) <> "durch Verband" Then
+                If Trim(strBedingungBronze(GS, d, Erwerber(DS).byAK)) <> "x" Then
+                    lst_Disziplinen.Items.Add(strSportDisziplin(GS, d))
+                End If
+            End If
+        Next
+        byAnzahl_Disziplinen_inderGruppe = lst_Disziplinen.Items.Count
+        With Sportwerte(DS)
+            Select Case Gr
+                Case 1 : zwstrDisziplin = .Disziplin1 : zwstrWerte = .Wert1 : zwbyStufe = .byStufe1 : lbl_Disziplin1.BackColor = Color.Yellow
+                Case 2 : zwstrDisziplin = .Disziplin2 : zwstrWerte = .Wert2 : zwbyStufe = .byStufe2 : lbl_Disziplin2.BackColor = Color.Yellow
+                Case 3 : zwstrDisziplin = .Disziplin3 : zwstrWerte = .Wert3 : zwbyStufe = .byStufe3 : lbl_Disziplin3.BackColor = Color.Yellow
+                Case 4 : zwstrDisziplin = .Disziplin4 : zwstrWerte = .Wert4 : zwbyStufe = .byStufe4 : lbl_Disziplin4.BackColor = Color.Yellow
+            End Select
+        End With
+        If byAnzahl_Disziplinen_inderGruppe = 0 Then
+            Beep()
+            MsgBox("Für diese Altersklasse sind in der Gruppe " & Gr & " keine Disziplinen vorhanden.", MsgBoxStyle.Information, strPI)
+            Gruppen_Reset()
+            Exit Sub
+        End If
+        lst_Disziplinen.Visible = True
+        lst_Disziplinen.BringToFront()
+        lst_Disziplinen.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Disziplin gewählt: Maske des Wertes setzen und das Wertfeld der Gruppe freigeben.
+    ''' </summary>
+    Private Sub lst_Disziplinen_MouseUp(sender As Object, e As MouseEventArgs) Handles lst_Disziplinen.MouseUp
+        If lst_Disziplinen.SelectedIndex < 0 Or Gruppe = 0 Then Exit Sub
+        Disziplin_wählen(CStr(lst_Disziplinen.SelectedItem))
+    End Sub
+
+    Private Sub lst_Disziplinen_KeyDown(sender As Object, e As KeyEventArgs) Handles lst_Disziplinen.KeyDown
+        If e.KeyCode = Keys.Enter And lst_Disziplinen.SelectedIndex >= 0 And Gruppe > 0 Then Disziplin_wählen(CStr(lst_Disziplinen.SelectedItem))
+        If e.KeyCode = Keys.Escape Then btn_ESC.PerformClick()
+    End Sub
+
+    Private Sub Disziplin_wählen(ByVal Disziplin As String)
+        strDisziplin = Disziplin
+        ClassDSA.Daten_Disziplin_setzen(Disziplin)
+        zwintDisziplinNr = DisziplinNr
+        lst_Disziplinen.Visible = False
+        lbl_aktuelle_Disziplin.Text = Disziplin & ":  Br. " & strOperator & "= " & strBronze & "   Si. " & strOperator & "= " & strSilber & "   Go. " & strOperator & "= " & strGold
+        lbl_aktuelle_Disziplin.Visible = True
+        Dim lbl As Label = Werte_Label(Gruppe)
+        lbl.Text = Disziplin
+        With Werte_Feld(Gruppe)
+            .Mask = textformat
+            If Disziplin = zwstrDisziplin Then .Text = zwstrWerte Else .Text = ""
+            .Enabled = True
+            .BackColor = Color.Yellow
+            .Focus()
+            .SelectAll()
+        End With
+    End Sub
+
+    Private Function Werte_Feld(ByVal Gr As Byte) As MaskedTextBox
+        Select Case Gr
+            Case 1 : Return mTb_Werte1
+            Case 2 : Return mTb_Werte2
+            Case 3 : Return mTb_Werte3
+        End Select
+        Return mTb_Werte4
+    End Function
+
+    Private Function Datum_Feld(ByVal Gr As Byte) As MaskedTextBox
+        Select Case Gr
+            Case 1 : Return mTB_Abnahmedatum1
+            Case 2 : Return mTB_Abnahmedatum2
+            Case 3 : Return mTB_Abnahmedatum3
+        End Select
+        Return mTB_Abnahmedatum4
+    End Function
+
+    Private Function Werte_Label(ByVal Gr As Byte) As Label
+        Select Case Gr
+            Case 1 : Return lbl_Disziplin1
+            Case 2 : Return lbl_Disziplin2
+            Case 3 : Return lbl_Disziplin3
+        End Select
+        Return lbl_Disziplin4
+    End Function
+
+    Private Sub mTb_Werte_KeyDown(sender As Object, e As KeyEventArgs) Handles mTb_Werte1.KeyDown, mTb_Werte2.KeyDown, mTb_Werte3.KeyDown, mTb_Werte4.KeyDown
+        If e.KeyCode = Keys.Escape Then btn_ESC.PerformClick()
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        e.SuppressKeyPress = True
+        If Gruppe > 0 Then Datum_Feld(Gruppe).Enabled = True : Datum_Feld(Gruppe).Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Der Wert wird geprüft (leer, Bandbreite), die Stufe bestimmt und in Sportwerte(DS)
+    ''' geschrieben; danach folgen Schwimmnachweis, Urkunde und die Disziplinentabellen.
+    ''' </summary>
+    Private Sub mTb_Werte_Validating(sender As Object, e As CancelEventArgs) Handles mTb_Werte1.Validating, mTb_Werte2.Validating, mTb_Werte3.Validating, mTb_Werte4.Validating
+        If Not flag_Sportwerte_Eingabe Or Gruppe = 0 Then Exit Sub
+        If sender IsNot Werte_Feld(Gruppe) Then Exit Sub
+        If Not FuncWert_übernehmen(Gruppe, Werte_Feld(Gruppe).Text) Then e.Cancel = True
+    End Sub
+
+    Friend Function FuncWert_übernehmen(ByVal Gr As Byte, ByVal Wert As String) As Boolean
+        If strDisziplin = "" Then Return False
+        ClassDSA.Daten_Disziplin_setzen(strDisziplin)
+        Dim Stufe As Byte
+        If zwintDisziplinNr Mod 100 >= 50 And zwintDisziplinNr Mod 100 < 99 Then
+            ' Verbandsabzeichen "mit Gewicht": immer Gold
+            Stufe = 3
+        Else
+            If ClassDSA.FuncKeine_Eingabe(Wert) Then
+                Beep()
+                MsgBox("Bitte einen Wert eingeben.", MsgBoxStyle.Exclamation, strPI)
+                Return False
+            End If
+            If Not ClassDSA.FuncBandbreite_Sportwerte_prüfen(strDisziplin, Wert, textformat) Then Return False
+            If strBronze = "x" Then
+                Beep()
+                MsgBox("Die Disziplin " & strDisziplin & " ist für die Altersklasse " & Erwerber(DS).AK & " nicht zugelassen.", MsgBoxStyle.Exclamation, strPI)
+                Return False
+            End If
+            Stufe = ClassDSA.FuncStufe_Gruppe_erfüllt_prüfen(Wert)
+            ' Gleiche Disziplin mit schlechterem Wert: der vorhandene Wert bleibt.
+            If strDisziplin = zwstrDisziplin AndAlso FuncWert_schlechter_prüfen(Wert, Stufe) Then
+                Werte_Feld(Gr).Text = zwstrWerte
+                Gruppen_Reset()
+                Return True
+            End If
+        End If
+
+        Dim Datum As String = Vorgabe_Abnahmedatum
+        If Datum = "" Then Datum = Now.ToString("dd.MM.")
+        Dim Ort As String = Vorgabe_Abnahmeort
+        If Ort = "" Then Ort = Kundendaten.Ort
+        Dim strPrüfer As String = cbo_Prüfer.Text
+        With Sportwerte(DS)
+            Select Case Gr
+                Case 1
+                    .Disziplin1 = strDisziplin : .Wert1 = Wert : .byStufe1 = Stufe : .intDisziplinNr1 = zwintDisziplinNr
+                    .Abnahmedatum1 = Datum : .AbnahmeOrt1 = Ort : .Prüfer1 = strPrüfer
+                Case 2
+                    .Disziplin2 = strDisziplin : .Wert2 = Wert : .byStufe2 = Stufe : .intDisziplinNr2 = zwintDisziplinNr
+                    .Abnahmedatum2 = Datum : .AbnahmeOrt2 = Ort : .Prüfer2 = strPrüfer
+                Case 3
+                    .Disziplin3 = strDisziplin : .Wert3 = Wert : .byStufe3 = Stufe : .intDisziplinNr3 = zwintDisziplinNr
+                    .Abnahmedatum3 = Datum : .AbnahmeOrt3 = Ort : .Prüfer3 = strPrüfer
+                Case 4
+                    .Disziplin4 = strDisziplin : .Wert4 = Wert : .byStufe4 = Stufe : .intDisziplinNr4 = zwintDisziplinNr
+                    .Abnahmedatum4 = Datum : .AbnahmeOrt4 = Ort : .Prüfer4 = strPrüfer
+            End Select
+        End With
+        Datum_Feld(Gr).Text = Datum
+        Label_Stufe_setzen(Gr, Stufe)
+        zwstrDisziplin = strDisziplin
+        zwstrWerte = Wert
+        zwbyStufe = Stufe
+        flag_Sportwerte_Change = True
+
+        Schwimmnachweis_prüfen()
+        Urkunde_prüfen(DS)
+        abgelegte_Disziplinen_speichern(Gr, DS)
+        Datensatz_Change_prüfen()
+        Datensatz_Sportwerte_setzen()
+        Return True
+    End Function
+
+    Private Sub mTB_Abnahmedatum_Leave(sender As Object, e As EventArgs) Handles mTB_Abnahmedatum1.Leave, mTB_Abnahmedatum2.Leave, mTB_Abnahmedatum3.Leave, mTB_Abnahmedatum4.Leave
+        If flag_Datensatz_setzen Or Gruppe = 0 Then Exit Sub
+        Dim mtb As MaskedTextBox = CType(sender, MaskedTextBox)
+        If mtb IsNot Datum_Feld(Gruppe) Then Exit Sub
+        If Not IsDate(mtb.Text & DSA.akt_Jahr) Then
+            Beep()
+            MsgBox("Kein gültiges Datum", MsgBoxStyle.Exclamation, strPI)
+            mtb.Text = Vorgabe_Abnahmedatum
+            Exit Sub
+        End If
+        Vorgabe_Abnahmedatum = mtb.Text
+        With Sportwerte(DS)
+            Select Case Gruppe
+                Case 1 : .Abnahmedatum1 = mtb.Text
+                Case 2 : .Abnahmedatum2 = mtb.Text
+                Case 3 : .Abnahmedatum3 = mtb.Text
+                Case 4 : .Abnahmedatum4 = mtb.Text
+            End Select
+        End With
+        Gruppen_Reset()
+    End Sub
+
+    ''' <summary>
+    ''' Prüfer der gewählten Gruppe (lbl_Prüfer1..4) setzen.
+    ''' </summary>
+    Private Sub DaGr_Prüfer_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DaGr_Prüfer.CellClick
+        If e.RowIndex < 0 Or Gruppe_für_Prüfer = 0 Then Exit Sub
+        Dim Kürzel As String = CStr(DaGr_Prüfer.Item(0, e.RowIndex).Value)
+        With Sportwerte(DS)
+            Select Case Gruppe_für_Prüfer
+                Case 1 : .Prüfer1 = Kürzel : lbl_Prüfer1.Text = Kürzel
+                Case 2 : .Prüfer2 = Kürzel : lbl_Prüfer2.Text = Kürzel
+                Case 3 : .Prüfer3 = Kürzel : lbl_Prüfer3.Text = Kürzel
+                Case 4 : .Prüfer4 = Kürzel : lbl_Prüfer4.Text = Kürzel
+            End Select
+        End With
+        Vorgabe_Prüfer = Kürzel
+        cbo_Prüfer.Text = Kürzel
+        DaGr_Prüfer.Visible = False
+        lbl_Prüfer_Weiss_setzen(sender, e)
+        flag_Sportwerte_Change = True
+        Datensatz_Change_prüfen()
+    End Sub
+
+    Private Sub cbo_Prüfer_Enter(sender As Object, e As EventArgs) Handles cbo_Prüfer.Enter
+        cbo_Prüfer.BackColor = Color.Yellow
+    End Sub
+
+    Private Sub cbo_Prüfer_Leave(sender As Object, e As EventArgs) Handles cbo_Prüfer.Leave
+        cbo_Prüfer.BackColor = Color.White
+        Vorgabe_Prüfer = cbo_Prüfer.Text
+    End Sub
+
+    Private Sub lst_SN_MouseUp(sender As Object, e As MouseEventArgs) Handles lst_SN.MouseUp
+        If lst_SN.SelectedIndex < 0 Then Exit Sub
+        lbl_Schwimmachweis_durch.Text = CStr(lst_SN.SelectedItem)
+        lst_SN.Visible = False
+        lbl_SN_wählen.Text = "SN-Auswahl anzeigen"
+        cbo_Schwimmnachweis_Leave(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Übernimmt den zuletzt gesetzten Schwimmnachweis (SN_Art, SN_Datum) für diesen Datensatz.
+    ''' </summary>
+    Private Sub btn_SN_setzen_Click(sender As Object, e As EventArgs) Handles btn_SN_setzen.Click
+        If SN_Art = "" Or Erwerber(DS).Nachname = "|" Then Exit Sub
+        mTB_SchwimmnachweisDatum.Text = SN_Datum
+        lbl_Schwimmachweis_durch.Text = SN_Art
+        cbo_Schwimmnachweis_Leave(sender, e)
+    End Sub
+#End Region
+
+#Region "Familie / behindert / verbessern"
+    Private Sub chk_Familienvertreter_MouseUp(sender As Object, e As MouseEventArgs) Handles chk_Familienvertreter.MouseUp
+        If Erwerber(DS).byFamilie = 0 Then Exit Sub
+        Erwerber(DS).flag_Familienvertreter = chk_Familienvertreter.Checked
+        Datensatz_Change_prüfen()
+    End Sub
+
+    Private Sub chk_Familie_markiert_CheckedChanged(sender As Object, e As EventArgs) Handles chk_Familie_markiert.CheckedChanged
+        If flag_Datensatz_setzen Or Erwerber(DS).byFamilie = 0 Then Exit Sub
+        Familie_markiert(Erwerber(DS).byFamilie) = chk_Familie_markiert.Checked
+    End Sub
+
+    Private Sub rdb_Familienwertung_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_Familienwertung_Kind.Click, rdb_Familienwertung_Eltern.Click, rdb_Familienwertung_Großeltern.Click
+        If Erwerber(DS).byFamilie = 0 Then Exit Sub
+        With Erwerber(DS)
+            If rdb_Familienwertung_Kind.Checked Then .byGeneration = 1
+            If rdb_Familienwertung_Eltern.Checked Then .byGeneration = 2
+            If rdb_Familienwertung_Großeltern.Checked Then .byGeneration = 3
+            Urkunde_Familie_prüfen(.byFamilie, DS)
+        End With
+        Datensatz_Familie_setzen(DS)
+        Datensatz_Change_prüfen()
+    End Sub
+
+    ''' <summary>
+    ''' Behindertenklasse 1..23 (Text des Schalters = strBehindertenklasse); die Wertetabellen der
+    ''' Klasse werden gelesen.
+    ''' </summary>
+    Private Sub rdb_BehKl_MouseUp(sender As Object, e As MouseEventArgs) Handles rdb_behKl_01.MouseUp, rdb_BehKL_02.MouseUp, rdb_BehKl_03.MouseUp,
+            rdb_BehKl_04.MouseUp, rdb_BehKl_05.MouseUp, rdb_BehKl_06.MouseUp, rdb_BehKl_07.MouseUp, rdb_BehKl_08.MouseUp, rdb_BehKl_09.MouseUp,
+            rdb_BehKl_10.MouseUp, rdb_BehKl_11.MouseUp, rdb_BehKl_12.MouseUp, rdb_BehKl_13.MouseUp, rdb_BehKl_14.MouseUp, rdb_BehKl_15.MouseUp,
+            rdb_BehKl_16.MouseUp, rdb_BehKl_17.MouseUp, rdb_BehKl_18.MouseUp, rdb_BehKl_19.MouseUp, rdb_BehKl_20.MouseUp, rdb_BehKl_21.MouseUp,
+            rdb_BehKl_22.MouseUp, rdb_BehKl_23.MouseUp
+        If Erwerber(DS).Nachname = "|" Then Exit Sub
+        Dim Klasse As Byte = CByte(Val(CType(sender, RadioButton).Name.Substring(10)))
+        With Erwerber(DS)
+            If .byBehindert = Klasse Then Exit Sub
+            .byBehindert = Klasse
+            .BehinderungsKlasse = strBehindertenklasse(Klasse)
+            strBehKl = .BehinderungsKlasse
+            lbl_BehKl.Text = .BehinderungsKlasse
+        End With
+        WerteDateienDSA_undAKs_einlesen()
+        Stufen_neu_bestimmen()
+        Datensatz_Change_prüfen()
+    End Sub
+
+    Private Sub lbl_Abzeichen_Click(sender As Object, e As EventArgs) Handles lbl_Abzeichen_Ja.Click, lbl_Abzeichen_Nein.Click
+        If Erwerber(DS).Nachname = "|" Then Exit Sub
+        Erwerber(DS).byKeineAbzeichen = IIf(sender Is lbl_Abzeichen_Nein, 1, 0)
+        lbl_Abzeichen_Ja.BackColor = IIf(sender Is lbl_Abzeichen_Ja, Color.Yellow, Color.White)
+        lbl_Abzeichen_Nein.BackColor = IIf(sender Is lbl_Abzeichen_Nein, Color.Yellow, Color.White)
+        Datensatz_Change_prüfen()
+    End Sub
+
+    Private Sub lbl_bezahlt_Click(sender As Object, e As EventArgs) Handles lbl_bezahlt.Click
+        If Erwerber(DS).Nachname = "|" Then Exit Sub
+        With Erwerber(DS)
+            .flag_bezahlt = Not .flag_bezahlt
+            Bestellungen(DS).Bezahlt = .flag_bezahlt
+            lbl_bezahlt.BackColor = IIf(.flag_bezahlt, Color.LightGreen, Color.White)
+        End With
+        Datensatz_Change_prüfen()
+    End Sub
+#End Region
+
+#Region "Löschen"
+    Private Sub btn_löschen_aktuellen_DS_Click(sender As Object, e As EventArgs) Handles btn_löschen_aktuellen_DS.Click
+        ' Datensatz nur für dieses DSA-Jahr entfernen: gesperrt und aus der Anzeige genommen.
+        If MsgBox("Soll " & Erwerber(DS).Nachname & ", " & Erwerber(DS).Vorname & " gelöscht werden?",
+                  MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, strPI) = MsgBoxResult.No Then Exit Sub
+        DS_entfernen(DS)
+        grp_löschen_DS.Visible = False
+        Nach_Löschen_anzeigen()
+    End Sub
+
+    Private Sub btn_löschen_alle_DS_Click(sender As Object, e As EventArgs) Handles btn_löschen_alle_DS.Click
+        If MsgBox("Sollen alle " & DaGr_Erwerber.RowCount & " Datensätze der Tabelle gelöscht werden?",
+                  MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, strPI) = MsgBoxResult.No Then Exit Sub
+        For Each xds As Integer In mylistTabelleDateneingabeDS.ToArray
+            DS_entfernen(xds)
+        Next
+        grp_löschen_DS.Visible = False
+        Nach_Löschen_anzeigen()
+    End Sub
+
+    Private Sub DS_entfernen(ByVal xds As Integer)
+        ClassDSA.Erwerber_Default_setzen(xds)
+        Erwerber(xds).Flag_DS_gelöscht = True
+        ClassDSA.Sportwerte_Default_setzen(xds, 9)
+        DS_aus_alle_Disziplinen_löschen(xds)
+        If DSA.belegtDaten > 0 Then DSA.belegtDaten -= 1
+    End Sub
+
+    Private Sub Nach_Löschen_anzeigen()
+        DaGr_Disziplinen_speichern()
+        With ClassDSA
+            .Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
+            .Sportwerte_speichern(ProgVariablen.PfadDSA_Jahr)
+            .Bestellungen_speichern(ProgVariablen.PfadDSA_Jahr)
+        End With
+        DaGr_Disziplinen_füllen()
+        GridErwerber_füllen()
+        If DaGr_Erwerber.RowCount > 0 Then
+            Zeile_DaGr_Erwerber = 0
+            DS = CInt(DaGr_Erwerber.Item(0, 0).Value)
+        End If
+        Datensatz_setzen()
+        Familien_prüfen()
+    End Sub
+
+    Private Sub btn_grp_Löschen_beenden_Click(sender As Object, e As EventArgs) Handles btn_grp_Löschen_beenden.Click
+        grp_löschen_DS.Visible = False
+    End Sub
+
+    Private Sub btn_Tabelle_löschen_MouseUp(sender As Object, e As MouseEventArgs) Handles btn_Tabelle_löschen.MouseUp
+        ' Tabelle nach Mehrfachauswahl / Filter wieder auf alle Datensätze setzen
+        btn_Tabelle_löschen.Visible = False
+        btn_Tabelle_einstellen.Visible = True
+        GridErwerber_Reset()
+    End Sub
+#End Region
+
+#Region "Fenster schließen"
+    Private Sub Panel_schließen_Click(sender As Object, e As EventArgs) Handles btn_Verbandsabzeichen_Schließen.Click, btn_Urkunden_wählen_schließen.Click,
+            btn_Email_schließen.Click, btn_Brief_schließen.Click
+        If sender Is btn_Verbandsabzeichen_Schließen Then grp_Verbandsabzeichen.Visible = False
+        If sender Is btn_Urkunden_wählen_schließen Then grp_Urkunden_wählen.Visible = False
+        If sender Is btn_Email_schließen Then grp_Email.Visible = False
+        If sender Is btn_Brief_schließen Then grp_Brief.Visible = False
+        Hintergrund_freigeben()
+    End Sub
+#End Region
+
+#Region "Menü"
+    Private Sub DatenüberprüfungInternToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DatenüberprüfungInternToolStripMenuItem.Click
+        Datenüberprüfung()
+    End Sub
+
+    Private Sub BLSVObmannzipDateiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BLSVObmannzipDateiToolStripMenuItem.Click
+        DatenintegrationBLSVObmann(True)
+    End Sub
+#End Region
+
+End Class

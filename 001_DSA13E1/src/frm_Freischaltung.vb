@@ -1,0 +1,3 @@
+Public Class frm_Freischaltung
+
+End Class
