@@ -47,8 +47,8 @@ Partial Public Class ClsDSA
             ' Header and width are reset on every call because the BJS branch changes them to "GS"
             ' and 28 and the DSA branch may rename "xxSparte".
             .DaGr_Erwerber.Columns("xxSparte").HeaderText = "Sparte"
-            .DaGr_Erwerber.Columns("xAk").HeaderText = "AK"
-            .DaGr_Erwerber.Columns("xAk").Width = 54
+            .DaGr_Erwerber.Columns("xAK").HeaderText = "AK"
+            .DaGr_Erwerber.Columns("xAK").Width = 54
 
 
             .grp_MK.Visible = False
@@ -88,7 +88,7 @@ Partial Public Class ClsDSA
             .DaGr_MK.Columns("xxxKlasse").Visible = False
             .DaGr_Erwerber.Columns("xxKlasse").Visible = False
 
-            .DaGr_MK.Columns("xMKbeh").Visible = False
+            .DaGr_MK.Columns("xMKBeh").Visible = False
 
             .chk_Prüferunterschriften_nutzen.Visible = False
             .btn_Drucken_Ergebnisliste_MK.Visible = False
@@ -157,7 +157,7 @@ Partial Public Class ClsDSA
             .DaGr_Gruppe3.Rows.Clear()
             .DaGr_Gruppe4.Rows.Clear()
 
-            .DaGr_Bestenliste.Columns("xriege").Visible = False
+            .DaGr_Bestenliste.Columns("xRiege").Visible = False
             .DaGr_Bestenliste.Columns("xAlter").Visible = False
             .DaGr_Bestenliste.Columns("xKlasse").Visible = False
 
@@ -355,7 +355,7 @@ Partial Public Class ClsDSA
 
                     .btn_KiLa_Liste.Visible = True
 
-                    .DaGr_Bestenliste.Columns("xriege").Visible = True
+                    .DaGr_Bestenliste.Columns("xRiege").Visible = True
                     .DaGr_Bestenliste.Columns("xKlasse").Visible = True
 
                 End If
@@ -1137,7 +1137,7 @@ Partial Public Class ClsDSA
                     ' The checkbox is loaded from the stored setting instead of keeping its last
                     ' state.
                     .chk_Prüferunterschriften_nutzen.Checked = DSA.flag_Prüferunterschrift_nutzen
-                    .DaGr_MK.Columns("xMKbeh").Visible = True
+                    .DaGr_MK.Columns("xMKBeh").Visible = True
                     .DaGr_MK.Columns("xxxKlasse").Visible = True
 
                 End If
@@ -1183,7 +1183,7 @@ Partial Public Class ClsDSA
 
             With frm_Ausdrucke
                 If flag_Sportivationstag Then
-                    .DaGr_Bestenliste.Columns("xriege").Visible = True
+                    .DaGr_Bestenliste.Columns("xRiege").Visible = True
                 End If
                 .lbl_Modus.Text = "aktiv:" + lf1 + "MK-Modus"
                 ' Each branch sets the "xDatensatz" header itself ("DS" in DSA, "Pkte." in MK and
@@ -1272,8 +1272,8 @@ Partial Public Class ClsDSA
                 .grp_BJS.Visible = True
 
                 ' The baseline restores "AK" and width 54 on the next call.
-                .DaGr_Erwerber.Columns("xAk").HeaderText = "GS"
-                .DaGr_Erwerber.Columns("xAk").Width = 28
+                .DaGr_Erwerber.Columns("xAK").HeaderText = "GS"
+                .DaGr_Erwerber.Columns("xAK").Width = 28
 
 
                 .PatchBJSGruppenFalschToolStripMenuItem.Enabled = True

@@ -161,7 +161,7 @@ Partial Public Class ClsDSA
     Function FuncUrkundenbezeichnung(xds As Integer) As String
         ' 040l1121
         Dim strBez As String = ""
-        Dim xDSErwerber As Integer = Erwerber(xds)
+        Dim xDSErwerber As Erwerber1 = Erwerber(xds)
         If DSA.flag_MK_Modus = True Then
             ' Multikampf nur eine Urkundenvariante
             strBez = strUrkunde(byMKUrkunde(xds))

@@ -9,7 +9,7 @@ Imports System.ComponentModel
 Partial Public Class frm_Hauptmenü
     Inherits System.Windows.Forms.Form
 
-    Private Sub frm_Hauptmenü_Shown(sender As Object, e As EventArgs)
+    Private Sub frm_Hauptmenü_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
         If Not CStr((String.Format("{0:0.0}", 0))(1)).Contains(",") Then
             Beep()
@@ -269,7 +269,7 @@ Partial Public Class frm_Hauptmenü
 
             .chk_Datenweitergabesperre_setzen.Checked = Einstellungen.flag_Neueingabe_Datenweitergabesperre_setzen
             .btn_BJS_neueDatei_bilden.Enabled = False
-            .btn_BJS_neueDatei_bilden.BackColor = SystemColors.WhiteSmoke
+            .btn_BJS_neueDatei_bilden.BackColor = Color.WhiteSmoke
 
 
             .chk_Werbung_drucken.Checked = Einstellungen.flag_Werbung_drucken

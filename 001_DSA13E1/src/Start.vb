@@ -61,7 +61,7 @@ Public Module Start
     Public Preise As Preise1
     Public LSBNr As Integer
     Public int_gesperrteDS, DSPlusglobal As Integer
-    Public Abnahmeorte(0) As String
+    Public Abnahmeorte(500) As String
     Public maxAbnahmeorte As Integer = -1
     Public strSparten(200) As String
     Public strGruppe1(200) As String
@@ -82,8 +82,9 @@ Public Module Start
 #Region "Nachschlagetabellen"
     Public strOrgFormBezeichnung() As String = {"A Verein", "B Schule", "C Bundeswehr", "D Feuerwehr", "E Polizei",
                                                 "F Bundespolizei", "G Zoll", "H Ausland", "I Sonstiges"}
-    Public strBehindertenklasse(23) As String
-    Public strBehindertenklasse_BJS(12) As String
+    Public strBehindertenklasse() As String = {"", "A", "B I", "B II", "C I", "C II", "D I", "D II", "E I", "E II", "F I", "F II",
+                                               "F III", "G I", "G II", "G III", "G IV", "H I", "H II", "H III", "H IV", "I", "J", "K"}
+    Public strBehindertenklasse_BJS() As String = {"", "A", "B I", "B II", "C I", "C II", "D I", "D II", "E I", "E II", "F I", "F II", "F III"}
     Public strUrkunde() As String = {"keine", "Bronze", "Silber", "Gold"}
     Public strUrkAbk() As String = {"-", "B", "S", "G"}
     Public strBJS_Bez_Urkunde() As String = {"keine", "Teilnehmerurkunde", "Siegerurkunde", "Ehrenurkunde"}
@@ -119,18 +120,19 @@ Public Module Start
 
 #Region "Mehrkampf / Bundesjugendspiele"
     Public Const maxDimMK As Integer = 20
+    Public Const maxDimDS As Integer = 10000                'Anfangsgröße der Felder je Datensatz
     Public sngMK_AKFaktoren(1, 26, 28) As Single
     Public strDisziplinenMK_für_Grid(1100) As String
-    Public strDisziplinMK(maxDimMK, 0) As String
-    Public strWerteMK(maxDimMK, 0) As String
-    Public intPunkteMK(maxDimMK, 0) As Integer
-    Public intDisziplinMK(maxDimMK, 0) As Integer
-    Public byDisziplinAktivMK(maxDimMK, 0) As Byte
-    Public byGewertet(maxDimMK, 0) As Byte
-    Public byGruppeMK(maxDimMK, 0) As Byte
-    Public int_BJS_GesamtPunkte(0), int_BJS_PkteBronze(0), int_BJS_PkteSilber(0), int_BJS_PkteGold(0) As Integer
-    Public BJS_Laufzettel_gedruckt(0), BJS_Urkunde_gedruckt(0) As String
-    Public byMKUrkunde(0) As Byte
+    Public strDisziplinMK(maxDimMK, maxDimDS) As String
+    Public strWerteMK(maxDimMK, maxDimDS) As String
+    Public intPunkteMK(maxDimMK, maxDimDS) As Integer
+    Public intDisziplinMK(maxDimMK, maxDimDS) As Integer
+    Public byDisziplinAktivMK(maxDimMK, maxDimDS) As Byte
+    Public byGewertet(maxDimMK, maxDimDS) As Byte
+    Public byGruppeMK(maxDimMK, maxDimDS) As Byte
+    Public int_BJS_GesamtPunkte(maxDimDS), int_BJS_PkteBronze(maxDimDS), int_BJS_PkteSilber(maxDimDS), int_BJS_PkteGold(maxDimDS) As Integer
+    Public BJS_Laufzettel_gedruckt(maxDimDS), BJS_Urkunde_gedruckt(maxDimDS) As String
+    Public byMKUrkunde(maxDimDS) As Byte
     Public byAnzahl_MK, byAltermin, byAltermax As Byte
     Public strMK_Bezeichnung_aus_Listfeld, strWerteDatei_M_BJS, strWerteDatei_W_BJS As String
     Public strMK_Art As String = ""
@@ -198,8 +200,170 @@ Public Module Start
     Public _Gruppe As Integer
     Public strDisziplin_aus_UrkDatei As String = ""
     Public strLeistung_aus_UrkDatei As String = ""
+    Public flag_Sportivationstag As Boolean
     Public flag_Datenintegration, flag_Bandbreite_Sportwerte_prüfen, flag_Urkunde_MK_vorhanden,
            flag_Werte_nächstes_Jahr_vorhanden, flag_Corona, flag_Corona_nur_Jugend As Boolean
+#End Region
+
+#Region "Programmstart"
+    ''' <summary>
+    ''' Programmstart: Kultur de-DE, Begrüßungsbild, Daten vorbereiten und einlesen, dann das Hauptmenü.
+    ''' </summary>
+    <STAThread()>
+    Public Sub Main()
+        Kultur_setzen()
+        Application.EnableVisualStyles()
+        Application.SetCompatibleTextRenderingDefault(False)
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+        AddHandler Application.ThreadException, AddressOf Programmfehler_melden
+
+        ' Programmtext und Version braucht SplashScreen1_Load
+        Texte_setzen()
+        SplashScreen1.Show()
+        Application.DoEvents()
+
+        Programm_vorbereiten()
+
+        Application.Run(frm_Hauptmenü)
+    End Sub
+
+    ''' <summary>Das Programm rechnet mit Komma und deutschen Datumsangaben.</summary>
+    Public Sub Kultur_setzen()
+        Dim Kultur As New CultureInfo("de-DE")
+        Thread.CurrentThread.CurrentCulture = Kultur
+        Thread.CurrentThread.CurrentUICulture = Kultur
+        CultureInfo.DefaultThreadCurrentCulture = Kultur
+        CultureInfo.DefaultThreadCurrentUICulture = Kultur
+    End Sub
+
+    ''' <summary>Version und Tabellen, die nirgends sonst gesetzt werden.</summary>
+    Public Sub Texte_setzen()
+        strVersion = My.Application.Info.Version.ToString
+        For i As Integer = 1 To 20
+            Select Case i
+                Case 1 To 5 : strAlterklasse_alt(i) = (6 + 2 * i) & "-" & (7 + 2 * i)
+                Case 6 : strAlterklasse_alt(i) = "18-29"
+                Case Else : strAlterklasse_alt(i) = (30 + 5 * (i - 7)) & "-" & (34 + 5 * (i - 7))
+            End Select
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Alles vor dem Hauptmenü: Datenordner anlegen oder Daten.zip entpacken, Einstellungen, Stammdaten
+    ''' und Erwerber einlesen, Login, Modus setzen. Das Programm bleibt DEMO (keine Lizenzauswertung).
+    ''' </summary>
+    Public Sub Programm_vorbereiten()
+        ClassProgs.Sicherungseinstellungen_einlesen()
+
+        With ProgVariablen
+            flag_erstInstallation = Not File.Exists(.PfadFirma & "Daten.zip") AndAlso Not Directory.Exists(.PfadDaten)
+            ' Daten.zip wird beim Programmende geschrieben; nur wenn sie schreibgeschützt ist, kann nicht verschlüsselt werden
+            flag_verschlüsseln = Not File.Exists(.PfadFirma & "Daten.zip") OrElse Not New FileInfo(.PfadFirma & "Daten.zip").IsReadOnly
+
+            If flag_erstInstallation Then
+                Directory.CreateDirectory(.PfadDaten)
+                Erstinstallation_Einstellungen()
+            ElseIf Not Directory.Exists(.PfadDaten) Then
+                ' misslingt das Entpacken, setzt entzippen flag_schwerer_Datenfehler (Datenwiederherstellung)
+                entzippen(.PfadFirma & "Daten.zip", .PfadDaten, strPasswort_zip_DSA, True)
+            End If
+        End With
+
+        ClassProgs.Einstellungen_einlesen()
+        ClassProgs.Kundendaten_einlesen()
+        ClassDSA.DSAEinstellungen_einlesen()
+        ClassDSA.PLUS_Einstellungen_einlesen()
+        If File.Exists(ProgVariablen.PfadDaten & "PLUS_Sparten.txt") Then ClassDSA.PLUS_Sparten_einlesen_3()
+        ClassProgs.Logins_einlesen()
+
+        ' Lizenz: es gibt keine Auswertung, das Programm läuft als DEMO
+        flag_Vollversion = False
+        flag_PlusVersion = False
+        intPLUS_Anzahl_org = 0
+        flag_Internet_ok = FuncInternet_prüfen()
+
+        If Einstellungen.LogIn Then frm_LogIn.ShowDialog()
+        Einstellungen.Nutzer_im_Programm = True
+
+        If DSA.AuswertungBIS > 0 Then DSA.akt_Jahr = DSA.AuswertungBIS
+        ProgVariablen.PfadDSA_Jahr = ProgVariablen.PfadDaten & DSA.akt_Jahr & "\"
+        ProgVariablen.PfadStartlisten = ProgVariablen.PfadDSA_Jahr & "Startlisten\"
+        Directory.CreateDirectory(ProgVariablen.PfadDSA_Jahr)
+        Directory.CreateDirectory(ProgVariablen.PfadHistorie)
+        Directory.CreateDirectory(ProgVariablen.PfadSicherung)
+        LSBNr = CInt(Val(Kundendaten.LSB & ""))
+
+        With ClassDSA
+            .Prüfer_einlesen(ProgVariablen.PfadDaten)
+            .AbnahmeOrte_einlesen()
+            .Sparten_einlesen(ProgVariablen.PfadDaten)
+            .Gruppen_einlesen(ProgVariablen.PfadDaten)
+            .Länder_einlesen(ProgVariablen.PfadDaten)
+            .Orte_einlesen(ProgVariablen.PfadDaten)
+            .KSBSSB_einlesen()
+            .Erwerber_einlesen(ProgVariablen.PfadDSA_Jahr)
+            .Sportwerte_einlesen(ProgVariablen.PfadDSA_Jahr)
+            .Bestellungen_einlesen(ProgVariablen.PfadDSA_Jahr)
+        End With
+        If DSA.belegtDaten = 0 AndAlso Erwerber(0).Nachname Is Nothing Then ClassDSA.Erwerber_Default_setzen(0)
+
+        flag_Intialisierung = True
+        ClassDSA.MODUS_setzen()
+        flag_Intialisierung = False
+
+        ScreenWidth = Screen.PrimaryScreen.WorkingArea.Width
+        ScreenHeight = Screen.PrimaryScreen.WorkingArea.Height
+        PrintviewWidth = CInt(ScreenWidth * 0.8)
+        printviewHeight = CInt(ScreenHeight * 0.9)
+        strDatum_für_Ausdrucke = Date.Today.ToShortDateString
+        strPCName = Environment.MachineName
+    End Sub
+
+    ''' <summary>Erste Werte einer neuen Installation; sie werden gleich gespeichert.</summary>
+    Private Sub Erstinstallation_Einstellungen()
+        With DSA
+            .flag_DSA_Modus = True
+            .akt_Jahr = Date.Today.Year
+            .AuswertungSEIT = .akt_Jahr
+            .AuswertungBIS = .akt_Jahr
+            .maxSparten = -1
+            .maxGruppe1 = -1
+            .maxGruppe2 = -1
+            .maxLänder = -1
+            .Fam_Alter_Generation_Kind = 99
+            .Fam_Anzahl_Urkunden = 3
+        End With
+        With Einstellungen
+            .intVersionErwerber = 13
+            .intVersionPrüfer = 3
+            .maxRiegen_Teilnehmer = 99
+        End With
+        Kundendaten.Vereinsnummer = "0"
+        ClassDSA.DSAEinstellungen_speichern()
+        ClassProgs.Einstellungen_speichern()
+        ClassProgs.Kundendaten_speichern()
+        ClassProgs.Sicherungseinstellungen_speichern()
+    End Sub
+
+    ''' <summary>True, wenn die Website (ProgVariablen.WebSiteDSA) antwortet.</summary>
+    Private Function FuncInternet_prüfen() As Boolean
+        Try
+            Dim req As Net.HttpWebRequest = CType(Net.WebRequest.Create(ProgVariablen.WebSiteDSA & "/"), Net.HttpWebRequest)
+            req.Method = "HEAD"
+            req.Timeout = 2000
+            Using req.GetResponse()
+            End Using
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>Unerwartete Fehler werden gemeldet, das Programm läuft weiter.</summary>
+    Private Sub Programmfehler_melden(sender As Object, e As ThreadExceptionEventArgs)
+        MsgBox("Es ist ein unerwarteter Fehler aufgetreten:" & lf2 & e.Exception.Message & lf2 &
+               e.Exception.StackTrace, MsgBoxStyle.Critical, strPI)
+    End Sub
 #End Region
 
 #Region "Strukturen"

@@ -66,6 +66,12 @@ Partial Public Class frm_Ausdrucke
         RemoveHandler Start.PD.PrintPage, AddressOf Druck_Riegenliste
         RemoveHandler Start.PD.PrintPage, AddressOf Druck_Datenschutzerklärung
         RemoveHandler Start.PD.PrintPage, AddressOf Drucken_Bestenliste_gesamt
+        RemoveHandler Start.PD.PrintPage, AddressOf Drucken_Startnummer
+        RemoveHandler Start.PD.PrintPage, AddressOf Druck_Bedingungen
+        RemoveHandler Start.PD.PrintPage, AddressOf ClassDSA.drucken_Datenschutzerklärung_beh
+        RemoveHandler Start.PD.PrintPage, AddressOf ClassDSA.Drucken_Urkunde_MK_Buch
+        RemoveHandler Start.PD.PrintPage, AddressOf ClassDSA.Drucken_Urkunde_MK_ALROVIK_2022_A5
+        RemoveHandler Start.PD.PrintPage, AddressOf ClassDSA.Drucken_Urkunde_MK_Dradavik
     End Sub
 #End Region
 #Region "Rückmeldungen comboboxen"

@@ -41,6 +41,8 @@ Partial Public Class frm_Ausdrucke
     End Sub
 
     Private Sub chk_Duplexdruck_CheckedChanged(sender As Object, e As EventArgs) Handles chk_Duplexdruck.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         If chk_Duplexdruck.Checked Then
             PD.PrinterSettings.Duplex = Printing.Duplex.Horizontal
         Else
@@ -53,6 +55,8 @@ Partial Public Class frm_Ausdrucke
 #Region "Filter"
 
     Private Sub rdb_Filter_Gruppe_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_Filter_Sparten.CheckedChanged, rdb_Filter_Gruppe1.CheckedChanged, rdb_Filter_Gruppe2.CheckedChanged, rdb_Filter_Riegen.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         If CType(sender, RadioButton).Checked = False Then Exit Sub
         If sender Is rdb_Filter_Sparten Then byFilterModus_Gruppe = 0
         If sender Is rdb_Filter_Gruppe1 Then byFilterModus_Gruppe = 1
@@ -72,10 +76,14 @@ Partial Public Class frm_Ausdrucke
     End Sub
 
     Private Sub rdb_Ordnung_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_Ordnung_alpha.CheckedChanged, rdb_Ordnung_StartNr.CheckedChanged, rdb_Ordnung_Klassen.CheckedChanged, rdb_Ordnung_Leistung.CheckedChanged, rdb_Ordnung_Riegen.CheckedChanged, rdb_Ordnung_Alter.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         If CType(sender, RadioButton).Checked Then Ordnung_setzen()
     End Sub
 
     Private Sub chk_AK2_CheckedChanged(sender As Object, e As EventArgs) Handles chk_AK2.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         ' Auswahl einer AK hebt "alle AK" auf (wie die MouseUp-Auswahl der AK-Felder)
         If chk_AK2.Checked Then rdb_alleAKs.Checked = False
     End Sub
@@ -99,6 +107,12 @@ Partial Public Class frm_Ausdrucke
         flag_Bestlisten_bearbeiten = False
         Filter_öffnen(btn_Startlisten, "Filter für Einzelstartlisten")
         flag_Startlisten = True
+        Select Case Einstellungen.bySL_Sparte_Grp1_Grp2_drucken
+            Case 1 : rdb_SL_Grp1.Checked = True
+            Case 2 : rdb_SL_Grp2.Checked = True
+            Case 3 : rdb_SL_Klasse.Checked = True
+            Case Else : rdb_SL_Sparte.Checked = True
+        End Select
         grp_EinstellungenStartlisten.Visible = True
     End Sub
 
@@ -164,10 +178,14 @@ Partial Public Class frm_Ausdrucke
     End Sub
 
     Private Sub chk_Analyse_aktive_Disziplinen_CheckedChanged(sender As Object, e As EventArgs) Handles chk_Analyse_aktive_Disziplinen.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         If grp_Startlisten.Visible Then Startlisten_DaGr_setzen()
     End Sub
 
     Private Sub rdb_SL_Filter_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_SL_alle_Erwerber.CheckedChanged, rdb_SL_ohne_Gold.CheckedChanged, rdb_SL_ohne_Gruppe.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         If CType(sender, RadioButton).Checked = False Then Exit Sub
         ' Stufenbereich der Gruppe, der in die Startliste kommt
         byStufe_unten = 0
@@ -178,6 +196,8 @@ Partial Public Class frm_Ausdrucke
     End Sub
 
     Private Sub rdb_SL_Zugehörigkeit_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_SL_Sparte.CheckedChanged, rdb_SL_Grp1.CheckedChanged, rdb_SL_Grp2.CheckedChanged, rdb_SL_Klasse.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         If CType(sender, RadioButton).Checked = False Then Exit Sub
         ' Zugehörigkeit, die in der Startliste gedruckt wird (FuncTE_drucken): 0 Sparte, 1 Gruppe1, 2 Gruppe2, 3 Klasse
         If rdb_SL_Sparte.Checked Then Einstellungen.bySL_Sparte_Grp1_Grp2_drucken = 0
@@ -264,12 +284,16 @@ Partial Public Class frm_Ausdrucke
     End Sub
 
     Private Sub rdb_LF_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_LF_normal.CheckedChanged, rdb_LF_erw_LK.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         If CType(sender, RadioButton).Checked = False Then Exit Sub
         flag_nur_erwLK_drucken = rdb_LF_erw_LK.Checked
         DaGr_Serie_füllen()
     End Sub
 
     Private Sub rdb_PK_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_PK_erstellen.CheckedChanged, rdb_PK_Orginal_drucken.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         If CType(sender, RadioButton).Checked = False Then Exit Sub
         flag_PK_auf_Original = rdb_PK_Orginal_drucken.Checked
         bySeriendruckDokumente = 2
@@ -277,18 +301,26 @@ Partial Public Class frm_Ausdrucke
     End Sub
 
     Private Sub chk_PK_ohne_Tel_und_Mail_drucken_CheckedChanged(sender As Object, e As EventArgs) Handles chk_PK_ohne_Tel_und_Mail_drucken.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         DSA.flag_PK_ohne_TelundMail_drucken = chk_PK_ohne_Tel_und_Mail_drucken.Checked
     End Sub
 
     Private Sub chk_PK_als_Laufzettel_CheckedChanged(sender As Object, e As EventArgs) Handles chk_PK_als_Laufzettel.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         DSA.flag_PK_als_Laufzettel = chk_PK_als_Laufzettel.Checked
     End Sub
 
     Private Sub chk_Unterschrift_Prüfer_CheckedChanged(sender As Object, e As EventArgs) Handles chk_Unterschrift_Prüfer.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         DSA.flag_Prüferunterschrift_nutzen = chk_Unterschrift_Prüfer.Checked
     End Sub
 
     Private Sub rdb_Disziplinen_nächstes_Jahr_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_Disziplinen_nächstes_Jahr.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         flag_nächstes_Jahr_drucken = rdb_Disziplinen_nächstes_Jahr.Checked
     End Sub
 
@@ -344,6 +376,8 @@ Partial Public Class frm_Ausdrucke
     End Sub
 
     Private Sub chk_nur_erwLK_Drucken_CheckedChanged(sender As Object, e As EventArgs) Handles chk_nur_erwLK_Drucken.CheckedChanged
+        ' nur bei Bedienung des sichtbaren Formulars (nicht beim Aufbau in InitializeComponent)
+        If Not Me.Visible Then Exit Sub
         flag_nur_erwLK_drucken = chk_nur_erwLK_Drucken.Checked
     End Sub
 
@@ -550,6 +584,7 @@ Partial Public Class frm_Ausdrucke
         Cursor = Cursors.WaitCursor
         Bestenliste_gesamt_sammeln()
         Grp_Bestenliste_anzeigen.Visible = False
+        grp_Filter.Visible = True
         Cursor = Cursors.Default
 
         DruckHandler_löschen()
@@ -636,6 +671,7 @@ Partial Public Class frm_Ausdrucke
 
     Private Sub tb_Riege_Leave(sender As Object, e As EventArgs) Handles tb_Riege.Leave
         ' die gefilterten (markierten) Namen als Riege setzen
+        tb_Riege.BackColor = Color.White
         If Not IsNumeric(tb_Riege.Text) Then Exit Sub
         If DaGr_Namen.RowCount = 0 Then Exit Sub
         If rdb_neueRiege.Checked = False And rdb_Riege_integrieren.Checked = False Then Exit Sub

@@ -7,8 +7,7 @@ Imports System.Drawing.Printing
 Partial Public Class frm_Ausdrucke
     Inherits System.Windows.Forms.Form
 
-    ' Seiten- und Zeilenzähler von Druck_mögliche_Disziplinen
-    Private co As Integer
+    ' Zeilenzähler von Druck_mögliche_Disziplinen (Seitenzähler co in Start)
     Private cn As Integer
 
     ' Seiten- und Zeilenzähler der übrigen Listen (wie co/cn)
@@ -106,6 +105,8 @@ Partial Public Class frm_Ausdrucke
 
         If Zeile < 0 Or Zeile >= DaGr_Serie.RowCount Then Exit Sub
 
+        Seriendruck_Formulare_holen()
+
         For z As Integer = Zeile To DaGr_Serie.RowCount - 1
             DS = CInt(DaGr_Serie(0, z).Value)
             flag_quer = False
@@ -139,6 +140,38 @@ Partial Public Class frm_Ausdrucke
 
         DruckHandler_löschen()
         ClassDSA.Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
+    End Sub
+
+    ''' <summary>
+    ''' die Formulare (Hintergrundgrafiken) für bySeriendruckDokumente von der Web-Seite holen
+    ''' </summary>
+    Private Sub Seriendruck_Formulare_holen()
+        Dim listFormulare As New List(Of String)
+        Select Case bySeriendruckDokumente
+            Case 1, 10
+                listFormulare.Add("Fotoverbot.png")
+            Case 2
+                If flag_PK_auf_Original Then Exit Sub
+                Select Case DSA.akt_Jahr
+                    Case Is <= 2016 : listFormulare.Add("Prüfkarte2016.jpg")
+                    Case 2017 To 2023 : listFormulare.AddRange({"Prüfkarte2017.jpg", "Prüfkarte2023.jpg"})
+                    Case Else : listFormulare.Add("Prüfkarte2024.jpg")
+                End Select
+                Select Case DSA.akt_Jahr
+                    Case Is <= 2017 : listFormulare.Add("PK_Behinderung_" & DSA.akt_Jahr & ".jpg")
+                    Case 2018, 2019, 2020 : listFormulare.Add("PK_Behinderung_2018.jpg")
+                    Case 2021, 2022, 2023 : listFormulare.Add("PK_Behinderung_2021.jpg")
+                    Case Else : listFormulare.Add("PK_Behinderung_2024.jpg")
+                End Select
+                listFormulare.Add("DBS_Logo.png")
+            Case 11
+                listFormulare.Add("Datenschutz_Behinderte_2024.jpg")
+            Case 12
+                listFormulare.Add("PK_MK_2015.jpg")
+        End Select
+        For Each strFormular As String In listFormulare
+            ClassProgs.CheckFormular_vorhanden(ProgVariablen.PfadFormulare, strFormular)
+        Next
     End Sub
 
     ''' <summary>
@@ -1023,7 +1056,7 @@ Partial Public Class frm_Ausdrucke
 
 #Region "Bedingungen"
 
-    Private byBedingungen_Gruppe As Integer
+    Private byBedingungen_Gruppe As Integer = 1
     Private byBedingungen_AK_von As Integer
     Private byBedingungen_AK_bis As Integer
 
@@ -1136,12 +1169,35 @@ Partial Public Class frm_Ausdrucke
     ''' Prüfer für die Gruppenprüfkarte wählen (frm_Prüfer setzt byPrüferDS), dann drucken
     ''' </summary>
     Public Sub Gruppenprüfkarte_Prüfer_wählen()
-        byPrüferDS = 255
-        frm_Prüfer.ShowDialog()
-        If byPrüferDS = 255 Then Exit Sub
+        Dim strPrüfer_MK As String = DSA.Prüfer_MK
 
-        ClassDSA.mylistDS_Gruppenprüfliste = New List(Of Integer)
-        Drucken_Gruppenprüfkarte()
+        MsgBox("Wählen Sie im nächsten Bild einen Prüfer direkt aus der Tabelle," & vbLf & "der die Gruppenprüfkarte unterschreibt.", MsgBoxStyle.Information, strPI)
+        ' die Prüfertabelle wie bei der MK-Prüferwahl nutzen (Doppelklick wählt)
+        DSA.Prüfer_MK = ""
+        flag_Prüfer_MK_wählen = True
+        With frm_Prüfer
+            .btn_zurück.Visible = False
+            .btn_Drucke.Visible = False
+            .btn_NeuerPrüfer.Visible = False
+            .btn_Speichern.Visible = False
+            .btn_DatensatzLöschen.Visible = False
+            .ShowDialog()
+        End With
+        flag_Prüfer_MK_wählen = False
+        frm_Prüfer.btn_zurück.Visible = True
+
+        Dim strKürzel As String = DSA.Prüfer_MK
+        DSA.Prüfer_MK = strPrüfer_MK
+        If strKürzel = "" Then Exit Sub
+
+        For i As Integer = 0 To DSA.maxPrüfer
+            If Prüfer(i).Kürzel = strKürzel Then
+                byPrüferDS = CByte(i)
+                ClassDSA.mylistDS_Gruppenprüfliste = New List(Of Integer)
+                Drucken_Gruppenprüfkarte()
+                Exit Sub
+            End If
+        Next
     End Sub
 
 #End Region

@@ -23,9 +23,10 @@ Partial Public Class frm_Bestellungen
     End Function
 
     Private Sub Bestellfeld_setzen(ByVal xds As Integer, ByVal Feld As String, ByVal Wert As Boolean)
-        Dim objBestellung As Object = Bestellungen(xds)
+        ' Als ValueType bleibt es dieselbe Kopie (ein Object würde bei der Übergabe noch einmal kopiert)
+        Dim objBestellung As ValueType = Bestellungen(xds)
         objBestellung.GetType.GetField(Feld, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase).SetValue(objBestellung, Wert)
-        Bestellungen(xds) = objBestellung
+        Bestellungen(xds) = DirectCast(objBestellung, Bestellungen1)
     End Sub
 
     ''' <summary>
@@ -405,6 +406,16 @@ Partial Public Class frm_Bestellungen
         Help.ShowHelp(Me, ProgVariablen.PfadHilfedatei, HelpNavigator.KeywordIndex, "Bestellungen")
     End Sub
 
+    Private Sub btn_EMail_Click(sender As Object, e As EventArgs) Handles btn_EMail.Click
+        ' Rechnung/Lieferschein per Mail: der Text geht an das Mailprogramm des Nutzers (mailto:)
+        If Erwerber(DS).EMail = "" Then
+            MsgBox("Für " & Erwerber(DS).Vorname & " " & Erwerber(DS).Nachname & " ist keine E-Mail Adresse eingetragen.", vbExclamation, strPI)
+            Exit Sub
+        End If
+        Process.Start("mailto:" & Erwerber(DS).EMail & "?subject=Rechnung/Lieferschein " & Kundendaten.Organisation &
+                      "&body=" & ClassDSA.FuncEMailErwerber(Erwerber(DS).Nachname, Erwerber(DS).byGeschlecht))
+    End Sub
+
     Private Sub btn_Schließen_Click(sender As Object, e As EventArgs) Handles btn_Schließen.Click
         DruckHandler_löschen()
         If grp_Bestellungen.Visible Then
@@ -427,6 +438,8 @@ Partial Public Class frm_Bestellungen
             btn_Prognose.Visible = True
             btn_Zahlungseingang.Visible = True
             tb_Vorgabe_bezahlt_am.Visible = True
+            Me.Location = New Point(0, 0)
+            Me.ClientSize = New Size(1348, 763)
             Me.Hide()
             frm_Dateneingabe.Enabled = True
         Else

@@ -391,8 +391,8 @@ Partial Public Class frm_Dateneingabe
 	''' </summary>
 	Private Sub btn_Tabelle_Groß_MouseUp(sender As Object, e As MouseEventArgs) Handles btn_Tabelle_Groß.MouseUp
 		With DaGr_Erwerber
-			.Location = New Drawing.Point(4, 50)
-			.Size = New Drawing.Size(sizeDaGr_Erwerber + 542, 301)
+			.Location = New System.Drawing.Point(4, 50)
+			.Size = New System.Drawing.Size(zwSizeDaGr_Erwerber + 542, 301)
 		End With
 
 		' Only one of the two buttons is visible at a time, so each view offers only the switch to
@@ -407,8 +407,8 @@ Partial Public Class frm_Dateneingabe
 	''' </summary>
 	Private Sub btn_Tabelle_klein_MouseUp(sender As Object, e As MouseEventArgs) Handles btn_Tabelle_klein.MouseUp
 		With DaGr_Erwerber
-			.Location = New Drawing.Point(542, 50)
-			.Size = New Drawing.Size(sizeDaGr_Erwerber, 301)
+			.Location = New System.Drawing.Point(542, 50)
+			.Size = New System.Drawing.Size(zwSizeDaGr_Erwerber, 301)
 		End With
 
 		btn_Tabelle_Groß.Visible = True

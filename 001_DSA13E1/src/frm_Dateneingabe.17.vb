@@ -877,8 +877,8 @@ Partial Public Class frm_Dateneingabe
 
         ' Each data set is saved and read back, so memory reflects what was written.
         ClassDSA.DSAEinstellungen_speichern()
-        ClassDSA.Erwerber_speichern(ProgVariablen.PfadDaten)
-        ClassDSA.Erwerber_einlesen(ProgVariablen.PfadDaten)
+        ClassDSA.Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
+        ClassDSA.Erwerber_einlesen(ProgVariablen.PfadDSA_Jahr)
         ClassDSA.Sportwerte_speichern(ProgVariablen.PfadDSA_Jahr)
         ClassDSA.Sportwerte_einlesen(ProgVariablen.PfadDSA_Jahr)
 

@@ -1276,7 +1276,7 @@ Partial Public Class frm_Dateneingabe
                         ElseIf obj = "Gold" Then
                             Stufe1 = 3
                         End If
-                        Dim Zeile3 As String = CStr(DaGr_alleDisziplinen.Item("yds", j).Value) & ";" & CStr(DaGr_alleDisziplinen.Item("yGruppe", j).Value) & ";" & Stufe1 & ";" & CStr(DaGr_alleDisziplinen.Item("yDisziplin", j).Value) & ";" & CStr(DaGr_alleDisziplinen.Item("yWert", j).Value) & ";" & CStr(DaGr_alleDisziplinen.Item("yDatum", j).Value) & ";" & CStr(DaGr_alleDisziplinen.Item("yPrüfer", j).Value) & ";" & CStr(DaGr_alleDisziplinen.Item("yAbnahmeort", j).Value)
+                        Dim Zeile3 As String = CStr(DaGr_alleDisziplinen.Item("yDS", j).Value) & ";" & CStr(DaGr_alleDisziplinen.Item("yGruppe", j).Value) & ";" & Stufe1 & ";" & CStr(DaGr_alleDisziplinen.Item("yDisziplin", j).Value) & ";" & CStr(DaGr_alleDisziplinen.Item("yWert", j).Value) & ";" & CStr(DaGr_alleDisziplinen.Item("yDatum", j).Value) & ";" & CStr(DaGr_alleDisziplinen.Item("yPrüfer", j).Value) & ";" & CStr(DaGr_alleDisziplinen.Item("yAbnahmeort", j).Value)
                         If Zeile1 = Zeile3 Then
                             flag_neue_DS_aufnehmen = False
                             Exit While

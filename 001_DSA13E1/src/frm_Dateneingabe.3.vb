@@ -281,7 +281,7 @@ Partial Public Class frm_Dateneingabe
 
     End Sub
 
-    Private Sub rdb_alle_Disziplinen_MouseUp(sender As Object, e As MouseEventArgs) Handles rdb_alle_Disziplinen.MouseUp
+    Private Sub rdb_alle_Disziplinen_MouseUp(sender As Object, e As MouseEventArgs) Handles rdb_alle_abgelegten_Disziplinen.MouseUp
 
         DruckHandler_löschen()
         btn_Drucken_Ausführen.Enabled = True

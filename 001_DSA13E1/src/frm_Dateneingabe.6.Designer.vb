@@ -67,10 +67,10 @@ Partial Class frm_Dateneingabe
     Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents xunterschrift As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents xunterschrift As System.Windows.Forms.DataGridViewCheckBoxColumn
     Friend WithEvents grp_Behinderte As System.Windows.Forms.GroupBox
-    Friend WithEvents tb_Beh_Klasse As System.Windows.Forms.MaskedTextBox
-    Friend WithEvents tb_Beh_GradBedinderung_alt As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents tb_Beh_Klasse As System.Windows.Forms.TextBox
+    Friend WithEvents tb_Beh_GradBedinderung_alt As System.Windows.Forms.TextBox
     Friend WithEvents Label34 As System.Windows.Forms.Label
     Friend WithEvents Label35 As System.Windows.Forms.Label
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox

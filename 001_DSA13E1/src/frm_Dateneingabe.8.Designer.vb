@@ -997,7 +997,7 @@ Partial Class frm_Dateneingabe
         Me.yAbnahmeOrt.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.AllCells
         Me.yAbnahmeOrt.HeaderText = "Abnahmeort"
         Me.yAbnahmeOrt.MinimumWidth = 6
-        Me.yAbnahmeOrt.Name = "yAbnahmeOrt"
+        Me.yAbnahmeOrt.Name = "yAbnahmeort"
         Me.yAbnahmeOrt.ReadOnly = True
         Me.yAbnahmeOrt.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.yAbnahmeOrt.Width = 92

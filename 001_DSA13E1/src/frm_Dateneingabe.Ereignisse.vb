@@ -6,22 +6,29 @@ Partial Public Class frm_Dateneingabe
 
 #Region "Laden / zurück"
     ''' <summary>
-    ''' Bereitet die Maske vor: Listen füllen, Disziplinentabellen lesen, Tabelle füllen und den
-    ''' ersten Datensatz zeigen.
+    ''' Einmalige Einstellungen der Maske; das Füllen folgt bei jedem Anzeigen (VisibleChanged).
     ''' </summary>
     Private Sub frm_Dateneingabe_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Cursor = Cursors.WaitCursor
-        flag_Datensatz_setzen = True
         btn_ESC.CausesValidation = False
         btn_zurück.CausesValidation = False
         btn_Neueingabe_Abbruch.CausesValidation = False
-        sizeDaGr_Erwerber = DaGr_Erwerber.Width
+        btn_Gruppe_Löschen.CausesValidation = False
+        zwSizeDaGr_Erwerber = DaGr_Erwerber.Width
         With DaGr_Erwerber
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             .MultiSelect = False
             .RowHeadersVisible = False
         End With
+    End Sub
 
+    ''' <summary>
+    ''' Bei jedem Öffnen aus dem Hauptmenü: Listen füllen, Disziplinentabellen lesen, Tabelle
+    ''' füllen und den aktuellen (sonst den ersten) Datensatz zeigen.
+    ''' </summary>
+    Private Sub frm_Dateneingabe_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
+        If Not Visible Then Exit Sub
+        Cursor = Cursors.WaitCursor
+        flag_Datensatz_setzen = True
         Listen_füllen()
 
         ToolStripStatusDatenweg.Text = ProgVariablen.PfadDSA_Jahr
@@ -80,7 +87,7 @@ Partial Public Class frm_Dateneingabe
         DaGr_Prüfer.Rows.Clear()
         For i = 0 To DSA.maxPrüfer
             cbo_Prüfer.Items.Add(Prüfer(i).Kürzel)
-            DaGr_Prüfer.Rows.Add(Prüfer(i).Kürzel, Prüfer(i).Name, Prüfer(i).Verein, "")
+            DaGr_Prüfer.Rows.Add(Prüfer(i).Kürzel, Prüfer(i).Name, Prüfer(i).Verein, False)
         Next
         lst_SN.Items.Clear()
         lst_SN.Items.AddRange({"200m in 11 Minuten", "50m ohne Zeitlimit", "15 Minuten Dauerschwimmen"})
@@ -92,6 +99,7 @@ Partial Public Class frm_Dateneingabe
         Catch ex As Exception
         End Try
         cbo_Drucker.Text = frm_Hauptmenü.cbo_Drucker.Text
+        tb_Text_für_Laufzettel.Text = Kundendaten.strTextaufLaufzettel
     End Sub
 
     ''' <summary>
@@ -110,7 +118,8 @@ Partial Public Class frm_Dateneingabe
         flag_PersDaten_Change = False
         flag_Sportwerte_Change = False
         Me.Hide()
-        frm_Hauptmenü.Show()
+        frm_Hauptmenü.Enabled = True
+        frm_Hauptmenü.btn_Dateneingabe.BackColor = Color.WhiteSmoke
         frm_Hauptmenü.BringToFront()
     End Sub
 
@@ -134,7 +143,8 @@ Partial Public Class frm_Dateneingabe
 
     Private Sub DaGr_Erwerber_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DaGr_Erwerber.ColumnHeaderMouseClick
         Spalte_Grid_erwerber = e.ColumnIndex
-        lbl_Spalte_Sortierung.Text = DaGr_Erwerber.Columns(e.ColumnIndex).HeaderText
+        strSortierung = DaGr_Erwerber.Columns(e.ColumnIndex).HeaderText
+        lbl_Spalte_Sortierung.Text = strSortierung
         Zeile_DaGr_Erwerber_wählen()
     End Sub
 
@@ -908,6 +918,350 @@ Partial Public Class frm_Dateneingabe
 
     Private Sub BLSVObmannzipDateiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BLSVObmannzipDateiToolStripMenuItem.Click
         DatenintegrationBLSVObmann(True)
+    End Sub
+#End Region
+
+#Region "Drucken"
+    ''' <summary>
+    ''' F6: Auswahl der Ausdrucke ein- und ausblenden.
+    ''' </summary>
+    Private Sub btn_Drucke_Click(sender As Object, e As EventArgs) Handles btn_Drucke.Click
+        If grp_Ausdrucke.Visible Then
+            grp_Ausdrucke.Visible = False
+            btn_Drucke.BackColor = Color.WhiteSmoke
+            DruckHandler_löschen()
+            Exit Sub
+        End If
+        Gruppen_Reset()
+        btn_Drucken_Ausführen.Enabled = False
+        btn_Druckvorschau.Enabled = False
+        grp_Ausdrucke.Visible = True
+        grp_Ausdrucke.BringToFront()
+        btn_Drucke.BackColor = Color.Yellow
+    End Sub
+
+    Private Sub frm_Dateneingabe_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F6 Then btn_Drucke.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Vorschau des gewählten Ausdrucks (den Handler an PD setzt die Auswahl in grp_Ausdrucke).
+    ''' </summary>
+    Private Sub btn_Druckvorschau_Click(sender As Object, e As EventArgs) Handles btn_Druckvorschau.Click
+        If flag_Dokumentname_mit_Name = False Then
+            PD.DocumentName = strDruckart
+        Else
+            PD.DocumentName = strDruckart & " " & Erwerber(DS).Nachname & ", " & Erwerber(DS).Vorname
+        End If
+        PrintPreviewDialog1 = New PrintPreviewDialog
+        With PrintPreviewDialog1
+            .Text = PD.DocumentName
+            .WindowState = FormWindowState.Maximized
+            .Size = New Size(PrintviewWidth, printviewHeight)
+            .MinimumSize = New Size(375, 250)
+            .Document = PD
+            .ShowDialog()
+        End With
+    End Sub
+
+    Private Sub btn_Spezial_Click(sender As Object, e As EventArgs) Handles btn_Spezial.Click
+        DruckHandler_löschen()
+        AddHandler PD.PrintPage, AddressOf Spezialdruck
+        strDruckart = "Spezial"
+        flag_Dokumentname_mit_Name = True
+        PD.PrinterSettings.PrinterName = cbo_Drucker.Text
+        PD.DefaultPageSettings.Landscape = False
+        btn_Druckvorschau_Click(sender, e)
+        RemoveHandler PD.PrintPage, AddressOf Spezialdruck
+    End Sub
+#End Region
+
+#Region "abgelegte Disziplinen"
+    Private Sub lbl_Disziplinen_zeigen_Click(sender As Object, e As EventArgs) Handles lbl_Disziplinen_zeigen.Click
+        Gruppen_Reset()
+        grp_Alle_Disziplinen.Visible = True
+        grp_Alle_Disziplinen.BringToFront()
+        rdb_aktuelle_besten_Disziplinen.Checked = True
+        rdb_Disziplinen_Click(rdb_aktuelle_besten_Disziplinen, e)
+    End Sub
+
+    Private Sub btn_Anzeige_alle_Disziplinen_schließen_Click(sender As Object, e As EventArgs) Handles btn_Anzeige_alle_Disziplinen_schließen.Click
+        grp_Alle_Disziplinen.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' Zeigt die besten Disziplinen des Datensatzes oder alle seine abgelegten Leistungen.
+    ''' </summary>
+    Private Sub rdb_Disziplinen_Click(sender As Object, e As EventArgs) Handles rdb_aktuelle_besten_Disziplinen.Click, rdb_alle_Disziplinen.Click
+        If rdb_alle_Disziplinen.Checked Then
+            Alle_Disziplinen_im_DS_anzeigen()
+            DaGr_Aktuelle_Disziplinen.Visible = True
+            DaGr_beste_Disziplinen.Visible = False
+        Else
+            With DaGr_beste_Disziplinen
+                .CurrentCell = Nothing
+                For i = 0 To .RowCount - 1
+                    .Rows(i).Visible = CInt(.Item(0, i).Value) = DS And CStr(.Item(8, i).Value) <> "wird gelöscht"
+                Next
+                .Visible = True
+            End With
+            DaGr_Aktuelle_Disziplinen.Visible = False
+        End If
+        Zeile_DaGr_Disziplin = -1
+    End Sub
+
+    Private Sub DaGr_beste_Disziplinen_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DaGr_beste_Disziplinen.CellClick
+        Zeile_DaGr_Disziplin = e.RowIndex
+    End Sub
+
+    ''' <summary>
+    ''' Die gewählte beste Disziplin wird wieder die Leistung ihrer Gruppe.
+    ''' </summary>
+    Private Sub btn_Disziplin_übernehmen_Click(sender As Object, e As EventArgs) Handles btn_Disziplin_übernehmen.Click
+        If Zeile_DaGr_Disziplin < 0 Or Zeile_DaGr_Disziplin >= DaGr_beste_Disziplinen.RowCount Then Exit Sub
+        Dim z As DataGridViewRow = DaGr_beste_Disziplinen.Rows(Zeile_DaGr_Disziplin)
+        If CInt(z.Cells(0).Value) <> DS Then Exit Sub
+        Dim Gr As Byte = CByte(z.Cells(1).Value)
+        Dim Stufe As Integer = Array.IndexOf(strUrkunde, CStr(z.Cells(2).Value))
+        If Stufe < 0 Then Stufe = 0
+        Dim Disz As String = CStr(z.Cells(3).Value), Wert As String = CStr(z.Cells(4).Value), Datum As String = CStr(z.Cells(5).Value)
+        Dim strPrüfer As String = CStr(z.Cells(6).Value), Ort As String = CStr(z.Cells(7).Value)
+        ClassDSA.Daten_Disziplin_setzen(Disz)
+        With Sportwerte(DS)
+            Select Case Gr
+                Case 1 : .Disziplin1 = Disz : .Wert1 = Wert : .Abnahmedatum1 = Datum : .Prüfer1 = strPrüfer : .AbnahmeOrt1 = Ort : .byStufe1 = Stufe : .intDisziplinNr1 = DisziplinNr
+                Case 2 : .Disziplin2 = Disz : .Wert2 = Wert : .Abnahmedatum2 = Datum : .Prüfer2 = strPrüfer : .AbnahmeOrt2 = Ort : .byStufe2 = Stufe : .intDisziplinNr2 = DisziplinNr
+                Case 3 : .Disziplin3 = Disz : .Wert3 = Wert : .Abnahmedatum3 = Datum : .Prüfer3 = strPrüfer : .AbnahmeOrt3 = Ort : .byStufe3 = Stufe : .intDisziplinNr3 = DisziplinNr
+                Case 4 : .Disziplin4 = Disz : .Wert4 = Wert : .Abnahmedatum4 = Datum : .Prüfer4 = strPrüfer : .AbnahmeOrt4 = Ort : .byStufe4 = Stufe : .intDisziplinNr4 = DisziplinNr
+            End Select
+        End With
+        Urkunde_prüfen(DS)
+        Datensatz_Sportwerte_setzen()
+        Datensatz_Change_prüfen()
+        grp_Alle_Disziplinen.Visible = False
+    End Sub
+
+    Private Sub btn_Disziplin_löschen_Click(sender As Object, e As EventArgs) Handles btn_Disziplin_löschen.Click
+        Dim Grid As DataGridView = IIf(rdb_alle_Disziplinen.Checked, DaGr_Aktuelle_Disziplinen, DaGr_beste_Disziplinen)
+        If Grid.CurrentRow Is Nothing Then Exit Sub
+        If MsgBox("Soll die Disziplin " & CStr(Grid.CurrentRow.Cells(3).Value) & " gelöscht werden?",
+                  MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, strPI) = MsgBoxResult.No Then Exit Sub
+        If Grid Is DaGr_beste_Disziplinen Then
+            Grid.CurrentRow.Cells(8).Value = "wird gelöscht"
+        Else
+            ' dieselbe Zeile in DaGr_alleDisziplinen markieren
+            For i = 0 To DaGr_alleDisziplinen.RowCount - 1
+                Dim gleich As Boolean = True
+                For c = 0 To 7
+                    If CStr(DaGr_alleDisziplinen.Item(c, i).Value) <> CStr(Grid.CurrentRow.Cells(c).Value) Then gleich = False
+                Next
+                If gleich Then
+                    DaGr_alleDisziplinen.Item(8, i).Value = "wird gelöscht"
+                    Exit For
+                End If
+            Next
+        End If
+        DaGr_Disziplinen_speichern()
+        DaGr_Disziplinen_füllen()
+        rdb_Disziplinen_Click(sender, e)
+    End Sub
+#End Region
+
+#Region "Tabelle bearbeiten (Menü)"
+    ''' <summary>
+    ''' Führt eine Änderung für alle in der Tabelle angezeigten Datensätze aus, speichert und
+    ''' meldet die Anzahl.
+    ''' </summary>
+    Private Sub Tabelle_bearbeiten(ByVal Frage As String, ByVal Aktion As Func(Of Integer, Boolean))
+        If MsgBox(Frage & lf2 & "Es werden nur die in der Tabelle angezeigten Datensätze bearbeitet." & lf2 & "Funktion fortsetzen?",
+                  MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, strPA) = MsgBoxResult.No Then Exit Sub
+        Dim Anzahl As Integer = 0
+        For i = 0 To DaGr_Erwerber.RowCount - 1
+            If DaGr_Erwerber.Rows(i).Visible Then
+                If Aktion(CInt(DaGr_Erwerber.Item(0, i).Value)) Then Anzahl += 1
+            End If
+        Next
+        ClassDSA.Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
+        ClassDSA.Sportwerte_speichern(ProgVariablen.PfadDSA_Jahr)
+        GridErwerber_füllen()
+        Zeile_DaGr_Erwerber_wählen()
+        Datensatz_setzen()
+        MsgBox(Anzahl & " Datensätze geändert." & lf2 & "Funktion abgeschlossen", MsgBoxStyle.Information, strPI)
+    End Sub
+
+    Private Sub Adressdaten_löschen_Click(sender As Object, e As EventArgs) Handles AlleAdressdatenToolStripMenuItem.Click, EMailToolStripMenuItem.Click,
+            OrtToolStripMenuItem.Click, TelefonnummerToolStripMenuItem.Click, WegToolStripMenuItem.Click
+        Dim alles As Boolean = sender Is AlleAdressdatenToolStripMenuItem
+        Tabelle_bearbeiten("Adressdaten (" & CType(sender, ToolStripMenuItem).Text & ") löschen?",
+            Function(x)
+                With Erwerber(x)
+                    If alles Or sender Is EMailToolStripMenuItem Then .EMail = ""
+                    If alles Or sender Is OrtToolStripMenuItem Then .Ort = ""
+                    If alles Or sender Is TelefonnummerToolStripMenuItem Then .Telefon = ""
+                    If alles Or sender Is WegToolStripMenuItem Then .Weg = ""
+                End With
+                Return True
+            End Function)
+    End Sub
+
+    Private Sub Datenweitergabesperre_Click(sender As Object, e As EventArgs) Handles SetzenToolStripMenuItem.Click, LöschenToolStripMenuItem.Click
+        Dim sperren As Boolean = sender Is SetzenToolStripMenuItem
+        Tabelle_bearbeiten("Datenweitergabesperre " & IIf(sperren, "setzen", "löschen") & "?",
+            Function(x)
+                If Erwerber(x).flag_Datenweitergabesperre = sperren Then Return False
+                Erwerber(x).flag_Datenweitergabesperre = sperren
+                Return True
+            End Function)
+    End Sub
+
+    Private Sub StartNrGedrucktLöschenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StartNrGedrucktLöschenToolStripMenuItem.Click
+        Tabelle_bearbeiten("Markierung ""StartNr gedruckt"" löschen?",
+            Function(x)
+                If Not Erwerber(x).flag_StartNr_Gedruckt Then Return False
+                Erwerber(x).flag_StartNr_Gedruckt = False
+                Return True
+            End Function)
+    End Sub
+
+    ''' <summary>
+    ''' Schwimmnachweis für Jugendliche (unter 18) setzen: 200m ab 12, 50m unter 12, 15 Minuten
+    ''' für alle; gültig bis Geburtsjahr + 17.
+    ''' </summary>
+    Private Sub SN_setzen_Click(sender As Object, e As EventArgs) Handles MIn11MinutenToolStripMenuItem.Click, MOhneZeitlimitToolStripMenuItem.Click, MinutenDauerschwimmenToolStripMenuItem.Click
+        Dim Art As String = lst_SN.Items(0).ToString
+        If sender Is MOhneZeitlimitToolStripMenuItem Then Art = lst_SN.Items(1).ToString
+        If sender Is MinutenDauerschwimmenToolStripMenuItem Then Art = lst_SN.Items(2).ToString
+        Tabelle_bearbeiten("Schwimmnachweis """ & Art & """ setzen?",
+            Function(x)
+                With Erwerber(x)
+                    If .intAlter > 17 Or .bySchwimmnachweisOK = 1 Then Return False
+                    If sender Is MIn11MinutenToolStripMenuItem And .intAlter < 12 Then Return False
+                    If sender Is MOhneZeitlimitToolStripMenuItem And .intAlter >= 12 Then Return False
+                    .Schwimmnachweis_Art = Art
+                    .dtSchwimmnachweis_am = Today
+                    .intSchwimmnachweis_bis = .dtGeburt.Year + 17
+                    .bySchwimmnachweisOK = 1
+                End With
+                Urkunde_prüfen(x)
+                Return True
+            End Function)
+    End Sub
+
+    Private Sub SportwerteLöschenAbDatumToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SportwerteLöschenAbDatumToolStripMenuItem.Click
+        Dim strAb As String = InputBox("Sportwerte löschen, die ab diesem Datum abgelegt wurden (TT.MM.)", strPI, Now.ToString("dd.MM."))
+        If Not IsDate(strAb & DSA.akt_Jahr) Then Exit Sub
+        Dim dtAb As Date = CDate(strAb & DSA.akt_Jahr)
+        Tabelle_bearbeiten("Sportwerte ab " & dtAb.ToShortDateString & " löschen?",
+            Function(x)
+                Dim geändert As Boolean = False
+                With Sportwerte(x)
+                    Dim Daten() As String = {.Abnahmedatum1, .Abnahmedatum2, .Abnahmedatum3, .Abnahmedatum4}
+                    For g As Byte = 1 To 4
+                        If IsDate(Daten(g - 1) & DSA.akt_Jahr) AndAlso CDate(Daten(g - 1) & DSA.akt_Jahr) >= dtAb Then
+                            ClassDSA.Sportwerte_Default_setzen(x, g)
+                            geändert = True
+                        End If
+                    Next
+                End With
+                If geändert Then Urkunde_prüfen(x)
+                Return geändert
+            End Function)
+    End Sub
+#End Region
+
+#Region "Brief"
+    Private Sub btn_Brief_Click(sender As Object, e As EventArgs) Handles btn_Brief.Click
+        If Erwerber(DS).Nachname = "|" Then Exit Sub
+        Gruppen_Reset()
+        Hintergund_sperren()
+        grp_Brief.Visible = True
+        grp_Brief.BringToFront()
+    End Sub
+
+    ''' <summary>
+    ''' Brief/Rechnung an den aktuellen Datensatz (Drucken_Brief_Rechnung) in der Vorschau.
+    ''' </summary>
+    Private Sub btn_Brief_drucken_Click(sender As Object, e As EventArgs) Handles btn_Brief_drucken.Click
+        DruckHandler_löschen()
+        AddHandler PD.PrintPage, AddressOf Drucken_Brief_Rechnung
+        strDruckart = IIf(rdb_Brief_Rechnung.Checked, "Rechnung", "Brief")
+        flag_Dokumentname_mit_Name = True
+        PD.PrinterSettings.PrinterName = cbo_Drucker.Text
+        PD.DefaultPageSettings.Landscape = False
+        btn_Druckvorschau_Click(sender, e)
+        RemoveHandler PD.PrintPage, AddressOf Drucken_Brief_Rechnung
+    End Sub
+#End Region
+
+#Region "BJS / MK"
+    ''' <summary>
+    ''' Prüfer für die BJS-Übernahme gewählt: die Übernahme läuft mit diesem Prüfer weiter
+    ''' (1 = Loh-Programm, 2 = aus dem DSA-Programm).
+    ''' </summary>
+    Private Sub DaGr_Prüfer_für_BJS_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DaGr_Prüfer_für_BJS.CellClick
+        If e.RowIndex < 0 Then Exit Sub
+        strPrüfer_BJS = CStr(DaGr_Prüfer_für_BJS.Item(0, e.RowIndex).Value)
+        cbo_Prüfer.Text = strPrüfer_BJS
+        grp_Prüfer_für_BJS.Visible = False
+        Select Case byBJS_Übernahme_aus_Programm
+            Case 1
+                Loh_neu_Daten_einlesen()
+            Case 2
+                Daten_BJS_ausDSAProgramm_einlesen()
+        End Select
+        byBJS_Übernahme_aus_Programm = 0
+    End Sub
+
+    Private Sub chk_Werteeingabeschleife_CheckedChanged(sender As Object, e As EventArgs) Handles chk_BJS_Werteeingabeschleife.CheckedChanged, chk_MK_Werteeingabe_Schleife.CheckedChanged
+        flag_Werte_Eingabe_Serie_nutzen = CType(sender, CheckBox).Checked
+    End Sub
+
+    Private Sub rdb_DK_PunkteWertung_Click(sender As Object, e As EventArgs) Handles rdb_DK_PunkteWertung_mit_Ak.Click, rdb_DK_PunkteWertung_ohne_Ak.Click
+        Einstellungen.flag_DK_mit_AK_Faktoren = rdb_DK_PunkteWertung_mit_Ak.Checked
+    End Sub
+
+    Private Sub btn_Prüfer_MK_löschen_Click(sender As Object, e As EventArgs) Handles btn_Prüfer_MK_löschen.Click
+        DSA.Prüfer_MK = ""
+        lbl_MK_Prüfer_Wertungskarte.Text = ""
+        flag_Sportwerte_Change = True
+    End Sub
+#End Region
+
+#Region "Umorganisieren / Sonstiges"
+    Private Sub rdb_Bezeichnung_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_Bezeichnung_kopieren.CheckedChanged, rdb_Bezeichnung_verschieben.CheckedChanged
+        Flag_Bezeichnung_Kopieren = rdb_Bezeichnung_kopieren.Checked
+    End Sub
+
+    Private Sub lbl_Prüfer_Unterschrift_löschen_Click(sender As Object, e As EventArgs) Handles lbl_Prüfer_Unterschrift_löschen.Click
+        If Erwerber(DS).Nachname = "|" Then Exit Sub
+        Erwerber(DS).Prüfer_für_Unterschrift = ""
+        lbl_Prüfer_Schwimmnachweis.Text = ""
+        Datensatz_Change_prüfen()
+    End Sub
+
+    ''' <summary>
+    ''' Druckt das Gutachten für Behinderte (Druck_Gutachten_Behindert) zum aktuellen Datensatz.
+    ''' </summary>
+    Private Sub btn_Gutachten_drucken_Click(sender As Object, e As EventArgs) Handles btn_Gutachten_drucken.Click
+        DruckHandler_löschen()
+        AddHandler PD.PrintPage, AddressOf Druck_Gutachten_Behindert
+        strDruckart = "Gutachten"
+        flag_Dokumentname_mit_Name = True
+        PD.PrinterSettings.PrinterName = cbo_Drucker.Text
+        PD.DefaultPageSettings.Landscape = False
+        btn_Druckvorschau_Click(sender, e)
+        RemoveHandler PD.PrintPage, AddressOf Druck_Gutachten_Behindert
+    End Sub
+#End Region
+
+#Region "Text für Laufzettel"
+    Private Sub tb_Text_für_Laufzettel_TextChanged(sender As Object, e As EventArgs) Handles tb_Text_für_Laufzettel.TextChanged
+        Kundendaten.strTextaufLaufzettel = tb_Text_für_Laufzettel.Text
+    End Sub
+
+    Private Sub tb_Text_für_Laufzettel_Leave(sender As Object, e As EventArgs) Handles tb_Text_für_Laufzettel.Leave
+        tb_Text_für_Laufzettel.BackColor = Color.White
+        chk_Text_auf_Laufzettel.Checked = tb_Text_für_Laufzettel.Text <> ""
     End Sub
 #End Region
 

@@ -156,21 +156,9 @@ Partial Public Class frm_Dateneingabe
             lbl_Verbessern_JA.BackColor = IIf(.flag_verbessern, Color.Yellow, Color.White)
             lbl_verbessern_Nein.BackColor = IIf(.flag_verbessern, Color.White, Color.Yellow)
 
-            ' Schwimmnachweis
-            lbl_Schwimmachweis_durch.Text = .Schwimmnachweis_Art
-            If .dtSchwimmnachweis_am.Year > 1 Then
-                mTB_SchwimmnachweisDatum.Text = .dtSchwimmnachweis_am.ToString("dd.MM.yyyy")
-            Else
-                mTB_SchwimmnachweisDatum.Text = ""
-            End If
-            If .intSchwimmnachweis_bis > 0 Then
-                lbl_Schwimmnachweis_Gültig_Bis.Text = "Gültig bis: " & .intSchwimmnachweis_bis
-            Else
-                lbl_Schwimmnachweis_Gültig_Bis.Text = ""
-            End If
-            btn_Schwimmnachweis_löschen.Visible = .bySchwimmnachweisOK = 1
         End With
 
+        Schwimmnachweis_anzeigen()
         Datensatz_Familie_setzen(DS)
         Datensatz_Sportwerte_setzen()
 
@@ -491,6 +479,29 @@ Partial Public Class frm_Dateneingabe
         Next
     End Sub
 
+    ''' <summary>
+    ''' Geschlecht "divers" (D) beim Import: der Nutzer wählt, nach welcher Tabelle (W oder M)
+    ''' gewertet wird.
+    ''' </summary>
+    Private Function funcDivers(ByVal Vorname As String, ByVal Nachname As String) As String
+        If MessageBox.Show(Vorname & " " & Nachname & " ist mit Geschlecht ""divers"" eingetragen." & lf2 &
+                           "Wertung nach den Leistungstabellen für Frauen (Ja) oder Männer (Nein)?", strPI,
+                           MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
+            Return "W"
+        End If
+        Return "M"
+    End Function
+
+    ''' <summary>
+    ''' Sorgt für den Prüfer "BJS" (ClsDSA.Prüfer_BJS_anlegen) und setzt ihn als Prüfer der
+    ''' übernommenen BJS-Leistungen.
+    ''' </summary>
+    Private Sub BJS_Prüfer_hinzufügen()
+        ClassDSA.Prüfer_BJS_anlegen()
+        strPrüfer_BJS = "BJS"
+        If Not cbo_Prüfer.Items.Contains(strPrüfer_BJS) Then cbo_Prüfer.Items.Add(strPrüfer_BJS)
+    End Sub
+
     Private Sub Schulname_setzen()
         strSchulname = Trim(InputBox("Name der Schule eingeben", strPI, strSchulname))
         If strSchulname = "" Then Exit Sub
@@ -535,6 +546,8 @@ Partial Public Class frm_Dateneingabe
         RemoveHandler PD.PrintPage, AddressOf Drucken_Urkunde_BJS_Ehren
         RemoveHandler PD.PrintPage, AddressOf frm_Ausdrucke.Drucken_DLV_Kinder_Wertungskarte
         RemoveHandler PD.PrintPage, AddressOf frm_Ausdrucke.Drucken_KiLa_BSN_Wertungskarte
+        RemoveHandler PD.PrintPage, AddressOf Drucken_Brief_Rechnung
+        RemoveHandler PD.PrintPage, AddressOf Spezialdruck
     End Sub
 
     Private Sub Hilfe_anzeigen(ByVal Hilfe As String)

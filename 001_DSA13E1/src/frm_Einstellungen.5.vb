@@ -502,7 +502,7 @@ Partial Public Class frm_Einstellungen
         tb_MK_Addition.BackColor = Color.Yellow
     End Sub
 
-    Private Sub btn_Hilfe_MK_Click(sender As Object, e As EventArgs) Handles btn_Hilfe.Click
+    Private Sub btn_Hilfe_MK_Click(sender As Object, e As EventArgs) Handles btn_Hilfe_MK.Click
         Hilfe_anzeigen("114")
     End Sub
 

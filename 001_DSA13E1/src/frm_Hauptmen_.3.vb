@@ -156,7 +156,7 @@ Partial Public Class frm_Hauptmenü
 
 
     End Sub
-    Private Sub Tastatur_abfragen(sender As Object, e As KeyEventArgs)
+    Private Sub Tastatur_abfragen(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case = Keys.F1
                 Hilfe_anzeigen("allgemeine Hinweise")

@@ -1,10 +1,16 @@
 ﻿' Designer part of frm_Hauptmenü: creates every control the main-menu pieces declare, in a plain layout.
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frm_Hauptmenü
     Inherits System.Windows.Forms.Form
 
     Public Sub New()
         InitializeComponent()
+        ' Auswahl der installierten Drucker; der aktive Drucker wird im Load gesetzt.
+        Try
+            For Each strDrucker As String In System.Drawing.Printing.PrinterSettings.InstalledPrinters
+                cbo_Drucker.Items.Add(strDrucker)
+            Next
+        Catch ex As Exception
+        End Try
     End Sub
 
     'Form überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
@@ -1509,6 +1515,7 @@ Partial Class frm_Hauptmenü
         Me.chk_ZippDatei_suchen.Name = "chk_ZippDatei_suchen"
         Me.chk_ZippDatei_suchen.TabIndex = 148
         Me.chk_ZippDatei_suchen.Text = "auch .zip-Datensicherungen suchen"
+        Me.chk_ZippDatei_suchen.Checked = True
         '
         'chk_Zip_Archive
         '
@@ -1516,7 +1523,7 @@ Partial Class frm_Hauptmenü
         Me.chk_Zip_Archive.Size = New System.Drawing.Size(350, 22)
         Me.chk_Zip_Archive.Name = "chk_Zip_Archive"
         Me.chk_Zip_Archive.TabIndex = 149
-        Me.chk_Zip_Archive.Text = "Zip-Archive beim Start suchen"
+        Me.chk_Zip_Archive.Text = ".zip-Datensicherungen immer mitsuchen"
         '
         'ProgBar
         '
@@ -1742,7 +1749,7 @@ Partial Class frm_Hauptmenü
             Me.tb_PLZ,
             Me.Label24,
             Me.tb_Ort})
-        Me.grp_Kundendaten.Controls.Add(Me.ShapeContainer2)
+        Me.Grp_Restaurieren.Controls.Add(Me.ShapeContainer2)
         '
         'ShapeContainer1 / ShapeContainer2
         '
@@ -1757,12 +1764,12 @@ Partial Class frm_Hauptmenü
         Me.ShapeContainer1.Name = "ShapeContainer1"
         Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.RectangleShape3, Me.RectangleShape1})
         Me.RectangleShape2.Name = "RectangleShape2"
-        Me.RectangleShape2.Location = New System.Drawing.Point(5, 20)
-        Me.RectangleShape2.Size = New System.Drawing.Size(470, 460)
+        Me.RectangleShape2.Location = New System.Drawing.Point(6, 41)
+        Me.RectangleShape2.Size = New System.Drawing.Size(548, 263)
         Me.RectangleShape2.BorderColor = System.Drawing.Color.Silver
         Me.RectangleShape4.Name = "RectangleShape4"
-        Me.RectangleShape4.Location = New System.Drawing.Point(495, 20)
-        Me.RectangleShape4.Size = New System.Drawing.Size(475, 380)
+        Me.RectangleShape4.Location = New System.Drawing.Point(6, 329)
+        Me.RectangleShape4.Size = New System.Drawing.Size(548, 263)
         Me.RectangleShape4.BorderColor = System.Drawing.Color.Silver
         Me.ShapeContainer2.Name = "ShapeContainer2"
         Me.ShapeContainer2.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.RectangleShape4, Me.RectangleShape2})

@@ -100,37 +100,37 @@ Partial Class frm_Historie
         '
         'lbl_DSAs
         '
-        Me.lbl_DSAs.Location = New System.Drawing.Point(510, 100)
+        Me.lbl_DSAs.Location = New System.Drawing.Point(510, 95)
         Me.lbl_DSAs.Name = "lbl_DSAs"
         Me.lbl_DSAs.AutoSize = True
         Me.lbl_DSAs.TabIndex = 7
-        Me.lbl_DSAs.Text = "Anzahl bisheriger DSAs:"
+        Me.lbl_DSAs.Text = "Sportabzeichen:"
         '
         'lst_DSAs
         '
-        Me.lst_DSAs.Location = New System.Drawing.Point(510, 118)
+        Me.lst_DSAs.Location = New System.Drawing.Point(510, 112)
         Me.lst_DSAs.Name = "lst_DSAs"
-        Me.lst_DSAs.Size = New System.Drawing.Size(110, 160)
+        Me.lst_DSAs.Size = New System.Drawing.Size(230, 160)
         Me.lst_DSAs.TabIndex = 8
         '
         'lbl_FesterBestand
         '
-        Me.lbl_FesterBestand.Location = New System.Drawing.Point(630, 100)
+        Me.lbl_FesterBestand.Location = New System.Drawing.Point(510, 280)
         Me.lbl_FesterBestand.Name = "lbl_FesterBestand"
         Me.lbl_FesterBestand.AutoSize = True
         Me.lbl_FesterBestand.TabIndex = 9
-        Me.lbl_FesterBestand.Text = "letzte Stufe:"
+        Me.lbl_FesterBestand.Text = "fester Bestand (ohne Leistungsdaten):"
         '
         'lst_FesterBestand
         '
-        Me.lst_FesterBestand.Location = New System.Drawing.Point(630, 118)
+        Me.lst_FesterBestand.Location = New System.Drawing.Point(510, 297)
         Me.lst_FesterBestand.Name = "lst_FesterBestand"
-        Me.lst_FesterBestand.Size = New System.Drawing.Size(110, 60)
+        Me.lst_FesterBestand.Size = New System.Drawing.Size(230, 120)
         Me.lst_FesterBestand.TabIndex = 10
         '
         'btn_Historie_neu_erstellen
         '
-        Me.btn_Historie_neu_erstellen.Location = New System.Drawing.Point(510, 290)
+        Me.btn_Historie_neu_erstellen.Location = New System.Drawing.Point(262, 465)
         Me.btn_Historie_neu_erstellen.Name = "btn_Historie_neu_erstellen"
         Me.btn_Historie_neu_erstellen.Size = New System.Drawing.Size(230, 30)
         Me.btn_Historie_neu_erstellen.TabIndex = 11

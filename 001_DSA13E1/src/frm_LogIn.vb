@@ -56,7 +56,7 @@ Public Class frm_LogIn
         strLoginNutzer = strName
         flag_Supernutzer = (strName = "ADMIN")
         ' Die Abmeldezeit und die Version schreibt Programmende in LoginDaten(maxLogin).
-        If LoginDaten(maxLogin).Nutzer <> "" Then
+        If maxLogin < 0 OrElse LoginDaten(maxLogin).Nutzer <> "" Then
             maxLogin += 1
             ReDim Preserve LoginDaten(maxLogin)
         End If

@@ -105,7 +105,6 @@ Partial Class frm_Prüfer
         Me.Name = "frm_Prüfer"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Prüfer"
-        Me.ControlBox = False
         CType(Me.DaGr_Prüfer, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -87,18 +87,29 @@ Public Class frm_Prüfer
     Private Sub DaGr_Prüfer_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DaGr_Prüfer.CellDoubleClick
         If Not flag_Prüfer_MK_wählen Or e.RowIndex < 0 Then Exit Sub
         DSA.Prüfer_MK = DaGr_Prüfer.Rows(e.RowIndex).Cells("Kürzel").Value & ""
-        flag_Prüfer_MK_wählen = False
-        btn_zurück.Visible = True
-        btn_Drucke.Visible = True
-        btn_NeuerPrüfer.Visible = True
-        btn_Speichern.Visible = True
-        btn_DatensatzLöschen.Visible = True
-        Hide()
+        Prüfer_schließen()
     End Sub
 
     Private Sub btn_zurück_Click(sender As Object, e As EventArgs) Handles btn_zurück.Click
+        Prüfer_schließen()
+    End Sub
+
+    ' Das Schließkreuz schließt wie "zurück" (auch ohne Wahl im MK-Modus).
+    Private Sub frm_Prüfer_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason <> CloseReason.UserClosing Then Exit Sub
+        e.Cancel = True
+        Prüfer_schließen()
+    End Sub
+
+    Private Sub Prüfer_schließen()
+        Dim flag_MK_Auswahl As Boolean = flag_Prüfer_MK_wählen
+        flag_Prüfer_MK_wählen = False
+        For Each Schalter As Button In {btn_zurück, btn_Drucke, btn_NeuerPrüfer, btn_Speichern, btn_DatensatzLöschen}
+            Schalter.Visible = True
+        Next
         btn_Speichern.BackColor = Color.WhiteSmoke
         Hide()
+        If flag_MK_Auswahl Then Exit Sub
         With frm_Hauptmenü
             .Show()
             .Enabled = True

@@ -20,7 +20,7 @@ Partial Public Class frm_Riegen
             grid.RowHeadersVisible = False
             grid.AllowUserToAddRows = False
         Next
-        tb_maxAnzahl_Riege.Text = Einstellungen.maxRiegen_Teilnehmer.ToString
+        If Einstellungen.maxRiegen_Teilnehmer > 0 Then tb_maxAnzahl_Riege.Text = Einstellungen.maxRiegen_Teilnehmer.ToString
     End Sub
 
     Private Sub Hilfe_anzeigen(ByVal Hilfe As String)

@@ -810,7 +810,7 @@ Partial Public Class frm_Status
         For i As Integer = 0 To grid.RowCount - 1
             If grid.Rows(i).Visible Then
                 Dim intDS As Integer = CInt(grid.Item(1, i).Value)
-                If DSA.flag_BJS_Modus And Erwerber(intDS).byBJS_Urkunde > 1 Then listDS.Add(intDS)
+                If DSA.flag_BJS_Modus And Erwerber(intDS).byBJS_Urkunde > 0 Then listDS.Add(intDS)
                 If DSA.flag_MK_Modus And byMKUrkunde(intDS) > 0 Then listDS.Add(intDS)
             End If
         Next
@@ -822,7 +822,6 @@ Partial Public Class frm_Status
                   MsgBoxStyle.Information + MsgBoxStyle.OkCancel, strPA) = MsgBoxResult.Cancel Then Exit Sub
 
         DruckHandler_löschen()
-        flag_Dokumentname_mit_Name = True
 
         For Each intDS As Integer In listDS
             DS = intDS

@@ -1,7 +1,7 @@
 ' Stand-in for Microsoft.VisualBasic.PowerPacks (Visual Basic Power Packs), which no package
 ' registry serves. Only the members the designers call: a ShapeContainer control that draws
 ' the RectangleShapes and LineShapes added to it.
-Namespace Microsoft.VisualBasic.PowerPacks
+Namespace Global.Microsoft.VisualBasic.PowerPacks
 
     Public MustInherit Class Shape
         Public Property Name As String

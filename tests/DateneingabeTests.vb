@@ -1,0 +1,267 @@
+Imports System.Reflection
+Imports DSA13_E1
+
+''' <summary>
+''' Dateneingabe (frm_Dateneingabe) und Startlisteneingabe (frm_StartlistenEingabe). Jedes
+''' Szenario läuft in einem eigenen Prozess (Kindprozess), weil die Daten in Modul Start global sind.
+''' </summary>
+Public Class DateneingabeTests
+
+    Private Shared Function Ctl(Of T)(f As Object, name As String) As T
+        Return CType(f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f), T)
+    End Function
+
+    ''' <summary>
+    ''' Freie Datensätze (Nachname "|"), Pfade im Testordner und eine kleine Wertetabelle: je Gruppe
+    ''' eine Disziplin, gleiche Grenzen für W und M und alle Altersklassen.
+    ''' </summary>
+    Private Shared Sub Daten_anlegen(anzahl As Integer, ordner As String)
+        Dim n As Integer = anzahl - 1
+        Start.DSA.maxDimDaten = n
+        Start.DSA.belegtDaten = 0
+        ReDim Start.Erwerber(n)
+        ReDim Start.Sportwerte(n)
+        ReDim Start.Bestellungen(n)
+        For i As Integer = 0 To n
+            Start.ClassDSA.Erwerber_Default_setzen(i)
+            Start.Sportwerte(i).Abnahmedatum1 = "00.00." : Start.Sportwerte(i).Abnahmedatum2 = "00.00."
+            Start.Sportwerte(i).Abnahmedatum3 = "00.00." : Start.Sportwerte(i).Abnahmedatum4 = "00.00."
+            Start.Sportwerte(i).Disziplin1 = "" : Start.Sportwerte(i).Disziplin2 = ""
+            Start.Sportwerte(i).Disziplin3 = "" : Start.Sportwerte(i).Disziplin4 = ""
+        Next
+        Start.DSA.flag_DSA_Modus = True
+        Start.DSA.flag_BJS_Modus = False
+        Start.DSA.flag_MK_Modus = False
+        Start.DSA.akt_Jahr = Now.Year
+        Start.DSA.AuswertungSEIT = Now.Year
+        Start.Einstellungen.intVersionErwerber = 13
+        Start.flag_Programmierfunktion_eingeschaltet = True
+        Start.strBehKl = Nothing
+        With Start.ProgVariablen
+            .PfadDaten = ordner & "/"
+            .PfadDSA_Jahr = ordner & "/"
+            .PfadStartlisten = ordner & "/Startlisten/"
+            .PfadDaten_besteDisziplinen = ordner & "/besteDisziplinen.txt"
+            .PfadDaten_alleDisziplinen = ordner & "/alleDisziplinen.txt"
+            .PfadHistorie = ordner & "/"
+        End With
+        Start.maxAltersklassen = 3
+        Start.strAK(1) = "6" : Start.strAK(2) = "18" : Start.strAK(3) = "30"
+        Dim tabelle = {New String() {"1", "3000m Lauf", "<", "##min ##sec", "18min 00sec", "16min 00sec", "14min 00sec"},
+                       New String() {"2", "Hochsprung", ">", "#.##m", "1,00m", "1,20m", "1,40m"},
+                       New String() {"3", "Seilspringen", ">", "##", "10", "20", "30"},
+                       New String() {"4", "Medizinball", ">", "#.##m", "4,00m", "5,00m", "6,00m"}}
+        For gs As Integer = 0 To 2
+            Start.maxDisziplinen(gs) = tabelle.Length - 1
+            For d As Integer = 0 To tabelle.Length - 1
+                Start.byGruppe(gs, d) = CByte(tabelle(d)(0))
+                Start.intDisziplinNr(gs, d) = CInt(tabelle(d)(0)) * 100 + d
+                Start.strSportDisziplin(gs, d) = tabelle(d)(1)
+                Start.strVergleich(gs, d) = tabelle(d)(2)
+                Start.strFormat(gs, d) = tabelle(d)(3)
+                For ak As Integer = 1 To Start.maxAltersklassen
+                    Start.strBedingungBronze(gs, d, ak) = tabelle(d)(4)
+                    Start.strBedingungSilber(gs, d, ak) = tabelle(d)(5)
+                    Start.strBedingungGold(gs, d, ak) = tabelle(d)(6)
+                Next
+            Next
+        Next
+    End Sub
+
+    Private Shared Sub Erwerber_setzen(i As Integer, nachname As String)
+        With Start.Erwerber(i)
+            .Nachname = nachname
+            .Vorname = "V" & nachname
+            .dtGeburt = New Date(Now.Year - 30, 5, 15)
+            .intAlter = 30
+            .byAK = Start.ClassDSA.ByAK_feststellen(30)
+            .AK = Start.ClassDSA.StrAK_feststellen(.byAK, .byGeschlecht)
+            .byaktiv = 1
+            .Schwimmnachweis_Art = "DSA*Schwimmen 200m*05min 00sec*PT"
+            .dtSchwimmnachweis_am = Today
+            .intSchwimmnachweis_bis = Now.Year + 4
+            .bySchwimmnachweisOK = 1
+        End With
+        Start.DSA.belegtDaten += 1
+    End Sub
+
+    ''' <summary>
+    ''' "Neuer Datensatz". frm_Einstellungen (Schalter "DS-Nr. frei wählen") entsteht im Programm
+    ''' beim Start, während flag_Intialisierung gesetzt ist; so auch hier.
+    ''' </summary>
+    Private Shared Sub Neuer_Datensatz(f As Object)
+        Start.flag_Intialisierung = True
+        Aufrufen(f, "btn_NeuerDatensatz_Click", Nothing, EventArgs.Empty)
+        Start.flag_Intialisierung = False
+    End Sub
+
+    Private Shared Sub Tabelle_ausgeben(f As Object)
+        Dim grid = Ctl(Of DataGridView)(f, "DaGr_Erwerber")
+        For z As Integer = 0 To grid.RowCount - 1
+            Console.WriteLine("ZEILE: " & CStr(grid.Item("xNachname", z).Value) & "|" & CStr(grid.Item("xAlter", z).Value) & "|" & CStr(grid.Item("xAK", z).Value))
+        Next
+    End Sub
+
+    ''' <summary>Eine Leistung so eingeben, wie der Nutzer es tut: Gruppe, Disziplin, Wert.</summary>
+    Private Shared Function Leistung_eingeben(f As Object, gruppe As Byte, disziplin As String, wert As String) As Boolean
+        Aufrufen(f, "Gruppe_wählen", gruppe)
+        Aufrufen(f, "Disziplin_wählen", disziplin)
+        Return CBool(Aufrufen(f, "FuncWert_übernehmen", gruppe, wert))
+    End Function
+
+    Public Shared Sub Szenarien_eintragen()
+
+        ' Neuer Erwerber: anlegen, speichern, in der Tabelle
+        Szenarien("de_neu") =
+            Sub(args)
+                Daten_anlegen(3, args(0))
+                Erwerber_setzen(0, "Bauer")
+                Dim f As New frm_Dateneingabe()
+                f.GridErwerber_füllen()
+                Neuer_Datensatz(f)
+                Console.WriteLine("NEU_DS: " & Start.DS)
+                Ctl(Of TextBox)(f, "tb_Nachname").Text = "Adler"
+                Ctl(Of TextBox)(f, "tb_Vorname").Text = "Anna"
+                Ctl(Of TextBox)(f, "tb_Geburtstag").Text = "15.05." & (Now.Year - 12)
+                Aufrufen(f, "btn_Neueingabe_speichern_Click", Nothing, EventArgs.Empty)
+                Tabelle_ausgeben(f)
+            End Sub
+
+        ' ... und nach einem Neustart aus Persdaten.txt
+        Szenarien("de_neustart") =
+            Sub(args)
+                Daten_anlegen(1, args(0))
+                Start.ClassDSA.Erwerber_einlesen(args(0) & "/")
+                Dim f As New frm_Dateneingabe()
+                f.GridErwerber_füllen()
+                Tabelle_ausgeben(f)
+            End Sub
+
+        ' Leer gelassener Nachname wird abgewiesen
+        Szenarien("de_ohne_namen") =
+            Sub(args)
+                Daten_anlegen(2, args(0))
+                Dim f As New frm_Dateneingabe()
+                f.GridErwerber_füllen()
+                Neuer_Datensatz(f)
+                Ctl(Of TextBox)(f, "tb_Geburtstag").Text = "15.05.1990"
+                Aufrufen(f, "btn_Neueingabe_speichern_Click", Nothing, EventArgs.Empty)
+                Console.WriteLine("GESPEICHERT: " & File.Exists(Path.Combine(args(0), "Persdaten.txt")))
+                Console.WriteLine("NEUEINGABE: " & Start.flag_Neueingabe)
+            End Sub
+
+        ' Leistungen in allen vier Gruppen: Stufe je Gruppe und Urkunde
+        Szenarien("de_leistungen") =
+            Sub(args)
+                Daten_anlegen(2, args(0))
+                Erwerber_setzen(0, "Adler")
+                Start.DS = 0
+                Dim f As New frm_Dateneingabe()
+                f.GridErwerber_füllen()
+                f.Datensatz_setzen()
+                Console.WriteLine("G1: " & Leistung_eingeben(f, 1, "3000m Lauf", "15min 00sec") & "|" & Ctl(Of Label)(f, "lbl_Ergebnis1").Text)
+                Console.WriteLine("URKUNDE_3: " & Start.Erwerber(0).byUrkunde)
+                Console.WriteLine("G2: " & Leistung_eingeben(f, 2, "Hochsprung", "1,30m") & "|" & Ctl(Of Label)(f, "lbl_Ergebnis2").Text)
+                Console.WriteLine("G3: " & Leistung_eingeben(f, 3, "Seilspringen", "35") & "|" & Ctl(Of Label)(f, "lbl_Ergebnis3").Text)
+                Console.WriteLine("G4: " & Leistung_eingeben(f, 4, "Medizinball", "6,50m") & "|" & Ctl(Of Label)(f, "lbl_Ergebnis4").Text)
+                Console.WriteLine("URKUNDE: " & Start.Erwerber(0).byUrkunde & "|" & Ctl(Of Label)(f, "lbl_Urkunde").Text)
+                Console.WriteLine("BESTE: " & File.ReadAllLines(Start.ProgVariablen.PfadDaten_besteDisziplinen).Length)
+            End Sub
+
+        ' Wert außerhalb der Bandbreite wird mit Meldung abgewiesen
+        Szenarien("de_bandbreite") =
+            Sub(args)
+                Daten_anlegen(2, args(0))
+                Erwerber_setzen(0, "Adler")
+                Start.DS = 0
+                Start.flag_Bandbreite_Sportwerte_prüfen = True
+                Dim f As New frm_Dateneingabe()
+                f.Datensatz_setzen()
+                Console.WriteLine("ANGENOMMEN: " & Leistung_eingeben(f, 2, "Hochsprung", "2,50m"))
+                Console.WriteLine("GESPEICHERT: [" & Start.Sportwerte(0).Disziplin2 & "]")
+            End Sub
+
+        ' Startliste: Wert für den gewählten Teilnehmer
+        Szenarien("sl_eingabe") =
+            Sub(args)
+                Daten_anlegen(3, args(0))
+                Erwerber_setzen(0, "Adler")
+                Erwerber_setzen(1, "Bauer")
+                Directory.CreateDirectory(Start.ProgVariablen.PfadStartlisten)
+                File.WriteAllLines(Start.ProgVariablen.PfadStartlisten & "SL_1.txt",
+                                   {"01.06.", "Test", "2", "Seilspringen", "0", "1", "*"}, System.Text.Encoding.Default)
+                Start.DefaultPrüfer_Startliste = "Prüfer Test"
+                Dim f As New frm_StartlistenEingabe()
+                f.PrüferKürzel = "PT"
+                f.Show()
+                Application.DoEvents()
+                Ctl(Of Label)(f, "lbl_Abnahmeort").Text = "Testort"
+                Dim sl = Ctl(Of DataGridView)(f, "DaGr_Startlisten")
+                sl.Rows.Add("01.06.", 1, "Test", "2", "Seilspringen")
+                sl.CurrentCell = sl.Item(1, 0)
+                Aufrufen(f, "DaGr_Startlisten_CellClick", sl, New DataGridViewCellEventArgs(1, 0))
+                Console.WriteLine("ZEILEN: " & Ctl(Of DataGridView)(f, "DaGr_Erwerber").RowCount)
+                ' zweite Zeile (Bauer) wählen und Wert eingeben
+                f.GetType().GetField("ZeileErwerber", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, 1)
+                Ctl(Of MaskedTextBox)(f, "Mtb_Eingabe").Text = "25"
+                Console.WriteLine("EINGETRAGEN: " & CBool(Aufrufen(f, "FuncWert_eintragen", "25")))
+                With Start.Sportwerte(1)
+                    Console.WriteLine("BAUER: " & .Disziplin3 & "|" & .Wert3 & "|" & .byStufe3 & "|" & .Prüfer3 & "|" & .AbnahmeOrt3)
+                End With
+                Console.WriteLine("ADLER: [" & Start.Sportwerte(0).Disziplin3 & "]")
+            End Sub
+    End Sub
+
+    <Fact>
+    Public Sub Neuer_Erwerber_steht_in_der_Tabelle_und_nach_Neustart()
+        Dim ordner = NeuerOrdner()
+        Dim aus = Starte(Nothing, "de_neu", ordner)
+        Assert.Contains("NEU_DS: 1", aus)
+        Assert.Contains("ZEILE: Adler|12|", aus)
+        Assert.Contains("ZEILE: Bauer|30|", aus)
+        Assert.True(File.Exists(Path.Combine(ordner, "Persdaten.txt")), aus)
+        aus = Starte(Nothing, "de_neustart", ordner)
+        Assert.Contains("ZEILE: Adler|12|", aus)
+        Assert.Contains("ZEILE: Bauer|30|", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Neuer_Erwerber_ohne_Nachnamen_wird_abgewiesen()
+        Dim aus = Starte(Nothing, "de_ohne_namen", NeuerOrdner())
+        Assert.Contains("Ein Nachname ist zwingend erforderlich", aus)
+        Assert.Contains("GESPEICHERT: False", aus)
+        Assert.Contains("NEUEINGABE: True", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Leistungen_geben_Stufen_und_Urkunde()
+        Dim aus = Starte(Nothing, "de_leistungen", NeuerOrdner())
+        Assert.Contains("G1: True|Silber", aus)
+        ' eine Gruppe erfüllt: 6 + 1 Disziplin
+        Assert.Contains("URKUNDE_3: 7", aus)
+        Assert.Contains("G2: True|Silber", aus)
+        Assert.Contains("G3: True|Gold", aus)
+        Assert.Contains("G4: True|Gold", aus)
+        ' 2 + 2 + 3 + 3 = 10 Punkte: Silber
+        Assert.Contains("URKUNDE: 2|Silber", aus)
+        Assert.Contains("BESTE: 4", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Wert_außerhalb_der_Bandbreite_wird_abgewiesen()
+        Dim aus = Starte(Nothing, "de_bandbreite", NeuerOrdner())
+        Assert.Contains("außerhalb der normalen Bandbreite", aus)
+        Assert.Contains("ANGENOMMEN: False", aus)
+        Assert.Contains("GESPEICHERT: []", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Startliste_speichert_Wert_für_gewählten_Teilnehmer()
+        Dim aus = Starte(Nothing, "sl_eingabe", NeuerOrdner())
+        Assert.Contains("ZEILEN: 2", aus)
+        Assert.Contains("EINGETRAGEN: True", aus)
+        Assert.Contains("BAUER: Seilspringen|25|2|PT|Testort", aus)
+        Assert.Contains("ADLER: []", aus)
+    End Sub
+
+End Class

@@ -1,0 +1,223 @@
+Imports System.Drawing.Printing
+Imports System.Reflection
+Imports DSA13_E1
+
+''' <summary>
+''' Jede Druckfamilie einmal durch ihren PrintPage-Handler auf die Graphics einer Bitmap (A4, mm),
+''' mit zwei im Test angelegten Erwerbern. Geprüft wird, was der Druck festhält: Kennzeichen,
+''' Druckdatum, Seitenzahl.
+''' </summary>
+<Collection("Start-Daten")>
+Public Class DruckTests
+
+    ''' <summary>Ruft den Handler Seite für Seite auf, bis HasMorePages False ist; gibt die Seitenzahl zurück.</summary>
+    Private Shared Function Seiten_drucken(handler As PrintPageEventHandler, Optional quer As Boolean = False) As Integer
+        Dim Seiten As Integer = 0
+        Using bmp As New Bitmap(827, 1169)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                Dim ps As New PageSettings()
+                ps.Landscape = quer
+                Do
+                    Seiten += 1
+                    Dim e As New PrintPageEventArgs(g, New Rectangle(0, 0, 780, 1100), New Rectangle(0, 0, 827, 1169), ps)
+                    handler(Nothing, e)
+                    If Not e.HasMorePages Then Exit Do
+                Loop While Seiten < 50
+            End Using
+        End Using
+        Return Seiten
+    End Function
+
+    ''' <summary>
+    ''' Listen mit Kopf (ClsDSA.Drucken_Kopf) lesen e.PageSettings.Landscape; Mono wirft dort ohne
+    ''' installierten Drucker (CUPS, siehe README). Ohne Drucker prüfen diese Tests nur den Teil ohne Kopf.
+    ''' </summary>
+    Private Shared Function Drucker_installiert() As Boolean
+        Return PrinterSettings.InstalledPrinters.Count > 0
+    End Function
+
+    Private Shared Function Handler(ziel As Object, name As String) As PrintPageEventHandler
+        Return Sub(s, e) Aufrufen(ziel, name, s, e)
+    End Function
+
+    ''' <summary>Zwei Erwerber mit Leistungen, ein Prüfer.</summary>
+    Private Shared Sub Zwei_Erwerber_anlegen()
+        Start.DSA.maxDimDaten = 1
+        Start.DSA.maxPrüfer = 0
+        Start.DSA.akt_Jahr = 2017
+        Start.DSA.flag_DSA_Modus = True
+        Start.flag_PK_auf_Original = False
+        Start.Prüfer(0).Kürzel = "AB"
+        Start.Prüfer(0).Name = "Anna Bauer"
+        Start.Prüfer(0).Lizenz = "L-1"
+        ReDim Start.Erwerber(1)
+        ReDim Start.Sportwerte(1)
+        ReDim Start.Bestellungen(1)
+        For i As Integer = 0 To 1
+            With Start.Erwerber(i)
+                .Nachname = If(i = 0, "Muster", "Beispiel")
+                .Vorname = If(i = 0, "Max", "Berta")
+                .Sparte = "Leichtathletik"
+                .AK = "30-34"
+                .byGeschlecht = CByte(1 - i)
+                .byAK = 10
+                .intAlter = 31 + i
+                .dtGeburt = New Date(1986 - i, 5, 12)
+                .byaktiv = 1
+                .byUrkunde = 2
+                .byFamilie = 7
+                .intStNr = 10 + i
+                .intRiege = 1
+            End With
+            With Start.Sportwerte(i)
+                .Disziplin1 = "3000m Lauf" : .Wert1 = "14:10" : .byStufe1 = 2 : .Prüfer1 = "AB" : .Abnahmedatum1 = "12.05."
+                .Disziplin2 = "Kugelstoßen" : .Wert2 = "8,50" : .byStufe2 = 3 : .Prüfer2 = "AB" : .Abnahmedatum2 = "12.05."
+            End With
+        Next
+    End Sub
+
+    ''' <summary>Steuerelement des Formulars (Friend im Programm) über seinen Namen.</summary>
+    Private Shared Function Grid(f As Form, name As String) As DataGridView
+        Return CType(f.Controls.Find(name, True)(0), DataGridView)
+    End Function
+
+    Private Shared Function Zeile_Namen(f As frm_Ausdrucke, ds As Integer) As Integer
+        With Start.Erwerber(ds)
+            Return Grid(f, "DaGr_Namen").Rows.Add(ds, .Nachname, .intStNr, .intRiege, .intAlter, .Klasse, .BehinderungsKlasse)
+        End With
+    End Function
+
+    <Fact>
+    Public Sub Prüfkarte_Behinderte_setzt_flag_PK_gedruckt()
+        Zwei_Erwerber_anlegen()
+        Start.DS = 0
+        Start.Erwerber(0).byBehindert = 1
+        Start.Erwerber(0).BehinderungsKlasse = "B I"
+        Start.flag_PK_gedruckt = False
+
+        Dim Seiten = Seiten_drucken(AddressOf Start.ClassDSA.PrüfkarteBehinderte_2017_drucken)
+
+        Assert.Equal(1, Seiten)
+        Assert.True(Start.flag_PK_gedruckt)
+    End Sub
+
+    <Fact>
+    Public Sub Seriendruck_Prüfkarte_hängt_Handler_an_und_stempelt_Datum()
+        Zwei_Erwerber_anlegen()
+        Dim f As New frm_Ausdrucke()
+        Start.DS = 1
+        Start.Erwerber(1).byBehindert = 1
+        Start.Erwerber(1).dtPrüfkartegedruckt = Nothing
+        Start.bySeriendruckDokumente = 2
+
+        Dim args As Object() = {"", False}
+        Assert.True(CBool(Aufrufen(f, "Seriendruck_Handler_setzen", args)))
+        Assert.Equal("Prüfkarte", CStr(args(0)))
+
+        ' den angehängten Handler so aufrufen, wie PD es beim Druck tut
+        Dim onPrintPage = GetType(PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Start.flag_PK_gedruckt = False
+        Dim Seiten = Seiten_drucken(Sub(s, e) onPrintPage.Invoke(Start.PD, {e}))
+        Aufrufen(f, "Seriendruck_Datum_setzen")
+        Aufrufen(f, "DruckHandler_löschen")
+
+        Assert.Equal(1, Seiten)
+        Assert.True(Start.flag_PK_gedruckt)
+        Assert.Equal(Date.Today, Start.Erwerber(1).dtPrüfkartegedruckt)
+        Assert.Equal(Nothing, Start.Erwerber(0).dtPrüfkartegedruckt)
+    End Sub
+
+    <Fact>
+    Public Sub Urkunde_DSA_stempelt_Druckdatum()
+        Zwei_Erwerber_anlegen()
+        Start.DS = 1
+        Start.Erwerber(1).dtUrkundegedruckt = Nothing
+        Start.Urkundeneinstellung.Name = True
+        Start.Urkundeneinstellung.Sportwerte_drucken = True
+        Start.Urkundeneinstellung.Datum = True
+
+        Dim Seiten = Seiten_drucken(AddressOf Start.ClassDSA.Drucken_Urkunde_DSA)
+
+        Assert.Equal(1, Seiten)
+        Assert.Equal(Date.Today, Start.Erwerber(1).dtUrkundegedruckt)
+        Assert.Equal(Nothing, Start.Erwerber(0).dtUrkundegedruckt)
+    End Sub
+
+    <Fact>
+    Public Sub Familienwertung_druckt_eine_Seite()
+        Zwei_Erwerber_anlegen()
+        Start.DS = 0
+        Assert.Equal(1, Seiten_drucken(AddressOf Start.ClassDSA.Drucken_Familienwertung))
+    End Sub
+
+    <Fact>
+    Public Sub Startliste_bricht_nach_vollem_Blatt_um_und_beginnt_danach_neu()
+        Zwei_Erwerber_anlegen()
+        Dim f As New frm_Ausdrucke()
+        For z As Integer = 1 To 30
+            Grid(f, "DaGr_DisziplinDrucken").Rows.Add(z Mod 2, "B < 8,00", "S < 9,00", "G < 10,00", "000000", z)
+        Next
+
+        If Not Drucker_installiert() Then Return
+        Dim h = Handler(f, "Drucken_SL_dreiVersuche")
+        Assert.Equal(2, Seiten_drucken(h))
+        ' Preview und Druck laufen nacheinander: der zweite Lauf beginnt wieder bei Zeile 0
+        Assert.Equal(2, Seiten_drucken(h))
+    End Sub
+
+    <Fact>
+    Public Sub Sammellaufzettel_druckt_die_gefilterten_Namen()
+        Zwei_Erwerber_anlegen()
+        Dim f As New frm_Ausdrucke()
+        Zeile_Namen(f, 0)
+        Zeile_Namen(f, 1)
+
+        If Not Drucker_installiert() Then Return
+        Dim h = Handler(f, "Sammellaufzettel_drucken")
+        Assert.Equal(1, Seiten_drucken(h, True))
+        Assert.Equal(1, Seiten_drucken(h, True))
+    End Sub
+
+    <Fact>
+    Public Sub Bedingungen_je_Gruppe_eine_Seite()
+        Zwei_Erwerber_anlegen()
+        Start.maxDisziplinen(1) = 0
+        Start.strSportDisziplin(1, 0) = "3000m Lauf"
+        Start.byGruppe(1, 0) = 1
+        Start.strVersionWertedateien(1) = "Test"
+        Dim f As New frm_Ausdrucke()
+
+        If Not Drucker_installiert() Then Return
+        Dim h = Handler(f, "Druck_Bedingungen")
+        Assert.Equal(4, Seiten_drucken(h, True))
+        Assert.Equal(4, Seiten_drucken(h, True))
+    End Sub
+
+    <Fact>
+    Public Sub Prüfdatum_zählt_Prüfungen_je_Tag_und_druckt_sie()
+        Zwei_Erwerber_anlegen()
+        Start.Sportwerte(1).Abnahmedatum2 = "13.05."
+        Dim f As New frm_Ausdrucke()
+
+        Aufrufen(f, "DaGr_Prüfdatum_füllen")
+
+        Dim dg = Grid(f, "DaGr_Prüfdatum")
+        Assert.Equal(2, dg.RowCount)
+        Assert.Equal(New Date(2017, 5, 12).ToString("d"), CStr(dg(0, 0).Value))
+        Assert.Equal(3, CInt(dg(1, 0).Value))
+        Assert.Equal(1, CInt(dg(1, 1).Value))
+
+        Aufrufen(f, "DaGr_Prüfdatum_CellClick", dg, New DataGridViewCellEventArgs(0, 0))
+        If Not Drucker_installiert() Then Return
+        Assert.Equal(1, Seiten_drucken(Handler(f, "Druck_Prüfdatum")))
+    End Sub
+
+    <Fact>
+    Public Sub Kinder_Wertungskarte_druckt_eine_Seite()
+        Zwei_Erwerber_anlegen()
+        Start.DS = 0
+        Dim f As New frm_Ausdrucke()
+        Assert.Equal(1, Seiten_drucken(AddressOf f.Drucken_DLV_Kinder_Wertungskarte))
+    End Sub
+
+End Class

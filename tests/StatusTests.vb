@@ -1,0 +1,272 @@
+Imports System.Drawing.Printing
+Imports System.Reflection
+Imports DSA13_E1
+
+''' <summary>
+''' Status-Tabelle, Riegen, Auswertungen und Urkundenkonfiguration. Jedes Szenario läuft in einem
+''' eigenen Prozess (Kindprozess), weil die Programmdaten in Modul Start global sind.
+''' </summary>
+Public Class StatusTests
+
+    ''' <summary>Liest ein Steuerelement (Friend WithEvents) eines Formulars.</summary>
+    Private Shared Function Ctl(Of T)(f As Object, name As String) As T
+        Return CType(f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f), T)
+    End Function
+
+    ''' <summary>Legt anzahl freie Datensätze an (Nachname "|"), wie das Programm sie führt.</summary>
+    Private Shared Sub Datensätze_anlegen(anzahl As Integer, ordner As String)
+        Dim n As Integer = anzahl - 1
+        Start.DSA.maxDimDaten = n
+        Start.DSA.belegtDaten = anzahl
+        ReDim Start.Erwerber(n)
+        ReDim Start.Sportwerte(n)
+        ReDim Start.Bestellungen(n)
+        ReDim Start.int_BJS_GesamtPunkte(n)
+        ReDim Start.int_BJS_PkteBronze(n)
+        ReDim Start.int_BJS_PkteSilber(n)
+        ReDim Start.int_BJS_PkteGold(n)
+        ReDim Start.BJS_Laufzettel_gedruckt(n)
+        ReDim Start.BJS_Urkunde_gedruckt(n)
+        ReDim Start.byMKUrkunde(n)
+        ReDim Start.strDisziplinMK(Start.maxDimMK, n)
+        ReDim Start.strWerteMK(Start.maxDimMK, n)
+        ReDim Start.intPunkteMK(Start.maxDimMK, n)
+        For i As Integer = 0 To n
+            Start.Erwerber(i).Nachname = "|"
+            Start.Erwerber(i).intDSNr = i
+        Next
+        Start.DSA.flag_DSA_Modus = True
+        Start.DSA.flag_BJS_Modus = False
+        Start.DSA.flag_MK_Modus = False
+        Start.ProgVariablen.PfadDaten = ordner & "/"
+        Start.ProgVariablen.PfadDSA_Jahr = ordner & "/"
+        For ak As Integer = 1 To 22
+            Start.strAK(ak) = "AK" & ak
+        Next
+        Start.maxAltersklassen = 22
+    End Sub
+
+    Private Shared Sub Erwerber_setzen(i As Integer, nachname As String, gs As Byte, ak As Byte, urkunde As Byte,
+                                       schwimmen As Byte, sparte As String)
+        With Start.Erwerber(i)
+            .Nachname = nachname
+            .Vorname = "V" & nachname
+            .byGeschlecht = gs
+            .byAK = ak
+            .AK = "AK" & ak
+            .intAlter = 30
+            .byUrkunde = urkunde
+            .bySchwimmnachweisOK = schwimmen
+            .byaktiv = 1
+            .Sparte = sparte
+            .Gruppe1 = "DSA"
+            .Gruppe2 = ""
+        End With
+        With Start.Sportwerte(i)
+            .byStufe1 = urkunde : .byStufe2 = urkunde : .byStufe3 = urkunde : .byStufe4 = urkunde
+            If urkunde > 0 Then .Disziplin1 = "Laufen 3000m" : .Wert1 = "15:00"
+        End With
+    End Sub
+
+    ''' <summary>Ruft einen PrintPage-Handler für eine Seite auf (braucht einen installierten Drucker).</summary>
+    Private Shared Function Seite_drucken(handler As PrintPageEventHandler, querformat As Boolean) As Boolean
+        Using bmp As New Bitmap(1169, 827), g As Graphics = Graphics.FromImage(bmp)
+            Dim ps As New PageSettings With {.Landscape = querformat}
+            Dim e As New PrintPageEventArgs(g, New Rectangle(0, 0, 1169, 827), New Rectangle(0, 0, 1169, 827), ps)
+            handler(Nothing, e)
+            Return e.HasMorePages
+        End Using
+    End Function
+
+    Public Shared Sub Szenarien_eintragen()
+
+        ' Status-Tabelle DSA füllen und filtern
+        Szenarien("status_tabelle") =
+            Sub(args)
+                Datensätze_anlegen(4, args(0))
+                Erwerber_setzen(0, "Adler", 0, 5, 3, 1, "Turnen")
+                Erwerber_setzen(1, "Bauer", 1, 5, 2, 0, "Turnen")
+                Erwerber_setzen(2, "Clausen", 1, 6, 0, 0, "Laufen")
+                Dim f As New frm_Status()
+                f.GridErwerber_füllen()
+                Dim grid = Ctl(Of DataGridView)(f, "DaGr_Erwerber")
+                For z As Integer = 0 To grid.RowCount - 1
+                    Console.WriteLine("ZEILE: " & CStr(grid.Item("xNachname", z).Value) & "|" & CStr(grid.Item("Urkunde", z).Value) &
+                                      "|" & CStr(grid.Item("xGrp1", z).Value))
+                Next
+                Ctl(Of RadioButton)(f, "rdb_Urkundeninhaber_mit_SNachw").Checked = True
+                For z As Integer = 0 To grid.RowCount - 1
+                    If grid.Rows(z).Visible Then Console.WriteLine("FILTER: " & CStr(grid.Item("xNachname", z).Value))
+                Next
+                Console.WriteLine("ANZAHL: " & Ctl(Of Label)(f, "lbl_Anzahl_DS_im_Grid").Text)
+            End Sub
+
+        ' Status-Tabelle mit 40 Datensätzen drucken: Seiten zählen
+        Szenarien("status_druck") =
+            Sub(args)
+                Datensätze_anlegen(40, args(0))
+                For i As Integer = 0 To 39
+                    Erwerber_setzen(i, "Name" & i, CByte(i Mod 2), 5, CByte(i Mod 4), 1, "Turnen")
+                Next
+                Dim f As New frm_Status()
+                f.GridErwerber_füllen()
+                Dim druck As New Druckaufruf(f, "Druck_DSA_Tabelle_Start")
+                Dim seiten As Integer = 1
+                Do While Seite_drucken(AddressOf druck.Aufruf, True) And seiten < 10
+                    seiten += 1
+                Loop
+                Console.WriteLine("SEITEN: " & seiten)
+            End Sub
+
+        ' Riegen nach Sparten bilden, anzeigen und eine Riege drucken
+        Szenarien("riegen") =
+            Sub(args)
+                Datensätze_anlegen(5, args(0))
+                Erwerber_setzen(0, "Adler", 0, 5, 3, 1, "Turnen")
+                Erwerber_setzen(1, "Bauer", 1, 5, 2, 1, "Laufen")
+                Erwerber_setzen(2, "Clausen", 1, 6, 0, 0, "Turnen")
+                Erwerber_setzen(3, "Dorn", 0, 6, 1, 1, "Laufen")
+                Start.strSparten(0) = "Laufen"
+                Start.strSparten(1) = "Turnen"
+                Start.DSA.maxSparten = 1
+                Dim f As New frm_Riegen()
+                Aufrufen(f, "Riegen_nach_Sparten")
+                f.Grid_Riegen_füllen()
+                Dim grid = Ctl(Of DataGridView)(f, "DaGr_Riegen")
+                For c As Integer = 1 To grid.ColumnCount - 1
+                    Dim namen As New List(Of String)
+                    For z As Integer = 0 To grid.RowCount - 1 Step 2
+                        Dim wert = CStr(grid.Item(c, z).Value)
+                        If wert <> "" Then namen.Add(wert.Split("*"c)(0))
+                    Next
+                    Console.WriteLine("RIEGE " & c & ": " & String.Join(",", namen))
+                Next
+                Aufrufen(f, "DaGr_Riegen_ColumnHeaderMouseClick", grid, New DataGridViewCellMouseEventArgs(2, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                Console.WriteLine("KNOPF: " & Ctl(Of Button)(f, "btn_Einzelriege_drucken").Text.Replace(vbCrLf, " "))
+                If args.Length > 1 Then Console.WriteLine("DRUCK_WEITER: " & Seite_drucken(AddressOf f.Drucken_DSA_Einzelriege, False))
+            End Sub
+
+        ' Auswertung: Urkunden je Altersklasse
+        Szenarien("auswertung_aks") =
+            Sub(args)
+                Datensätze_anlegen(5, args(0))
+                Erwerber_setzen(0, "Adler", 0, 1, 3, 1, "Turnen")     ' w, AK1, Gold
+                Erwerber_setzen(1, "Bauer", 1, 1, 1, 1, "Turnen")     ' m, AK1, Bronze
+                Erwerber_setzen(2, "Clausen", 1, 2, 2, 1, "Laufen")   ' m, AK2, Silber
+                Erwerber_setzen(3, "Dorn", 0, 2, 2, 0, "Laufen")      ' ohne Schwimmnachweis: zählt nicht
+                Start.Erwerber(4).Nachname = "Eck" : Start.Erwerber(4).byaktiv = 1 : Start.Erwerber(4).byAK = 2  ' ohne Urkunde
+                Dim f As New frm_Auswertungen()
+                Aufrufen(f, "btn_Aks_mitUrkunden_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                Dim grid = Ctl(Of DataGridView)(f, "DaGr_AKs")
+                For z As Integer = 0 To grid.RowCount - 1
+                    Console.WriteLine("AK: " & CStr(grid.Item(0, z).Value) & "|" & CStr(grid.Item(1, z).Value) & "|" &
+                                      CStr(grid.Item(2, z).Value) & "|" & CStr(grid.Item(3, z).Value))
+                Next
+                If args.Length > 1 Then Console.WriteLine("DRUCK_WEITER: " & Seite_drucken(AddressOf f.Auswertung_drucken, True))
+            End Sub
+
+        ' Urkundenkonfiguration schließen (speichert) ...
+        Szenarien("urkundenkonfig_speichern") =
+            Sub(args)
+                Start.ProgVariablen.PfadDaten = args(0) & "/"
+                Start.LSBNr = 9
+                Dim f As New frm_Urkundenkonfig()
+                f.Einstellungen_setzen()
+                Ctl(Of CheckBox)(f, "chk_Name").Checked = True
+                Ctl(Of CheckBox)(f, "chk_Verein").Checked = False
+                Ctl(Of RadioButton)(f, "rdb_Sportwerte_unten").Checked = True
+                Start.Urkundeneinstellung.Zusatztext = "Vereinsmeister"
+                Start.Urkundeneinstellung.PX_Korrektur_Datum = 12.5!
+                Aufrufen(f, "bt_zurück_Click", Nothing, EventArgs.Empty)
+            End Sub
+
+        ' ... und beim nächsten Start mit den Kundendaten wieder lesen
+        Szenarien("urkundenkonfig_lesen") =
+            Sub(args)
+                Start.ProgVariablen.PfadDaten = args(0) & "/"
+                Start.flag_erstInstallation = False
+                With Start.Kundendaten
+                    .LSB = "9 Bayern" : .KSB = "" : .SSV = "" : .Organisation = "TV Test" : .Name = "Test"
+                    .Name_Kassierer = "Test" : .Vereinsnummer = "0"
+                End With
+                Dim h As New frm_Hauptmenü()
+                Aufrufen(h, "Kundendaten_setzen")
+                With Start.Urkundeneinstellung
+                    Console.WriteLine("KONFIG: " & .Name & "|" & .Vereinsname & "|" & .Sportwerte_unten & "|" & .Zusatztext & "|" & .PX_Korrektur_Datum)
+                End With
+            End Sub
+    End Sub
+
+    ''' <summary>Bindet einen privaten PrintPage-Handler eines Formulars.</summary>
+    Private Class Druckaufruf
+        Private ReadOnly ziel As Object
+        Private ReadOnly name As String
+        Public Sub New(ziel As Object, name As String)
+            Me.ziel = ziel
+            Me.name = name
+        End Sub
+        Public Sub Aufruf(sender As Object, e As PrintPageEventArgs)
+            Aufrufen(ziel, name, sender, e)
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub Statustabelle_zeigt_Urkunden_und_filtert()
+        Dim aus = Starte(Nothing, "status_tabelle", NeuerOrdner())
+        ' ausgeschriebene Urkunde nur mit Schwimmnachweis, sonst die Abkürzung
+        Assert.Contains("ZEILE: Adler|Gold|G", aus)
+        Assert.Contains("ZEILE: Bauer|S|S", aus)
+        Assert.Contains("ZEILE: Clausen||", aus)
+        Assert.DoesNotContain("ZEILE: |", aus)
+        Assert.Contains("FILTER: Adler", aus)
+        Assert.DoesNotContain("FILTER: Bauer", aus)
+        Assert.DoesNotContain("FILTER: Clausen", aus)
+        Assert.Contains("ANZAHL: 1", aus)
+    End Sub
+
+    ' Die Drucktests brauchen einen installierten Drucker (PageSettings), siehe README (CUPS-PDF).
+    <Fact>
+    Public Sub Statustabelle_wird_auf_zwei_Seiten_gedruckt()
+        Dim aus = Starte(Nothing, "status_druck", NeuerOrdner())
+        Assert.Contains("SEITEN: 2", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Riegen_werden_gebildet_und_angezeigt()
+        Dim aus = Starte(Nothing, "riegen", NeuerOrdner())
+        Assert.Contains("RIEGE 1: Bauer,Dorn", aus)
+        Assert.Contains("RIEGE 2: Adler,Clausen", aus)
+        Assert.Contains("KNOPF: Riege 2", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Einzelriege_wird_gedruckt()
+        Dim aus = Starte(Nothing, "riegen", NeuerOrdner(), "druck")
+        Assert.Contains("DRUCK_WEITER: False", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Auswertung_zählt_Urkunden_je_Altersklasse()
+        Dim aus = Starte(Nothing, "auswertung_aks", NeuerOrdner())
+        ' Spalten: Bezeichnung | Summe | AK1 | AK2
+        Assert.Contains("AK: Gesamt|3|2|1", aus)
+        Assert.Contains("AK: männlich|2|1|1", aus)
+        Assert.Contains("AK: weiblich|1|1|0", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Auswertung_wird_gedruckt()
+        Dim aus = Starte(Nothing, "auswertung_aks", NeuerOrdner(), "druck")
+        Assert.Contains("DRUCK_WEITER: False", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Urkundenkonfiguration_übersteht_Neustart()
+        Dim ordner = NeuerOrdner()
+        Starte(Nothing, "urkundenkonfig_speichern", ordner)
+        Assert.True(File.Exists(Path.Combine(ordner, "Urkundeneinstellungen.txt")))
+        Dim aus = Starte(Nothing, "urkundenkonfig_lesen", ordner)
+        Assert.Contains("KONFIG: True|False|True|Vereinsmeister|12" & Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator & "5", aus)
+    End Sub
+
+End Class
