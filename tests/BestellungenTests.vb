@@ -44,6 +44,86 @@ Public Class BestellungenTests
         Return Start.Bestellungen(ds).Bestellsumme
     End Function
 
+    ''' <summary>Die Standardinstanz eines Formulars (My.Forms), wie sie das Programm benutzt.</summary>
+    Private Shared Function Standardform(name As String) As Form
+        Dim myProject = GetType(Start).Assembly.GetType("DSA13_E1.My.MyProject")
+        Dim forms = myProject.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Return CType(forms.GetType().GetProperty(name).GetValue(forms), Form)
+    End Function
+
+    Public Shared Sub Szenarien_eintragen()
+        Szenarien("bestellliste") =
+            Sub(args)
+                Zwei_Erwerber_anlegen()
+                Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024\"
+                Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
+                Start.Bestellungen(0).Bestellsumme = 5
+                Start.Bestellungen(1).Bestellsumme = 1.25
+                Dim hm = Standardform("frm_Hauptmenü")
+                Aufrufen(hm, "btn_Bestellungen_Click", hm, EventArgs.Empty)
+                Dim fb = Standardform("frm_Bestellungen")
+                Console.WriteLine("SICHTBAR: " & fb.Visible)
+                Console.WriteLine("ZEILEN: " & CType(fb.Controls.Find("DaGr_Bestellungen", True)(0), DataGridView).RowCount)
+                Console.WriteLine("SUMME: " & fb.Controls.Find("lbl_Gesamtsumme", True)(0).Text)
+                Aufrufen(fb, "btn_Schließen_Click", fb, EventArgs.Empty)
+                Console.WriteLine("GESCHLOSSEN: " & Not fb.Visible)
+                Console.WriteLine("GESPEICHERT: " & File.Exists(Start.ProgVariablen.PfadDSA_Jahr & "Bestellungen.txt"))
+            End Sub
+
+        ' Meldedatei eines Sportfests (CSV aus der Excel-Vorlage): Zeile 2 Veranstaltung, Zeile 3 Überschriften
+        Szenarien("sportfest_import") =
+            Sub(args)
+                Start.DSA.akt_Jahr = 2024
+                Start.DSA.flag_DSA_Modus = True
+                Start.DSA.maxDimDaten = 2
+                ReDim Start.Erwerber(2) : ReDim Start.Sportwerte(2) : ReDim Start.Bestellungen(2)
+                For i As Integer = 0 To 2
+                    Start.ClassDSA.Erwerber_Default_setzen(i)
+                    Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
+                Next
+                Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024\"
+                Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
+                Directory.CreateDirectory(Start.ProgVariablen.PfadHistorie)
+                Dim strDatei As String = Path.Combine(NeuerOrdner(), "Meldung.csv")
+                File.WriteAllLines(strDatei, {
+                    "Meldedatei;Sportfest",
+                    "Sportfest;GS Musterort;Schulweg 1;Musterort;;;;4711;;;;min,sec",
+                    "Nr;Name;Vorname;Geburtsdatum;Geschlecht;Beh;Klasse;Sperre;Schwimmen;DSA;MK;KiLa;Spielfest",
+                    "1;Mustermann;Max;01.01.2014;M;;1a;;;X;;;",
+                    "2;Beispiel;Berta;12.05.2015;W;;2b;;;;;;X",
+                    "3;Klein;Karl;03.03.2016;M;;1a;;;X;;;"})
+                ' wie beim Programmstart (MODUS_setzen) entsteht das Formular während der Initialisierung
+                Start.flag_Intialisierung = True
+                Dim fe = Standardform("frm_Einstellungen")
+                Start.flag_Intialisierung = False
+                Aufrufen(fe, "Sportfest_Meldedatei_neu_einlesen", "GS Musterort", "GS", strDatei, 2)
+                For i As Integer = 0 To 2
+                    With Start.Erwerber(i)
+                        Console.WriteLine("DS" & i & ": " & .Nachname & ", " & .Vorname & " " & .dtGeburt.ToShortDateString & " " & .Klasse & " " & .Gruppe1 & "/" & .Gruppe2 & " " & .Sparte)
+                    End With
+                Next
+            End Sub
+    End Sub
+
+    <Fact>
+    Public Sub Bestellliste_aus_dem_Hauptmenü_zeigt_die_Erwerber_mit_Summe_und_speichert_beim_Schließen()
+        Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "bestellliste")
+        Assert.Contains("SICHTBAR: True", aus)
+        Assert.Contains("ZEILEN: 2", aus)
+        Assert.Contains("SUMME: 6,25 €", aus)
+        Assert.Contains("GESCHLOSSEN: True", aus)
+        Assert.Contains("GESPEICHERT: True", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Sportfest_Meldedatei_liest_die_Schüler_in_Erwerber_und_überspringt_die_Musterzeile()
+        Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "sportfest_import")
+        Assert.Contains("DS0: Beispiel, Berta 12.05.2015 GS 2B", aus)
+        Assert.Contains("/Spielfest GS Musterort", aus)
+        Assert.Contains("DS1: Klein, Karl 03.03.2016 GS 1A DSA/ohne Zuordnung GS Musterort", aus)
+        Assert.DoesNotContain("Mustermann", aus)
+    End Sub
+
     <Fact>
     Public Sub Artikel_angeklickt_ergeben_Bestellsumme_mit_Vereinspauschale()
         Zwei_Erwerber_anlegen()
@@ -130,6 +210,26 @@ Public Class BestellungenTests
         Assert.Contains("Gesamtsumme =  8,25 €", strText)
     End Sub
 
+    <Fact>
+    Public Sub Kostennote_Druck_trägt_heutiges_Datum_in_bestellt_am_ein_und_lässt_Gast_stehen()
+        Zwei_Erwerber_anlegen()
+        Start.Kundendaten.Organisation = "TV Musterstadt"
+        Using f As New frm_Bestellungen
+            f.DaGr_Bestellungen_füllen()
+            GetType(frm_Bestellungen).GetField("flag_Dokument_Drucken", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, True)
+            Using bmp As New Bitmap(827, 1169)
+                Using g As Graphics = Graphics.FromImage(bmp)
+                    f.Kostennote_drucken(Nothing, New Printing.PrintPageEventArgs(g, New Rectangle(0, 0, 780, 1100), New Rectangle(0, 0, 827, 1169), New Printing.PageSettings()))
+                End Using
+            End Using
+            Dim grid = CType(f.Controls.Find("DaGr_Bestellungen", True)(0), DataGridView)
+            Assert.Equal(Today, CDate(grid(8, 0).Value))
+            Assert.Equal(False, CBool(grid(6, 0).Value))
+            Assert.True(Start.Bestellungen(0).Bestellt)
+            Assert.Equal(Today, Start.Bestellungen(1).dtBestelltam)
+        End Using
+    End Sub
+
     ''' <summary>Die Inhalte der ersten Seite (die Ersatzschriften schreiben den Text WinAnsi-kodiert).</summary>
     Private Shared Function PDF_Text(doc As PdfSharp.Pdf.PdfDocument) As String
         Dim sb As New System.Text.StringBuilder
@@ -162,14 +262,25 @@ Public Class BestellungenTests
         Dim Server As New HttpListener
         Server.Prefixes.Add("http://127.0.0.1:" & Port & "/")
         Server.Start()
-        Dim Anfrage As String = ""
+        Dim Anfragen As New List(Of String)
         Dim Bedienen = System.Threading.Tasks.Task.Run(
             Sub()
-                Dim ctx = Server.GetContext()
-                Anfrage = ctx.Request.Url.AbsolutePath
-                Dim Inhalt = System.Text.Encoding.UTF8.GetBytes("01 KSB Ammerland" & vbLf & "20 SSB Hannover" & vbLf)
-                ctx.Response.OutputStream.Write(Inhalt, 0, Inhalt.Length)
-                ctx.Response.Close()
+                Try
+                    Do
+                        Dim ctx = Server.GetContext()
+                        Anfragen.Add(ctx.Request.Url.AbsolutePath)
+                        If ctx.Request.Url.AbsolutePath = "/Formulare/1_A.txt" Then
+                            Dim Inhalt = System.Text.Encoding.UTF8.GetBytes("01 KSB Ammerland" & vbLf & "20 SSB Hannover" & vbLf)
+                            ctx.Response.ContentLength64 = Inhalt.Length
+                            ctx.Response.OutputStream.Write(Inhalt, 0, Inhalt.Length)
+                        Else
+                            ctx.Response.StatusCode = 404
+                        End If
+                        ctx.Response.Close()
+                    Loop
+                Catch ex As Exception
+                    ' Server gestoppt
+                End Try
             End Sub)
         Dim alteWebsite = Start.ProgVariablen.WebSiteDSA
         Dim alteDaten = Start.ProgVariablen.PfadDaten
@@ -180,8 +291,7 @@ Public Class BestellungenTests
             Start.flag_Internet_ok = True
             Start.LSBNr = 1
             Start.ClassDSA.KSBSSB_einlesen()
-            Bedienen.Wait(10000)
-            Assert.Equal("/Formulare/1_A.txt", Anfrage)
+            Assert.Contains("/Formulare/1_A.txt", Anfragen)
             Assert.True(File.Exists(Start.ProgVariablen.PfadDaten & "KSBs/1_A.txt"))
             Assert.Equal("20 SSB Hannover", Start.strKSBSSB(1))
         Finally

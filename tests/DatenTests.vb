@@ -70,6 +70,18 @@ Public Class DatenTests
                 Console.WriteLine("BELEGT: " & Start.DSA.belegtDaten)
             End Sub
 
+        ' unlesbare Persdaten.txt: alle Leser bis Version 4 scheitern, die Datei bleibt erhalten
+        Szenarien("daten_erwerber_defekt") =
+            Sub(args)
+                Pfade_setzen(args(0), 1)
+                Dim datei = Start.ProgVariablen.PfadDSA_Jahr & "Persdaten.txt"
+                File.WriteAllText(datei, "1" & vbCrLf & "kaputt" & vbCrLf)
+                Start.Einstellungen.intVersionErwerber = 13
+                Start.ClassDSA.Erwerber_einlesen(Start.ProgVariablen.PfadDSA_Jahr)
+                Console.WriteLine("DATEI: " & File.ReadAllText(datei).Replace(vbCrLf, ","))
+                Console.WriteLine("FEHLER: " & Start.flag_schwerer_Datenfehler)
+            End Sub
+
         ' Sportwerte und Bestellungen speichern und wieder einlesen
         Szenarien("daten_sport_bestellung") =
             Sub(args)
@@ -154,8 +166,16 @@ Public Class DatenTests
                 Start.strNameSicherung_neu = "Datensicherung-DSA_V13_Test"
                 File.WriteAllText(Start.ProgVariablen.PfadDaten & "Sparten.txt", "Turnen" & vbCrLf & "Fußball" & vbCrLf)
                 File.WriteAllText(Start.ProgVariablen.PfadDSA_Jahr & "Sportwerte.txt", "Leistung äöü")
+                Start.ProgVariablen.AnzahlVorgabeSicherung = 2
                 Start.ClassDSA.Datensicherung_anlegen("Test 1", 0)
                 Start.ClassDSA.Datensicherung_anlegen("Test 2", 0)
+                ' die dritte Sicherung ersetzt die älteste (_1)
+                Dim ziel3 = args(0) & "/dritte"
+                File.WriteAllText(Start.ProgVariablen.PfadDaten & "Gruppe1.txt", "neu")
+                Start.ClassDSA.Datensicherung_anlegen("Test 3", 0)
+                Zipper.entzippen(Start.ProgVariablen.PfadSicherung & "Datensicherung-DSA_V13_Test_1.zip", ziel3, Start.strPasswort_zip_DSA, True)
+                Console.WriteLine("DRITTE IN 1: " & File.Exists(ziel3 & "/Gruppe1.txt"))
+                File.Delete(Start.ProgVariablen.PfadDaten & "Gruppe1.txt")
                 For Each d In Directory.GetFiles(Start.ProgVariablen.PfadSicherung).OrderBy(Function(x) x)
                     Console.WriteLine("SICHERUNG: " & Path.GetFileName(d))
                 Next
@@ -179,6 +199,14 @@ Public Class DatenTests
         Assert.Contains("BELEGT: 1", a)
         Assert.Contains("DS0: gleich", a)
         Assert.Contains("DS1: gleich", a)
+    End Sub
+
+    <Fact>
+    Public Sub Unlesbare_Erwerberdatei_wird_nicht_überschrieben()
+        Dim a = Starte(Umgebung(), "daten_erwerber_defekt", NeuerOrdner())
+        Assert.Contains("beschädigt", a)
+        Assert.Contains("DATEI: 1,kaputt,", a)
+        Assert.Contains("FEHLER: True", a)
     End Sub
 
     <Fact>
@@ -255,6 +283,8 @@ Public Class DatenTests
         Dim a = Starte(Umgebung(), "daten_sicherung", NeuerOrdner())
         Assert.Contains("SICHERUNG: Datensicherung-DSA_V13_Test_1.zip", a)
         Assert.Contains("SICHERUNG: Datensicherung-DSA_V13_Test_2.zip", a)
+        Assert.DoesNotContain("Test_3.zip", a)
+        Assert.Contains("DRITTE IN 1: True", a)
         Assert.Contains("DATEI Sparten.txt: Turnen,Fußball", a)
         Assert.Contains("VERSION: gleich", a)
         Assert.Contains("DATEI 2026/Sportwerte.txt: Leistung äöü", a)

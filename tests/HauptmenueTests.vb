@@ -87,7 +87,6 @@ Public Class HauptmenueTests
         Szenarien("hm_kunden_speichern") =
             Sub(args)
                 Directory.CreateDirectory(Start.ProgVariablen.PfadDaten)
-                Start.Kundendaten.KSB = ""
                 Dim f = Hauptmenü()
                 Aufrufen(f, "btn_Kundendaten_Click", f, EventArgs.Empty)
                 Ctl(Of TextBox)(f, "tb_Organisation").Text = "TSV Beispielstadt"

@@ -11,9 +11,19 @@ Public Module Kindprozess
 
     Public Sub Main(args As String())
         ' Szenarien der Testklassen eintragen (jede Klasse mit Shared Sub Szenarien_eintragen)
-        For Each t As Type In GetType(Kindprozess).Assembly.GetTypes()
-            Dim m = t.GetMethod("Szenarien_eintragen", BindingFlags.Public Or BindingFlags.Static)
-            If m IsNot Nothing Then m.Invoke(Nothing, Nothing)
+        ' (im Updatepaket-Test ist DSA13_E1.exe eine Attrappe: Klassen, die sie brauchen, fallen weg)
+        Dim typen As Type()
+        Try
+            typen = GetType(Kindprozess).Assembly.GetTypes()
+        Catch ex As ReflectionTypeLoadException
+            typen = ex.Types.Where(Function(t) t IsNot Nothing).ToArray()
+        End Try
+        For Each t As Type In typen
+            Try
+                Dim m = t.GetMethod("Szenarien_eintragen", BindingFlags.Public Or BindingFlags.Static)
+                If m IsNot Nothing Then m.Invoke(Nothing, Nothing)
+            Catch
+            End Try
         Next
         Dim Wegklicker As New Timer With {.Interval = 300}
         AddHandler Wegklicker.Tick, AddressOf MsgBoxen_schließen

@@ -2,8 +2,9 @@ Imports System.Reflection
 Imports DSA13_E1
 
 ''' <summary>
-''' Programmstart (Start.Main): mit leerem Datenstamm und danach mit den Daten, die der erste Lauf
-''' beim Programmende gespeichert hat. Jeder Lauf ist ein eigener Prozess (Kindprozess).
+''' Programmstart (Start.Main): mit leerem Datenstamm, danach mit den Daten, die der erste Lauf beim
+''' Programmende gespeichert hat; Login beim Start; beschädigte Daten.zip. Jeder Lauf ist ein eigener
+''' Prozess (Kindprozess) mit dem Datenstamm DSA13_DATENPFAD.
 ''' </summary>
 Public Class StartTests
 
@@ -11,24 +12,45 @@ Public Class StartTests
         Return CType(f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f), T)
     End Function
 
-    Private Shared Function Hauptmenü() As Form
+    Private Shared Function Formular(name As String) As Form
         Dim myProject = GetType(Start).Assembly.GetType("DSA13_E1.My.MyProject")
         Dim forms = myProject.GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Return CType(forms.GetType().GetProperty("frm_Hauptmenü").GetValue(forms), Form)
+        Return CType(forms.GetType().GetProperty(name).GetValue(forms), Form)
+    End Function
+
+    Private Shared Function MsgBox_offen() As Boolean
+        Return Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType().Name = "MessageBoxForm")
     End Function
 
     Public Shared Sub Szenarien_eintragen()
-        ' Start.Main bis zum sichtbaren Hauptmenü; dann Zustand ausgeben, im ersten Lauf einen Erwerber
-        ' und die Vereinsdaten anlegen, speichern und über Programmende beenden.
+        ' args(0): "1" erster Lauf (legt Vereinsdaten und einen Erwerber an), "login" wie "1" mit
+        ' eingeschaltetem Login, "2" weiterer Lauf, "kaputt" mit beschädigter Daten.zip.
+        ' Start.Main läuft bis zum sichtbaren Hauptmenü; dann Zustand ausgeben und beenden.
         Szenarien("start_main") =
             Sub(args)
+                If args(0) = "kaputt" Then
+                    Directory.CreateDirectory(Start.ProgVariablen.PfadFirma)
+                    File.WriteAllText(Start.ProgVariablen.PfadFirma & "Daten.zip", "keine Zip-Datei")
+                End If
                 Dim Prüfer As New Timer With {.Interval = 500}
                 Dim Ruhe As Integer = 0
                 AddHandler Prüfer.Tick,
                     Sub()
-                        Dim f = Hauptmenü()
-                        ' sichtbar und keine MsgBox mehr offen (zweimal nacheinander)
-                        If Not f.Visible OrElse Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType().Name = "MessageBoxForm") Then Ruhe = 0 : Exit Sub
+                        If MsgBox_offen() Then Ruhe = 0 : Exit Sub
+                        If Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType().Name = "frm_LogIn" AndAlso x.Visible) Then
+                            Dim l = Formular("frm_LogIn")
+                            If Start.strLoginNutzer = "" Then
+                                Console.WriteLine("LOGIN: sichtbar")
+                                Ctl(Of TextBox)(l, "tb_LoginName").Text = "ADMIN"
+                                Ctl(Of TextBox)(l, "tb_Passwort").Text = "geheim"
+                                Aufrufen(l, "btn_Anmelden_Click", l, EventArgs.Empty)
+                            Else
+                                Aufrufen(l, "btn_zurück_Click", l, EventArgs.Empty)     'ADMIN sieht die Nutzerverwaltung
+                            End If
+                            Exit Sub
+                        End If
+                        Dim f = Formular("frm_Hauptmenü")
+                        If Not f.Visible Then Ruhe = 0 : Exit Sub
                         Ruhe += 1
                         If Ruhe < 2 Then Exit Sub
                         Prüfer.Stop()
@@ -38,10 +60,13 @@ Public Class StartTests
                         Console.WriteLine("VOLLVERSION: " & Start.flag_Vollversion & " PLUS: " & Start.flag_PlusVersion)
                         Console.WriteLine("ORGANISATION: " & Start.Kundendaten.Organisation)
                         Console.WriteLine("ERWERBER: " & Start.Erwerber(0).Nachname)
+                        Console.WriteLine("LOGIN-NUTZER: " & Start.strLoginNutzer)
+                        Console.WriteLine("DATENFEHLER: " & Start.flag_schwerer_Datenfehler)
                         For Each d In {"DSAEinstellungen.txt", "Einstellungen.txt", "Kundendaten.txt"}
                             Console.WriteLine("DATEI " & d & ": " & File.Exists(Start.ProgVariablen.PfadDaten & d))
                         Next
-                        If args(0) = "1" Then
+                        If args(0) = "kaputt" Then Application.Exit() : Exit Sub
+                        If args(0) = "1" OrElse args(0) = "login" Then
                             Start.Kundendaten.Organisation = "TSV TESTSTADT"
                             Start.ClassProgs.Kundendaten_speichern()
                             Start.Erwerber(0).Nachname = "Muster"
@@ -49,6 +74,7 @@ Public Class StartTests
                             Start.ClassDSA.Erwerber_speichern(Start.ProgVariablen.PfadDSA_Jahr)
                             Start.ClassDSA.Sportwerte_speichern(Start.ProgVariablen.PfadDSA_Jahr)
                             Start.ClassDSA.Bestellungen_speichern(Start.ProgVariablen.PfadDSA_Jahr)
+                            Start.Einstellungen.LogIn = (args(0) = "login")
                         End If
                         f.GetType().GetMethod("Programmende").Invoke(f, Nothing)
                     End Sub
@@ -58,11 +84,15 @@ Public Class StartTests
             End Sub
     End Sub
 
+    Private Shared Function Umgebung() As Dictionary(Of String, String)
+        Return New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", Path.Combine(NeuerOrdner(), "DorteTix")}}
+    End Function
+
     <Fact>
     Public Sub Start_erreicht_das_Hauptmenü_leer_und_mit_gespeicherten_Daten()
-        Dim umgebung As New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", Path.Combine(NeuerOrdner(), "DorteTix")}}
+        Dim umg = Umgebung()
 
-        Dim ausgabe = Starte(umgebung, "start_main", "1")
+        Dim ausgabe = Starte(umg, "start_main", "1")
         Assert.Contains("HAUPTMENÜ: True", ausgabe)
         Assert.Contains("LIZENZ: DEMO-Version", ausgabe)
         Assert.Contains("ERSTINSTALLATION: True", ausgabe)
@@ -72,12 +102,33 @@ Public Class StartTests
         Assert.Contains("DATEI DSAEinstellungen.txt: True", ausgabe)
         Assert.Contains("DATEN.ZIP: True", ausgabe)
 
-        ausgabe = Starte(umgebung, "start_main", "2")
+        ausgabe = Starte(umg, "start_main", "2")
         Assert.Contains("HAUPTMENÜ: True", ausgabe)
         Assert.Contains("ERSTINSTALLATION: False", ausgabe)
         Assert.Contains("LIZENZ: DEMO-Version", ausgabe)
         Assert.Contains("ORGANISATION: TSV TESTSTADT", ausgabe)
         Assert.Contains("ERWERBER: Muster" & vbLf, ausgabe)
+        Assert.DoesNotContain("LOGIN: sichtbar", ausgabe)
+    End Sub
+
+    <Fact>
+    Public Sub Eingeschaltetes_Login_fragt_beim_Start_den_Nutzer_ab()
+        Dim umg = Umgebung()
+        Starte(umg, "start_main", "login")
+
+        Dim ausgabe = Starte(umg, "start_main", "2")
+        Assert.Contains("LOGIN: sichtbar", ausgabe)
+        Assert.Contains("HAUPTMENÜ: True", ausgabe)
+        Assert.Contains("LOGIN-NUTZER: ADMIN", ausgabe)
+    End Sub
+
+    <Fact>
+    Public Sub Beschädigte_Daten_zip_schaltet_in_die_Datenwiederherstellung()
+        Dim ausgabe = Starte(Umgebung(), "start_main", "kaputt")
+        Assert.Contains("kann nicht entpackt werden", ausgabe)
+        Assert.Contains("HAUPTMENÜ: True", ausgabe)
+        Assert.Contains("DATENFEHLER: True", ausgabe)
+        Assert.Contains("ERSTINSTALLATION: False", ausgabe)
     End Sub
 
 End Class

@@ -13,8 +13,8 @@ Partial Public Class ClsDSA
     ''' Zeile 1 maxDimDaten, dann je Datensatz 76 Zeilen. Danach gilt Version 13.
     ''' </summary>
     Sub Erwerber_speichern(ByVal Ziel As String)
-        ' Nach einem schweren Datenfehler bleibt die Datei für die Datenwiederherstellung erhalten
-        If flag_schwerer_Datenfehler Then Exit Sub
+        ' eine unlesbare Datei bleibt für die Datenwiederherstellung erhalten (Erwerber_einlesen_3)
+        If flag_Persdaten_unlesbar Then Exit Sub
         Dim sw As StreamWriter = Nothing
         Try
             sw = My.Computer.FileSystem.OpenTextFileWriter(Ziel & "Persdaten.txt", False, System.Text.Encoding.UTF8)
@@ -145,9 +145,13 @@ Partial Public Class ClsDSA
     ''' schaltet in die Datenwiederherstellung.
     ''' </summary>
     Public Sub Erwerber_einlesen_3(ByVal Source As String)
-        flag_schwerer_Datenfehler = True
+        ' Erwerber_einlesen speichert nach jedem älteren Leser: das Speichern entfällt ab jetzt, das
+        ' erneute Lesen meldet die beschädigte Datei und setzt flag_schwerer_Datenfehler
+        flag_Persdaten_unlesbar = True
         Einstellungen.intVersionErwerber = -1
     End Sub
+
+    Private flag_Persdaten_unlesbar As Boolean
 
 #End Region
 
@@ -216,8 +220,12 @@ Partial Public Class ClsDSA
         Try
             sr = My.Computer.FileSystem.OpenTextFileReader(Source & "Sportwerte.txt", System.Text.Encoding.UTF8)
             For X = 0 To DSA.maxDimDaten
+                ' neue Datensätze nach dem letzten Speichern
+                If sr.ReadLine = Nothing Then
+                    Sportwerte_Default_setzen(X, 9)
+                    Continue For
+                End If
                 With Sportwerte(X)
-                    sr.ReadLine()
                     .Disziplin1 = sr.ReadLine
                     .Wert1 = sr.ReadLine
                     .Abnahmedatum1 = sr.ReadLine
@@ -246,8 +254,6 @@ Partial Public Class ClsDSA
                     .Prüfer4 = sr.ReadLine
                     .intDisziplinNr4 = CInt(sr.ReadLine)
                     .byStufe4 = CByte(sr.ReadLine)
-                    ' neue Datensätze nach dem letzten Speichern
-                    If .Abnahmedatum1 = Nothing Then Sportwerte_Default_setzen(X, 9)
                 End With
             Next
             sr.Close()

@@ -162,22 +162,23 @@ Public Class ClsProgs
     End Sub
 
     Public Sub Logins_einlesen()
-        maxLogin = -1
-        ReDim LoginDaten(0)
-        If Not File.Exists(ProgVariablen.PfadDaten & "Logins.txt") Then Exit Sub
-        For Each Zeile As String In File.ReadAllLines(ProgVariablen.PfadDaten & "Logins.txt")
-            Dim a() As String = Split(Zeile, ";")
-            If a.Length < 4 Then Continue For
-            maxLogin += 1
-            ReDim Preserve LoginDaten(maxLogin)
-            With LoginDaten(maxLogin)
-                .Nutzer = a(0)
-                If IsDate(a(1)) Then .Login = CDate(a(1))
-                If IsDate(a(2)) Then .Logout = CDate(a(2))
-                .Version = a(3)
+        Dim Zeilen As New List(Of String())
+        If File.Exists(ProgVariablen.PfadDaten & "Logins.txt") Then
+            For Each Zeile As String In File.ReadAllLines(ProgVariablen.PfadDaten & "Logins.txt")
+                If Split(Zeile, ";").Length >= 4 Then Zeilen.Add(Split(Zeile, ";"))
+            Next
+        End If
+        ' ohne gespeicherte Anmeldung bleibt LoginDaten(0) leer für die nächste
+        maxLogin = Math.Max(0, Zeilen.Count - 1)
+        ReDim LoginDaten(maxLogin)
+        For i As Integer = 0 To Zeilen.Count - 1
+            With LoginDaten(i)
+                .Nutzer = Zeilen(i)(0)
+                If IsDate(Zeilen(i)(1)) Then .Login = CDate(Zeilen(i)(1))
+                If IsDate(Zeilen(i)(2)) Then .Logout = CDate(Zeilen(i)(2))
+                .Version = Zeilen(i)(3)
             End With
         Next
-        If maxLogin < 0 Then maxLogin = 0
     End Sub
 
     ''' <summary>Löscht die Lizenzdateien; das Programm läuft danach als DEMO.</summary>

@@ -154,7 +154,7 @@ Partial Public Class frm_Hauptmenü
             LSBNr = Val(Kundendaten.LSB)
             cbo_KSB_setzen()                    'Kreissportbünde einlesen
             cbo_LSB.Text = .LSB
-            cbo_KSB.Text = Kundendaten.KSB.ToString
+            cbo_KSB.Text = Kundendaten.KSB & ""
 
             cbo_NRW_SSV.Visible = False
             If Not Kundendaten.SSV = "" Then

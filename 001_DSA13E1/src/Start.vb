@@ -283,7 +283,6 @@ Public Module Start
         flag_Internet_ok = FuncInternet_prüfen()
 
         If Einstellungen.LogIn Then frm_LogIn.ShowDialog()
-        Einstellungen.Nutzer_im_Programm = True
 
         If DSA.AuswertungBIS > 0 Then DSA.akt_Jahr = DSA.AuswertungBIS
         ProgVariablen.PfadDSA_Jahr = ProgVariablen.PfadDaten & DSA.akt_Jahr & "\"
@@ -291,6 +290,8 @@ Public Module Start
         Directory.CreateDirectory(ProgVariablen.PfadDSA_Jahr)
         Directory.CreateDirectory(ProgVariablen.PfadHistorie)
         Directory.CreateDirectory(ProgVariablen.PfadSicherung)
+        Einstellungen.Nutzer_im_Programm = True
+        ClassProgs.Einstellungen_speichern()
         LSBNr = CInt(Val(Kundendaten.LSB & ""))
 
         With ClassDSA

@@ -322,7 +322,7 @@ Partial Public Class frm_Auswertungen
 
     End Sub
 
-    Private Sub rdb_Sparte_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_Sparte.CheckedChanged, rdb_Gruppe1.CheckedChanged, rdb_Gruppe2.CheckedChanged
+    Private Sub rdb_Sparte_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_Sparte.CheckedChanged, rdb_Gruppe1.CheckedChanged, rdb_Gruppe2.CheckedChanged, rdb_Riegen.CheckedChanged
 
         ' Nothing is rebuilt while the examiner view is active, when there is no data, or during
         ' form initialisation.

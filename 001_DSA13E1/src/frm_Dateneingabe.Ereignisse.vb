@@ -13,8 +13,15 @@ Partial Public Class frm_Dateneingabe
         btn_zurück.CausesValidation = False
         btn_Neueingabe_Abbruch.CausesValidation = False
         btn_Gruppe_Löschen.CausesValidation = False
-        zwSizeDaGr_Erwerber = DaGr_Erwerber.Width
+        ' Die Gruppen der drei Modi (MODUS_setzen zeigt eine davon) liegen unter den Personendaten.
+        grp_Sportwerte.Bounds = New Rectangle(85, 419, 1200, 366)
+        grp_MK.Bounds = New Rectangle(85, 419, 1140, 290)
+        grp_BJS.Bounds = New Rectangle(85, 419, 1180, 281)
+        ' Tabelle in der schmalen Ansicht (wie btn_Tabelle_klein) rechts neben den Personendaten
+        zwSizeDaGr_Erwerber = grp_Persdaten.Width - 550
         With DaGr_Erwerber
+            .Location = New System.Drawing.Point(542, 50)
+            .Size = New System.Drawing.Size(zwSizeDaGr_Erwerber, 301)
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             .MultiSelect = False
             .RowHeadersVisible = False
@@ -61,33 +68,19 @@ Partial Public Class frm_Dateneingabe
     End Sub
 
     Private Sub Listen_füllen()
-        cbo_Sparte.Items.Clear()
-        For i = 0 To DSA.maxSparten
-            cbo_Sparte.Items.Add(strSparten(i))
-        Next
-        cbo_Gruppe1.Items.Clear()
-        For i = 0 To DSA.maxGruppe1
-            cbo_Gruppe1.Items.Add(strGruppe1(i))
-        Next
-        cbo_Gruppe2.Items.Clear()
-        For i = 0 To DSA.maxGruppe2
-            cbo_Gruppe2.Items.Add(strGruppe2(i))
-        Next
-        cbo_Land.Items.Clear()
-        For i = 0 To DSA.maxLänder
-            cbo_Land.Items.Add(strLänder(i))
-        Next
-        lst_Abnahmeorte_Dateneingabe.Items.Clear()
-        cbo_Ort.Items.Clear()
-        For i = 0 To maxAbnahmeorte
-            lst_Abnahmeorte_Dateneingabe.Items.Add(Abnahmeorte(i))
-            cbo_Ort.Items.Add(Abnahmeorte(i))
-        Next
+        Liste_füllen(cbo_Sparte.Items, strSparten, DSA.maxSparten)
+        Liste_füllen(cbo_Gruppe1.Items, strGruppe1, DSA.maxGruppe1)
+        Liste_füllen(cbo_Gruppe2.Items, strGruppe2, DSA.maxGruppe2)
+        Liste_füllen(cbo_Land.Items, strLänder, DSA.maxLänder)
+        Liste_füllen(lst_Abnahmeorte_Dateneingabe.Items, Abnahmeorte, maxAbnahmeorte)
+        Liste_füllen(cbo_Ort.Items, Abnahmeorte, maxAbnahmeorte)
         cbo_Prüfer.Items.Clear()
         DaGr_Prüfer.Rows.Clear()
         For i = 0 To DSA.maxPrüfer
-            cbo_Prüfer.Items.Add(Prüfer(i).Kürzel)
-            DaGr_Prüfer.Rows.Add(Prüfer(i).Kürzel, Prüfer(i).Name, Prüfer(i).Verein, False)
+            If Prüfer(i).Kürzel <> "" Then
+                cbo_Prüfer.Items.Add(Prüfer(i).Kürzel)
+                DaGr_Prüfer.Rows.Add(Prüfer(i).Kürzel, Prüfer(i).Name, Prüfer(i).Verein, False)
+            End If
         Next
         lst_SN.Items.Clear()
         lst_SN.Items.AddRange({"200m in 11 Minuten", "50m ohne Zeitlimit", "15 Minuten Dauerschwimmen"})
@@ -100,6 +93,14 @@ Partial Public Class frm_Dateneingabe
         End Try
         cbo_Drucker.Text = frm_Hauptmenü.cbo_Drucker.Text
         tb_Text_für_Laufzettel.Text = Kundendaten.strTextaufLaufzettel
+    End Sub
+
+    Private Sub Liste_füllen(ByVal Items As IList, ByVal Werte() As String, ByVal max As Integer)
+        Items.Clear()
+        If Werte Is Nothing Then Exit Sub
+        For i = 0 To Math.Min(max, Werte.Length - 1)
+            If Werte(i) <> "" Then Items.Add(Werte(i))
+        Next
     End Sub
 
     ''' <summary>

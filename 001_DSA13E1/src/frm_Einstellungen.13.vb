@@ -431,9 +431,9 @@ Partial Public Class frm_Einstellungen
 
 	End Sub
 	Private Sub chk_mit_gesperrten_DS_CheckedChanged_1(sender As Object, e As EventArgs) Handles chk_mit_gesperrten_DS.CheckedChanged
-		' Skips the refill while the form is initialising, because setting the checkbox then would
-		' otherwise fill the grid early.
-		If flag_Intialisierung = True Then Exit Sub
+		' Skips the refill while the form is initialising or being built, because setting the checkbox
+		' then would otherwise fill the grid early (before its columns exist).
+		If flag_Intialisierung = True Or flag_frm_load = True Then Exit Sub
 
 		Grid_Organisationen_füllen()
 

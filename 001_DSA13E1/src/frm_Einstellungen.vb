@@ -56,10 +56,10 @@ Partial Public Class frm_Einstellungen
     Dim flag_Change As Boolean
 
     ''' <summary>
-    ''' This starts as False when the form is created, so change handlers can run until it is set.
-    ''' It has to be cleared again after loading; if it stays True, those handlers stay blocked.
+    ''' This starts as True, so the change handlers do not run while the designer and Load fill the
+    ''' fields. Load clears it at its end; if it stays True, those handlers stay blocked.
     ''' </summary>
-    Dim flag_frm_load As Boolean 'Wird gesetzt, solange die Daten in die Felder geladen werden. Sichert, dass kein change_Fkt abläuft
+    Dim flag_frm_load As Boolean = True 'Wird gesetzt, solange die Daten in die Felder geladen werden. Sichert, dass kein change_Fkt abläuft
 
 
 

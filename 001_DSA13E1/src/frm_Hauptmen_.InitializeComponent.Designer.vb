@@ -234,7 +234,7 @@ Partial Class frm_Hauptmenü
         'grp_Kundendaten
         '
         Me.grp_Kundendaten.Location = New System.Drawing.Point(150, 60)
-        Me.grp_Kundendaten.Size = New System.Drawing.Size(1110, 625)
+        Me.grp_Kundendaten.Size = New System.Drawing.Size(1105, 625)
         Me.grp_Kundendaten.Name = "grp_Kundendaten"
         Me.grp_Kundendaten.TabIndex = 0
         Me.grp_Kundendaten.Text = "Vereins-/Schuldaten"
@@ -243,7 +243,7 @@ Partial Class frm_Hauptmenü
         'Grp_Restaurieren
         '
         Me.Grp_Restaurieren.Location = New System.Drawing.Point(150, 60)
-        Me.Grp_Restaurieren.Size = New System.Drawing.Size(1110, 625)
+        Me.Grp_Restaurieren.Size = New System.Drawing.Size(1105, 625)
         Me.Grp_Restaurieren.Name = "Grp_Restaurieren"
         Me.Grp_Restaurieren.TabIndex = 1
         Me.Grp_Restaurieren.Text = " Daten wiederherstellen"
@@ -474,7 +474,7 @@ Partial Class frm_Hauptmenü
         'lbl_Plusversion
         '
         Me.lbl_Plusversion.Location = New System.Drawing.Point(1145, 6)
-        Me.lbl_Plusversion.Size = New System.Drawing.Size(125, 22)
+        Me.lbl_Plusversion.Size = New System.Drawing.Size(110, 22)
         Me.lbl_Plusversion.Name = "lbl_Plusversion"
         Me.lbl_Plusversion.TabIndex = 23
         Me.lbl_Plusversion.Text = "PLUS-Version"
@@ -484,7 +484,7 @@ Partial Class frm_Hauptmenü
         'lbl_Internetverbindung
         '
         Me.lbl_Internetverbindung.Location = New System.Drawing.Point(1145, 32)
-        Me.lbl_Internetverbindung.Size = New System.Drawing.Size(125, 50)
+        Me.lbl_Internetverbindung.Size = New System.Drawing.Size(110, 50)
         Me.lbl_Internetverbindung.Name = "lbl_Internetverbindung"
         Me.lbl_Internetverbindung.TabIndex = 24
         Me.lbl_Internetverbindung.Text = ""
@@ -630,14 +630,14 @@ Partial Class frm_Hauptmenü
         'lbl_MK_info
         '
         Me.lbl_MK_info.Location = New System.Drawing.Point(250, 20)
-        Me.lbl_MK_info.Size = New System.Drawing.Size(162, 22)
+        Me.lbl_MK_info.Size = New System.Drawing.Size(162, 40)
         Me.lbl_MK_info.Name = "lbl_MK_info"
         Me.lbl_MK_info.TabIndex = 41
         Me.lbl_MK_info.Text = "MK wählen...."
         '
         'lbl_MK_neu
         '
-        Me.lbl_MK_neu.Location = New System.Drawing.Point(250, 45)
+        Me.lbl_MK_neu.Location = New System.Drawing.Point(250, 62)
         Me.lbl_MK_neu.Size = New System.Drawing.Size(162, 22)
         Me.lbl_MK_neu.Name = "lbl_MK_neu"
         Me.lbl_MK_neu.TabIndex = 42
@@ -647,7 +647,7 @@ Partial Class frm_Hauptmenü
         '
         'btn_MK_löschen
         '
-        Me.btn_MK_löschen.Location = New System.Drawing.Point(250, 70)
+        Me.btn_MK_löschen.Location = New System.Drawing.Point(250, 87)
         Me.btn_MK_löschen.Size = New System.Drawing.Size(162, 30)
         Me.btn_MK_löschen.Name = "btn_MK_löschen"
         Me.btn_MK_löschen.TabIndex = 43
@@ -658,7 +658,7 @@ Partial Class frm_Hauptmenü
         '
         'grp_DK_Punktewertung
         '
-        Me.grp_DK_Punktewertung.Location = New System.Drawing.Point(250, 105)
+        Me.grp_DK_Punktewertung.Location = New System.Drawing.Point(250, 122)
         Me.grp_DK_Punktewertung.Size = New System.Drawing.Size(162, 70)
         Me.grp_DK_Punktewertung.Name = "grp_DK_Punktewertung"
         Me.grp_DK_Punktewertung.TabIndex = 44
@@ -683,15 +683,15 @@ Partial Class frm_Hauptmenü
         'chk_MK_mit_Behinderte
         '
         Me.chk_MK_mit_Behinderte.Location = New System.Drawing.Point(8, 185)
-        Me.chk_MK_mit_Behinderte.Size = New System.Drawing.Size(235, 22)
+        Me.chk_MK_mit_Behinderte.Size = New System.Drawing.Size(200, 22)
         Me.chk_MK_mit_Behinderte.Name = "chk_MK_mit_Behinderte"
         Me.chk_MK_mit_Behinderte.TabIndex = 47
         Me.chk_MK_mit_Behinderte.Text = "Mehrkampf mit Behinderten"
         '
         'lbl_info_Behinderte
         '
-        Me.lbl_info_Behinderte.Location = New System.Drawing.Point(250, 185)
-        Me.lbl_info_Behinderte.Size = New System.Drawing.Size(162, 22)
+        Me.lbl_info_Behinderte.Location = New System.Drawing.Point(250, 196)
+        Me.lbl_info_Behinderte.Size = New System.Drawing.Size(162, 12)
         Me.lbl_info_Behinderte.Name = "lbl_info_Behinderte"
         Me.lbl_info_Behinderte.TabIndex = 48
         Me.lbl_info_Behinderte.Text = ""
@@ -771,16 +771,16 @@ Partial Class frm_Hauptmenü
         '
         'grp_Info
         '
-        Me.grp_Info.Location = New System.Drawing.Point(1020, 90)
-        Me.grp_Info.Size = New System.Drawing.Size(250, 400)
+        Me.grp_Info.Location = New System.Drawing.Point(1015, 90)
+        Me.grp_Info.Size = New System.Drawing.Size(240, 400)
         Me.grp_Info.Name = "grp_Info"
         Me.grp_Info.TabIndex = 58
         Me.grp_Info.Text = "Info"
         '
         'lbl_Info_Lizenz
         '
-        Me.lbl_Info_Lizenz.Location = New System.Drawing.Point(8, 20)
-        Me.lbl_Info_Lizenz.Size = New System.Drawing.Size(234, 36)
+        Me.lbl_Info_Lizenz.Location = New System.Drawing.Point(6, 20)
+        Me.lbl_Info_Lizenz.Size = New System.Drawing.Size(226, 36)
         Me.lbl_Info_Lizenz.Name = "lbl_Info_Lizenz"
         Me.lbl_Info_Lizenz.TabIndex = 59
         Me.lbl_Info_Lizenz.Text = "Lizenz: DEMO-Version"
@@ -789,8 +789,8 @@ Partial Class frm_Hauptmenü
         '
         'lbl_Info_ProgrammStatus
         '
-        Me.lbl_Info_ProgrammStatus.Location = New System.Drawing.Point(8, 60)
-        Me.lbl_Info_ProgrammStatus.Size = New System.Drawing.Size(234, 36)
+        Me.lbl_Info_ProgrammStatus.Location = New System.Drawing.Point(6, 60)
+        Me.lbl_Info_ProgrammStatus.Size = New System.Drawing.Size(226, 36)
         Me.lbl_Info_ProgrammStatus.Name = "lbl_Info_ProgrammStatus"
         Me.lbl_Info_ProgrammStatus.TabIndex = 60
         Me.lbl_Info_ProgrammStatus.Text = ""
@@ -799,63 +799,63 @@ Partial Class frm_Hauptmenü
         '
         'Label21
         '
-        Me.Label21.Location = New System.Drawing.Point(8, 100)
-        Me.Label21.Size = New System.Drawing.Size(234, 18)
+        Me.Label21.Location = New System.Drawing.Point(6, 100)
+        Me.Label21.Size = New System.Drawing.Size(226, 18)
         Me.Label21.Name = "Label21"
         Me.Label21.TabIndex = 61
         Me.Label21.Text = "Drucker:"
         '
         'cbo_Drucker
         '
-        Me.cbo_Drucker.Location = New System.Drawing.Point(8, 120)
-        Me.cbo_Drucker.Size = New System.Drawing.Size(234, 24)
+        Me.cbo_Drucker.Location = New System.Drawing.Point(6, 120)
+        Me.cbo_Drucker.Size = New System.Drawing.Size(226, 24)
         Me.cbo_Drucker.Name = "cbo_Drucker"
         Me.cbo_Drucker.TabIndex = 62
         '
         'lbl_OS
         '
-        Me.lbl_OS.Location = New System.Drawing.Point(8, 150)
-        Me.lbl_OS.Size = New System.Drawing.Size(234, 36)
+        Me.lbl_OS.Location = New System.Drawing.Point(6, 150)
+        Me.lbl_OS.Size = New System.Drawing.Size(226, 36)
         Me.lbl_OS.Name = "lbl_OS"
         Me.lbl_OS.TabIndex = 63
         Me.lbl_OS.Text = ""
         '
         'lbl_User
         '
-        Me.lbl_User.Location = New System.Drawing.Point(8, 190)
-        Me.lbl_User.Size = New System.Drawing.Size(234, 20)
+        Me.lbl_User.Location = New System.Drawing.Point(6, 190)
+        Me.lbl_User.Size = New System.Drawing.Size(226, 20)
         Me.lbl_User.Name = "lbl_User"
         Me.lbl_User.TabIndex = 64
         Me.lbl_User.Text = ""
         '
         'lbl_Programmpfad
         '
-        Me.lbl_Programmpfad.Location = New System.Drawing.Point(8, 212)
-        Me.lbl_Programmpfad.Size = New System.Drawing.Size(234, 50)
+        Me.lbl_Programmpfad.Location = New System.Drawing.Point(6, 212)
+        Me.lbl_Programmpfad.Size = New System.Drawing.Size(226, 50)
         Me.lbl_Programmpfad.Name = "lbl_Programmpfad"
         Me.lbl_Programmpfad.TabIndex = 65
         Me.lbl_Programmpfad.Text = ""
         '
         'lbl_Sicherungspfad
         '
-        Me.lbl_Sicherungspfad.Location = New System.Drawing.Point(8, 264)
-        Me.lbl_Sicherungspfad.Size = New System.Drawing.Size(234, 50)
+        Me.lbl_Sicherungspfad.Location = New System.Drawing.Point(6, 264)
+        Me.lbl_Sicherungspfad.Size = New System.Drawing.Size(226, 50)
         Me.lbl_Sicherungspfad.Name = "lbl_Sicherungspfad"
         Me.lbl_Sicherungspfad.TabIndex = 66
         Me.lbl_Sicherungspfad.Text = ""
         '
         'lbl_letzteRestauration
         '
-        Me.lbl_letzteRestauration.Location = New System.Drawing.Point(8, 316)
-        Me.lbl_letzteRestauration.Size = New System.Drawing.Size(234, 50)
+        Me.lbl_letzteRestauration.Location = New System.Drawing.Point(6, 316)
+        Me.lbl_letzteRestauration.Size = New System.Drawing.Size(226, 50)
         Me.lbl_letzteRestauration.Name = "lbl_letzteRestauration"
         Me.lbl_letzteRestauration.TabIndex = 67
         Me.lbl_letzteRestauration.Text = ""
         '
         'Label20
         '
-        Me.Label20.Location = New System.Drawing.Point(8, 370)
-        Me.Label20.Size = New System.Drawing.Size(234, 22)
+        Me.Label20.Location = New System.Drawing.Point(6, 370)
+        Me.Label20.Size = New System.Drawing.Size(226, 22)
         Me.Label20.Name = "Label20"
         Me.Label20.TabIndex = 68
         Me.Label20.Text = "Info mit Klick auf die Felder"
@@ -944,7 +944,7 @@ Partial Class frm_Hauptmenü
         '
         'tb_Tastaurcodes
         '
-        Me.tb_Tastaurcodes.Location = New System.Drawing.Point(1180, 690)
+        Me.tb_Tastaurcodes.Location = New System.Drawing.Point(1175, 690)
         Me.tb_Tastaurcodes.Size = New System.Drawing.Size(80, 22)
         Me.tb_Tastaurcodes.Name = "tb_Tastaurcodes"
         Me.tb_Tastaurcodes.TabIndex = 79
@@ -1804,9 +1804,9 @@ Partial Class frm_Hauptmenü
         'frm_Hauptmenü
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.ClientSize = New System.Drawing.Size(1280, 745)
+        Me.ClientSize = New System.Drawing.Size(1260, 745)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {
             Me.grp_Kundendaten,
             Me.Grp_Restaurieren,

@@ -54,7 +54,7 @@ Partial Public Class frm_Riegen
         Dim mitglieder As New List(Of Integer)
         For i As Integer = 0 To DSA.maxDimDaten
             With Erwerber(i)
-                If .Nachname <> "|" And Not String.IsNullOrEmpty(.Nachname) And .intRiege > 0 And .byGesperrt = 0 Then
+                If .Nachname <> "|" And Not String.IsNullOrEmpty(.Nachname) And .intRiege > 0 And .intRiege < intAnzahl_in_Riege.Length And .byGesperrt = 0 Then
                     mitglieder.Add(i)
                     If .intRiege > maxR Then maxR = .intRiege
                 End If

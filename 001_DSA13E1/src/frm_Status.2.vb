@@ -101,7 +101,7 @@ Partial Public Class frm_Status
             .RowHeadersVisible = False
             ' These columns are typed as Date so their cells are formatted and parsed as dates.
             .Columns("xLaufzettelgedruckt").ValueType = GetType(Date)
-            .Columns("xPrüfKartegedruckt").ValueType = GetType(Date)
+            .Columns("xPrüfkartegedruckt").ValueType = GetType(Date)
             .Columns("xUrkundendatei").ValueType = GetType(Date)
             .Columns("xUrkundegedruckt").ValueType = GetType(Date)
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
@@ -328,18 +328,18 @@ Partial Public Class frm_Status
             Application.DoEvents()
             ' Lookup of columns by name ignores case, so "xlaufzettelgedruckt" finds
             ' xLaufzettelgedruckt.
-            .Columns("xlaufzettelgedruckt").Visible = True
+            .Columns("xLaufzettelgedruckt").Visible = True
             .Columns("xPrüfkartegedruckt").Visible = True
             .Columns("xUrkundendatei").Visible = True
             .Columns("xUrkundegedruckt").Visible = True
-            .Columns("xDWSperre").Visible = True
+            .Columns("xDWsperre").Visible = True
             .Columns("xSchwimmnachweis").Visible = True
             'Abzeichen-Spalten wieder ausblenden
-            .Columns("xauswahl").Visible = False
-            .Columns("xabz").Visible = False
+            .Columns("xAuswahl").Visible = False
+            .Columns("xAbz").Visible = False
             .Columns("xAbzeichen").Visible = False
             .Columns("xBiColor").Visible = False
-            .Columns("xBicolorAbzeichen").Visible = False
+            .Columns("xBiColorAbzeichen").Visible = False
             lbl_disziplinen.Text = ""
             Application.DoEvents()
 

@@ -407,13 +407,13 @@ Partial Public Class frm_Status
             If Einstellungen.flag_Status_Gruppe2_zeigen Then
                 DaGr_Erwerber.Columns("xGruppe2").Visible = True
                 DaGr_BJS.Columns("xBJSGruppe2").Visible = True
-                DaGr_MK.Columns("xmkGruppe2").Visible = True
+                DaGr_MK.Columns("xMKGruppe2").Visible = True
                 ' The label moves 90 px right when the extra column is shown.
                 lbl_disziplinen.Location = New Point(720, 116)
             Else
                 DaGr_Erwerber.Columns("xGruppe2").Visible = False
                 DaGr_BJS.Columns("xBJSGruppe2").Visible = False
-                DaGr_MK.Columns("xmkGruppe2").Visible = False
+                DaGr_MK.Columns("xMKGruppe2").Visible = False
                 lbl_disziplinen.Location = New Point(630, 116)
             End If
         Catch ex As Exception

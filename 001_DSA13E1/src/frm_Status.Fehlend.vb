@@ -246,7 +246,8 @@ Partial Public Class frm_Status
             .Visible = False
             .Rows.Clear()
 
-            ' Disziplinspalten neu aufbauen
+            ' Disziplinspalten neu aufbauen; die MK-Drucke beginnen ihre Disziplinspalten hier
+            bySpalteMK_mit_Disziplinen = ersteSpalte
             Do While .Columns.Count > ersteSpalte
                 .Columns.RemoveAt(.Columns.Count - 1)
             Loop

@@ -179,8 +179,8 @@ Public Module mdWertedateien_neu
     ''' <summary>
     ''' Kopiert die mitgelieferten Wertedateien Werte_*_{Art}_yyyy*.txt aus dem Programmordner
     ''' (Unterordner "Wertedateien") nach ProgVariablen.PfadWertedateien, soweit sie dort fehlen.
-    ''' Fehlt das aktuelle Jahr, wird die neueste mitgelieferte Datei unter dem Namen des aktuellen
-    ''' Jahres übernommen.
+    ''' Fehlt das aktuelle (nicht künftige) Jahr, wird die neueste mitgelieferte Datei unter dem
+    ''' Namen des aktuellen Jahres übernommen.
     ''' </summary>
     Private Sub Wertedateien_installieren(ByVal Art As String)
         Dim strQuelle As String = ProgVariablen.PfadProgramm & "\Wertedateien\"
@@ -200,8 +200,9 @@ Public Module mdWertedateien_neu
         For Each strDatei As String In Directory.GetFiles(strQuelle, "Werte_*_" & Art & "_*.txt")
             Dim strName As String = Path.GetFileName(strDatei)
             If Not File.Exists(ProgVariablen.PfadWertedateien & strName) Then File.Copy(strDatei, ProgVariablen.PfadWertedateien & strName)
-            ' Wertedateien des aktuellen Jahres aus der neuesten vorhandenen bilden
-            If intNeuestesJahr > 0 And intNeuestesJahr <> DSA.akt_Jahr And strName.Contains("_" & Art & "_" & intNeuestesJahr) Then
+            ' Wertedateien des aktuellen Jahres aus der neuesten vorhandenen bilden (nicht für ein
+            ' künftiges Jahr, das nur zum Nachsehen gesetzt ist)
+            If intNeuestesJahr > 0 And intNeuestesJahr <> DSA.akt_Jahr And DSA.akt_Jahr <= Date.Today.Year And strName.Contains("_" & Art & "_" & intNeuestesJahr) Then
                 Dim strZiel As String = strName.Replace("_" & Art & "_" & intNeuestesJahr, "_" & Art & "_" & DSA.akt_Jahr)
                 If Not File.Exists(ProgVariablen.PfadWertedateien & strZiel) Then File.Copy(strDatei, ProgVariablen.PfadWertedateien & strZiel)
             End If
