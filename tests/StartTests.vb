@@ -61,11 +61,9 @@ Public Class StartTests
                         Console.WriteLine("ORGANISATION: " & Start.Kundendaten.Organisation)
                         Console.WriteLine("ERWERBER: " & Start.Erwerber(0).Nachname)
                         Console.WriteLine("LOGIN-NUTZER: " & Start.strLoginNutzer)
-                        Console.WriteLine("DATENFEHLER: " & Start.flag_schwerer_Datenfehler)
                         For Each d In {"DSAEinstellungen.txt", "Einstellungen.txt", "Kundendaten.txt"}
                             Console.WriteLine("DATEI " & d & ": " & File.Exists(Start.ProgVariablen.PfadDaten & d))
                         Next
-                        If args(0) = "kaputt" Then Application.Exit() : Exit Sub
                         If args(0) = "1" OrElse args(0) = "login" Then
                             Start.Kundendaten.Organisation = "TSV TESTSTADT"
                             Start.ClassProgs.Kundendaten_speichern()
@@ -126,9 +124,9 @@ Public Class StartTests
     Public Sub Beschädigte_Daten_zip_schaltet_in_die_Datenwiederherstellung()
         Dim ausgabe = Starte(Umgebung(), "start_main", "kaputt")
         Assert.Contains("kann nicht entpackt werden", ausgabe)
-        Assert.Contains("HAUPTMENÜ: True", ausgabe)
-        Assert.Contains("DATENFEHLER: True", ausgabe)
-        Assert.Contains("ERSTINSTALLATION: False", ausgabe)
+        ' die Datenwiederherstellung fragt nach einer Datensicherung (Abbrechen beendet das Programm)
+        Assert.Contains("schweren Datenverlust erlitten", ausgabe)
+        Assert.DoesNotContain("ERSTINSTALLATION: True", ausgabe)
     End Sub
 
 End Class

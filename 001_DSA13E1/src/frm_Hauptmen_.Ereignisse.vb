@@ -63,15 +63,8 @@ Partial Public Class frm_Hauptmenü
         End With
     End Sub
 
-    ' Mit der Maus öffnet MouseUp die Einstellungen (Einstellungen_Öffnen); Click öffnet sie nur
-    ' über die Tastatur oder PerformClick.
-    Private Sub btn_Einstellungen_Click(sender As Object, e As EventArgs) Handles btn_Einstellungen.Click
-        If TypeOf e Is MouseEventArgs Then Exit Sub
-        Einstellungen_Öffnen(sender, e)
-    End Sub
-
-    ' Rückmeldung beim Drücken eines Schalters
-    Private Sub Schalter_gedrückt(sender As Object, e As MouseEventArgs) Handles btn_Einstellungen.MouseDown,
+    ' Rückmeldung beim Drücken eines Schalters (die Einstellungen öffnet MouseUp: Einstellungen_Öffnen)
+    Private Sub Schalter_gedrückt(sender As Object, e As EventArgs) Handles btn_Einstellungen.Click, btn_Einstellungen.MouseDown,
             btn_Ende.MouseDown, btn_Freischaltung.MouseDown, btn_Restaurieren.MouseDown, btn_Kundendaten.MouseDown
         CType(sender, Button).BackColor = Color.LightGreen
     End Sub
