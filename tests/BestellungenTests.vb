@@ -3,7 +3,8 @@ Imports DSA13_E1
 
 ''' <summary>
 ''' Bestellungen: Summe aus Artikeln und Preisen mit den Kostenfrei-Regeln, Abzeichen zur Urkunde,
-''' Kostennote als PDF, Preisliste, Download vom (lokalen) Web-Server.
+''' Bestellliste aus dem Hauptmenü, Kostennote (Druck und PDF), Preisliste, Download vom (lokalen)
+''' Web-Server, Import einer Sportfest-Meldedatei und Abweisung einer Erwerber-Datei ohne Kopf.
 ''' </summary>
 <Collection("Start-Daten")>
 Public Class BestellungenTests
@@ -49,6 +50,31 @@ Public Class BestellungenTests
         Dim myProject = GetType(Start).Assembly.GetType("DSA13_E1.My.MyProject")
         Dim forms = myProject.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
         Return CType(forms.GetType().GetProperty(name).GetValue(forms), Form)
+    End Function
+
+    ''' <summary>Wählt im nächsten Datei-öffnen-Dialog (Mono) die Datei wie ein Nutzer.</summary>
+    Private Shared Sub Datei_wählen(strDatei As String)
+        Dim Wähler As New Timer With {.Interval = 200}
+        AddHandler Wähler.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If f.GetType().Name = "DialogForm" Then
+                        Alle_Controls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strDatei
+                        Alle_Controls(f).OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                        Wähler.Stop()
+                    End If
+                Next
+            End Sub
+        Wähler.Start()
+    End Sub
+
+    Private Shared Function Alle_Controls(c As Control) As List(Of Control)
+        Dim Liste As New List(Of Control)
+        For Each x As Control In c.Controls
+            Liste.Add(x)
+            Liste.AddRange(Alle_Controls(x))
+        Next
+        Return Liste
     End Function
 
     Public Shared Sub Szenarien_eintragen()
@@ -103,6 +129,25 @@ Public Class BestellungenTests
                     End With
                 Next
             End Sub
+
+        ' Erwerber-Datei vom KSB (DSA digital) ohne die Kopfzeile mit der Anzahl der Datensätze
+        Szenarien("dsa_digital_ohne_kopf") =
+            Sub(args)
+                Start.DSA.akt_Jahr = 2024
+                Start.DSA.maxDimDaten = 1
+                ReDim Start.Erwerber(1) : ReDim Start.Sportwerte(1) : ReDim Start.Bestellungen(1)
+                For i As Integer = 0 To 1
+                    Start.ClassDSA.Erwerber_Default_setzen(i)
+                    Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
+                Next
+                Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024\"
+                Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
+                Dim strDatei As String = Path.Combine(NeuerOrdner(), "Erwerber-4711.csv")
+                File.WriteAllLines(strDatei, {"Name;Vorname;Geburtsdatum", "Muster;Max;01.01.1980"})
+                Datei_wählen(strDatei)
+                Start.ClassDSA.Erstbefüllung_DSA_digital("TV Musterstadt", "4711", 1)
+                Console.WriteLine("DS0: " & Start.Erwerber(0).Nachname)
+            End Sub
     End Sub
 
     <Fact>
@@ -122,6 +167,13 @@ Public Class BestellungenTests
         Assert.Contains("/Spielfest GS Musterort", aus)
         Assert.Contains("DS1: Klein, Karl 03.03.2016 GS 1A DSA/ohne Zuordnung GS Musterort", aus)
         Assert.DoesNotContain("Mustermann", aus)
+    End Sub
+
+    <Fact>
+    Public Sub DSA_digital_Import_weist_Datei_ohne_Erwerber_Kopf_ab()
+        Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "dsa_digital_ohne_kopf")
+        Assert.Contains("Datenfehler", aus)
+        Assert.Contains("DS0: |", aus)
     End Sub
 
     <Fact>

@@ -305,6 +305,7 @@ Public Module Start
             .Erwerber_einlesen(ProgVariablen.PfadDSA_Jahr)
             .Sportwerte_einlesen(ProgVariablen.PfadDSA_Jahr)
             .Bestellungen_einlesen(ProgVariablen.PfadDSA_Jahr)
+            .Preise_einlesen(ProgVariablen.PfadDaten, "Preise.txt")
         End With
         If DSA.belegtDaten = 0 AndAlso Erwerber(0).Nachname Is Nothing Then ClassDSA.Erwerber_Default_setzen(0)
 

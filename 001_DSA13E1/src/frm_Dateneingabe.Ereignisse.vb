@@ -17,6 +17,9 @@ Partial Public Class frm_Dateneingabe
         grp_Sportwerte.Bounds = New Rectangle(85, 419, 1200, 366)
         grp_MK.Bounds = New Rectangle(85, 419, 1140, 290)
         grp_BJS.Bounds = New Rectangle(85, 419, 1180, 281)
+        ' Auswahllisten der Gruppeneingabe (Prüfer, Abnahmeort) öffnen sich neben den Gruppen.
+        DaGr_Prüfer.Size = New System.Drawing.Size(300, 130)
+        lst_Abnahmeorte_Dateneingabe.Bounds = New Rectangle(lbl_Abnahmeort1.Left, lbl_Abnahmeort4.Bottom + 2, 200, 120)
         ' Tabelle in der schmalen Ansicht (wie btn_Tabelle_klein) rechts neben den Personendaten
         zwSizeDaGr_Erwerber = grp_Persdaten.Width - 550
         With DaGr_Erwerber
@@ -561,6 +564,10 @@ Partial Public Class frm_Dateneingabe
             Gruppen_Reset()
             Exit Sub
         End If
+        With Werte_Label(Gr)
+            lst_Disziplinen.Bounds = New Rectangle(.Left, lbl_Disziplin4.Bottom + 2, .Width,
+                                                   Math.Min(lst_Disziplinen.Items.Count * lst_Disziplinen.ItemHeight + 6, 220))
+        End With
         lst_Disziplinen.Visible = True
         lst_Disziplinen.BringToFront()
         lst_Disziplinen.Focus()
@@ -639,8 +646,25 @@ Partial Public Class frm_Dateneingabe
     Private Sub mTb_Werte_Validating(sender As Object, e As CancelEventArgs) Handles mTb_Werte1.Validating, mTb_Werte2.Validating, mTb_Werte3.Validating, mTb_Werte4.Validating
         If Not flag_Sportwerte_Eingabe Or Gruppe = 0 Then Exit Sub
         If sender IsNot Werte_Feld(Gruppe) Then Exit Sub
-        If Not FuncWert_übernehmen(Gruppe, Werte_Feld(Gruppe).Text) Then e.Cancel = True
+        With Werte_Feld(Gruppe)
+            Console.WriteLine("DBG6 [" & .Text & "] [" & .Mask & "] [" & FuncWert_Nullen(.Text, .Mask) & "]")
+            .Text = FuncWert_Nullen(.Text, .Mask)
+            If Not FuncWert_übernehmen(Gruppe, .Text) Then e.Cancel = True
+        End With
     End Sub
+
+    ''' <summary>
+    ''' Unter Mono wird die eingetippte Eingabeaufforderung "0" einer Maske als Leerzeichen
+    ''' übernommen ("3min 2 sec"); an Ziffernstellen der Maske wird daraus wieder "0".
+    ''' </summary>
+    Friend Function FuncWert_Nullen(ByVal Wert As String, ByVal Maske As String) As String
+        If String.IsNullOrEmpty(Maske) OrElse Wert.Length <> Maske.Length Then Return Wert
+        Dim c() As Char = Wert.ToCharArray
+        For i = 0 To c.Length - 1
+            If c(i) = " "c And "#09".Contains(Maske(i)) Then c(i) = "0"c
+        Next
+        Return New String(c)
+    End Function
 
     Friend Function FuncWert_übernehmen(ByVal Gr As Byte, ByVal Wert As String) As Boolean
         If strDisziplin = "" Then Return False

@@ -1,4 +1,4 @@
-﻿' Designer part of frm_Hauptmenü: creates every control the main-menu pieces declare, in a plain layout.
+﻿' Designerteil von frm_Hauptmenü: erzeugt alle deklarierten Steuerelemente in einem einfachen Layout.
 Partial Class frm_Hauptmenü
     Inherits System.Windows.Forms.Form
 

@@ -10,6 +10,7 @@ Partial Public Class frm_StartlistenEingabe
     Private Sub Mtb_Eingabe_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Mtb_Eingabe.KeyPress
         If e.KeyChar <> ChrW(13) Then Exit Sub
         e.Handled = True
+        Mtb_Eingabe.Text = frm_Dateneingabe.FuncWert_Nullen(Mtb_Eingabe.Text, Mtb_Eingabe.Mask)
         If DSA.flag_DSA_Modus Then
             If DaGr_Erwerber.RowCount = 0 Then Exit Sub
             If Not FuncWert_eintragen(Mtb_Eingabe.Text) Then
