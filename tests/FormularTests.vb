@@ -144,4 +144,27 @@ Public Class FormularTests
         Assert.Equal(0, Start.Erwerber(0).byGesperrt)
     End Sub
 
+    <Fact>
+    Public Sub Historie_wird_wiederhergestellt_und_gezählt()
+        Start.ProgVariablen.PfadHistorie = Pfad
+        Start.DSA.maxDimDaten = 0
+        ReDim Start.Erwerber(0)
+        ReDim Start.Sportwerte(0)
+        ReDim Start.Bestellungen(0)
+        Start.DS = 0
+        With Start.Erwerber(0)
+            .Nachname = "Muster" : .Vorname = "Max" : .intAlter = 40 : .byaktiv = 1 : .dtGeburt = New Date(1985, 1, 1)
+        End With
+        File.WriteAllLines(Pfad & "DS_0alt.txt", {"2020", "30-34", "Gold", "keine Daten", "2021", "35-39", "Silber", "keine Daten"})
+        Using f As New frm_Historie
+            Klicken(f, "btn_Historie_wiederherstellen")
+            Assert.Equal(2, Ctl(Of ListBox)(f, "lst_FesterBestand").Items.Count)
+            Assert.Equal(2, Start.Erwerber(0).byDSAsErw)
+            Assert.True(File.Exists(Pfad & "DS_0.txt"))
+            Assert.False(File.Exists(Pfad & "DS_0alt.txt"))
+            ' vor 2013: 30 Jahre = Altersklasse 30-34 (strAlterklasse_alt(7))
+            Assert.Equal(CByte(7), f.byAKalt_feststellen(30))
+        End Using
+    End Sub
+
 End Class

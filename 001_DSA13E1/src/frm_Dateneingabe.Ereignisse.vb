@@ -595,7 +595,9 @@ Partial Public Class frm_Dateneingabe
         lbl_aktuelle_Disziplin.Visible = True
         Dim lbl As Label = Werte_Label(Gruppe)
         lbl.Text = Disziplin
+        flag_Wert_offen = True
         With Werte_Feld(Gruppe)
+            .PromptChar = "0"c
             .Mask = textformat
             If Disziplin = zwstrDisziplin Then .Text = zwstrWerte Else .Text = ""
             .Enabled = True
@@ -636,7 +638,11 @@ Partial Public Class frm_Dateneingabe
         If e.KeyCode = Keys.Escape Then btn_ESC.PerformClick()
         If e.KeyCode <> Keys.Enter Then Exit Sub
         e.SuppressKeyPress = True
-        If Gruppe > 0 Then Datum_Feld(Gruppe).Enabled = True : Datum_Feld(Gruppe).Focus()
+        If Gruppe = 0 OrElse sender IsNot Werte_Feld(Gruppe) Then Exit Sub
+        If Wert_aus_Feld_übernehmen() AndAlso Gruppe > 0 Then
+            Datum_Feld(Gruppe).Enabled = True
+            Datum_Feld(Gruppe).Focus()
+        End If
     End Sub
 
     ''' <summary>
@@ -646,12 +652,23 @@ Partial Public Class frm_Dateneingabe
     Private Sub mTb_Werte_Validating(sender As Object, e As CancelEventArgs) Handles mTb_Werte1.Validating, mTb_Werte2.Validating, mTb_Werte3.Validating, mTb_Werte4.Validating
         If Not flag_Sportwerte_Eingabe Or Gruppe = 0 Then Exit Sub
         If sender IsNot Werte_Feld(Gruppe) Then Exit Sub
-        With Werte_Feld(Gruppe)
-            Console.WriteLine("DBG6 [" & .Text & "] [" & .Mask & "] [" & FuncWert_Nullen(.Text, .Mask) & "]")
-            .Text = FuncWert_Nullen(.Text, .Mask)
-            If Not FuncWert_übernehmen(Gruppe, .Text) Then e.Cancel = True
-        End With
+        If Not Wert_aus_Feld_übernehmen() Then e.Cancel = True
     End Sub
+
+    ''' <summary>
+    ''' Wert des Feldes der aktuellen Gruppe übernehmen (Enter oder Verlassen des Feldes); ein schon
+    ''' übernommener, unveränderter Wert wird nicht noch einmal geprüft.
+    ''' </summary>
+    ' True von der Wahl der Disziplin bis der Wert der Gruppe übernommen ist
+    Private flag_Wert_offen As Boolean
+
+    Private Function Wert_aus_Feld_übernehmen() As Boolean
+        If Not flag_Wert_offen Then Return True
+        Dim Wert As String = FuncWert_Nullen(Werte_Feld(Gruppe).Text, Werte_Feld(Gruppe).Mask)
+        If Wert = zwstrWerte And strDisziplin = zwstrDisziplin Then Return True
+        flag_Wert_offen = Not FuncWert_übernehmen(Gruppe, Wert)
+        Return Not flag_Wert_offen
+    End Function
 
     ''' <summary>
     ''' Unter Mono wird die eingetippte Eingabeaufforderung "0" einer Maske als Leerzeichen

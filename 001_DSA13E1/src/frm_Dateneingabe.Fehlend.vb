@@ -187,7 +187,9 @@ Partial Public Class frm_Dateneingabe
                                 ByVal lblPrüfer As Label, ByVal lblOrt As Label, ByVal Gr As Byte,
                                 ByVal Disziplin As String, ByVal Wert As String, ByVal Datum As String,
                                 ByVal Prüfer As String, ByVal Ort As String, ByVal Stufe As Byte)
+        ' Ohne Maske ist "0" keine Eingabeaufforderung mehr (Mono zeigte sie sonst als Leerzeichen).
         mtbWert.Mask = ""
+        mtbWert.PromptChar = "_"c
         If Disziplin = "" Then
             lblDisziplin.Text = ""
             mtbWert.Text = ""

@@ -67,7 +67,7 @@ Public Class frm_Sperren
         Sperren_speichern()
     End Sub
 
-    Private Sub btn_alle_Sperren_Click(sender As Object, e As EventArgs) Handles btn_alle_Sperren.Click, btn_alle_Entsperren.Click
+    Private Sub btn_alle_Click(sender As Object, e As EventArgs) Handles btn_alle_Sperren.Click, btn_alle_Entsperren.Click
         For Each Zeile As DataGridViewRow In DaGr_Erwerber.Rows
             Sperre_setzen(Zeile.Cells("DS").Value)
         Next

@@ -10,19 +10,29 @@ Partial Public Class frm_StartlistenEingabe
     Private Sub Mtb_Eingabe_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Mtb_Eingabe.KeyPress
         If e.KeyChar <> ChrW(13) Then Exit Sub
         e.Handled = True
-        Mtb_Eingabe.Text = frm_Dateneingabe.FuncWert_Nullen(Mtb_Eingabe.Text, Mtb_Eingabe.Mask)
+        Dim Grid As DataGridView = IIf(DSA.flag_DSA_Modus, DaGr_Erwerber, DaGr_BJS)
+        If Grid.RowCount = 0 Then Exit Sub
+        ' Der Wert wird ohne Maske weitergegeben (siehe frm_Dateneingabe.FuncWert_Nullen); die
+        ' nächste Zeile setzt die Maske wieder (Textfeld_füllen).
+        Dim Wert As String = frm_Dateneingabe.FuncWert_Nullen(Mtb_Eingabe.Text, Mtb_Eingabe.Mask)
+        Mtb_Eingabe.Mask = ""
+        Mtb_Eingabe.PromptChar = "_"c
+        Mtb_Eingabe.Text = Wert
+        Dim flag_eingetragen As Boolean = True
         If DSA.flag_DSA_Modus Then
-            If DaGr_Erwerber.RowCount = 0 Then Exit Sub
-            If Not FuncWert_eintragen(Mtb_Eingabe.Text) Then
-                Mtb_Eingabe.Focus()
-                Mtb_Eingabe.SelectAll()
-                Exit Sub
-            End If
+            flag_eingetragen = FuncWert_eintragen(Wert)
         Else
-            If DaGr_BJS.RowCount = 0 Then Exit Sub
-            Wert_BJS_MK_eintragen(Mtb_Eingabe.Text)
+            Wert_BJS_MK_eintragen(Wert)
         End If
-        nächste_Zeile()
+        Mtb_Eingabe.PromptChar = "0"c
+        If flag_eingetragen Then
+            nächste_Zeile()
+        Else
+            Mtb_Eingabe.Mask = textformat
+            Mtb_Eingabe.Text = Wert
+            Mtb_Eingabe.Focus()
+            Mtb_Eingabe.SelectAll()
+        End If
     End Sub
 
     ''' <summary>
