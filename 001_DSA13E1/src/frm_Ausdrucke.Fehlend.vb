@@ -120,15 +120,8 @@ Partial Public Class frm_Ausdrucke
                 .DefaultPageSettings.Landscape = flag_quer
             End With
 
-            PrintPreviewDialog1 = New PrintPreviewDialog
-            With PrintPreviewDialog1
-                .WindowState = FormWindowState.Maximized
-                .Size = New System.Drawing.Size(PrintviewWidth, printviewHeight)
-                .Text = PD.DocumentName
-                .MinimumSize = New Size(375, 250)
-                .Document = PD
-                If .ShowDialog() = DialogResult.OK Then PD.Print()
-            End With
+            ' Seriendruck ohne Druckvorschau (grp_Auswahllisten: "Seriendruckfunktionen (ohne Druckvorschau)")
+            PD.Print()
 
             Seriendruck_Datum_setzen()
             DaGr_Serie.Rows(z).Selected = True

@@ -68,6 +68,7 @@ Partial Public Class frm_Dateneingabe
         Gruppen_Reset()
         Familien_prüfen()
         Cursor = Cursors.Default
+        Activate()
     End Sub
 
     Private Sub Listen_füllen()
@@ -1304,6 +1305,35 @@ Partial Public Class frm_Dateneingabe
     Private Sub tb_Text_für_Laufzettel_Leave(sender As Object, e As EventArgs) Handles tb_Text_für_Laufzettel.Leave
         tb_Text_für_Laufzettel.BackColor = Color.White
         chk_Text_auf_Laufzettel.Checked = tb_Text_für_Laufzettel.Text <> ""
+    End Sub
+#End Region
+
+#Region "MK drucken"
+    ''' <summary>
+    ''' MK-Urkunde des Vereins (ClsDSA.Ukunde_MK_extern_auswählen) für den aktuellen Datensatz.
+    ''' </summary>
+    Private Sub btn_MK_Urkunde_drucken_Click(sender As Object, e As EventArgs) Handles btn_MK_Urkunde_drucken.Click
+        If Erwerber(DS).Nachname = "|" Then Exit Sub
+        ClassDSA.Ukunde_MK_extern_auswählen()
+        If Not flag_Urkunde_MK_vorhanden Then Exit Sub
+        strDruckart = "Urkunde MK"
+        flag_Dokumentname_mit_Name = True
+        PD.PrinterSettings.PrinterName = cbo_Drucker.Text
+        PD.DefaultPageSettings.Landscape = False
+        btn_Druckvorschau_Click(sender, e)
+        DruckHandler_löschen()
+    End Sub
+
+    Private Sub btn_MK_Laufzettel_drucken_Click(sender As Object, e As EventArgs) Handles btn_MK_Laufzettel_drucken.Click
+        If Erwerber(DS).Nachname = "|" Then Exit Sub
+        DruckHandler_löschen()
+        AddHandler PD.PrintPage, AddressOf ClassDSA.Drucken_Laufzettel_MK_Sporti
+        strDruckart = "Laufzettel MK"
+        flag_Dokumentname_mit_Name = True
+        PD.PrinterSettings.PrinterName = cbo_Drucker.Text
+        PD.DefaultPageSettings.Landscape = False
+        btn_Druckvorschau_Click(sender, e)
+        RemoveHandler PD.PrintPage, AddressOf ClassDSA.Drucken_Laufzettel_MK_Sporti
     End Sub
 #End Region
 

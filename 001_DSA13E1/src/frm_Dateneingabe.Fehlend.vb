@@ -550,6 +550,9 @@ Partial Public Class frm_Dateneingabe
         RemoveHandler PD.PrintPage, AddressOf frm_Ausdrucke.Drucken_KiLa_BSN_Wertungskarte
         RemoveHandler PD.PrintPage, AddressOf Drucken_Brief_Rechnung
         RemoveHandler PD.PrintPage, AddressOf Spezialdruck
+        RemoveHandler PD.PrintPage, AddressOf ClassDSA.Drucken_Urkunde_MK_Buch
+        RemoveHandler PD.PrintPage, AddressOf ClassDSA.Drucken_Urkunde_MK_Dradavik
+        RemoveHandler PD.PrintPage, AddressOf ClassDSA.Drucken_Urkunde_MK_ALROVIK_2022_A5
     End Sub
 
     Private Sub Hilfe_anzeigen(ByVal Hilfe As String)
