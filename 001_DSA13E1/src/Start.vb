@@ -1,4 +1,4 @@
-Imports System.Globalization
+﻿Imports System.Globalization
 Imports System.IO
 Imports System.Threading
 
@@ -85,7 +85,9 @@ Public Module Start
     Public strBehindertenklasse() As String = {"", "A", "B I", "B II", "C I", "C II", "D I", "D II", "E I", "E II", "F I", "F II",
                                                "F III", "G I", "G II", "G III", "G IV", "H I", "H II", "H III", "H IV", "I", "J", "K"}
     Public strBehindertenklasse_BJS() As String = {"", "A", "B I", "B II", "C I", "C II", "D I", "D II", "E I", "E II", "F I", "F II", "F III"}
-    Public strUrkunde() As String = {"keine", "Bronze", "Silber", "Gold"}
+    ' byUrkunde: 1-3 Abzeichen, 4-6 dasselbe ohne Schwimmnachweis, 7-10 = 6 + Anzahl Gruppen mit Disziplin (Urkunde_prüfen)
+    Public strUrkunde() As String = {"keine", "Bronze", "Silber", "Gold", "Bronze ohne Schwimmnachweis", "Silber ohne Schwimmnachweis",
+                                     "Gold ohne Schwimmnachweis", "1 von 4 Gruppen", "2 von 4 Gruppen", "3 von 4 Gruppen", "4 von 4 Gruppen"}
     Public strUrkAbk() As String = {"-", "B", "S", "G"}
     Public strBJS_Bez_Urkunde() As String = {"keine", "Teilnehmerurkunde", "Siegerurkunde", "Ehrenurkunde"}
     Public strGeschecht() As String = {"weiblich", "männlich", "divers"}
