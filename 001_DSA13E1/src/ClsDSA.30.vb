@@ -402,6 +402,7 @@ Partial Public Class ClsDSA
 
         ' Downloads only when the original is missing and the connection flag is set. An existing
         ' copy is never refreshed here.
+        System.IO.Directory.CreateDirectory(ProgVariablen.PfadDaten & "KSBs")
         If Not System.IO.File.Exists(ProgVariablen.PfadDaten & "KSBs\1_A.txt") And flag_Internet_ok Then
             ClassProgs.FuncDownloadFile(ProgVariablen.WebSiteDSA + "/Formulare/1_A.txt", ProgVariablen.PfadDaten & "KSBs\1_A.txt")
         End If

@@ -260,7 +260,7 @@ Public Class ClsProgs
         ReDim Preserve Erwerber(DSA.maxDimDaten)
         ReDim Preserve Sportwerte(DSA.maxDimDaten)
         ReDim Preserve Bestellungen(DSA.maxDimDaten)
-        Felder_MK_BJS_anpassen()
+        ClassDSA.Felder_BJS_dimensionieren()
         For i As Integer = alt + 1 To DSA.maxDimDaten
             ClassDSA.Erwerber_Default_setzen(i)
             Erwerber(i).intDSNr = i
@@ -274,16 +274,6 @@ Public Class ClsProgs
             If Erwerber(i).Nachname = "|" Then frei += 1
         Next
         If frei < Anzahl Then NeueDS_vorbereiten(Anzahl - frei)
-    End Sub
-
-    ' Die Mehrkampf- und BJS-Felder sind je Datensatz dimensioniert.
-    Private Sub Felder_MK_BJS_anpassen()
-        If DSA.maxDimDaten <= int_BJS_GesamtPunkte.GetUpperBound(0) Then Exit Sub
-        Dim n As Integer = DSA.maxDimDaten
-        ReDim Preserve strDisziplinMK(maxDimMK, n), strWerteMK(maxDimMK, n), intPunkteMK(maxDimMK, n), intDisziplinMK(maxDimMK, n),
-                       byDisziplinAktivMK(maxDimMK, n), byGewertet(maxDimMK, n), byGruppeMK(maxDimMK, n)
-        ReDim Preserve int_BJS_GesamtPunkte(n), int_BJS_PkteBronze(n), int_BJS_PkteSilber(n), int_BJS_PkteGold(n),
-                       BJS_Laufzettel_gedruckt(n), BJS_Urkunde_gedruckt(n), byMKUrkunde(n)
     End Sub
 
 #End Region

@@ -307,6 +307,7 @@ Public Module Start
             .Erwerber_einlesen(ProgVariablen.PfadDSA_Jahr)
             .Sportwerte_einlesen(ProgVariablen.PfadDSA_Jahr)
             .Bestellungen_einlesen(ProgVariablen.PfadDSA_Jahr)
+            .Felder_BJS_dimensionieren()
             .Preise_einlesen(ProgVariablen.PfadDaten, "Preise.txt")
         End With
         If DSA.belegtDaten = 0 AndAlso Erwerber(0).Nachname Is Nothing Then ClassDSA.Erwerber_Default_setzen(0)
@@ -334,6 +335,7 @@ Public Module Start
             .maxGruppe1 = -1
             .maxGruppe2 = -1
             .maxLänder = -1
+            .maxPrüfer = -1
             .Fam_Alter_Generation_Kind = 99
             .Fam_Anzahl_Urkunden = 3
         End With

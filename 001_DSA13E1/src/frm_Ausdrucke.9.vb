@@ -391,7 +391,6 @@ Partial Public Class frm_Ausdrucke
     End Sub
 
     Private Sub Reset_Schalter_Listenauswahl()
-        Console.WriteLine("DBG11 RESET " & Environment.StackTrace)
         DruckHandler_löschen()
 
         rdb_LF_erw_LK.Visible = False : rdb_LF_normal.Visible = False

@@ -149,7 +149,7 @@ Partial Public Class frm_Ausdrucke
 #Region "Startlisten"
 
     Private Sub DaGr_Gruppe_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DaGr_Gruppe1.CellClick, DaGr_Gruppe2.CellClick, DaGr_Gruppe3.CellClick, DaGr_Gruppe4.CellClick
-        Console.WriteLine("DBG11 CellClick " & e.RowIndex & " doc=" & bySeriendruckDokumente) :         If e.RowIndex < 0 Then Exit Sub
+        If e.RowIndex < 0 Then Exit Sub
         Dim grid As DataGridView = CType(sender, DataGridView)
         If grid Is DaGr_Gruppe1 Then bySL_Gruppe = 1
         If grid Is DaGr_Gruppe2 Then bySL_Gruppe = 2
@@ -224,7 +224,7 @@ Partial Public Class frm_Ausdrucke
 #Region "Seriendruck"
 
     Private Sub DaGr_Serie_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DaGr_Serie.CellClick
-        Console.WriteLine("DBG11 CellClick " & e.RowIndex & " doc=" & bySeriendruckDokumente) :         If e.RowIndex < 0 Then Exit Sub
+        If e.RowIndex < 0 Then Exit Sub
         Seriendruck_ausführen(e.RowIndex)
     End Sub
 
@@ -536,7 +536,7 @@ Partial Public Class frm_Ausdrucke
     End Sub
 
     Private Sub DaGr_Prüfdatum_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DaGr_Prüfdatum.CellClick
-        Console.WriteLine("DBG11 CellClick " & e.RowIndex & " doc=" & bySeriendruckDokumente) :         If e.RowIndex < 0 Then Exit Sub
+        If e.RowIndex < 0 Then Exit Sub
         Prüfdatum = CDate(DaGr_Prüfdatum(0, e.RowIndex).Value)
     End Sub
 

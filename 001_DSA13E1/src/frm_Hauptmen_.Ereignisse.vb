@@ -44,6 +44,8 @@ Partial Public Class frm_Hauptmenü
     ' Hauptmenü nicht frei, daher bleibt das Hauptmenü hier bedienbar.
     Private Sub btn_Status_Click(sender As Object, e As EventArgs) Handles btn_Status.Click
         With frm_Status
+            ' beim Wiederöffnen läuft Load nicht erneut: die Tabelle wie dort neu füllen
+            If .Visible = False And .IsHandleCreated Then .GridErwerber_füllen() : .GridErwerber_Reset()
             .BringToFront()
             .Show()
         End With
@@ -107,6 +109,12 @@ Partial Public Class frm_Hauptmenü
         Label5.Visible = False
         PictureBox1.Visible = False
         lbl_Ausdrucke_Info_schließen.Visible = False
+    End Sub
+
+    ' Das kleine Feld unten rechts zeigt den Code der darin gedrückten Taste (Hilfe für Tastaturkürzel).
+    Private Sub tb_Tastaurcodes_KeyDown(sender As Object, e As KeyEventArgs) Handles tb_Tastaurcodes.KeyDown
+        tb_Tastaurcodes.Text = e.KeyValue.ToString
+        e.SuppressKeyPress = True
     End Sub
 
 #End Region
