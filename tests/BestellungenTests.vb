@@ -339,7 +339,6 @@ Public Class BestellungenTests
         Try
             Start.ProgVariablen.WebSiteDSA = "http://127.0.0.1:" & Port
             Start.ProgVariablen.PfadDaten = NeuerOrdner() & "/"
-            Directory.CreateDirectory(Start.ProgVariablen.PfadDaten & "KSBs")
             Start.flag_Internet_ok = True
             Start.LSBNr = 1
             Start.ClassDSA.KSBSSB_einlesen()

@@ -87,6 +87,26 @@ Public Class DruckTests
         End With
     End Function
 
+    Public Shared Sub Szenarien_eintragen()
+        ' Ausdrucke wie vom Start aus: das Formular entsteht schon in MODUS_setzen (flag_Intialisierung)
+        Szenarien("ausdrucke_vom_start") =
+            Sub(args)
+                Zwei_Erwerber_anlegen()
+                Start.maxAltersklassen = 22
+                Start.flag_Intialisierung = True
+                Dim f As New frm_Ausdrucke()
+                Start.flag_Intialisierung = False
+                f.Show()
+                Aufrufen(f, "btn_alleDatensätze_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                Console.WriteLine("NAMEN: " & Grid(f, "DaGr_Namen").RowCount)
+            End Sub
+    End Sub
+
+    <Fact>
+    Public Sub Ausdrucke_vom_Start_listen_alle_Erwerber()
+        Assert.Contains("NAMEN: 2", Starte(Nothing, "ausdrucke_vom_start"))
+    End Sub
+
     <Fact>
     Public Sub Prüfkarte_Behinderte_setzt_flag_PK_gedruckt()
         Zwei_Erwerber_anlegen()

@@ -226,7 +226,18 @@ Public Module Start
 
         Programm_vorbereiten()
 
+        ' frm_Hauptmenü_Load liest die DSA-Wertedateien (Analyse); danach wieder die des BJS-/MK-Modus
+        AddHandler frm_Hauptmenü.Load, AddressOf Wertedateien_des_Modus_einlesen
         Application.Run(frm_Hauptmenü)
+    End Sub
+
+    Private Sub Wertedateien_des_Modus_einlesen(sender As Object, e As EventArgs)
+        If DSA.flag_BJS_Modus Then
+            WerteDateienBJS_undAKs_einlesen(strWerteDatei_M_BJS, strWerteDatei_W_BJS)
+            AlleDisziplinen_MundW_BJS_erfassen()
+        ElseIf DSA.flag_MK_Modus Then
+            VersionWerteDateien_MK_prüfen()
+        End If
     End Sub
 
     ''' <summary>Das Programm rechnet mit Komma und deutschen Datumsangaben.</summary>

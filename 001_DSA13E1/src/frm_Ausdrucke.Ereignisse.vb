@@ -157,6 +157,8 @@ Partial Public Class frm_Ausdrucke
         If grid Is DaGr_Gruppe4 Then bySL_Gruppe = 4
         strDisziplin = CStr(grid(1, e.RowIndex).Value)
         lbl_gewählteDisziplin.Text = strDisziplin
+        ' mit einer gewählten Disziplin werden die Druckknöpfe frei (im Designer gesperrt)
+        btn_Startlisten_Drucken.Enabled = True : btn_Startlisten_Druckvorschau.Enabled = True
     End Sub
 
     Private Sub btn_Startlisten_Druckvorschau_Click(sender As Object, e As EventArgs) Handles btn_Startlisten_Druckvorschau.Click
@@ -175,6 +177,7 @@ Partial Public Class frm_Ausdrucke
                 If Val(CStr(r.Cells(0).Value)) > 0 Then r.Selected = True
             Next
         Next
+        btn_Startlisten_Drucken.Enabled = True : btn_Startlisten_Druckvorschau.Enabled = True
     End Sub
 
     Private Sub chk_Analyse_aktive_Disziplinen_CheckedChanged(sender As Object, e As EventArgs) Handles chk_Analyse_aktive_Disziplinen.CheckedChanged
@@ -369,10 +372,13 @@ Partial Public Class frm_Ausdrucke
 
     Private Sub lst_Laufzettel_AK_W_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lst_Laufzettel_AK_W.SelectedIndexChanged
         If lst_Laufzettel_AK_W.SelectedIndex >= 0 Then rdb_Laufzettel_W.Checked = True
+        ' mit einer gewählten AK werden die Druckknöpfe frei (im Designer gesperrt)
+        btn_Laufzettel_Blanko_quer_drucken.Enabled = True : btn_Laufzettel_blanko_hoch_drucken.Enabled = True
     End Sub
 
     Private Sub lst_Laufzettel_AK_M_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lst_Laufzettel_AK_M.SelectedIndexChanged
         If lst_Laufzettel_AK_M.SelectedIndex >= 0 Then rdb_Laufzettel_M.Checked = True
+        btn_Laufzettel_Blanko_quer_drucken.Enabled = True : btn_Laufzettel_blanko_hoch_drucken.Enabled = True
     End Sub
 
     Private Sub chk_nur_erwLK_Drucken_CheckedChanged(sender As Object, e As EventArgs) Handles chk_nur_erwLK_Drucken.CheckedChanged
@@ -538,6 +544,8 @@ Partial Public Class frm_Ausdrucke
     Private Sub DaGr_Prüfdatum_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DaGr_Prüfdatum.CellClick
         If e.RowIndex < 0 Then Exit Sub
         Prüfdatum = CDate(DaGr_Prüfdatum(0, e.RowIndex).Value)
+        ' mit einem gewählten Tag wird der Druckknopf frei (im Designer gesperrt)
+        btn_Prüfdatum_drucken.Enabled = True
     End Sub
 
     Private Sub btn_Prüfdatum_drucken_Click(sender As Object, e As EventArgs) Handles btn_Prüfdatum_drucken.Click

@@ -269,6 +269,8 @@ Partial Public Class frm_Bestellungen
         lbl_Abzeichen_kostenfrei.Text = If(DSA.flag_Mitglieder_Abzeichen_kostenfrei, "Abzeichen für Mitgl. kostenfrei", "Abzeichen für Mitgl. kostenpflichtig")
         tb_Vorgabe_bezahlt_am.Text = Today.ToShortDateString
         tb_Vorgabe_Urkunde_erhalten.Text = Today.ToShortDateString
+        ' Die Tabelle füllt das Formular unter der Kopfzeile (wie die Tabellen in frm_Status)
+        DaGr_Bestellungen.Size = New Size(Me.ClientSize.Width, Me.ClientSize.Height - DaGr_Bestellungen.Top)
         DaGr_Bestellungen_füllen()
     End Sub
 

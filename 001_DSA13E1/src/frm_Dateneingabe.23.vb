@@ -322,7 +322,7 @@ Partial Public Class frm_Dateneingabe
     ''' <summary>
     ''' False selects restoring from a backup that is not a zip file.
     ''' </summary>
-    Private Sub AusEinerDatensicherungToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AusEinerDatensicherungToolStripMenuItem.Click
+    Private Sub AusEinerDatensicherungToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AusEinerDatensicherungToolStripMenuItem.Click, AusEinerDatensicherungToolStripMenuItem1.Click
         Datenintegration(False)
     End Sub
 

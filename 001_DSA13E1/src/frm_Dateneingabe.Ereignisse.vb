@@ -19,6 +19,8 @@ Partial Public Class frm_Dateneingabe
         grp_BJS.Bounds = New Rectangle(85, 419, 1180, 281)
         ' Auswahllisten der Gruppeneingabe (Prüfer, Abnahmeort) öffnen sich neben den Gruppen.
         DaGr_Prüfer.Size = New System.Drawing.Size(300, 130)
+        ' Die Schalter der Neueingabe (bis 180 x 205) passen nicht in die Designer-Größe der Gruppe.
+        grp_SchalterNeueingabe.Size = New System.Drawing.Size(195, 215)
         lst_Abnahmeorte_Dateneingabe.Bounds = New Rectangle(lbl_Abnahmeort1.Left, lbl_Abnahmeort4.Bottom + 2, 200, 120)
         ' Tabelle in der schmalen Ansicht (wie btn_Tabelle_klein) rechts neben den Personendaten
         zwSizeDaGr_Erwerber = grp_Persdaten.Width - 550
@@ -782,6 +784,12 @@ Partial Public Class frm_Dateneingabe
                 Case 2 : .Prüfer2 = Kürzel : lbl_Prüfer2.Text = Kürzel
                 Case 3 : .Prüfer3 = Kürzel : lbl_Prüfer3.Text = Kürzel
                 Case 4 : .Prüfer4 = Kürzel : lbl_Prüfer4.Text = Kürzel
+                Case 5 ' Prüfer für den Schwimmnachweis (btn_Prüfer_Schwimmnachweis)
+                    Erwerber(DS).Prüfer_für_Unterschrift = Kürzel
+                    lbl_Prüfer_Schwimmnachweis.Text = Kürzel
+                    DaGr_Prüfer.Visible = False
+                    Datensatz_Change_prüfen()
+                    Exit Sub
             End Select
         End With
         Vorgabe_Prüfer = Kürzel
@@ -1217,6 +1225,15 @@ Partial Public Class frm_Dateneingabe
         If Erwerber(DS).Nachname = "|" Then Exit Sub
         Gruppen_Reset()
         Hintergund_sperren()
+        ' Die Gruppe ist im Designer zusammengeklappt: auf ihren Inhalt aufziehen.
+        Dim r As Rectangle = Rectangle.Empty
+        For Each c As Control In grp_Brief.Controls
+            r = Rectangle.Union(r, c.Bounds)
+        Next
+        grp_Brief.Bounds = New Rectangle(85, 30, r.Right + 10, r.Bottom + 10)
+        If Unterschrift_Brief = "" Then Unterschrift_Brief = Kundendaten.Name
+        Brief_Unterschrift_anzeigen()
+        lbl_Anzahl_Serienbrief.Text = DaGr_Erwerber.RowCount & " Adressen gewählt"
         grp_Brief.Visible = True
         grp_Brief.BringToFront()
     End Sub
@@ -1334,6 +1351,238 @@ Partial Public Class frm_Dateneingabe
         PD.DefaultPageSettings.Landscape = False
         btn_Druckvorschau_Click(sender, e)
         RemoveHandler PD.PrintPage, AddressOf ClassDSA.Drucken_Laufzettel_MK_Sporti
+    End Sub
+#End Region
+
+#Region "Runde 2: weitere Menüpunkte und Schalter"
+    ''' <summary>
+    ''' Prüfer für den Ausdruck des Schwimmnachweises wählen: DaGr_Prüfer öffnet sich wie bei
+    ''' lbl_Prüfer1..4, die Auswahl (Gruppe_für_Prüfer = 5) geht nach Prüfer_für_Unterschrift.
+    ''' </summary>
+    Private Sub btn_Prüfer_Schwimmnachweis_Click(sender As Object, e As EventArgs) Handles btn_Prüfer_Schwimmnachweis.Click
+        If Erwerber(DS).Nachname = "|" Or flag_Sportwerte_Eingabe Then Exit Sub
+        If DaGr_Prüfer.Visible Then
+            DaGr_Prüfer.Visible = False
+        Else
+            Gruppe_für_Prüfer = 5
+            DaGr_Prüfer.Visible = True
+            DaGr_Prüfer.BringToFront()
+        End If
+    End Sub
+
+    Private Sub btn_Urkundendatei_MouseUp(sender As Object, e As MouseEventArgs) Handles btn_Urkundendatei.MouseUp
+        If Erwerber(DS).Nachname = "|" Then Exit Sub
+        Erwerber(DS).dtUrkundendatei_geschrieben = Nothing
+        btn_Urkundendatei.Text = ""
+        Datensatz_Change_prüfen()
+    End Sub
+
+    Private Sub Feld_Enter(sender As Object, e As EventArgs) Handles cbo_Email_Anreden.Enter, tb_EMail_Fußzeile1.Enter, tb_EMail_Fußzeile2.Enter
+        CType(sender, Control).BackColor = Color.Yellow
+    End Sub
+
+    Private Sub Feld_Leave(sender As Object, e As EventArgs) Handles cbo_Email_Anreden.Leave, tb_EMail_Fußzeile1.Leave, tb_EMail_Fußzeile2.Leave
+        CType(sender, Control).BackColor = Color.White
+    End Sub
+
+    ''' <summary>
+    ''' Ausdruck Startnummer (frm_Ausdrucke.Drucken_Startnummer, A4 quer) für den aktuellen Datensatz.
+    ''' </summary>
+    Private Sub rdb_SNr_drucken_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_SNr_drucken.CheckedChanged
+        If Not rdb_SNr_drucken.Checked Then Exit Sub
+        DruckHandler_löschen()
+        btn_Druckvorschau.Enabled = True
+        btn_Drucken_Ausführen.Enabled = True
+        flag_Dokumentname_mit_Name = True
+        AddHandler PD.PrintPage, AddressOf frm_Ausdrucke.Drucken_Startnummer
+        strDruckart = "Startnummer"
+        SetPageSize(Printing.PaperKind.A4)
+        PD.DefaultPageSettings.Landscape = True
+        PD.PrinterSettings.PrinterName = cbo_Drucker.Text
+    End Sub
+
+    Private Sub rdb_Datenschutzerklärung_beh_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_Datenschutzerklärung_beh.CheckedChanged
+        If Not rdb_Datenschutzerklärung_beh.Checked Then Exit Sub
+        DruckHandler_löschen()
+        ClassProgs.CheckFormular_vorhanden(ProgVariablen.PfadFormulare, "Datenschutz_Behinderte_2024.jpg")
+        btn_Druckvorschau.Enabled = True
+        btn_Drucken_Ausführen.Enabled = True
+        flag_Dokumentname_mit_Name = True
+        AddHandler PD.PrintPage, AddressOf ClassDSA.drucken_Datenschutzerklärung_beh
+        strDruckart = "Datenschutzerklärung"
+        SetPageSize(Printing.PaperKind.A4)
+        PD.DefaultPageSettings.Landscape = False
+        PD.PrinterSettings.PrinterName = cbo_Drucker.Text
+    End Sub
+
+    ''' <summary>
+    ''' Personendaten der angezeigten Datensätze unkenntlich machen (Namen, Adresse, Bemerkungen).
+    ''' </summary>
+    Private Sub AnoymisierenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnoymisierenToolStripMenuItem.Click
+        Tabelle_bearbeiten("Datensätze anonymisieren?",
+            Function(x)
+                With Erwerber(x)
+                    .Nachname = "Nachname" & x
+                    .Vorname = "Vorname" & x
+                    .Ort = "" : .Weg = "" : .EMail = "" : .Telefon = ""
+                    .Bemerkung = "" : .Bemerkung_intern = ""
+                End With
+                Return True
+            End Function)
+    End Sub
+
+    ''' <summary>
+    ''' Eine DOSB-ID gehört zu genau einem Erwerber: bei mehrfach vergebener ID wird sie bei den
+    ''' späteren Datensätzen gelöscht.
+    ''' </summary>
+    Private Sub doppelte_löschenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles doppelte_löschenToolStripMenuItem.Click
+        Tabelle_bearbeiten("doppelte DOSB ID löschen?",
+            Function(x)
+                If Erwerber(x).intID_DOSB = 0 Then Return False
+                For y = 0 To x - 1
+                    If Erwerber(y).Nachname <> "|" And Erwerber(y).intID_DOSB = Erwerber(x).intID_DOSB Then
+                        Erwerber(x).intID_DOSB = 0
+                        Erwerber(x).strID_DOSB = ""
+                        Return True
+                    End If
+                Next
+                Return False
+            End Function)
+    End Sub
+
+    ''' <summary>
+    ''' Umorganisieren: Gruppe 1 bzw. Gruppe 2 der angezeigten Datensätze auf "Ohne Gruppe" setzen.
+    ''' </summary>
+    Private Sub btn_Gruppe_Löschen_Click(sender As Object, e As EventArgs) Handles btn_Gruppe1_Löschen.Click, btn_Gruppe2_Löschen.Click
+        Dim Gr1 As Boolean = sender Is btn_Gruppe1_Löschen
+        Tabelle_bearbeiten("Einträge Gruppe " & IIf(Gr1, "1", "2") & " löschen?",
+            Function(x)
+                If Gr1 Then Erwerber(x).Gruppe1 = "Ohne Gruppe" Else Erwerber(x).Gruppe2 = "Ohne Gruppe"
+                Return True
+            End Function)
+        ReOrganisierenToolStripMenuItem.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Alle DSA-Leistungen (Tabelle aller abgelegten Disziplinen) der angezeigten Datensätze als
+    ''' .csv Datei.
+    ''' </summary>
+    Private Sub LeistungenCsv_Click(sender As Object, e As EventArgs) Handles TrainingsergebnisseAusDerAngezeigtenTabelleInEinecsvDateiToolStripMenuItem.Click
+        If DaGr_Erwerber.RowCount = 0 Then Exit Sub
+        With SaveFileDialog1
+            .CheckPathExists = True
+            .FileName = "DSA_Leistungen_" & DSA.akt_Jahr
+            .Filter = "csv Dateien (*.csv)|*.csv"
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
+        End With
+        Dim Anzeige As New HashSet(Of Integer)
+        For i = 0 To DaGr_Erwerber.RowCount - 1
+            If DaGr_Erwerber.Rows(i).Visible Then Anzeige.Add(CInt(DaGr_Erwerber.Item(0, i).Value))
+        Next
+        Dim Anzahl As Integer = 0
+        Using sw As New IO.StreamWriter(SaveFileDialog1.FileName, False, System.Text.Encoding.UTF8)
+            sw.WriteLine("DS;Nachname;Vorname;Geburtstag;AK;Gruppe;Stufe;Disziplin;Wert;Datum;Prüfer;Abnahmeort")
+            For i = 0 To DaGr_alleDisziplinen.RowCount - 1
+                With DaGr_alleDisziplinen.Rows(i)
+                    Dim x As Integer = CInt(.Cells(0).Value)
+                    If Not Anzeige.Contains(x) Then Continue For
+                    sw.WriteLine(x & ";" & Erwerber(x).Nachname & ";" & Erwerber(x).Vorname & ";" & Erwerber(x).dtGeburt.ToShortDateString & ";" &
+                                 Erwerber(x).AK & ";" & .Cells(1).Value & ";" & .Cells(2).Value & ";" & .Cells(3).Value & ";" & .Cells(4).Value & ";" &
+                                 .Cells(5).Value & ";" & .Cells(6).Value & ";" & .Cells(7).Value)
+                    Anzahl += 1
+                End With
+            Next
+        End Using
+        MsgBox(Anzahl & " Leistungen geschrieben in:" & lf2 & SaveFileDialog1.FileName, MsgBoxStyle.Information, strPI)
+    End Sub
+
+    ''' <summary>
+    ''' Erstbefüllung mit den Erwerberdaten des KSB/SSB/RSB für die eigene Organisation
+    ''' (wie btn_Erstbefüllung der PLUS-Version für eine Sparte).
+    ''' </summary>
+    Private Sub ErstbefüllungKSBSSbToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ErstbefüllungKSBSSbToolStripMenuItem.Click
+        Gruppen_Reset()
+        ClassDSA.Erstbefüllung_DSA_digital(Kundendaten.Organisation, Kundendaten.Vereinsnummer, Kundendaten.IDNrDOSB)
+        GridErwerber_füllen()
+        Zeile_DaGr_Erwerber_wählen()
+        Datensatz_setzen()
+    End Sub
+#End Region
+
+#Region "Runde 2: Brief / Serienbrief"
+    ''' <summary>
+    ''' Unterzeichner des Briefes aus der Prüferverwaltung (Kürzel) wählen.
+    ''' </summary>
+    Private Sub btn_Brief_unterschrift_Click(sender As Object, e As EventArgs) Handles btn_Brief_unterschrift.Click
+        Dim Liste As String = ""
+        For p = 0 To DSA.maxPrüfer
+            If Prüfer(p).Kürzel <> "" And Prüfer(p).Kürzel <> "BJS" Then Liste &= Prüfer(p).Kürzel & " = " & Prüfer(p).Name & vbLf
+        Next
+        If Liste = "" Then
+            MsgBox("In der Prüferverwaltung ist noch kein Prüfer eingetragen.", MsgBoxStyle.Exclamation, strPI)
+            Exit Sub
+        End If
+        Dim Kürzel As String = UCase(Trim(InputBox("Kürzel des Unterzeichners:" & lf2 & Liste, strPI, DSA.Prüfer_Unterschrift_Brief)))
+        For p = 0 To DSA.maxPrüfer
+            If Kürzel <> "" And Prüfer(p).Kürzel = Kürzel Then
+                DSA.Prüfer_Unterschrift_Brief = Kürzel
+                Unterschrift_Brief = Prüfer(p).Name
+                Brief_Unterschrift_anzeigen()
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    Private Sub btn_Brief_Unterschrift_Reset_Click(sender As Object, e As EventArgs) Handles btn_Brief_Unterschrift_Reset.Click
+        DSA.Prüfer_Unterschrift_Brief = ""
+        Unterschrift_Brief = Kundendaten.Name
+        Brief_Unterschrift_anzeigen()
+    End Sub
+
+    Private Sub Brief_Unterschrift_anzeigen()
+        lbl_Brief_Ansprechpartner.Text = "Es unterschreibt: " & Unterschrift_Brief
+        Dim Datei As String = ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & DSA.Prüfer_Unterschrift_Brief & ".tif"
+        chk_Brief_Unterschrift_nutzen.Enabled = DSA.Prüfer_Unterschrift_Brief <> "" AndAlso IO.File.Exists(Datei)
+        If Not chk_Brief_Unterschrift_nutzen.Enabled Then chk_Brief_Unterschrift_nutzen.Checked = False
+        picBox_Prüfer_Unterschrift.ImageLocation = IIf(chk_Brief_Unterschrift_nutzen.Enabled, Datei, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Serienbrief: der Brief (Drucken_Brief_Rechnung) für jeden in der Tabelle angezeigten
+    ''' Datensatz direkt auf den Drucker; btn_Serienbrief_stoppen bricht ab.
+    ''' </summary>
+    Private Sub btn_Serienbrief_drucken_Click(sender As Object, e As EventArgs) Handles btn_Serienbrief_drucken.Click
+        If DaGr_Erwerber.RowCount = 0 Then Exit Sub
+        If MsgBox(lbl_Anzahl_Serienbrief.Text & lf2 & "Serienbrief drucken?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, strPA) = MsgBoxResult.No Then Exit Sub
+        Dim zwDS As Integer = DS
+        flag_Serienbrief_stoppen = False
+        DruckHandler_löschen()
+        AddHandler PD.PrintPage, AddressOf Drucken_Brief_Rechnung
+        strDruckart = IIf(rdb_Brief_Rechnung.Checked, "Rechnung", "Brief")
+        PD.PrinterSettings.PrinterName = cbo_Drucker.Text
+        PD.DefaultPageSettings.Landscape = False
+        lbl_Brief_in_Druck.Visible = True
+        For i = 0 To DaGr_Erwerber.RowCount - 1
+            If flag_Serienbrief_stoppen Then Exit For
+            If Not DaGr_Erwerber.Rows(i).Visible Then Continue For
+            DS = CInt(DaGr_Erwerber.Item(0, i).Value)
+            lbl_Brief_in_Druck.Text = "Gedruckt wird: " & Erwerber(DS).Nachname & ", " & Erwerber(DS).Vorname
+            Application.DoEvents()
+            PD.DocumentName = strDruckart & " " & Erwerber(DS).Nachname & ", " & Erwerber(DS).Vorname
+            PD.Print()
+        Next
+        RemoveHandler PD.PrintPage, AddressOf Drucken_Brief_Rechnung
+        lbl_Brief_in_Druck.Visible = False
+        DS = zwDS
+    End Sub
+
+    Private Sub btn_Serienbrief_stoppen_Click(sender As Object, e As EventArgs) Handles btn_Serienbrief_stoppen.Click
+        flag_Serienbrief_stoppen = True
+    End Sub
+
+    Private Sub btn_Reset_Serienbrief_Click(sender As Object, e As EventArgs) Handles btn_Reset_Serienbrief.Click
+        GridErwerber_Reset()
+        lbl_Anzahl_Serienbrief.Text = DaGr_Erwerber.RowCount & " Adressen gewählt"
     End Sub
 #End Region
 

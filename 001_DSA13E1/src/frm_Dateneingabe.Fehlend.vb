@@ -141,6 +141,11 @@ Partial Public Class frm_Dateneingabe
             chk_Beh_Endopass.Checked = .flag_beh_EndoPass
             chk_Beh_Gutachten.Checked = .flag_beh_Gutachten
             tb_Beh_GradBedinderung.Text = .byBehinderungProzent
+            lbl_Prüfer_Schwimmnachweis.Text = .Prüfer_für_Unterschrift
+            btn_Laufzettel_gedruckt.Text = IIf(.dtLaufzettelgedruckt = Nothing, "", .dtLaufzettelgedruckt.ToShortDateString)
+            btn_Prüfkarte_gedruckt.Text = IIf(.dtPrüfkartegedruckt = Nothing, "", .dtPrüfkartegedruckt.ToShortDateString)
+            btn_Urkunde_gedruckt.Text = IIf(.dtUrkundegedruckt = Nothing, "", .dtUrkundegedruckt.ToShortDateString)
+            btn_Urkundendatei.Text = IIf(.dtUrkundendatei_geschrieben = Nothing, "", .dtUrkundendatei_geschrieben.ToShortDateString)
 
             ' 0 = weiblich, 1 = männlich
             If .byGeschlecht = 1 Then btn_Geschlecht.ImageKey = "mann_48x48.ico" Else btn_Geschlecht.ImageKey = "frau_48x48.ico"
@@ -553,6 +558,8 @@ Partial Public Class frm_Dateneingabe
         RemoveHandler PD.PrintPage, AddressOf ClassDSA.Drucken_Urkunde_MK_Buch
         RemoveHandler PD.PrintPage, AddressOf ClassDSA.Drucken_Urkunde_MK_Dradavik
         RemoveHandler PD.PrintPage, AddressOf ClassDSA.Drucken_Urkunde_MK_ALROVIK_2022_A5
+        RemoveHandler PD.PrintPage, AddressOf frm_Ausdrucke.Drucken_Startnummer
+        RemoveHandler PD.PrintPage, AddressOf ClassDSA.drucken_Datenschutzerklärung_beh
     End Sub
 
     Private Sub Hilfe_anzeigen(ByVal Hilfe As String)

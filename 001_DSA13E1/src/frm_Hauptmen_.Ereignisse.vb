@@ -199,6 +199,7 @@ Partial Public Class frm_Hauptmenü
         ClassDSA.Sportwerte_einlesen(ProgVariablen.PfadDSA_Jahr)
         ClassDSA.Bestellungen_einlesen(ProgVariablen.PfadDSA_Jahr)
         ClassDSA.MODUS_setzen()
+        ClassProgs.Programmstatus_setzen()
         ClassDSA.Werte_nächstes_Jahr_vorhanden_prüfen()
         ClassDSA.FamilienUrkunden_einlesen(ProgVariablen.PfadDSA_Jahr)
         WerteDateien_erstellen_für_Analyse("Gesunde")
@@ -335,6 +336,7 @@ Partial Public Class frm_Hauptmenü
 
         Cursor = Cursors.WaitCursor
         ClassDSA.MODUS_setzen()
+        ClassProgs.Programmstatus_setzen()
         Cursor = Cursors.Default
     End Sub
 
@@ -460,6 +462,10 @@ Partial Public Class frm_Hauptmenü
             MsgBox("Bitte korrigieren Sie die E-Mail-Adresse.", vbExclamation, strPI)
             Exit Sub
         End If
+        If Not (FuncPLZ_prüfen(tb_PLZ.Text) And FuncPLZ_prüfen(tb_PLZ_Verein.Text)) Then
+            MsgBox("Bitte korrigieren Sie die Postleitzahl." & lf2 & "Eine Postleitzahl hat 5 Ziffern.", vbExclamation, strPI)
+            Exit Sub
+        End If
         If tb_Organisation.Text = "" Or cbo_LSB.Text = "" Or tb_Name.Text = "" Then
             Beep()
             MsgBox("Bitte ergänzen Sie die Pflichtdaten" & lf & "(Organisation, Landessportbund, Ansprechpartner).", vbExclamation, strPI)
@@ -522,12 +528,16 @@ Partial Public Class frm_Hauptmenü
     Private Sub PLZ_Leave(sender As Object, e As EventArgs) Handles tb_PLZ.Leave, tb_PLZ_Verein.Leave
         Dim tb As TextBox = CType(sender, TextBox)
         tb.BackColor = Color.White
-        If tb.Text <> "" And tb.Text.Length <> 5 And Not rdb_Ausland.Checked Then
+        If Not FuncPLZ_prüfen(tb.Text) Then
             Beep()
             MsgBox("Die Postleitzahl " & tb.Text & " ist ungültig." & lf2 & "Eine Postleitzahl hat 5 Ziffern.", vbExclamation, strPI)
         End If
         Kundendaten_übernehmen()
     End Sub
+
+    Private Function FuncPLZ_prüfen(strPLZ As String) As Boolean
+        Return strPLZ = "" OrElse rdb_Ausland.Checked OrElse Regex.IsMatch(strPLZ, "^\d{5}$")
+    End Function
 
     Private Sub Zahl_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tb_PLZ.KeyPress, tb_IdentNr.KeyPress
         e.KeyChar = ClassProgs.FuncCheckEingabeKey(e.KeyChar, "alleZahlen")
@@ -736,7 +746,9 @@ Partial Public Class frm_Hauptmenü
 
     Private Sub lst_Volumes_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lst_Volumes.SelectedIndexChanged
         If lst_Volumes.SelectedIndex < 0 Then Exit Sub
-        Sicherungen_suchen(CStr(lst_Volumes.SelectedItem))
+        ' erst nach dem Mausklick suchen: sonst hält die Liste die Maus, und "Suche beenden" ist nicht erreichbar
+        Dim strLaufwerk As String = CStr(lst_Volumes.SelectedItem)
+        BeginInvoke(New Action(Sub() Sicherungen_suchen(strLaufwerk)))
     End Sub
 
     Private Sub btn_Selber_Suchen_Click(sender As Object, e As EventArgs) Handles btn_Selber_Suchen.Click

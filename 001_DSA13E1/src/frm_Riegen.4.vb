@@ -65,6 +65,8 @@ Partial Public Class frm_Riegen
         If MessageBox.Show("neue Riegen bilden?", strPA, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = System.Windows.Forms.DialogResult.No Then
             Exit Sub
         End If
+        ' gebildete Riegen werden genutzt: Riegenverwaltung zeigt sie (wie die Riegenzuweisung in frm_Status)
+        flag_Riegeneinteilung_nutzen = True
 
         If rdb_Riegen_nachGeschlecht_Alter.Checked Then
             Riegen_nach_Geschlecht_und_Alter()

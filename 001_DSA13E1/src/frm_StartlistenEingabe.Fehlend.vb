@@ -3,6 +3,16 @@ Imports System.IO
 Partial Public Class frm_StartlistenEingabe
     Inherits System.Windows.Forms.Form
 
+#Region "Anzeige"
+    ''' <summary>
+    ''' Die Form ist maximiert (Designer); Load setzt trotzdem eine Größe, die Mono statt der
+    ''' maximierten übernimmt. Die Eingabegruppe liegt unter der bildschirmhohen Tabelle.
+    ''' </summary>
+    Private Sub frm_StartlistenEingabe_Shown_Bildschirm(sender As Object, e As EventArgs) Handles MyBase.Shown
+        If WindowState = FormWindowState.Maximized Then Bounds = Screen.PrimaryScreen.WorkingArea
+    End Sub
+#End Region
+
 #Region "Werteingabe"
     ''' <summary>
     ''' Enter im Eingabefeld übernimmt den Wert für die aktuelle Zeile und geht zur nächsten.
@@ -10,6 +20,28 @@ Partial Public Class frm_StartlistenEingabe
     Private Sub Mtb_Eingabe_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Mtb_Eingabe.KeyPress
         If e.KeyChar <> ChrW(13) Then Exit Sub
         e.Handled = True
+        If flag_Enter_KeyDown Then
+            flag_Enter_KeyDown = False
+            Exit Sub
+        End If
+        Wert_übernehmen()
+    End Sub
+
+    ''' <summary>
+    ''' Mono meldet Enter in der einzeiligen MaskedTextBox nicht sicher als KeyPress (erst während
+    ''' des nächsten DoEvents, trotz SuppressKeyPress): KeyDown übernimmt den Wert, das
+    ''' nachlaufende KeyPress wird über flag_Enter_KeyDown übergangen.
+    ''' </summary>
+    Private Sub Mtb_Eingabe_KeyDown(sender As Object, e As KeyEventArgs) Handles Mtb_Eingabe.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        e.SuppressKeyPress = True
+        flag_Enter_KeyDown = True
+        Wert_übernehmen()
+    End Sub
+
+    Private flag_Enter_KeyDown As Boolean
+
+    Private Sub Wert_übernehmen()
         Dim Grid As DataGridView = IIf(DSA.flag_DSA_Modus, DaGr_Erwerber, DaGr_BJS)
         If Grid.RowCount = 0 Then Exit Sub
         ' Der Wert wird ohne Maske weitergegeben (siehe frm_Dateneingabe.FuncWert_Nullen); die

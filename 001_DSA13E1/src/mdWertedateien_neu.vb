@@ -277,15 +277,22 @@ Public Module mdWertedateien_neu
     ''' Legt die Datei eines Mehrkampfes an (Aufbau wie Sportwerte_MK_speichern).
     ''' </summary>
     Public Sub Datei_MK_bilden(ByVal Pfad As String)
-        ClassDSA.Felder_BJS_dimensionieren()
+        ' MK-Tabellen (nicht die zuletzt gelesenen DSA/BJS-Tabellen) und leere Plätze, auch über byAnzahl_MK hinaus
+        VersionWerteDateien_MK_prüfen()
+        Dim n As Integer = strDisziplinMK.GetUpperBound(1), intDS As Integer = DS
+        ReDim strDisziplinMK(maxDimMK, n), strWerteMK(maxDimMK, n), intPunkteMK(maxDimMK, n), intDisziplinMK(maxDimMK, n),
+              byDisziplinAktivMK(maxDimMK, n), byGewertet(maxDimMK, n), byGruppeMK(maxDimMK, n)
         For i As Integer = 0 To DSA.maxDimDaten
             ClassDSA.BJS_DS_Reset(i)
             byMKUrkunde(i) = 0
             int_BJS_PkteBronze(i) = 0
             If Erwerber(i).intAlter >= Einstellungen.byMK_minAlter And (Einstellungen.byMK_maxAlter = 0 Or Erwerber(i).intAlter <= Einstellungen.byMK_maxAlter) Then
+                Erwerber(i).byAK = ClassDSA.ByAK_feststellen(Erwerber(i).intAlter)
+                DS = i          'Daten_Disziplin_setzen liest die Grenzen für Erwerber(DS)
                 ClassDSA.MK_Disziplinen_setzen(i)
             End If
         Next
+        DS = intDS
         ClassDSA.Sportwerte_MK_speichern()
     End Sub
 
