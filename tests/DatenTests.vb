@@ -135,6 +135,28 @@ Public Class DatenTests
                 Next
             End Sub
 
+        ' neuer Mehrkampf nach dem Start (DSA-Tabellen geladen, Plätze eines früheren BJS belegt)
+        Szenarien("daten_mk") =
+            Sub(args)
+                Pfade_setzen(args(0), 2)
+                mdWertedateien_neu.WerteDateienDSA_undAKs_einlesen()
+                Start.DSA.flag_DSA_Modus = False
+                Start.DSA.flag_MK_Modus = True
+                For i As Integer = 0 To 1
+                    Start.Erwerber(i).Nachname = "Test" : Start.Erwerber(i).byGeschlecht = 0 : Start.Erwerber(i).byAK = 12
+                    Start.strDisziplinMK(4, i) = "800m Lauf"
+                Next
+                Start.Erwerber(0).intAlter = 26
+                Start.Erwerber(1).intAlter = 12
+                Start.strMK_Bezeichnung_aus_Listfeld = "3-Kampf - 01.06.2026"
+                Start.byAnzahl_MK = 3
+                mdWertedateien_neu.Datei_MK_bilden(Start.ProgVariablen.PfadDSA_Jahr)
+                For i As Integer = 0 To 1
+                    Console.WriteLine("MK" & i & ": " & String.Join(",", Enumerable.Range(1, 4).Select(Function(p) Start.strDisziplinMK(p, i))) &
+                                      " " & Start.int_BJS_PkteBronze(i) & "/" & Start.int_BJS_PkteSilber(i) & "/" & Start.int_BJS_PkteGold(i))
+                Next
+            End Sub
+
         ' Urkunde aus den Stufen der vier Gruppen (args: Stufen "1231" und Schwimmnachweis 0/1)
         Szenarien("daten_urkunde") =
             Sub(args)
@@ -228,6 +250,13 @@ Public Class DatenTests
         Assert.Contains("GRENZEN Weitsprung: > 4,51m 5,05m 5,63m", a)
         ' in dieser Altersklasse nicht zugelassen
         Assert.Contains("GRENZEN Laufen 50m: < x  ", a)
+    End Sub
+
+    <Fact>
+    Public Sub Neuer_Mehrkampf_nimmt_die_MK_Tabelle_der_Altersklasse()
+        Dim a = Starte(Umgebung(), "daten_mk", NeuerOrdner())
+        Assert.Contains("MK0: Laufen 100m,Weitsprung,Kugelstoss 4kg, 1000/1200/1400", a)
+        Assert.Contains("MK1: Laufen 75m,Weitsprung,Wurfball 200gr, 750/950/1150", a)
     End Sub
 
     <Fact>

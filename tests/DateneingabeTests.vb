@@ -204,7 +204,10 @@ Public Class DateneingabeTests
                 ' zweite Zeile (Bauer) wählen und Wert eingeben
                 f.GetType().GetField("ZeileErwerber", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, 1)
                 Ctl(Of MaskedTextBox)(f, "Mtb_Eingabe").Text = "25"
-                Console.WriteLine("EINGETRAGEN: " & CBool(Aufrufen(f, "FuncWert_eintragen", "25")))
+                ' Enter: KeyDown trägt ein; das KeyPress, das Mono danach noch liefert, nicht ein zweites Mal
+                Aufrufen(f, "Mtb_Eingabe_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
+                Aufrufen(f, "Mtb_Eingabe_KeyPress", Nothing, New KeyPressEventArgs(ChrW(13)))
+                Console.WriteLine("ZEILE_DANACH: " & CInt(f.GetType().GetField("ZeileErwerber", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 With Start.Sportwerte(1)
                     Console.WriteLine("BAUER: " & .Disziplin3 & "|" & .Wert3 & "|" & .byStufe3 & "|" & .Prüfer3 & "|" & .AbnahmeOrt3)
                 End With
@@ -259,8 +262,8 @@ Public Class DateneingabeTests
     Public Sub Startliste_speichert_Wert_für_gewählten_Teilnehmer()
         Dim aus = Starte(Nothing, "sl_eingabe", NeuerOrdner())
         Assert.Contains("ZEILEN: 2", aus)
-        Assert.Contains("EINGETRAGEN: True", aus)
         Assert.Contains("BAUER: Seilspringen|25|2|PT|Testort", aus)
+        Assert.Contains("ZEILE_DANACH: 0", aus)
         Assert.Contains("ADLER: []", aus)
     End Sub
 

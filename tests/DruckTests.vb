@@ -1,4 +1,4 @@
-Imports System.Drawing.Printing
+﻿Imports System.Drawing.Printing
 Imports System.Reflection
 Imports DSA13_E1
 
@@ -105,6 +105,24 @@ Public Class DruckTests
     <Fact>
     Public Sub Ausdrucke_vom_Start_listen_alle_Erwerber()
         Assert.Contains("NAMEN: 2", Starte(Nothing, "ausdrucke_vom_start"))
+    End Sub
+
+    <Fact>
+    Public Sub Prüfkarte_2024_druckt_auf_das_Formularbild_aus_dem_Datenordner()
+        Zwei_Erwerber_anlegen()
+        Start.DSA.akt_Jahr = 2024
+        Start.DS = 0
+        Start.Erwerber(0).strID_DOSB = ""
+        Start.ProgVariablen.Pfade_setzen(NeuerOrdner())
+        Directory.CreateDirectory(Start.ProgVariablen.PfadFormulare)
+        Using bild As New Bitmap(20, 28), ms As New MemoryStream()
+            bild.Save(ms, Imaging.ImageFormat.Jpeg)
+            File.WriteAllBytes(Start.ProgVariablen.PfadFormulare & "Prüfkarte2024.jpg", ms.ToArray())   'wie der Download
+        End Using
+        Start.flag_PK_gedruckt = False
+
+        Assert.Equal(1, Seiten_drucken(AddressOf Start.ClassDSA.Prüfkarte_2024_drucken))
+        Assert.True(Start.flag_PK_gedruckt)
     End Sub
 
     <Fact>

@@ -63,6 +63,14 @@ Public Class HauptmenueTests
                 Jahre_ausgeben(f)
             End Sub
 
+        ' ein Jahr nach dem laufenden, für das es noch keine Wertedateien gibt
+        Szenarien("hm_neues_jahr_ohne_werte") =
+            Sub(args)
+                Dim f = Jahre_anlegen(Date.Today.Year, Date.Today.Year)
+                Aufrufen(f, "btn_neues_Jahr_Click", f, EventArgs.Empty)
+                Jahre_ausgeben(f)
+            End Sub
+
         ' args(0) = aktuelles Jahr, das gelöscht werden soll
         Szenarien("hm_jahr_loeschen") =
             Sub(args)
@@ -83,7 +91,7 @@ Public Class HauptmenueTests
                 End Try
             End Sub
 
-        ' args(0) = E-Mail des Ansprechpartners
+        ' args(0) = E-Mail des Ansprechpartners, args(1) = PLZ des Vereins (ohne: 12345)
         Szenarien("hm_kunden_speichern") =
             Sub(args)
                 Directory.CreateDirectory(Start.ProgVariablen.PfadDaten)
@@ -93,7 +101,7 @@ Public Class HauptmenueTests
                 Ctl(Of ComboBox)(f, "cbo_LSB").Text = "03 Niedersachsen"
                 Ctl(Of TextBox)(f, "tb_Name").Text = "Erika Muster"
                 Ctl(Of TextBox)(f, "tb_EMail_Ansprechpartner").Text = args(0)
-                Ctl(Of TextBox)(f, "tb_PLZ_Verein").Text = "12345"
+                Ctl(Of TextBox)(f, "tb_PLZ_Verein").Text = If(args.Length > 1, args(1), "12345")
                 Ctl(Of RadioButton)(f, "rdb_Schule").Checked = True
                 Aufrufen(f, "btn_schließen_Kundendaten_MouseDown", f, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                 Console.WriteLine("DATEI: " & File.Exists(Start.ProgVariablen.PfadDaten & "Kundendaten.txt"))
@@ -120,6 +128,14 @@ Public Class HauptmenueTests
         Assert.Contains("LISTE: 2025,2024" & vbLf, ausgabe)
         Assert.Contains("ORDNER: 2025", ausgabe)
         Assert.Contains("GESPEICHERT: 2024-2025", ausgabe)
+    End Sub
+
+    <Fact>
+    Public Sub Neues_Jahr_ohne_Wertedateien_wird_nicht_angelegt()
+        Dim ausgabe = Starte(Umgebung(), "hm_neues_jahr_ohne_werte")
+        Assert.Contains("Wertedateien für das DSA-Jahr " & (Date.Today.Year + 1), ausgabe)
+        Assert.Contains("LISTE: " & Date.Today.Year & vbLf, ausgabe)
+        Assert.DoesNotContain("ORDNER: " & (Date.Today.Year + 1), ausgabe)
     End Sub
 
     <Fact>
@@ -156,6 +172,13 @@ Public Class HauptmenueTests
     Public Sub Ungültige_EMail_wird_nicht_gespeichert()
         Dim ausgabe = Starte(Umgebung(), "hm_kunden_speichern", "erika.tsv-beispiel.de")
         Assert.Contains("E-Mail-Adresse", ausgabe)
+        Assert.Contains("DATEI: False", ausgabe)
+    End Sub
+
+    <Fact>
+    Public Sub Ungültige_Postleitzahl_wird_nicht_gespeichert()
+        Dim ausgabe = Starte(Umgebung(), "hm_kunden_speichern", "erika@tsv-beispiel.de", "1234")
+        Assert.Contains("Postleitzahl", ausgabe)
         Assert.Contains("DATEI: False", ausgabe)
     End Sub
 End Class

@@ -61,9 +61,17 @@ Public Class StartTests
                         Console.WriteLine("ORGANISATION: " & Start.Kundendaten.Organisation)
                         Console.WriteLine("ERWERBER: " & Start.Erwerber(0).Nachname)
                         Console.WriteLine("LOGIN-NUTZER: " & Start.strLoginNutzer)
+                        Console.WriteLine("WERTETABELLE: " & Start.strVersionWertedateien(0))
                         For Each d In {"DSAEinstellungen.txt", "Einstellungen.txt", "Kundendaten.txt"}
                             Console.WriteLine("DATEI " & d & ": " & File.Exists(Start.ProgVariablen.PfadDaten & d))
                         Next
+                        If args(0) = "bjs" Then
+                            ' nächster Start im BJS-Modus (BJS.txt vorhanden: keine Rückfrage)
+                            Start.DSA.flag_DSA_Modus = False
+                            Start.DSA.flag_BJS_Modus = True
+                            Start.ClassDSA.DSAEinstellungen_speichern()
+                            Start.ClassDSA.Sportwerte_BJS_speichern()
+                        End If
                         If args(0) = "1" OrElse args(0) = "login" Then
                             Start.Kundendaten.Organisation = "TSV TESTSTADT"
                             Start.ClassProgs.Kundendaten_speichern()
@@ -107,6 +115,16 @@ Public Class StartTests
         Assert.Contains("ORGANISATION: TSV TESTSTADT", ausgabe)
         Assert.Contains("ERWERBER: Muster" & vbLf, ausgabe)
         Assert.DoesNotContain("LOGIN: sichtbar", ausgabe)
+    End Sub
+
+    <Fact>
+    Public Sub Start_im_BJS_Modus_endet_mit_den_BJS_Wertetabellen()
+        Dim umg = Umgebung()
+        Starte(umg, "start_main", "bjs")
+
+        Dim ausgabe = Starte(umg, "start_main", "2")
+        Assert.Contains("HAUPTMENÜ: True", ausgabe)
+        Assert.Contains("WERTETABELLE: Wertedatei BJS", ausgabe)
     End Sub
 
     <Fact>

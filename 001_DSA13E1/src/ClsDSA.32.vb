@@ -37,7 +37,7 @@ Partial Public Class ClsDSA
 
         ClassProgs.Zip_Datei_löschen()
         ' End stops this process at once, so the new instance must be started first.
-        Process.Start(ProgVariablen.PfadProgramm + "\" + "DSA13_E1.exe")
+        Process.Start(System.IO.Path.Combine(ProgVariablen.PfadProgramm, "DSA13_E1.exe"))
 
         End
 

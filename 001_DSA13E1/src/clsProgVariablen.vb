@@ -58,16 +58,18 @@ Public Class clsProgVariablen
 
     ''' <summary>Setzt alle Pfade unterhalb des Stammordners (mit oder ohne "\" am Ende).</summary>
     Public Sub Pfade_setzen(Stamm As String)
-        PfadFirma = Stamm.TrimEnd("\"c, "/"c) & "\"
-        PfadProgrammverzeichnis = PfadFirma & "DSA13_E1\"
-        PfadDaten = PfadProgrammverzeichnis & "Daten\"
-        PfadDSA_Jahr = PfadDaten & Start.DSA.akt_Jahr & "\"
-        PfadHistorie = PfadDaten & "Historie\"
-        PfadStartlisten = PfadDSA_Jahr & "Startlisten\"
-        PfadWertedateien = PfadDaten & "Wertedateien\"
-        PfadFormulare = PfadDaten & "Formulare\"
+        ' Trenner des Systems: Image.FromFile (libgdiplus) nimmt unter Linux keinen "\" an
+        Dim t As String = System.IO.Path.DirectorySeparatorChar
+        PfadFirma = Stamm.TrimEnd("\"c, "/"c) & t
+        PfadProgrammverzeichnis = PfadFirma & "DSA13_E1" & t
+        PfadDaten = PfadProgrammverzeichnis & "Daten" & t
+        PfadDSA_Jahr = PfadDaten & Start.DSA.akt_Jahr & t
+        PfadHistorie = PfadDaten & "Historie" & t
+        PfadStartlisten = PfadDSA_Jahr & "Startlisten" & t
+        PfadWertedateien = PfadDaten & "Wertedateien" & t
+        PfadFormulare = PfadDaten & "Formulare" & t
         PfadHilfedatei = PfadProgrammverzeichnis & "DSA13_E1.chm"
-        If String.IsNullOrEmpty(PfadSicherung) Then PfadSicherung = PfadFirma & "Datensicherungen\"
+        If String.IsNullOrEmpty(PfadSicherung) Then PfadSicherung = PfadFirma & "Datensicherungen" & t
         PfadFernwartung = PfadFirma & "Fernwartung.exe"
         PfadDaten_besteDisziplinen = PfadDaten & "besteDisziplinen.txt"
         PfadDaten_alleDisziplinen = PfadDaten & "alleDisziplinen.txt"

@@ -688,6 +688,8 @@ Partial Public Class frm_Ausdrucke
                 Drucken_Einzelstartlisten_DSA(strDisziplin, bySL_Gruppe)
             End If
             If DaGr_DisziplinDrucken.RowCount = 0 Then Continue For
+            ' die gedruckte Liste wird zur Startliste der Startlisten-Eingabe (Vorschau nur auf Wunsch)
+            If Not flag_Vorschau Or chk_Startliste_bei_Druckvorschau_erstellen.Checked Then Startliste_speichern()
 
             ' Kurzstrecken: je eine Liste für Start und Ziel
             Dim Durchgänge As Integer = 1
@@ -707,6 +709,29 @@ Partial Public Class frm_Ausdrucke
             Next
         Next
         strKurzStreckeLaufArt = ""
+    End Sub
+
+    ''' <summary>
+    ''' Startliste als SL_<nächste freie Nr>.txt in PfadStartlisten speichern, so wie
+    ''' frm_StartlistenEingabe sie liest: Datum (später "OK"), für, Anzahl, Disziplin, je Zeile ein DS, "*"
+    ''' </summary>
+    Private Sub Startliste_speichern()
+        Directory.CreateDirectory(ProgVariablen.PfadStartlisten)
+        lgStartlistenNr = 1
+        Do While File.Exists(ProgVariablen.PfadStartlisten & "SL_" & lgStartlistenNr & ".txt")
+            lgStartlistenNr += 1
+        Loop
+        Using sw As New StreamWriter(ProgVariablen.PfadStartlisten & "SL_" & lgStartlistenNr & ".txt", False, System.Text.Encoding.Default)
+            sw.WriteLine(Now.ToShortDateString)
+            sw.WriteLine(If(String.IsNullOrEmpty(strBezeichnung_für_Startlisten), "alle", strBezeichnung_für_Startlisten))
+            sw.WriteLine(DaGr_DisziplinDrucken.RowCount)
+            sw.WriteLine(strDisziplin)
+            For Each r As DataGridViewRow In DaGr_DisziplinDrucken.Rows
+                sw.WriteLine(r.Cells(0).Value)
+            Next
+            sw.WriteLine("*")
+        End Using
+        flag_DaGr_Startliste_gefüllt = False   ' die Startlisten-Eingabe liest die Liste neu ein
     End Sub
 
     Private Sub Drucken_SL_Zeitergebnis(sender As Object, e As PrintPageEventArgs)
@@ -743,7 +768,7 @@ Partial Public Class frm_Ausdrucke
         Dim strKopf() As String
 
         ClassDSA.Drucken_Kopf(e, 5, intDruckSeite, strFilterGS & "  " & strFilterAK & "  " & strFilterSpartenfürDruck,
-                              strDisziplin & strKurzStreckeLaufArt)
+                              strDisziplin & strKurzStreckeLaufArt & If(lgStartlistenNr > 0, "   SL-Nr. " & lgStartlistenNr, ""))
         ClassDSA.DemoDruck(e, False, False)
         e.Graphics.PageUnit = GraphicsUnit.Millimeter
         intDruckSeite += 1

@@ -195,6 +195,7 @@ Partial Public Class frm_Hauptmenü
         DSA.akt_Jahr = intJahr
         ProgVariablen.PfadDSA_Jahr = ProgVariablen.PfadDaten & intJahr & "\"
         Cursor = Cursors.WaitCursor
+        If DSA.flag_DSA_Modus Then VersionWerteDateien_DSA_prüfen()       'Wertedateien des Jahres bereitstellen, wie beim Start
         ClassDSA.Erwerber_einlesen(ProgVariablen.PfadDSA_Jahr)
         ClassDSA.Sportwerte_einlesen(ProgVariablen.PfadDSA_Jahr)
         ClassDSA.Bestellungen_einlesen(ProgVariablen.PfadDSA_Jahr)
@@ -236,6 +237,12 @@ Partial Public Class frm_Hauptmenü
             Exit Sub
         End If
         Dim intNeuesJahr As Integer = DSA.AuswertungBIS + 1
+        If DSA.flag_DSA_Modus And intNeuesJahr > Date.Today.Year And
+           Not File.Exists(ProgVariablen.PfadWertedateien & "Werte_M_DSA_" & intNeuesJahr & ".txt") Then
+            MsgBox("Die Wertedateien für das DSA-Jahr " & intNeuesJahr & " sind noch nicht vorhanden." & lf2 &
+                   "Bitte suchen Sie zuerst ein Update (Schalter ""Update suchen"").", vbExclamation, strPI)
+            Exit Sub
+        End If
         If MsgBox("Das DSA-Jahr " & intNeuesJahr & " anlegen?" & lf2 &
                   "Die Teilnehmer werden übernommen, Sportwerte und Bestellungen beginnen leer.",
                   vbQuestion + vbYesNo + vbDefaultButton2, strPA) = vbNo Then Exit Sub
@@ -451,6 +458,7 @@ Partial Public Class frm_Hauptmenü
     Private Sub btn_Kundendaten_Click(sender As Object, e As EventArgs) Handles btn_Kundendaten.Click
         btn_Kundendaten.BackColor = Color.LightGreen
         Kundendaten_setzen()
+        If LSBNr = LSB.NRW Then CBO_NRW_SSV_setzen() Else lbl_SSV.Visible = cbo_NRW_SSV.Visible
         grp_Kundendaten.Visible = True
         grp_Kundendaten.BringToFront()
         tb_Organisation.Focus()
@@ -690,8 +698,8 @@ Partial Public Class frm_Hauptmenü
             .FileName = ""
             If .ShowDialog() <> DialogResult.OK Then Exit Sub
             Try
-                Using img As Image = Image.FromFile(.FileName)
-                    img.Save(ProgVariablen.PfadDaten & "Logo_Kunde.png", Imaging.ImageFormat.Png)
+                Using img As Image = Image.FromFile(.FileName), fs As New FileStream(ProgVariablen.PfadDaten & "Logo_Kunde.png", FileMode.Create)
+                    img.Save(fs, Imaging.ImageFormat.Png)
                 End Using
             Catch ex As Exception
                 MsgBox("Die Datei" & lf2 & .FileName & lf2 & "ist kein lesbares Bild.", vbExclamation, strPI)
