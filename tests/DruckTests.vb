@@ -100,6 +100,68 @@ Public Class DruckTests
                 Aufrufen(f, "btn_alleDatensätze_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                 Console.WriteLine("NAMEN: " & Grid(f, "DaGr_Namen").RowCount)
             End Sub
+
+        ' Startliste: der Druck schreibt SL_<nächste freie Nr>.txt, die Startlisten-Eingabe liest sie ein
+        Szenarien("startliste_drucken_einlesen") =
+            Sub(args)
+                Zwei_Erwerber_anlegen()
+                Start.ProgVariablen.Pfade_setzen(args(0))
+                For gs As Integer = 0 To 2
+                    Start.maxDisziplinen(gs) = 0
+                    Start.strSportDisziplin(gs, 0) = "Seilspringen" : Start.byGruppe(gs, 0) = 4 : Start.byStartlistenvordruck(gs, 0) = 1
+                    Start.strVergleich(gs, 0) = ">" : Start.strFormat(gs, 0) = "##"
+                    Start.strBedingungBronze(gs, 0, 10) = "22" : Start.strBedingungSilber(gs, 0, 10) = "25" : Start.strBedingungGold(gs, 0, 10) = "28"
+                Next
+                Dim f As New frm_Ausdrucke()
+                For ds As Integer = 0 To 1
+                    Start.Erwerber(ds).flag_verbessern = True
+                    Zeile_Namen(f, ds)
+                Next
+                ' Drucker des Hauptmenüs (wie vom Start); gedruckt wird auf eine Bitmap statt über den Spooler
+                Dim forms = GetType(Start).Assembly.GetType("DSA13_E1.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+                Dim hm = CType(forms.GetType().GetProperty("frm_Hauptmenü").GetValue(forms), Form)
+                hm.Controls.Find("cbo_Drucker", True)(0).Text = New PrinterSettings().PrinterName
+                AddHandler Start.PD.BeginPrint, Sub() Start.PD.PrintController = New Bilddruck()
+                Dim g4 = Grid(f, "DaGr_Gruppe4")
+                g4.Rows.Add(2, "Seilspringen")
+                Aufrufen(f, "DaGr_Gruppe_CellClick", g4, New DataGridViewCellEventArgs(1, 0))
+                Aufrufen(f, "btn_Startlisten_Drucken_Click", Nothing, EventArgs.Empty)
+                Aufrufen(f, "btn_Startlisten_Drucken_Click", Nothing, EventArgs.Empty)
+                Console.WriteLine("DATEIEN: " & String.Join(",", Directory.GetFiles(Start.ProgVariablen.PfadStartlisten).Select(Function(d) Path.GetFileName(d)).OrderBy(Function(d) d)))
+
+                Start.DefaultPrüfer_Startliste = "Prüfer Test"
+                Dim s As New frm_StartlistenEingabe()
+                s.Show()
+                Dim Tabelle = Function(name As String) CType(s.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(s), DataGridView)
+                Dim sl = Tabelle("DaGr_Startlisten")
+                sl.Rows.Add("", 2, "", "", "")
+                sl.CurrentCell = sl.Item(1, 0)
+                Aufrufen(s, "DaGr_Startlisten_CellClick", sl, New DataGridViewCellEventArgs(1, 0))
+                Dim er = Tabelle("DaGr_Erwerber")
+                For z As Integer = 0 To er.RowCount - 1
+                    Console.WriteLine("ZEILE: " & CStr(er(0, z).Value) & "|" & CStr(er(6, z).Value))
+                Next
+            End Sub
+    End Sub
+
+    ''' <summary>Druckt auf eine Bitmap statt über den Spooler (PD.Print im Test).</summary>
+    Private Class Bilddruck
+        Inherits PrintController
+        Private ReadOnly bmp As New Bitmap(827, 1169)
+        Public Overrides Function OnStartPage(document As PrintDocument, e As PrintPageEventArgs) As Graphics
+            Dim g As Graphics = Graphics.FromImage(bmp)
+            GetType(PrintPageEventArgs).GetMethod("SetGraphics", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(e, {g})
+            Return g
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub Gedruckte_Startliste_liest_die_Startlisteneingabe_ein()
+        If Not Drucker_installiert() Then Return
+        Dim aus = Starte(Nothing, "startliste_drucken_einlesen", NeuerOrdner())
+        Assert.Contains("DATEIEN: SL_1.txt,SL_2.txt", aus)
+        Assert.Contains("ZEILE: 1|Beispiel, Berta", aus)
+        Assert.Contains("ZEILE: 0|Muster, Max", aus)
     End Sub
 
     <Fact>
