@@ -181,6 +181,24 @@ Public Class DateneingabeTests
                 Console.WriteLine("GESPEICHERT: [" & Start.Sportwerte(0).Disziplin2 & "]")
             End Sub
 
+        ' Wert getippt wie im Formular: die "0" (Eingabeaufforderung der Maske) bleibt im Wert
+        Szenarien("de_getippt") =
+            Sub(args)
+                Daten_anlegen(2, args(0))
+                Erwerber_setzen(0, "Adler")
+                Start.DS = 0
+                Dim f As New frm_Dateneingabe()
+                f.Datensatz_setzen()
+                Aufrufen(f, "Gruppe_wählen", CByte(3))
+                Aufrufen(f, "Disziplin_wählen", "Seilspringen")
+                Dim feld = Ctl(Of MaskedTextBox)(f, "mTb_Werte3")
+                For Each c As Char In "30"
+                    GetType(MaskedTextBox).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(feld, {New KeyPressEventArgs(c)})
+                Next
+                Aufrufen(f, "mTb_Werte_KeyDown", feld, New KeyEventArgs(Keys.Enter))
+                Console.WriteLine("G3: " & Start.Sportwerte(0).Wert3 & "|" & Start.Sportwerte(0).byStufe3)
+            End Sub
+
         ' Startliste: Wert für den gewählten Teilnehmer
         Szenarien("sl_eingabe") =
             Sub(args)
@@ -256,6 +274,12 @@ Public Class DateneingabeTests
         Assert.Contains("außerhalb der normalen Bandbreite", aus)
         Assert.Contains("ANGENOMMEN: False", aus)
         Assert.Contains("GESPEICHERT: []", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Getippte_Null_bleibt_im_Wert()
+        Dim aus = Starte(Nothing, "de_getippt", NeuerOrdner())
+        Assert.Contains("G3: 30|3", aus)
     End Sub
 
     <Fact>

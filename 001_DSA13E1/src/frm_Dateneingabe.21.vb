@@ -533,6 +533,7 @@ Partial Public Class frm_Dateneingabe
                 ' The mask is set after Daten_Disziplin_setzen has run for this discipline, and
                 ' the text after the mask, so the stored value is shown in the current format.
                 .Mask = textformat
+                .TextMaskFormat = MaskFormat.IncludePromptAndLiterals ' Mono setzt es mit der Maske zurück
                 .Text = strWerteMK(Index_BJS, DS)
                 ' The whole value is selected, so typing replaces it.
                 .SelectionStart = 0
@@ -624,6 +625,7 @@ Partial Public Class frm_Dateneingabe
                             .Focus()
 
                             .Mask = textformat
+                            .TextMaskFormat = MaskFormat.IncludePromptAndLiterals ' Mono setzt es mit der Maske zurück
                             .Text = strWerteMK(Index_BJS, DS)
                             .SelectionStart = 0
                             .SelectionLength = .TextLength

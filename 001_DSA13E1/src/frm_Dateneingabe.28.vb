@@ -42,6 +42,7 @@ Partial Public Class frm_Dateneingabe
                 ' The mask is set before Text, so the stored value is applied under the mask of
                 ' the newly selected discipline.
                 .Mask = textformat
+                .TextMaskFormat = MaskFormat.IncludePromptAndLiterals ' Mono setzt es mit der Maske zurück
                 .Text = strWerteMK(Index_BJS, DS)
                 .SelectionStart = 0
                 .SelectionLength = .TextLength
@@ -113,6 +114,7 @@ Partial Public Class frm_Dateneingabe
                 ClassDSA.Daten_Disziplin_setzen(strDisziplinMK(Index_BJS, DS))
                 .Focus()
                 .Mask = textformat
+                .TextMaskFormat = MaskFormat.IncludePromptAndLiterals ' Mono setzt es mit der Maske zurück
                 .Text = strWerteMK(Index_BJS, DS)
                 .SelectionStart = 0
                 .SelectionLength = .TextLength

@@ -602,6 +602,7 @@ Partial Public Class frm_Dateneingabe
         With Werte_Feld(Gruppe)
             .PromptChar = "0"c
             .Mask = textformat
+            .TextMaskFormat = MaskFormat.IncludePromptAndLiterals ' Mono setzt es mit der Maske zurück
             If Disziplin = zwstrDisziplin Then .Text = zwstrWerte Else .Text = ""
             .Enabled = True
             .BackColor = Color.Yellow
@@ -667,23 +668,10 @@ Partial Public Class frm_Dateneingabe
 
     Private Function Wert_aus_Feld_übernehmen() As Boolean
         If Not flag_Wert_offen Then Return True
-        Dim Wert As String = FuncWert_Nullen(Werte_Feld(Gruppe).Text, Werte_Feld(Gruppe).Mask)
+        Dim Wert As String = Werte_Feld(Gruppe).Text
         If Wert = zwstrWerte And strDisziplin = zwstrDisziplin Then Return True
         flag_Wert_offen = Not FuncWert_übernehmen(Gruppe, Wert)
         Return Not flag_Wert_offen
-    End Function
-
-    ''' <summary>
-    ''' Unter Mono wird die eingetippte Eingabeaufforderung "0" einer Maske als Leerzeichen
-    ''' übernommen ("3min 2 sec"); an Ziffernstellen der Maske wird daraus wieder "0".
-    ''' </summary>
-    Friend Function FuncWert_Nullen(ByVal Wert As String, ByVal Maske As String) As String
-        If String.IsNullOrEmpty(Maske) OrElse Wert.Length <> Maske.Length Then Return Wert
-        Dim c() As Char = Wert.ToCharArray
-        For i = 0 To c.Length - 1
-            If c(i) = " "c And "#09".Contains(Maske(i)) Then c(i) = "0"c
-        Next
-        Return New String(c)
     End Function
 
     Friend Function FuncWert_übernehmen(ByVal Gr As Byte, ByVal Wert As String) As Boolean

@@ -219,6 +219,7 @@ Partial Public Class frm_StartlistenEingabe
             If strSportwert = "" Then strSportwert = "0"
             ' The mask is set before the text, so the text is formatted by this mask.
             .Mask = textformat
+            .TextMaskFormat = MaskFormat.IncludePromptAndLiterals ' Mono setzt es mit der Maske zurück
             .Text = strSportwert
             .Focus()
             .SelectAll()

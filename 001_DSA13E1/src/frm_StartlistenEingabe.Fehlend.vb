@@ -44,9 +44,9 @@ Partial Public Class frm_StartlistenEingabe
     Private Sub Wert_übernehmen()
         Dim Grid As DataGridView = IIf(DSA.flag_DSA_Modus, DaGr_Erwerber, DaGr_BJS)
         If Grid.RowCount = 0 Then Exit Sub
-        ' Der Wert wird ohne Maske weitergegeben (siehe frm_Dateneingabe.FuncWert_Nullen); die
-        ' nächste Zeile setzt die Maske wieder (Textfeld_füllen).
-        Dim Wert As String = frm_Dateneingabe.FuncWert_Nullen(Mtb_Eingabe.Text, Mtb_Eingabe.Mask)
+        ' Der Wert wird ohne Maske weitergegeben; die nächste Zeile setzt die Maske wieder
+        ' (Textfeld_füllen).
+        Dim Wert As String = Mtb_Eingabe.Text
         Mtb_Eingabe.Mask = ""
         Mtb_Eingabe.PromptChar = "_"c
         Mtb_Eingabe.Text = Wert
@@ -61,6 +61,7 @@ Partial Public Class frm_StartlistenEingabe
             nächste_Zeile()
         Else
             Mtb_Eingabe.Mask = textformat
+            Mtb_Eingabe.TextMaskFormat = MaskFormat.IncludePromptAndLiterals ' Mono setzt es mit der Maske zurück
             Mtb_Eingabe.Text = Wert
             Mtb_Eingabe.Focus()
             Mtb_Eingabe.SelectAll()
