@@ -376,6 +376,19 @@ Public Module Start
         End Try
     End Function
 
+    ''' <summary>
+    ''' Hilfe für die Formulare ohne eigene Hilfe_anzeigen (wie frm_Einstellungen.Hilfe_anzeigen):
+    ''' Zahlen sind Themen-IDs der Hilfedatei, alles andere ein Stichwort.
+    ''' </summary>
+    Public Sub Hilfe_anzeigen(ByVal Hilfe As String)
+        Beep()
+        If IsNumeric(Hilfe) Then
+            Help.ShowHelp(Form.ActiveForm, ProgVariablen.PfadHilfedatei, HelpNavigator.TopicId, Hilfe)
+        Else
+            Help.ShowHelp(Form.ActiveForm, ProgVariablen.PfadHilfedatei, HelpNavigator.KeywordIndex, Hilfe)
+        End If
+    End Sub
+
     ''' <summary>Unerwartete Fehler werden gemeldet, das Programm läuft weiter.</summary>
     Private Sub Programmfehler_melden(sender As Object, e As ThreadExceptionEventArgs)
         MsgBox("Es ist ein unerwarteter Fehler aufgetreten:" & lf2 & e.Exception.Message & lf2 &

@@ -19,14 +19,6 @@ Partial Public Class frm_Ausdrucke
     Private listBestenliste_gesamt As New List(Of String())
 
 #Region "Hilfe"
-    Private Sub Hilfe_anzeigen(ByVal Hilfe As String)
-        Beep()
-        If IsNumeric(Hilfe) Then
-            Help.ShowHelp(Me, ProgVariablen.PfadHilfedatei, HelpNavigator.TopicId, Hilfe)
-        Else
-            Help.ShowHelp(Me, ProgVariablen.PfadHilfedatei, HelpNavigator.KeywordIndex, Hilfe)
-        End If
-    End Sub
 #End Region
 
 #Region "Filter: Sparten / Gruppen / Riegen und Ordnung"

@@ -562,15 +562,6 @@ Partial Public Class frm_Dateneingabe
         RemoveHandler PD.PrintPage, AddressOf ClassDSA.drucken_Datenschutzerklärung_beh
     End Sub
 
-    Private Sub Hilfe_anzeigen(ByVal Hilfe As String)
-        Beep()
-        If IsNumeric(Hilfe) Then
-            Help.ShowHelp(Me, ProgVariablen.PfadHilfedatei, HelpNavigator.TopicId, Hilfe)
-        Else
-            Help.ShowHelp(Me, ProgVariablen.PfadHilfedatei, HelpNavigator.KeywordIndex, Hilfe)
-        End If
-    End Sub
-
     Function FuncFormular_vorhanden_prüfen(ByVal Pfad As String) As Boolean
         If File.Exists(Pfad) Then Return True
         Beep()

@@ -121,16 +121,6 @@ Partial Public Class frm_Hauptmenü
 
 #Region "Hilfe"
 
-    Private Sub Hilfe_anzeigen(Hilfe As String)
-        Beep()
-        ' Zahlen sind Themen-IDs der Hilfedatei, alles andere ein Stichwort.
-        If IsNumeric(Hilfe) = True Then
-            Help.ShowHelp(Me, ProgVariablen.PfadHilfedatei, HelpNavigator.TopicId, Hilfe)
-        Else
-            Help.ShowHelp(Me, ProgVariablen.PfadHilfedatei, HelpNavigator.KeywordIndex, Hilfe)
-        End If
-    End Sub
-
     Private Sub btn_Hilfe_Click(sender As Object, e As EventArgs) Handles btn_Hilfe.Click
         Hilfe_anzeigen("allgemeine Hinweise")
     End Sub

@@ -23,15 +23,6 @@ Partial Public Class frm_Riegen
         If Einstellungen.maxRiegen_Teilnehmer > 0 Then tb_maxAnzahl_Riege.Text = Einstellungen.maxRiegen_Teilnehmer.ToString
     End Sub
 
-    Private Sub Hilfe_anzeigen(ByVal Hilfe As String)
-        Beep()
-        If IsNumeric(Hilfe) Then
-            Help.ShowHelp(Me, ProgVariablen.PfadHilfedatei, HelpNavigator.TopicId, Hilfe)
-        Else
-            Help.ShowHelp(Me, ProgVariablen.PfadHilfedatei, HelpNavigator.KeywordIndex, Hilfe)
-        End If
-    End Sub
-
     Private Sub DruckHandler_löschen()
         frm_Dateneingabe.DruckHandler_löschen()
         frm_Ausdrucke.DruckHandler_löschen()
