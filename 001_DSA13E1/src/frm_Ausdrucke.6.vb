@@ -13,8 +13,6 @@ Partial Public Class frm_Ausdrucke
 
 #Region "Rückmeldung mal löschen"
     Sub DruckHandler_löschen()
-        ' eine Druckvorschau (Mono) lässt ihren Controller an PD: sonst druckt der nächste Druck in die alte Vorschau
-        Start.PD.PrintController = New System.Drawing.Printing.StandardPrintController
         frm_Dateneingabe.DruckHandler_löschen()
         RemoveHandler Start.PD.PrintPage, AddressOf frm_Dateneingabe.Drucken_Leistungsnachweis
         RemoveHandler Start.PD.PrintPage, AddressOf ClassDSA.Drucken_PK_MK_2015

@@ -521,6 +521,8 @@ Partial Public Class frm_Dateneingabe
     ''' Löst alle PrintPage-Handler, die diese Form an PD hängt.
     ''' </summary>
     Public Sub DruckHandler_löschen()
+        ' eine Druckvorschau (Mono) lässt ihren Controller an PD: sonst druckt der nächste Druck in die alte Vorschau
+        Start.PD.PrintController = New System.Drawing.Printing.StandardPrintController
         RemoveHandler PD.PrintPage, AddressOf ClassDSA.Druck_Datensatz
         RemoveHandler PD.PrintPage, AddressOf ClassDSA.Drucken_Familienwertung
         RemoveHandler PD.PrintPage, AddressOf ClassDSA.Drucken_Laufzettel_hoch
