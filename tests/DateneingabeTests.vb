@@ -7,10 +7,6 @@ Imports DSA13_E1
 ''' </summary>
 Public Class DateneingabeTests
 
-    Private Shared Function Ctl(Of T)(f As Object, name As String) As T
-        Return CType(f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f), T)
-    End Function
-
     ''' <summary>
     ''' Freie Datensätze (Nachname "|"), Pfade im Testordner und eine kleine Wertetabelle: je Gruppe
     ''' eine Disziplin, gleiche Grenzen für W und M und alle Altersklassen.

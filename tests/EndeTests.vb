@@ -24,7 +24,6 @@ Public Class EndeTests
 
     <Fact>
     Public Sub Programm_beenden_sichert_die_Daten_und_beendet_das_Programm()
-        Dim umg As New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", Path.Combine(NeuerOrdner(), "DorteTix")}}
-        Assert.Contains("MAIN ZURÜCK, DATEN.ZIP: True", Starte(umg, "ende"))
+        Assert.Contains("MAIN ZURÜCK, DATEN.ZIP: True", Starte(Umgebung_mit_Datenpfad(), "ende"))
     End Sub
 End Class

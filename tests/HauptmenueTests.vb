@@ -7,10 +7,6 @@ Imports DSA13_E1
 ''' </summary>
 Public Class HauptmenueTests
 
-    Private Shared Function Ctl(Of T)(f As Object, name As String) As T
-        Return CType(f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f), T)
-    End Function
-
     ''' <summary>Die Standardinstanz (My.Forms.frm_Hauptmenü), mit der auch ClsDSA arbeitet.</summary>
     Private Shared Function Hauptmenü() As Form
         Dim myProject = GetType(Start).Assembly.GetType("DSA13_E1.My.MyProject")
@@ -118,13 +114,9 @@ Public Class HauptmenueTests
             End Sub
     End Sub
 
-    Private Shared Function Umgebung() As Dictionary(Of String, String)
-        Return New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", Path.Combine(NeuerOrdner(), "DorteTix")}}
-    End Function
-
     <Fact>
     Public Sub Neues_Jahr_legt_Ordner_an_und_setzt_es_oben_in_die_Liste()
-        Dim ausgabe = Starte(Umgebung(), "hm_neues_jahr")
+        Dim ausgabe = Starte(Umgebung_mit_Datenpfad(), "hm_neues_jahr")
         Assert.Contains("LISTE: 2025,2024" & vbLf, ausgabe)
         Assert.Contains("ORDNER: 2025", ausgabe)
         Assert.Contains("GESPEICHERT: 2024-2025", ausgabe)
@@ -132,7 +124,7 @@ Public Class HauptmenueTests
 
     <Fact>
     Public Sub Neues_Jahr_ohne_Wertedateien_wird_nicht_angelegt()
-        Dim ausgabe = Starte(Umgebung(), "hm_neues_jahr_ohne_werte")
+        Dim ausgabe = Starte(Umgebung_mit_Datenpfad(), "hm_neues_jahr_ohne_werte")
         Assert.Contains("Wertedateien für das DSA-Jahr " & (Date.Today.Year + 1), ausgabe)
         Assert.Contains("LISTE: " & Date.Today.Year & vbLf, ausgabe)
         Assert.DoesNotContain("ORDNER: " & (Date.Today.Year + 1), ausgabe)
@@ -140,7 +132,7 @@ Public Class HauptmenueTests
 
     <Fact>
     Public Sub Jahr_löschen_entfernt_das_neueste_Jahr()
-        Dim ausgabe = Starte(Umgebung(), "hm_jahr_loeschen", "2024")
+        Dim ausgabe = Starte(Umgebung_mit_Datenpfad(), "hm_jahr_loeschen", "2024")
         Assert.Contains("LISTE: 2023,2022" & vbLf, ausgabe)
         Assert.DoesNotContain("ORDNER: 2024", ausgabe)
         Assert.Contains("GESPEICHERT: 2022-2023", ausgabe)
@@ -148,7 +140,7 @@ Public Class HauptmenueTests
 
     <Fact>
     Public Sub Jahr_in_der_Mitte_wird_nicht_gelöscht()
-        Dim ausgabe = Starte(Umgebung(), "hm_jahr_loeschen", "2023")
+        Dim ausgabe = Starte(Umgebung_mit_Datenpfad(), "hm_jahr_loeschen", "2023")
         Assert.Contains("nur das neueste oder das älteste", ausgabe)
         Assert.Contains("LISTE: 2024,2023,2022" & vbLf, ausgabe)
         Assert.Contains("ORDNER: 2023", ausgabe)
@@ -156,13 +148,13 @@ Public Class HauptmenueTests
 
     <Fact>
     Public Sub Moduswechsel_setzt_und_speichert_die_Modusflags()
-        Dim ausgabe = Starte(Umgebung(), "hm_modus")
+        Dim ausgabe = Starte(Umgebung_mit_Datenpfad(), "hm_modus")
         Assert.Contains("MODUS: DSA=False BJS=False MK=True", ausgabe)
     End Sub
 
     <Fact>
     Public Sub Vereinsdaten_überstehen_einen_Neustart()
-        Dim umg = Umgebung()
+        Dim umg = Umgebung_mit_Datenpfad()
         Assert.Contains("DATEI: True", Starte(umg, "hm_kunden_speichern", "erika@tsv-beispiel.de"))
         Dim ausgabe = Starte(umg, "hm_kunden_lesen")
         Assert.Contains("ORG: TSV Beispielstadt | 03 Niedersachsen | erika@tsv-beispiel.de | 12345 | Schule=True", ausgabe)
@@ -170,14 +162,14 @@ Public Class HauptmenueTests
 
     <Fact>
     Public Sub Ungültige_EMail_wird_nicht_gespeichert()
-        Dim ausgabe = Starte(Umgebung(), "hm_kunden_speichern", "erika.tsv-beispiel.de")
+        Dim ausgabe = Starte(Umgebung_mit_Datenpfad(), "hm_kunden_speichern", "erika.tsv-beispiel.de")
         Assert.Contains("E-Mail-Adresse", ausgabe)
         Assert.Contains("DATEI: False", ausgabe)
     End Sub
 
     <Fact>
     Public Sub Ungültige_Postleitzahl_wird_nicht_gespeichert()
-        Dim ausgabe = Starte(Umgebung(), "hm_kunden_speichern", "erika@tsv-beispiel.de", "1234")
+        Dim ausgabe = Starte(Umgebung_mit_Datenpfad(), "hm_kunden_speichern", "erika@tsv-beispiel.de", "1234")
         Assert.Contains("Postleitzahl", ausgabe)
         Assert.Contains("DATEI: False", ausgabe)
     End Sub

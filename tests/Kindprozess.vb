@@ -79,6 +79,16 @@ Public Module Kindprozess
         Return m.Invoke(ziel, args)
     End Function
 
+    ''' <summary>Steuerelement (Friend WithEvents) eines Formulars über seinen Namen.</summary>
+    Public Function Ctl(Of T)(f As Object, name As String) As T
+        Return CType(f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f), T)
+    End Function
+
+    ''' <summary>Ein leeres Datenverzeichnis für einen Programmstart im Kindprozess.</summary>
+    Public Function Umgebung_mit_Datenpfad() As Dictionary(Of String, String)
+        Return New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", Path.Combine(NeuerOrdner(), "DorteTix")}}
+    End Function
+
     Public Function NeuerOrdner() As String
         Dim pfad = Path.Combine(Path.GetTempPath(), "dsa13test_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(pfad)

@@ -8,10 +8,6 @@ Imports DSA13_E1
 ''' </summary>
 Public Class StartTests
 
-    Private Shared Function Ctl(Of T)(f As Object, name As String) As T
-        Return CType(f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f), T)
-    End Function
-
     Private Shared Function Formular(name As String) As Form
         Dim myProject = GetType(Start).Assembly.GetType("DSA13_E1.My.MyProject")
         Dim forms = myProject.GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
@@ -90,13 +86,9 @@ Public Class StartTests
             End Sub
     End Sub
 
-    Private Shared Function Umgebung() As Dictionary(Of String, String)
-        Return New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", Path.Combine(NeuerOrdner(), "DorteTix")}}
-    End Function
-
     <Fact>
     Public Sub Start_erreicht_das_Hauptmenü_leer_und_mit_gespeicherten_Daten()
-        Dim umg = Umgebung()
+        Dim umg = Umgebung_mit_Datenpfad()
 
         Dim ausgabe = Starte(umg, "start_main", "1")
         Assert.Contains("HAUPTMENÜ: True", ausgabe)
@@ -119,7 +111,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub Start_im_BJS_Modus_endet_mit_den_BJS_Wertetabellen()
-        Dim umg = Umgebung()
+        Dim umg = Umgebung_mit_Datenpfad()
         Starte(umg, "start_main", "bjs")
 
         Dim ausgabe = Starte(umg, "start_main", "2")
@@ -129,7 +121,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub Eingeschaltetes_Login_fragt_beim_Start_den_Nutzer_ab()
-        Dim umg = Umgebung()
+        Dim umg = Umgebung_mit_Datenpfad()
         Starte(umg, "start_main", "login")
 
         Dim ausgabe = Starte(umg, "start_main", "2")
@@ -140,7 +132,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub Beschädigte_Daten_zip_schaltet_in_die_Datenwiederherstellung()
-        Dim ausgabe = Starte(Umgebung(), "start_main", "kaputt")
+        Dim ausgabe = Starte(Umgebung_mit_Datenpfad(), "start_main", "kaputt")
         Assert.Contains("kann nicht entpackt werden", ausgabe)
         ' die Datenwiederherstellung fragt nach einer Datensicherung (Abbrechen beendet das Programm)
         Assert.Contains("schweren Datenverlust erlitten", ausgabe)

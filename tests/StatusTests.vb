@@ -9,10 +9,6 @@ Imports DSA13_E1
 Public Class StatusTests
 
     ''' <summary>Liest ein Steuerelement (Friend WithEvents) eines Formulars.</summary>
-    Private Shared Function Ctl(Of T)(f As Object, name As String) As T
-        Return CType(f.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(f), T)
-    End Function
-
     ''' <summary>Legt anzahl freie Datensätze an (Nachname "|"), wie das Programm sie führt.</summary>
     Private Shared Sub Datensätze_anlegen(anzahl As Integer, ordner As String)
         Dim n As Integer = anzahl - 1
