@@ -161,6 +161,24 @@ Public Class StatusTests
                 If args.Length > 1 Then Console.WriteLine("DRUCK_WEITER: " & Seite_drucken(AddressOf f.Auswertung_drucken, True))
             End Sub
 
+        ' Auswertung: Urkundenverteilung DSA (gesamt, Erwachsene, Jugend; je Sparte)
+        Szenarien("auswertung_urkunden") =
+            Sub(args)
+                Datensätze_anlegen(4, args(0))
+                Erwerber_setzen(0, "Adler", 0, 1, 3, 1, "Turnen")     ' w, Erw., Gold
+                Erwerber_setzen(1, "Bauer", 1, 1, 1, 1, "Turnen")     ' m, Erw., Bronze
+                Erwerber_setzen(2, "Clausen", 1, 2, 3, 1, "Laufen")   ' m, Jugend, Gold
+                Start.Erwerber(2).intAlter = 12
+                Erwerber_setzen(3, "Dorn", 0, 2, 2, 0, "Laufen")      ' ohne Schwimmnachweis: zählt nicht
+                Dim f As New frm_Auswertungen()
+                Ctl(Of DataGridView)(f, "DaGr_Vereine").Rows.Add("Turnen")
+                Aufrufen(f, "btn_Urkunden_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                Dim grid = Ctl(Of DataGridView)(f, "DaGr_Urkunden_DSA")
+                For z As Integer = 0 To grid.RowCount - 1
+                    Console.WriteLine("URK: " & String.Join("|", Enumerable.Range(0, 15).Where(Function(c) c <> 5 And c <> 10).Select(Function(c) CStr(grid.Item(c, z).Value))))
+                Next
+            End Sub
+
         ' Urkundenkonfiguration schließen (speichert) ...
         Szenarien("urkundenkonfig_speichern") =
             Sub(args)
@@ -248,6 +266,16 @@ Public Class StatusTests
         Assert.Contains("AK: Gesamt|3|2|1", aus)
         Assert.Contains("AK: männlich|2|1|1", aus)
         Assert.Contains("AK: weiblich|1|1|0", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Urkundenverteilung_zählt_Stufen_gesamt_Erwachsene_Jugend()
+        Dim aus = Starte(Nothing, "auswertung_urkunden", NeuerOrdner())
+        ' Bezeichnung | Summe, Bronze, Silber, Gold | Erwachsene ebenso | Jugend ebenso
+        Assert.Contains("URK: Gesamt|3|1|0|2|2|1|0|1|1|0|0|1", aus)
+        Assert.Contains("URK: männlich|2|1|0|1|1|1|0|0|1|0|0|1", aus)
+        Assert.Contains("URK: weiblich|1|0|0|1|1|0|0|1|0|0|0|0", aus)
+        Assert.Contains("URK: Turnen|2|1|0|1|2|1|0|1|0|0|0|0", aus)
     End Sub
 
     <Fact>

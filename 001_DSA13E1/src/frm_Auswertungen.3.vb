@@ -60,6 +60,7 @@ Partial Public Class frm_Auswertungen
         ' If neither this flag nor flag_BJS_Modus is set, the grid stays cleared with "." headers
         ' and is still made visible at the end.
         If DSA.flag_DSA_Modus Then
+            Auswertungsfelder_setzen()
             Dim intCols_WK As Integer
             Dim strVerein As String
 

@@ -43,10 +43,30 @@ Partial Public Class frm_Auswertungen
     ''' den Summen in den Spalten 1, 6 und 11.
     ''' </summary>
     Sub Zahlen_setzen_DSA_Urkunden(ByVal strBezeichnung As String)
+        For i As Integer = 1 To 3
+            AnzahlAK(i) += AnzahlUrkErw(i) + AnzahlUrkJug(i)
+        Next
         DaGr_Urkunden_DSA.Rows.Add(strBezeichnung,
                                    AnzahlAK(1) + AnzahlAK(2) + AnzahlAK(3), AnzahlAK(1), AnzahlAK(2), AnzahlAK(3), "",
                                    AnzahlUrkErw(1) + AnzahlUrkErw(2) + AnzahlUrkErw(3), AnzahlUrkErw(1), AnzahlUrkErw(2), AnzahlUrkErw(3), "",
                                    AnzahlUrkJug(1) + AnzahlUrkJug(2) + AnzahlUrkJug(3), AnzahlUrkJug(1), AnzahlUrkJug(2), AnzahlUrkJug(3))
+    End Sub
+
+    ''' <summary>
+    ''' Setzt die Felder der Abfragen der Urkundenverteilung DSA: byNull_Haupt = Urkundenstufe eines
+    ''' gewerteten Datensatzes (aktiv, nicht gesperrt, Schwimmnachweis), Gruppe 1 = Erwachsene, 2 = Jugend
+    ''' und Verein = Sparte, Gruppe 1, Gruppe 2 oder Riege nach der gewählten Gruppierung.
+    ''' </summary>
+    Sub Auswertungsfelder_setzen()
+        For n As Integer = 0 To DSA.maxDimDaten
+            StrVergleich_setzen(n)
+            With Erwerber(n)
+                .byNull_Haupt = If(FuncAuswertung_Datensatz(n) And .bySchwimmnachweisOK = 1, .byUrkunde, CByte(0))
+                .byUrgrp = If(.intAlter > 17, CByte(1), CByte(2))
+                .bySparte = .byUrgrp : .byWettkampfAGr1 = .byUrgrp : .byWettkampfAGr2 = .byUrgrp : .byRiege = .byUrgrp
+                .Verein = strVergleich
+            End With
+        Next
     End Sub
 
     ''' <summary>

@@ -460,6 +460,8 @@ Partial Public Class frm_Bestellungen
 #Region "Drucken"
 
     Public Sub DruckHandler_löschen()
+        ' eine Druckvorschau (Mono) lässt ihren Controller an PD: sonst druckt der nächste Druck in die alte Vorschau
+        Start.PD.PrintController = New System.Drawing.Printing.StandardPrintController
         RemoveHandler PD.PrintPage, AddressOf Kostennote_drucken
         RemoveHandler PD.PrintPage, AddressOf Artikelliste_drucken
         RemoveHandler PD.PrintPage, AddressOf Beleg_drucken
