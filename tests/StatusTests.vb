@@ -142,6 +142,21 @@ Public Class StatusTests
                 If args.Length > 1 Then Console.WriteLine("DRUCK_WEITER: " & Seite_drucken(AddressOf f.Drucken_DSA_Einzelriege, False))
             End Sub
 
+        ' Sportfest mit Riegen (Einstellung vom letzten Start): die Riegenverwaltung zeigt die Riegen
+        Szenarien("riegen_sportfest") =
+            Sub(args)
+                Datensätze_anlegen(3, args(0))
+                Erwerber_setzen(0, "Adler", 0, 5, 3, 1, "Turnen")
+                Erwerber_setzen(1, "Bauer", 1, 5, 2, 1, "Laufen")
+                Start.Erwerber(0).intRiege = 1 : Start.Erwerber(1).intRiege = 2
+                Start.Einstellungen.maxRiegen = 2
+                Start.Einstellungen.flag_Sportfest_Riegen = True
+                Aufrufen(New frm_Hauptmenü(), "Sportfestmodus_setzen")
+                Aufrufen(New frm_Status(), "btn_Riegenverwaltung_Click", Nothing, EventArgs.Empty)
+                Dim grid = Ctl(Of DataGridView)(Application.OpenForms.OfType(Of frm_Riegen)().First(), "DaGr_Riegen")
+                Console.WriteLine("RIEGEN: " & grid.Visible & "|" & CStr(grid.Item(1, 0).Value) & "|" & CStr(grid.Item(2, 0).Value))
+            End Sub
+
         ' Auswertung: Urkunden je Altersklasse
         Szenarien("auswertung_aks") =
             Sub(args)
@@ -257,6 +272,12 @@ Public Class StatusTests
     Public Sub Einzelriege_wird_gedruckt()
         Dim aus = Starte(Nothing, "riegen", NeuerOrdner(), "druck")
         Assert.Contains("DRUCK_WEITER: False", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Riegen_des_Sportfests_werden_nach_Neustart_gezeigt()
+        Dim aus = Starte(Nothing, "riegen_sportfest", NeuerOrdner())
+        Assert.Contains("RIEGEN: True|Adler*0|Bauer*1", aus)
     End Sub
 
     <Fact>

@@ -347,6 +347,8 @@ Partial Public Class frm_Hauptmenü
     ''' <summary>Sportfest: Riege und Startnummer werden auf Laufzettel, Urkunden und Listen gedruckt.</summary>
     Private Sub Sportfestmodus_setzen()
         flag_Sportfestmodus_Riegen = Einstellungen.flag_Sportfest_Riegen
+        ' Riegeneinteilung nutzen (Riegenverwaltung, Riegen speichern, Riege zuweisen) heißt Sportfest: Riegen
+        flag_Riegeneinteilung_nutzen = flag_Sportfestmodus_Riegen
         flag_Sportfestmodus_Startnummern = Einstellungen.flag_Sportfest_SN
         chk_Sportfest_Modus_Riegen.Checked = flag_Sportfestmodus_Riegen
         chk_Sportfest_Modus_SN.Checked = flag_Sportfestmodus_Startnummern
