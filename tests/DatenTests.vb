@@ -135,6 +135,17 @@ Public Class DatenTests
                 Next
             End Sub
 
+        ' Prüferdatei ohne Prüfer (der letzte wurde gelöscht) beim nächsten Start lesen
+        Szenarien("daten_pruefer_leer") =
+            Sub(args)
+                Pfade_setzen(args(0), 1)
+                File.WriteAllText(Start.ProgVariablen.PfadDaten & "Prüfer_1.txt", "")
+                Start.flag_erstInstallation = False
+                Start.Einstellungen.intVersionPrüfer = 3
+                Start.ClassDSA.Prüfer_einlesen(Start.ProgVariablen.PfadDaten)
+                Console.WriteLine("PRÜFER: " & Start.DSA.maxPrüfer)
+            End Sub
+
         ' neuer Mehrkampf nach dem Start (DSA-Tabellen geladen, Plätze eines früheren BJS belegt)
         Szenarien("daten_mk") =
             Sub(args)
@@ -253,6 +264,11 @@ Public Class DatenTests
     End Sub
 
     <Fact>
+    Public Sub Leere_Prüferdatei_wird_ohne_Fehler_gelesen()
+        Assert.Contains("PRÜFER: -1", Starte(Umgebung(), "daten_pruefer_leer", NeuerOrdner()))
+    End Sub
+
+    <Fact>
     Public Sub Neuer_Mehrkampf_nimmt_die_MK_Tabelle_der_Altersklasse()
         Dim a = Starte(Umgebung(), "daten_mk", NeuerOrdner())
         Assert.Contains("MK0: Laufen 100m,Weitsprung,Kugelstoss 4kg, 1000/1200/1400", a)
@@ -277,7 +293,7 @@ Public Class DatenTests
     <Fact>
     Public Sub Stufe_größer_ist_besser_an_den_Grenzen()
         Dim a = Starte(Umgebung(), "daten_werte", NeuerOrdner(), "Weitsprung",
-                       "a=4,50m", "b=4,51m", "c=5,04m", "d=5,05m", "e=5,62m", "f=5,63m", "Seilspringen", "g=38", "h=39", "i=49")
+                       "a=4,50m", "b=4,51m", "c=5,04m", "d=5,05m", "e=5,62m", "f=5,63m", "Seil: Grundsprung vorwärts", "g=38", "h=39", "i=49")
         Assert.Contains("STUFE a=4,50m: 0", a)
         Assert.Contains("STUFE b=4,51m: 1", a)
         Assert.Contains("STUFE c=5,04m: 1", a)

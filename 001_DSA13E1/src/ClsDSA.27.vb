@@ -570,7 +570,7 @@ Partial Public Class ClsDSA
                 End While
                 .Close()
                 DSA.maxPrüfer = I - 1
-                For I = 0 To CByte(DSA.maxPrüfer)
+                For I = 0 To DSA.maxPrüfer
                     If System.IO.File.Exists(ProgVariablen.PfadDaten &
                                              "Prüfer_Unterschrift_" & Prüfer(I).Kürzel & ".dat") = True Then
                         ClassDSA.Dateien_entschlüsseln(ProgVariablen.PfadDaten &

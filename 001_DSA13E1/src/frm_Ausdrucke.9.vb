@@ -438,12 +438,12 @@ Partial Public Class frm_Ausdrucke
         grp_Bedingungen.Visible = False
         grp_Bedingen_Beh.Visible = False
 
+        ' A value of 0 means no serial-print document is selected.
+        bySeriendruckDokumente = 0
+
         ' Pending paint messages are processed so the hidden groups disappear before the caller
         ' continues.
         Application.DoEvents()
-
-        ' A value of 0 means no serial-print document is selected.
-        bySeriendruckDokumente = 0
     End Sub
     Private Sub btn_alleDatensätze_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btn_alleDatensätze.MouseUp
         DruckHandler_löschen()

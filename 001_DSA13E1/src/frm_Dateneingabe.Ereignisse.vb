@@ -21,6 +21,8 @@ Partial Public Class frm_Dateneingabe
         DaGr_Prüfer.Size = New System.Drawing.Size(300, 130)
         ' Die Schalter der Neueingabe (bis 180 x 205) passen nicht in die Designer-Größe der Gruppe.
         grp_SchalterNeueingabe.Size = New System.Drawing.Size(195, 215)
+        ' Die Auswahl der Ausdrucke (F6) ist im Designer zusammengeklappt (203 x 32); ihre Schalter reichen bis 996 x 537.
+        grp_Ausdrucke.Bounds = New Rectangle(85, 30, 1005, 545)
         lst_Abnahmeorte_Dateneingabe.Bounds = New Rectangle(lbl_Abnahmeort1.Left, lbl_Abnahmeort4.Bottom + 2, 200, 120)
         ' Tabelle in der schmalen Ansicht (wie btn_Tabelle_klein) rechts neben den Personendaten
         zwSizeDaGr_Erwerber = grp_Persdaten.Width - 550
@@ -976,7 +978,7 @@ Partial Public Class frm_Dateneingabe
         btn_Druckvorschau.Enabled = False
         grp_Ausdrucke.Visible = True
         grp_Ausdrucke.BringToFront()
-        btn_Drucke.BackColor = Color.Yellow
+        btn_Drucke.BackColor = Color.Green ' frm_Dateneingabe.24/.26 schließen die Auswahl bei Grün
     End Sub
 
     Private Sub frm_Dateneingabe_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
