@@ -43,11 +43,13 @@ Partial Public Class frm_Auswertungen
     ''' den Summen in den Spalten 1, 6 und 11.
     ''' </summary>
     Sub Zahlen_setzen_DSA_Urkunden(ByVal strBezeichnung As String)
+        ' gesamt = beide Gruppen (Erwachsene, Jugend) und die Datensätze ohne Gruppe
+        Dim gesamt(3) As Integer
         For i As Integer = 1 To 3
-            AnzahlAK(i) += AnzahlUrkErw(i) + AnzahlUrkJug(i)
+            gesamt(i) = AnzahlAK(i) + AnzahlUrkErw(i) + AnzahlUrkJug(i)
         Next
         DaGr_Urkunden_DSA.Rows.Add(strBezeichnung,
-                                   AnzahlAK(1) + AnzahlAK(2) + AnzahlAK(3), AnzahlAK(1), AnzahlAK(2), AnzahlAK(3), "",
+                                   gesamt(1) + gesamt(2) + gesamt(3), gesamt(1), gesamt(2), gesamt(3), "",
                                    AnzahlUrkErw(1) + AnzahlUrkErw(2) + AnzahlUrkErw(3), AnzahlUrkErw(1), AnzahlUrkErw(2), AnzahlUrkErw(3), "",
                                    AnzahlUrkJug(1) + AnzahlUrkJug(2) + AnzahlUrkJug(3), AnzahlUrkJug(1), AnzahlUrkJug(2), AnzahlUrkJug(3))
     End Sub
