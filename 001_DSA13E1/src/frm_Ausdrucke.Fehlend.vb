@@ -1019,7 +1019,7 @@ Partial Public Class frm_Ausdrucke
                 If DaGr_Bestenliste.Rows(i).Visible = False Then Continue For
                 If Val(CStr(DaGr_Bestenliste.Item(0, i).Value)) > bisPlatz Then Exit For
                 listBestenliste_gesamt.Add({CStr(DaGr_Bestenliste.Item(0, i).Value), CStr(DaGr_Bestenliste.Item(1, i).Value),
-                                            CStr(DaGr_Bestenliste.Item("xalter", i).Value), CStr(DaGr_Bestenliste.Item("xnachname", i).Value),
+                                            CStr(DaGr_Bestenliste.Item("xAlter", i).Value), CStr(DaGr_Bestenliste.Item("xNachname", i).Value),
                                             CStr(DaGr_Bestenliste.Item("xSparte", i).Value)})
             Next
         Next

@@ -651,8 +651,8 @@ Partial Public Class frm_Ausdrucke
                         pr.Right(DaGr_Bestenliste.Item(0, i).Value.ToString, PX, PY, pr.Font10, e)
                         .DrawString(DaGr_Bestenliste.Item(1, i).Value.ToString, pr.Font10, pr.FColor, PX + 5, PY)
                         .DrawString(DaGr_Bestenliste.Item(3, i).Value.ToString, pr.Font10, pr.FColor, PX + 31, PY)
-                        pr.Right(DaGr_Bestenliste.Item("xalter", i).Value.ToString, PX + 50, PY, pr.Font10, e)
-                        .DrawString(DaGr_Bestenliste.Item("xnachname", i).Value.ToString, pr.Font10, pr.FColor, PX + 52, PY)
+                        pr.Right(DaGr_Bestenliste.Item("xAlter", i).Value.ToString, PX + 50, PY, pr.Font10, e)
+                        .DrawString(DaGr_Bestenliste.Item("xNachname", i).Value.ToString, pr.Font10, pr.FColor, PX + 52, PY)
                         ' Texts longer than 28 characters are drawn in the 8 pt font and 1 mm
                         ' lower, to fit the column width.
                         If Len(DaGr_Bestenliste.Item("xSparte", i).Value.ToString) > 28 Then

@@ -1,0 +1,55 @@
+Imports System.Reflection
+Imports DSA13_E1
+
+''' <summary>
+''' Bestenliste (frm_Ausdrucke) und Prüfkarte aus der Dateneingabe (Auswahl F6), mit zwei im Test
+''' angelegten Erwerbern.
+''' </summary>
+<Collection("Start-Daten")>
+Public Class Druck2Tests
+
+    ''' <summary>Zwei Erwerber mit Kugelstoßen (DSA-Jahr 2013: die Bestenliste liest Sportwerte).</summary>
+    Private Shared Sub Zwei_Erwerber_anlegen(jahr As Integer)
+        Start.DSA.maxDimDaten = 1
+        Start.DSA.akt_Jahr = jahr
+        Start.DSA.flag_DSA_Modus = True
+        Start.DSA.flag_BJS_Modus = False
+        Start.DSA.flag_MK_Modus = False
+        ReDim Start.Erwerber(1)
+        ReDim Start.Sportwerte(1)
+        ReDim Start.Bestellungen(1)
+        For i As Integer = 0 To 1
+            Start.ClassDSA.Erwerber_Default_setzen(i)
+            With Start.Erwerber(i)
+                .Nachname = If(i = 0, "Muster", "Beispiel")
+                .Vorname = If(i = 0, "Max", "Berta")
+                .Sparte = "Leichtathletik" : .Gruppe1 = "" : .Gruppe2 = ""
+                .AK = "30-34" : .byAK = 10 : .intAlter = 31 + i
+                .byGeschlecht = CByte(1 - i)
+                .dtGeburt = New Date(Now.Year - 31 - i, 5, 12)
+                .byaktiv = 1 : .byUrkunde = 2 : .strID_DOSB = ""
+            End With
+            With Start.Sportwerte(i)
+                .Disziplin1 = "" : .Disziplin3 = "" : .Disziplin4 = ""
+                .Abnahmedatum1 = "00.00." : .Abnahmedatum2 = "12.05." : .Abnahmedatum3 = "00.00." : .Abnahmedatum4 = "00.00."
+                .Disziplin2 = "Kugelstoßen" : .Wert2 = If(i = 0, "8,50", "7,20")
+            End With
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Komplette_Bestenliste_führt_Alter_und_Namen()
+        Zwei_Erwerber_anlegen(2013)
+        Dim f As New frm_Ausdrucke()
+        Ctl(Of RadioButton)(f, "rdb_GS_alle").Checked = True
+        Ctl(Of ListBox)(f, "lst_Disziplinen_Bestenliste").Items.Add("Kraft - Kugelstoßen")
+
+        Aufrufen(f, "Bestenliste_gesamt_sammeln")
+
+        Dim liste = CType(GetType(frm_Ausdrucke).GetField("listBestenliste_gesamt", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), List(Of String()))
+        Assert.Equal({"Kugelstoßen"}, liste(0))
+        Assert.Equal({"1", "8,50", "31", "Muster, Max", "Leichtathletik"}, liste(1))
+        Assert.Equal({"2", "7,20", "32", "Beispiel, Berta", "Leichtathletik"}, liste(2))
+    End Sub
+
+End Class
