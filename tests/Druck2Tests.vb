@@ -1,3 +1,4 @@
+Imports System.Drawing.Printing
 Imports System.Reflection
 Imports DSA13_E1
 
@@ -37,6 +38,32 @@ Public Class Druck2Tests
         Next
     End Sub
 
+    Public Shared Sub Szenarien_eintragen()
+        ' Dateneingabe, F6, "Prüfkarte erstellen (F11)": Vorschau und Druck mit der Karte des Erwerbers
+        Szenarien("pk_aus_dateneingabe") =
+            Sub(args)
+                Zwei_Erwerber_anlegen(2024)
+                Start.DS = 0
+                Start.ProgVariablen.Pfade_setzen(args(0))
+                Directory.CreateDirectory(Start.ProgVariablen.PfadFormulare)
+                Using bild As New Bitmap(20, 28)
+                    bild.Save(Start.ProgVariablen.PfadFormulare & "Prüfkarte2024.jpg", Imaging.ImageFormat.Jpeg)
+                End Using
+                Dim f As New frm_Dateneingabe()
+                f.Show()
+                Ctl(Of Button)(f, "btn_Drucke").PerformClick()
+                Ctl(Of RadioButton)(f, "rdb_Prüfkarte_drucken").PerformClick()
+                Console.WriteLine("KNÖPFE: " & Ctl(Of Button)(f, "btn_Druckvorschau").Enabled & "|" & Ctl(Of Button)(f, "btn_Drucken_Ausführen").Enabled)
+                ' die Vorschau druckt PD so, wie die Auswahl es eingerichtet hat (hier auf eine Bitmap)
+                Start.flag_PK_gedruckt = False
+                Using bmp As New Bitmap(827, 1169), g As Graphics = Graphics.FromImage(bmp)
+                    Dim e As New PrintPageEventArgs(g, New Rectangle(0, 0, 780, 1100), New Rectangle(0, 0, 827, 1169), New PageSettings())
+                    GetType(PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Start.PD, {e})
+                End Using
+                Console.WriteLine("KARTE: " & Start.flag_PK_gedruckt)
+            End Sub
+    End Sub
+
     <Fact>
     Public Sub Komplette_Bestenliste_führt_Alter_und_Namen()
         Zwei_Erwerber_anlegen(2013)
@@ -50,6 +77,13 @@ Public Class Druck2Tests
         Assert.Equal({"Kugelstoßen"}, liste(0))
         Assert.Equal({"1", "8,50", "31", "Muster, Max", "Leichtathletik"}, liste(1))
         Assert.Equal({"2", "7,20", "32", "Beispiel, Berta", "Leichtathletik"}, liste(2))
+    End Sub
+
+    <Fact>
+    Public Sub Prüfkarte_aus_der_Dateneingabe_wählbar_und_gedruckt()
+        Dim aus = Starte(Nothing, "pk_aus_dateneingabe", NeuerOrdner())
+        Assert.Contains("KNÖPFE: True|True", aus)
+        Assert.Contains("KARTE: True", aus)
     End Sub
 
 End Class

@@ -454,6 +454,14 @@ Partial Public Class frm_Dateneingabe
 
     End Sub
 
+    Private Sub Prüfkarte_drucken(sender As Object, e As EventArgs) Handles rdb_Prüfkarte_drucken.Click, rdb_Prüfkarte_Orginal_bedrucken.Click
+        If Erwerber(DS).byBehindert > 0 Then
+            Prüfkarte_behindert_drucken_vorbereitung()
+        Else
+            Prüfkarte_drucken_vorbereitung()
+        End If
+    End Sub
+
 
     Private Sub Laufzettel_drucken(sender As Object, e As EventArgs) Handles rdb_Laufzettel.Click, rdb_Laufzettel_A4_hoch.Click, rdb_Datensatz.Click
 
