@@ -982,7 +982,15 @@ Partial Public Class frm_Dateneingabe
     End Sub
 
     Private Sub frm_Dateneingabe_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.F6 Then btn_Drucke.PerformClick()
+        Select Case e.KeyCode
+            Case Keys.F4 : mTB_SchwimmnachweisDatum.Focus()
+            Case Keys.F5 : If lbl_verbessern_Nein.Visible And lbl_verbessern_Nein.Enabled Then lbl_verbessern_Nein_Click(lbl_verbessern_Nein, e)
+            Case Keys.F6 : btn_Drucke.PerformClick()
+            Case Keys.F7 : btn_NeuerDatensatz.PerformClick()
+            Case Keys.F10 : If grp_Ausdrucke.Visible Then rdb_Laufzettel_A4_hoch.PerformClick()
+            Case Keys.F11 : If grp_Ausdrucke.Visible Then rdb_Prüfkarte_drucken.PerformClick()
+            Case Keys.F12 : If grp_Ausdrucke.Visible Then rdb_Prüfkarte_Orginal_bedrucken.PerformClick()
+        End Select
     End Sub
 
     ''' <summary>
