@@ -675,6 +675,7 @@ Partial Public Class frm_Ausdrucke
             btn_Serie_Startnummern.Visible = False
             btn_Startnummerliste.Visible = False
         End If
+        btn_Riegenliste.Visible = flag_Riegeneinteilung_nutzen
 
         ' In the Sammellaufzettel path grp_Filter stays visible and no panel is opened.
         If flag_Sammellaufzettel Then
