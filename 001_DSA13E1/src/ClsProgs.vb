@@ -328,7 +328,7 @@ Public Class ClsProgs
 
     ''' <summary>IBAN in Vierergruppen, z. B. "DE12 3456 7890 ...".</summary>
     Public Function FuncIBAN_drucken(IBAN As String) As String
-        Dim s As String = Replace(IBAN & "", " ", "")
+        Dim s As String = (IBAN & "").Replace(" ", "")
         Dim Ergebnis As String = ""
         For i As Integer = 0 To s.Length - 1 Step 4
             Ergebnis &= s.Substring(i, Math.Min(4, s.Length - i)) & " "

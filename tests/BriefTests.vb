@@ -1,0 +1,83 @@
+Imports System.Drawing.Printing
+Imports DSA13_E1
+
+''' <summary>
+''' Brief / Rechnung der Dateneingabe (Drucken_Brief_Rechnung) und die Sportfest-Felder
+''' (Startnummer). Jedes Szenario läuft in einem eigenen Prozess (Kindprozess).
+''' </summary>
+Public Class BriefTests
+
+    ''' <summary>Zwei Erwerber mit Anschrift, der erste mit einem bestellten Abzeichen; Verein ohne Konto.</summary>
+    Private Shared Sub Zwei_Erwerber_anlegen(ordner As String)
+        Start.DSA.maxDimDaten = 1
+        Start.DSA.belegtDaten = 2
+        Start.DSA.akt_Jahr = Now.Year
+        Start.DSA.flag_DSA_Modus = True
+        ReDim Start.Erwerber(1)
+        ReDim Start.Sportwerte(1)
+        ReDim Start.Bestellungen(1)
+        For i As Integer = 0 To 1
+            Start.ClassDSA.Erwerber_Default_setzen(i)
+            With Start.Erwerber(i)
+                .Nachname = If(i = 0, "Adler", "Bauer")
+                .Vorname = If(i = 0, "Anna", "Bernd")
+                .Weg = "Weg " & i
+                .Ort = "11111 Musterstadt"
+                .intAlter = 30
+                .byaktiv = 1
+            End With
+        Next
+        Start.Bestellungen(0).AbzBronzeErw = True
+        Start.Kundendaten.Organisation = "TV Musterstadt"
+        Start.Kundendaten.KontoNr = ""
+        Start.ProgVariablen.PfadDaten = ordner & "/"
+        Start.ProgVariablen.PfadDSA_Jahr = ordner & "/"
+    End Sub
+
+    ''' <summary>Druckt die Seite für Erwerber(0) auf eine Bitmap und gibt die Zahl der dunklen Punkte zurück.</summary>
+    Private Shared Function Seite_Tinte(f As frm_Dateneingabe) As Integer
+        Dim Tinte As Integer = 0
+        Using bmp As New Bitmap(827, 1169)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                Start.DS = 0
+                f.Drucken_Brief_Rechnung(Nothing, New PrintPageEventArgs(g, New Rectangle(0, 0, 780, 1100), New Rectangle(0, 0, 827, 1169), New PageSettings()))
+            End Using
+            For y As Integer = 0 To bmp.Height - 1
+                For x As Integer = 0 To bmp.Width - 1
+                    If bmp.GetPixel(x, y).R < 128 Then Tinte += 1
+                Next
+            Next
+        End Using
+        Return Tinte
+    End Function
+
+    Public Shared Sub Szenarien_eintragen()
+
+        ' Brief ohne Teile, Brief mit Textbaustein 1, Rechnung: je eine Seite
+        Szenarien("brief_seiten") =
+            Sub(args)
+                Zwei_Erwerber_anlegen(args(0))
+                Dim f As New frm_Dateneingabe()
+                Console.WriteLine("BRIEF: " & Seite_Tinte(f))
+                Ctl(Of CheckBox)(f, "chk_Brief_text1").Checked = True
+                Ctl(Of TextBox)(f, "tb_Brief_Text1").Text = "Wir laden zum Sportfest ein." & vbCrLf & "Beginn 10 Uhr."
+                Console.WriteLine("BRIEF_TEXT: " & Seite_Tinte(f))
+                Ctl(Of RadioButton)(f, "rdb_Brief_Rechnung").Checked = True
+                Console.WriteLine("RECHNUNG: " & Seite_Tinte(f))
+            End Sub
+    End Sub
+
+    Private Shared Function Wert(aus As String, name As String) As Integer
+        Dim z = aus.Split(CChar(vbLf)).First(Function(s) s.StartsWith(name & ": "))
+        Return CInt(z.Substring(name.Length + 2).Trim())
+    End Function
+
+    <Fact>
+    Public Sub Rechnung_druckt_ohne_Konto_des_Vereins()
+        Dim aus = Starte(Nothing, "brief_seiten", NeuerOrdner())
+        Assert.Contains("RECHNUNG: ", aus)
+        Assert.DoesNotContain("Exception", aus)
+    End Sub
+
+End Class
