@@ -80,4 +80,12 @@ Public Class BriefTests
         Assert.DoesNotContain("Exception", aus)
     End Sub
 
+    <Fact>
+    Public Sub Brief_druckt_Textbaustein_statt_Artikeltabelle()
+        Dim aus = Starte(Nothing, "brief_seiten", NeuerOrdner())
+        ' der Textbaustein kommt dazu; die Rechnung hat Überschrift, Artikel und Summe mehr
+        Assert.True(Wert(aus, "BRIEF_TEXT") > Wert(aus, "BRIEF"), aus)
+        Assert.True(Wert(aus, "RECHNUNG") > Wert(aus, "BRIEF"), aus)
+    End Sub
+
 End Class

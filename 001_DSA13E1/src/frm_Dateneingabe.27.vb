@@ -68,7 +68,7 @@ Partial Public Class frm_Dateneingabe
                 'Überschrift
                 pr.LineH(2, 100, 3, e)
                 PY = 80
-                pr.Center("Lieferschein / Rechnung", 100, PY, pr.Font12B, e)
+                If rdb_Brief_Rechnung.Checked Then pr.Center("Lieferschein / Rechnung", 100, PY, pr.Font12B, e)
 
                 ' If neither salutation button is checked, no salutation line is printed and the
                 ' letter starts with the congratulation text.
@@ -91,6 +91,8 @@ Partial Public Class frm_Dateneingabe
                     Text = Text & .Vorname & ","
                     e.Graphics.DrawString(Text, pr.Font12, pr.FColor, PX, PY + 15)
                 End If
+                ' Der Brief lässt Glückwunsch, Status und Artikel aus; seine Textteile folgen ab PY = 185.
+                If rdb_Brief_Rechnung.Checked Then
                 'Text
                 e.Graphics.DrawString("herzlichen Glückwunsch zum ""Deutschen Sportabzeichen"" in", pr.Font12, pr.FColor, PX, PY + 21)
                 ' strUrkunde is indexed with byUrkunde for every value, including those that get
@@ -486,6 +488,7 @@ Partial Public Class frm_Dateneingabe
                 pr.Right(Format(Summe, "#0.00 €"), P_Artikel, PY + 3, pr.Font12B, e)
                 pr.LineH(P_Artikel - 30, PY + 9, 40, e)
                 pr.LineH(P_Artikel - 30, PY + 10, 40, e)
+                End If
             End With
             'Brieftext
             '------------------------
@@ -497,8 +500,21 @@ Partial Public Class frm_Dateneingabe
                 e.Graphics.DrawString(Text, pr.Font12, pr.FColor, PX, PY)
 
             End If
+            Dim PY_Konto As Single = 255
+            If rdb_Brief.Checked Then 'Brief: die angehakten Textteile untereinander, je Zeile 5 mm
+                Dim Absatz = Sub(s As String)
+                                 e.Graphics.DrawString(s, pr.Font12, pr.FColor, PX, PY)
+                                 PY += 5 * s.Split(CChar(vbLf)).Length + 3
+                             End Sub
+                Dim Stufen() As Byte = {Sportwerte(DS).byStufe1, Sportwerte(DS).byStufe2, Sportwerte(DS).byStufe3, Sportwerte(DS).byStufe4}
+                If chk_Brief_text1.Checked Then Absatz(tb_Brief_Text1.Text)
+                If chk_Brief_mit_Infozeile.Checked Then Absatz("Sportabzeichen " & DSA.akt_Jahr & ": " & strUrkunde(Erwerber(DS).byUrkunde))
+                If chk_Brief_fehlende_Disziplinen.Checked And Stufen.Contains(0) Then Absatz("Es fehlen noch: " & String.Join(", ", {"Ausdauer", "Kraft", "Schnelligkeit", "Koordination"}.Where(Function(g, i) Stufen(i) = 0)))
+                If chk_Brief_text2.Checked Then Absatz(tb_Brief_text2.Text)
+                If chk_Brief_mit_Konto.Checked Then PY_Konto = PY - 3 : PY += 16 'Kontodaten wie im Fuß der Rechnung
+            End If
             'Kontoverbindung
-            PY = 225
+            PY = Math.Max(225, PY)
             ' The payment request appears only when the total is positive. The "du" form follows
             ' the personal salutation button and every other case gets the "Sie" form.
             If Summe > 0 Then
@@ -511,7 +527,7 @@ Partial Public Class frm_Dateneingabe
             End If
 
             'Unterschrift Brief
-            PY = 232
+            PY = Math.Max(232, PY + 7)
             With Kundendaten
                 e.Graphics.DrawString("Mit sportlichem Gruß", pr.Font12, pr.FColor, PX, PY)
             End With
@@ -536,13 +552,15 @@ Partial Public Class frm_Dateneingabe
             End If
             e.Graphics.DrawString(Unterschrift_Brief, pr.Font12, pr.FColor, PX, PY + 16)
             'Querlinie
-            PY = 255
-            pr.LineH(10, PY, 190, e)
+            PY = PY_Konto
+            If rdb_Brief_Rechnung.Checked Then pr.LineH(10, PY, 190, e)
+            If rdb_Brief_Rechnung.Checked Or chk_Brief_mit_Konto.Checked Then
             e.Graphics.DrawString("Bankverbindung:  " & Kundendaten.Bank, pr.Font10, pr.FColor, PX, PY + 3)
             ' The IBAN is built by FuncIBAN_drucken from KontoNr, and the BIC line prints the BLZ
             ' field.
             e.Graphics.DrawString("IBAN: " & ClassProgs.FuncIBAN_drucken(Kundendaten.KontoNr), pr.Font10, pr.FColor, PX, PY + 8)
             e.Graphics.DrawString("BIC: " & Kundendaten.BLZ, pr.Font10, pr.FColor, PX, PY + 13)
+            End If
             ' The letter is always one page; this handler never asks for another.
             e.HasMorePages = False
         End With
