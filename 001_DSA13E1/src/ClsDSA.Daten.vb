@@ -565,13 +565,13 @@ Partial Public Class ClsDSA
     End Sub
 
     ''' <summary>
-    ''' Die Anreden der Auswahlliste der Dateneingabe, eine je Zeile.
+    ''' Die Anreden der E-Mail (cbo_Email_Anreden) der Dateneingabe, eine je Zeile.
     ''' </summary>
     Public Sub Anreden_speichern(ByVal Pfad As String)
         Dim objWriter As StreamWriter = Nothing
         Try
             objWriter = My.Computer.FileSystem.OpenTextFileWriter(Pfad & "Anreden.txt", False, System.Text.Encoding.Default)
-            For Each Anrede As Object In frm_Dateneingabe.cbo_Anrede.Items
+            For Each Anrede As Object In frm_Dateneingabe.cbo_Email_Anreden.Items
                 objWriter.WriteLine(Anrede.ToString)
             Next
         Catch Ex As Exception
