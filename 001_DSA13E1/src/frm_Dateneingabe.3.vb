@@ -369,9 +369,9 @@ Partial Public Class frm_Dateneingabe
 
         ElseIf DSA.flag_MK_Modus Then
             'Formular vorhanden?:
-            If DSA.akt_Jahr > 2014 Then Jahr = 2014
+            If DSA.akt_Jahr > 2014 Then Jahr = 2015
             ClassProgs.CheckFormular_vorhanden(ProgVariablen.PfadFormulare, "PK_MK_" & Jahr & ".jpg")
-            If Not FuncFormular_vorhanden_prüfen(ProgVariablen.PfadDaten & "PK_MK_" & Jahr & ".jpg") Then
+            If Not FuncFormular_vorhanden_prüfen(ProgVariablen.PfadFormulare & "PK_MK_" & Jahr & ".jpg") Then
                 rdb_Prüfkarte_drucken.Checked = False
                 Exit Sub
             End If
