@@ -301,6 +301,8 @@ Partial Public Class frm_Dateneingabe
 
 		' The parts are only shown here. The user picks fields with the check boxes and confirms
 		' with OK.
+		' Im Designer zusammengeklappt; der Inhalt (bis 381 x 348) bleibt so in grp_Persdaten.
+		grp_Adresselemente_einfügen.Bounds = New Rectangle(730, 15, 391, 358)
 		grp_Adresselemente_einfügen.Visible = True
 		btn_Adressenelemente_setzen_OK.Focus()
 

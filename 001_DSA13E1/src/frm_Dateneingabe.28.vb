@@ -198,6 +198,8 @@ Partial Public Class frm_Dateneingabe
     End Sub
 
     Private Sub btn_beh_Ausgleichsdisziplin_Click(sender As Object, e As EventArgs) Handles btn_beh_Ausgleichsdisziplin.Click
+        ' Im Designer zusammengeklappt; der Inhalt (bis 720 x 194) bleibt so in grp_Sportwerte.
+        Grp_Behinderte_Ausgleichbedingungen.Bounds = New Rectangle(175, 150, 730, 204)
         Grp_Behinderte_Ausgleichbedingungen.Visible = True
         Dim Stufe As Byte
         With Sportwerte(DS)
@@ -381,6 +383,8 @@ Partial Public Class frm_Dateneingabe
             .ClearSelection()
 
         End With
+        ' Im Designer zusammengeklappt rechts außerhalb der Maske; der Inhalt reicht bis 998 x 501.
+        grp_Sparte_tauschen.Bounds = New Rectangle(85, 77, 1008, 511)
         grp_Sparte_tauschen.Visible = True
         Hintergund_sperren()
         lbl_Info_Aktion.Visible = False

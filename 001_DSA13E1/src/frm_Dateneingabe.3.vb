@@ -478,6 +478,7 @@ Partial Public Class frm_Dateneingabe
                 With grp_Auswahl_Disziplinen_Jahr
                     .Visible = True
                     .Location = New Point(73, 125)
+                    .Size = New Size(230, 66)
                     ' The run sheet choice moves the group to a different position from the other
                     ' choices.
                     If rdb_Datensatz.Checked Then .Location = New Point(120, 230)

@@ -317,6 +317,8 @@ Partial Public Class frm_Dateneingabe
                 Exit Sub
             End If
         End If
+        ' Im Designer zusammengeklappt rechts außerhalb der Maske; die Schalter reichen bis 400 x 195.
+        grp_löschen_DS.Bounds = New Rectangle(85, 328, 410, 205)
         grp_löschen_DS.Visible = True
     End Sub
 

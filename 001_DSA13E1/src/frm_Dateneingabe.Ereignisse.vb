@@ -19,6 +19,9 @@ Partial Public Class frm_Dateneingabe
         grp_BJS.Bounds = New Rectangle(85, 419, 1180, 281)
         ' Auswahllisten der Gruppeneingabe (Prüfer, Abnahmeort) öffnen sich neben den Gruppen.
         DaGr_Prüfer.Size = New System.Drawing.Size(300, 130)
+        ' Im Designer zusammengeklappt: die Schwimmnachweis-Arten (drei Einträge) und die abgelegten Disziplinen (bis 840 x 375).
+        lst_SN.Size = New System.Drawing.Size(200, 49)
+        grp_Alle_Disziplinen.Bounds = New Rectangle(385, 2, 850, 380)
         ' Die Schalter der Neueingabe (bis 180 x 205) passen nicht in die Designer-Größe der Gruppe.
         grp_SchalterNeueingabe.Size = New System.Drawing.Size(195, 215)
         ' Die Auswahl der Ausdrucke (F6) ist im Designer zusammengeklappt (203 x 32); ihre Schalter reichen bis 996 x 537.
