@@ -369,9 +369,9 @@ Partial Public Class frm_Dateneingabe
 
         ElseIf DSA.flag_MK_Modus Then
             'Formular vorhanden?:
-            If DSA.akt_Jahr > 2014 Then Jahr = 2014
+            If DSA.akt_Jahr > 2014 Then Jahr = 2015
             ClassProgs.CheckFormular_vorhanden(ProgVariablen.PfadFormulare, "PK_MK_" & Jahr & ".jpg")
-            If Not FuncFormular_vorhanden_prüfen(ProgVariablen.PfadDaten & "PK_MK_" & Jahr & ".jpg") Then
+            If Not FuncFormular_vorhanden_prüfen(ProgVariablen.PfadFormulare & "PK_MK_" & Jahr & ".jpg") Then
                 rdb_Prüfkarte_drucken.Checked = False
                 Exit Sub
             End If
@@ -486,6 +486,7 @@ Partial Public Class frm_Dateneingabe
                 With grp_Auswahl_Disziplinen_Jahr
                     .Visible = True
                     .Location = New Point(73, 125)
+                    .Size = New Size(230, 66)
                     ' The run sheet choice moves the group to a different position from the other
                     ' choices.
                     If rdb_Datensatz.Checked Then .Location = New Point(120, 230)
