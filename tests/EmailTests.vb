@@ -75,7 +75,7 @@ Public Class EmailTests
     <Fact>
     Public Sub Mailto_Text_für_einen_Datensatz()
         Dim aus = Starte(Nothing, "mail_text", NeuerOrdner())
-        Assert.Contains("MAILTO: mailto:anna@example.org?subject=Deutsches Sportabzeichen 2026&body=" &
+        Assert.Contains("MAILTO: mailto:anna@example.org?body=" &
                         "Hallo Sportkameradin Anna,%0D%0A%0D%0AZeile 1%0D%0AA %26 B%0D%0A%0D%0A" &
                         "Es fehlen noch die Disziplingruppen: Kraft, Koordination%0D%0A%0D%0AKosten: 7,50 €%0D%0A%0D%0A" &
                         "%0D%0ABankverbindung:  Testbank%0D%0AIBAN: DE12 3456%0D%0ABIC: TESTDEFF%0D%0A" & vbLf, aus.Replace(vbCr, ""))

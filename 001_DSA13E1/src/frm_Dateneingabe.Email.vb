@@ -229,7 +229,7 @@ Partial Public Class frm_Dateneingabe
                 strBody &= NL & "Bankverbindung:  " & Kundendaten.Bank & NL & "IBAN: " & ClassProgs.FuncIBAN_drucken(Kundendaten.KontoNr) &
                            NL & "BIC: " & Kundendaten.BLZ & NL
             End If
-            Return "mailto:" & .EMail & "?subject=Deutsches Sportabzeichen " & DSA.akt_Jahr & "&body=" & strBody
+            Return "mailto:" & .EMail & "?body=" & strBody
         End With
     End Function
 
