@@ -1552,6 +1552,7 @@ Partial Public Class frm_Dateneingabe
         PD.PrinterSettings.PrinterName = cbo_Drucker.Text
         PD.DefaultPageSettings.Landscape = False
         lbl_Brief_in_Druck.Visible = True
+        btn_Serienbrief_stoppen.Visible = True
         For i = 0 To DaGr_Erwerber.RowCount - 1
             If flag_Serienbrief_stoppen Then Exit For
             If Not DaGr_Erwerber.Rows(i).Visible Then Continue For
@@ -1563,6 +1564,7 @@ Partial Public Class frm_Dateneingabe
         Next
         RemoveHandler PD.PrintPage, AddressOf Drucken_Brief_Rechnung
         lbl_Brief_in_Druck.Visible = False
+        btn_Serienbrief_stoppen.Visible = False
         DS = zwDS
     End Sub
 
