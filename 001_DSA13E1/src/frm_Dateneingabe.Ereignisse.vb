@@ -1294,6 +1294,7 @@ Partial Public Class frm_Dateneingabe
     ''' </summary>
     Private Sub btn_Gutachten_drucken_Click(sender As Object, e As EventArgs) Handles btn_Gutachten_drucken.Click
         DruckHandler_löschen()
+        ClassProgs.CheckFormular_vorhanden(ProgVariablen.PfadFormulare, "Gutachten_Behindert.jpg")
         AddHandler PD.PrintPage, AddressOf Druck_Gutachten_Behindert
         strDruckart = "Gutachten"
         flag_Dokumentname_mit_Name = True
