@@ -310,7 +310,7 @@ Partial Class frm_Dateneingabe
         Me.btn_Tabelle_löschen.BackColor = System.Drawing.Color.AliceBlue
         Me.btn_Tabelle_löschen.Cursor = System.Windows.Forms.Cursors.Hand
         Me.btn_Tabelle_löschen.Image = CType(resources.GetObject("btn_Tabelle_löschen.Image"), System.Drawing.Image)
-        Me.btn_Tabelle_löschen.Location = New System.Drawing.Point(1164, 10)
+        Me.btn_Tabelle_löschen.Location = New System.Drawing.Point(1078, 50)
         Me.btn_Tabelle_löschen.Name = "btn_Tabelle_löschen"
         Me.btn_Tabelle_löschen.Size = New System.Drawing.Size(33, 36)
         Me.btn_Tabelle_löschen.TabIndex = 77

@@ -25,7 +25,7 @@ Partial Public Class frm_Dateneingabe
         grp_Ausdrucke.Bounds = New Rectangle(85, 30, 1005, 545)
         lst_Abnahmeorte_Dateneingabe.Bounds = New Rectangle(lbl_Abnahmeort1.Left, lbl_Abnahmeort4.Bottom + 2, 200, 120)
         ' Tabelle in der schmalen Ansicht (wie btn_Tabelle_klein) rechts neben den Personendaten
-        zwSizeDaGr_Erwerber = grp_Persdaten.Width - 550
+        zwSizeDaGr_Erwerber = btn_Tabelle_einstellen.Left - 546 ' endet vor den Tabellenschaltern (btn_Tabelle_einstellen/_löschen)
         With DaGr_Erwerber
             .Location = New System.Drawing.Point(542, 50)
             .Size = New System.Drawing.Size(zwSizeDaGr_Erwerber, 301)
