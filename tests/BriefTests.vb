@@ -66,6 +66,24 @@ Public Class BriefTests
                 Ctl(Of RadioButton)(f, "rdb_Brief_Rechnung").Checked = True
                 Console.WriteLine("RECHNUNG: " & Seite_Tinte(f))
             End Sub
+
+        ' Sportfest: Startnummern (Hauptmenü); Startnummer 7 für Adler, dann noch einmal für Bauer
+        Szenarien("sportfest_startnummer") =
+            Sub(args)
+                Zwei_Erwerber_anlegen(args(0))
+                Start.flag_Sportfestmodus_Startnummern = True
+                Dim f As New frm_Dateneingabe()
+                f.Show()
+                Dim StartNr = Ctl(Of TextBox)(f, "tb_StartNr")
+                For ds As Integer = 0 To 1
+                    Start.DS = ds
+                    f.Datensatz_setzen()
+                    StartNr.Focus()
+                    StartNr.Text = "7"
+                    Ctl(Of TextBox)(f, "tb_Vorname").Focus()
+                    Console.WriteLine("STARTNR" & ds & ": " & Start.Erwerber(ds).intStNr)
+                Next
+            End Sub
     End Sub
 
     Private Shared Function Wert(aus As String, name As String) As Integer
@@ -86,6 +104,14 @@ Public Class BriefTests
         ' der Textbaustein kommt dazu; die Rechnung hat Überschrift, Artikel und Summe mehr
         Assert.True(Wert(aus, "BRIEF_TEXT") > Wert(aus, "BRIEF"), aus)
         Assert.True(Wert(aus, "RECHNUNG") > Wert(aus, "BRIEF"), aus)
+    End Sub
+
+    <Fact>
+    Public Sub Sportfest_Startnummer_wird_eingegeben_und_doppelt_abgewiesen()
+        Dim aus = Starte(Nothing, "sportfest_startnummer", NeuerOrdner())
+        Assert.Contains("STARTNR0: 7", aus)
+        Assert.Contains("Die Startnummer 7 ist schon vergeben", aus)
+        Assert.Contains("STARTNR1: 0", aus)
     End Sub
 
 End Class

@@ -44,6 +44,8 @@ Partial Public Class frm_Dateneingabe
         Cursor = Cursors.WaitCursor
         flag_Datensatz_setzen = True
         Listen_füllen()
+        ' Sportfest (Hauptmenü): Startnummer und Riege je Erwerber eingeben
+        grp_Sportfest_Modus.Visible = flag_Sportfestmodus_Riegen Or flag_Sportfestmodus_Startnummern
 
         ToolStripStatusDatenweg.Text = ProgVariablen.PfadDSA_Jahr
         ToolStripStatusNutzer.Text = strLoginNutzer
