@@ -28,7 +28,7 @@ Partial Public Class frm_Dateneingabe
         grp_Ausdrucke.Bounds = New Rectangle(85, 30, 1005, 545)
         lst_Abnahmeorte_Dateneingabe.Bounds = New Rectangle(lbl_Abnahmeort1.Left, lbl_Abnahmeort4.Bottom + 2, 200, 120)
         ' Tabelle in der schmalen Ansicht (wie btn_Tabelle_klein) rechts neben den Personendaten
-        zwSizeDaGr_Erwerber = grp_Persdaten.Width - 550
+        zwSizeDaGr_Erwerber = btn_Tabelle_einstellen.Left - 546 ' endet vor den Tabellenschaltern (btn_Tabelle_einstellen/_löschen)
         With DaGr_Erwerber
             .Location = New System.Drawing.Point(542, 50)
             .Size = New System.Drawing.Size(zwSizeDaGr_Erwerber, 301)
@@ -47,6 +47,8 @@ Partial Public Class frm_Dateneingabe
         Cursor = Cursors.WaitCursor
         flag_Datensatz_setzen = True
         Listen_füllen()
+        ' Sportfest (Hauptmenü): Startnummer und Riege je Erwerber eingeben
+        grp_Sportfest_Modus.Visible = flag_Sportfestmodus_Riegen Or flag_Sportfestmodus_Startnummern
 
         ToolStripStatusDatenweg.Text = ProgVariablen.PfadDSA_Jahr
         ToolStripStatusNutzer.Text = strLoginNutzer
@@ -1305,6 +1307,7 @@ Partial Public Class frm_Dateneingabe
     ''' </summary>
     Private Sub btn_Gutachten_drucken_Click(sender As Object, e As EventArgs) Handles btn_Gutachten_drucken.Click
         DruckHandler_löschen()
+        ClassProgs.CheckFormular_vorhanden(ProgVariablen.PfadFormulare, "Gutachten_Behindert.jpg")
         AddHandler PD.PrintPage, AddressOf Druck_Gutachten_Behindert
         strDruckart = "Gutachten"
         flag_Dokumentname_mit_Name = True
@@ -1563,6 +1566,7 @@ Partial Public Class frm_Dateneingabe
         PD.PrinterSettings.PrinterName = cbo_Drucker.Text
         PD.DefaultPageSettings.Landscape = False
         lbl_Brief_in_Druck.Visible = True
+        btn_Serienbrief_stoppen.Visible = True
         For i = 0 To DaGr_Erwerber.RowCount - 1
             If flag_Serienbrief_stoppen Then Exit For
             If Not DaGr_Erwerber.Rows(i).Visible Then Continue For
@@ -1574,6 +1578,7 @@ Partial Public Class frm_Dateneingabe
         Next
         RemoveHandler PD.PrintPage, AddressOf Drucken_Brief_Rechnung
         lbl_Brief_in_Druck.Visible = False
+        btn_Serienbrief_stoppen.Visible = False
         DS = zwDS
     End Sub
 
