@@ -11,7 +11,7 @@ Public Class DateneingabeTests
     ''' Freie Datensätze (Nachname "|"), Pfade im Testordner und eine kleine Wertetabelle: je Gruppe
     ''' eine Disziplin, gleiche Grenzen für W und M und alle Altersklassen.
     ''' </summary>
-    Private Shared Sub Daten_anlegen(anzahl As Integer, ordner As String)
+    Friend Shared Sub Daten_anlegen(anzahl As Integer, ordner As String)
         Dim n As Integer = anzahl - 1
         Start.DSA.maxDimDaten = n
         Start.DSA.belegtDaten = 0
@@ -64,7 +64,7 @@ Public Class DateneingabeTests
         Next
     End Sub
 
-    Private Shared Sub Erwerber_setzen(i As Integer, nachname As String)
+    Friend Shared Sub Erwerber_setzen(i As Integer, nachname As String)
         With Start.Erwerber(i)
             .Nachname = nachname
             .Vorname = "V" & nachname

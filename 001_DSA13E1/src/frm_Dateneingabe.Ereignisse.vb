@@ -1172,9 +1172,8 @@ Partial Public Class frm_Dateneingabe
     ''' für alle; gültig bis Geburtsjahr + 17.
     ''' </summary>
     Private Sub SN_setzen_Click(sender As Object, e As EventArgs) Handles MIn11MinutenToolStripMenuItem.Click, MOhneZeitlimitToolStripMenuItem.Click, MinutenDauerschwimmenToolStripMenuItem.Click
-        Dim Art As String = lst_SN.Items(0).ToString
-        If sender Is MOhneZeitlimitToolStripMenuItem Then Art = lst_SN.Items(1).ToString
-        If sender Is MinutenDauerschwimmenToolStripMenuItem Then Art = lst_SN.Items(2).ToString
+        ' Der Text des gewählten Menüpunkts ohne die Altersangabe in Klammern (lst_SN ist sortiert).
+        Dim Art As String = Split(CType(sender, ToolStripMenuItem).Text, "(")(0).Trim
         Tabelle_bearbeiten("Schwimmnachweis """ & Art & """ setzen?",
             Function(x)
                 With Erwerber(x)

@@ -1,0 +1,35 @@
+Imports DSA13_E1
+
+''' <summary>
+''' Dateneingabe und Hauptmenü, Fehler aus dem Lauf als Nutzer (issue 14): Schwimmnachweis-Art,
+''' neuer Mehrkampf nach dem BJS-Modus. Jedes Szenario läuft in einem eigenen Prozess (Kindprozess).
+''' </summary>
+Public Class Dateneingabe2Tests
+
+    Public Shared Sub Szenarien_eintragen()
+
+        ' "Schwimmnachweis setzen (<18)" / "200m in 11 Minuten" für einen 14-Jährigen ohne Nachweis
+        Szenarien("de2_sn_setzen") =
+            Sub(args)
+                DateneingabeTests.Daten_anlegen(2, args(0))
+                DateneingabeTests.Erwerber_setzen(0, "Adler")
+                With Start.Erwerber(0)
+                    .dtGeburt = New Date(Now.Year - 14, 5, 15) : .intAlter = 14
+                    .Schwimmnachweis_Art = "" : .bySchwimmnachweisOK = 0
+                End With
+                Start.DS = 0
+                Dim f As New frm_Dateneingabe()
+                Aufrufen(f, "Listen_füllen")
+                f.GridErwerber_füllen()
+                Aufrufen(f, "SN_setzen_Click", Ctl(Of ToolStripMenuItem)(f, "MIn11MinutenToolStripMenuItem"), EventArgs.Empty)
+                Console.WriteLine("ART: " & Start.Erwerber(0).Schwimmnachweis_Art)
+            End Sub
+    End Sub
+
+    <Fact>
+    Public Sub Schwimmnachweis_setzen_speichert_die_gewählte_Art()
+        Dim aus = Starte(Nothing, "de2_sn_setzen", NeuerOrdner())
+        Assert.Contains("ART: 200m in 11 Minuten" & vbLf, aus)
+    End Sub
+
+End Class
