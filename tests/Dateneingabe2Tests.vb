@@ -24,12 +24,28 @@ Public Class Dateneingabe2Tests
                 Aufrufen(f, "SN_setzen_Click", Ctl(Of ToolStripMenuItem)(f, "MIn11MinutenToolStripMenuItem"), EventArgs.Empty)
                 Console.WriteLine("ART: " & Start.Erwerber(0).Schwimmnachweis_Art)
             End Sub
+
+        ' "neuen Mehrkampf anlegen" mit byAnzahl_MK = 10, wie es der BJS-Modus hinterlässt
+        Szenarien("de2_mk_neu") =
+            Sub(args)
+                Start.byAnzahl_MK = 10
+                Dim f As New frm_Hauptmenü()
+                Aufrufen(f, "lbl_MK_neu_Click", f, EventArgs.Empty)
+                Dim gewählt = Ctl(Of GroupBox)(f, "grp_MK_Auswahl").Controls.OfType(Of RadioButton).Where(Function(r) r.Checked).Select(Function(r) r.Text)
+                Console.WriteLine("ANGEZEIGT: " & String.Join(",", gewählt) & "|" & Start.byAnzahl_MK)
+            End Sub
     End Sub
 
     <Fact>
     Public Sub Schwimmnachweis_setzen_speichert_die_gewählte_Art()
         Dim aus = Starte(Nothing, "de2_sn_setzen", NeuerOrdner())
         Assert.Contains("ART: 200m in 11 Minuten" & vbLf, aus)
+    End Sub
+
+    <Fact>
+    Public Sub Neuer_Mehrkampf_zeigt_die_Art_die_angelegt_wird()
+        Dim aus = Starte(Umgebung_mit_Datenpfad(), "de2_mk_neu")
+        Assert.Contains("ANGEZEIGT: 10-Kampf|10", aus)
     End Sub
 
 End Class

@@ -388,7 +388,11 @@ Partial Public Class frm_Hauptmenü
     Private Sub lbl_MK_neu_Click(sender As Object, e As EventArgs) Handles lbl_MK_neu.Click
         grp_MK_Auswahl.Visible = True
         MonthCalendar_MK.SetDate(Date.Today)
-        If byAnzahl_MK = 0 Then rdb_MK3.Checked = True
+        ' Angezeigt wird die Art, die "MK anlegen" anlegt: byAnzahl_MK (nach dem BJS-Modus 10), sonst 3-Kampf.
+        Dim rdb() As Control = grp_MK_Auswahl.Controls.Find("rdb_MK" & byAnzahl_MK, False)
+        If rdb.Length = 0 Then rdb = {rdb_MK3}
+        CType(rdb(0), RadioButton).Checked = True
+        byAnzahl_MK = CByte(rdb(0).Name.Substring(6))
     End Sub
 
     Private Sub rdb_MK_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_MK3.CheckedChanged, rdb_MK4.CheckedChanged,
