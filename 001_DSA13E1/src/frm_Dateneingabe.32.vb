@@ -88,6 +88,9 @@ Partial Public Class frm_Dateneingabe
         '---------------------------------------------------------------------
 
 
+        ' Im Designer zusammengeklappt: rechts in grp_Persdaten aufziehen, die Tabelle darin.
+        grp_Prüfer_für_BJS.Bounds = New Rectangle(grp_Persdaten.Width - 430, 10, 416, grp_Persdaten.Height - 20)
+        DaGr_Prüfer_für_BJS.Bounds = New Rectangle(14, 24, 388, grp_Prüfer_für_BJS.Height - 34)
         grp_Prüfer_für_BJS.Visible = True
         ' Lets the group box paint before the grid is filled.
         Application.DoEvents()
