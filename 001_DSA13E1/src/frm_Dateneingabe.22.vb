@@ -438,12 +438,12 @@ Partial Public Class frm_Dateneingabe
     End Sub
 
     ''' <summary>
-    ''' Handles two menu items, so both start the same takeover.
+    ''' Handles three menu items; "aus MK-Modus" takes the MK results instead of the BJS results.
     ''' </summary>
-    Private Sub Datenübernahme_BJS_ausDSAProgrammToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Datenübernahme_BJS_ausDSAProgrammToolStripMenuItem.Click, AusBJSModusToolStripMenuItem.Click
+    Private Sub Datenübernahme_BJS_ausDSAProgrammToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles Datenübernahme_BJS_ausDSAProgrammToolStripMenuItem.Click, AusBJSModusToolStripMenuItem.Click, AusMKModusToolStripMenuItem.Click
 
         ' Set before the examiner setup and selection calls that follow.
-        byBJS_Übernahme_aus_Programm = 2
+        byBJS_Übernahme_aus_Programm = IIf(sender Is AusMKModusToolStripMenuItem, 3, 2)
 
         ClassDSA.Prüfer_BJS_anlegen()
 

@@ -121,11 +121,34 @@ Partial Public Class frm_Dateneingabe
                 .Visible = True
             End With
 
-            Dim strBJS_Datum As String = ""
-
             i2 = 0
             byBJS_Daten = 0
 
+            ' DSA.strBJS_Datum must hold at least six characters, or Substring throws here,
+            ' after the backup has been made.
+            byCounter_eff = Werte_MK_übernehmen(DSA.strBJS_Datum.Substring(0, 6))
+
+            lbl_Info_Aktion.Visible = False
+            ProgBar2.Visible = False
+
+            MsgBox("Die Aktion ist abgeschlossen." + lf2 +
+                       CStr(byCounter_eff) + " BJS Werte wurden übernommen." + lf2 +
+                       "Sie können die Daten jetzt nutzen.", vbInformation, strPI)
+
+            ' Marks the sport values as changed before the form is left through the back button.
+            flag_Sportwerte_Change = True
+            btn_zurück.PerformClick()
+
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Merges the loaded results in strWerteMK (BJS or one MK) into the DSA records group by group
+    ''' with the examiner strPrüfer_BJS and the date strBJS_Datum; returns how many values were taken.
+    ''' </summary>
+    Private Function Werte_MK_übernehmen(ByVal strBJS_Datum As String) As Integer
+        Dim byCounter_eff As Integer
             For intDS As Integer = 0 To DSA.maxDimDaten
 
                 ProgBar2.Value = intDS
@@ -137,9 +160,6 @@ Partial Public Class frm_Dateneingabe
                     If strWerteMK(Spalte, intDS) <> "" Then
                         strDisziplin = strDisziplinMK(Spalte, intDS)
                         Dim strBJS_Zeit_akt As String = strWerteMK(Spalte, intDS)
-                        ' DSA.strBJS_Datum must hold at least six characters, or Substring throws
-                        ' and the import stops partway, after the backup has been made.
-                        strBJS_Datum = DSA.strBJS_Datum.Substring(0, 6)
                         ' DS is set to the current record before Daten_Disziplin_setzen is called.
                         DS = intDS
                         ClassDSA.Daten_Disziplin_setzen(strDisziplin)
@@ -294,21 +314,56 @@ Partial Public Class frm_Dateneingabe
 
                 Next
             Next
+        Return byCounter_eff
+    End Function
 
+    ''' <summary>
+    ''' "aus MK-Modus": takes the results of every multi-event of the year (each "n-Kampf" file) into
+    ''' the DSA records, with the examiner chosen in grp_Prüfer_für_BJS and the date in the file name.
+    ''' </summary>
+    Private Sub Daten_MK_ausDSAProgramm_einlesen()
+        Dim byCounter_eff As Integer
+        Dim Dateien As New List(Of String)
 
-            lbl_Info_Aktion.Visible = False
-            ProgBar2.Visible = False
-
-            MsgBox("Die Aktion ist abgeschlossen." + lf2 +
-                       CStr(byCounter_eff) + " BJS Werte wurden übernommen." + lf2 +
-                       "Sie können die Daten jetzt nutzen.", vbInformation, strPI)
-
-            ' Marks the sport values as changed before the form is left through the back button.
-            flag_Sportwerte_Change = True
-            btn_zurück.PerformClick()
-
+        For Each dra As FileInfo In New DirectoryInfo(ProgVariablen.PfadDSA_Jahr).GetFiles("*.txt")
+            If dra.Name.Contains("Kampf") And Not dra.Name.Contains("Riege") Then Dateien.Add(dra.Name.Replace(".txt", ""))
+        Next
+        If Dateien.Count = 0 Then
+            MsgBox("Es gibt keine MK-Daten." + lf2 +
+                   "Funktion wird abgebrochen", MsgBoxStyle.Critical, strPI)
+            Exit Sub
         End If
 
+        If MessageBox.Show("Die Werte aus " + CStr(Dateien.Count) + " Mehrkampf-Dateien werden in die DSA-Daten übernommen." + lf2 +
+                           "Vor dem Import dieser Daten wird eine Datensicherung angelegt." + lf2 +
+                           "Funktion fortsetzen?", strPI, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
+
+        ClassDSA.Datensicherung_anlegen("Übernahme MK Daten", 1)
+        lbl_Info_Aktion.Visible = True
+        ProgBar2.Maximum = DSA.maxDimDaten
+        ProgBar2.Visible = True
+
+        For Each strMK As String In Dateien
+            strMK_Bezeichnung_aus_Listfeld = strMK
+            lbl_Info_Aktion.Text = " Datenübernahme  " & strMK_Bezeichnung_aus_Listfeld
+            byAnzahl_MK = CByte(Val(strMK_Bezeichnung_aus_Listfeld))
+            ClassDSA.Sportwerte_MK_einlesen(ProgVariablen.PfadDSA_Jahr)
+            ' "3-Kampf - 05.12.2021" gives the date "05.12."
+            byCounter_eff += Werte_MK_übernehmen(Mid(strMK, InStr(strMK, " - ") + 3, 6))
+        Next
+        strMK_Bezeichnung_aus_Listfeld = ""
+        ' Sportwerte_MK_einlesen leaves only the MK participants active: the DSA mode is set again,
+        ' which reads the results back from the file.
+        ClassDSA.Sportwerte_speichern(ProgVariablen.PfadDSA_Jahr)
+        ClassDSA.MODUS_setzen()
+
+        lbl_Info_Aktion.Visible = False
+        ProgBar2.Visible = False
+        MsgBox("Die Aktion ist abgeschlossen." + lf2 +
+                   CStr(byCounter_eff) + " MK Werte wurden übernommen." + lf2 +
+                   "Sie können die Daten jetzt nutzen.", vbInformation, strPI)
+        flag_Sportwerte_Change = True
+        btn_zurück.PerformClick()
     End Sub
 
     ''' <summary>

@@ -1246,7 +1246,7 @@ Partial Public Class frm_Dateneingabe
 #Region "BJS / MK"
     ''' <summary>
     ''' Prüfer für die BJS-Übernahme gewählt: die Übernahme läuft mit diesem Prüfer weiter
-    ''' (1 = Loh-Programm, 2 = aus dem DSA-Programm).
+    ''' (1 = Loh-Programm, 2 = aus dem DSA-Programm, 3 = MK-Werte aus dem DSA-Programm).
     ''' </summary>
     Private Sub DaGr_Prüfer_für_BJS_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DaGr_Prüfer_für_BJS.CellClick
         If e.RowIndex < 0 Then Exit Sub
@@ -1258,6 +1258,8 @@ Partial Public Class frm_Dateneingabe
                 Loh_neu_Daten_einlesen()
             Case 2
                 Daten_BJS_ausDSAProgramm_einlesen()
+            Case 3
+                Daten_MK_ausDSAProgramm_einlesen()
         End Select
         byBJS_Übernahme_aus_Programm = 0
     End Sub
