@@ -1111,11 +1111,12 @@ Partial Public Class frm_Dateneingabe
 #Region "Tabelle bearbeiten (Menü)"
     ''' <summary>
     ''' Führt eine Änderung für alle in der Tabelle angezeigten Datensätze aus, speichert und
-    ''' meldet die Anzahl.
+    ''' meldet die Anzahl; mit Anlass_Sicherung wird nach der Frage zuerst gesichert.
     ''' </summary>
-    Private Sub Tabelle_bearbeiten(ByVal Frage As String, ByVal Aktion As Func(Of Integer, Boolean))
+    Private Sub Tabelle_bearbeiten(ByVal Frage As String, ByVal Aktion As Func(Of Integer, Boolean), Optional ByVal Anlass_Sicherung As String = "")
         If MsgBox(Frage & lf2 & "Es werden nur die in der Tabelle angezeigten Datensätze bearbeitet." & lf2 & "Funktion fortsetzen?",
                   MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, strPA) = MsgBoxResult.No Then Exit Sub
+        If Anlass_Sicherung <> "" Then ClassDSA.Datensicherung_anlegen(Anlass_Sicherung, 0)
         Dim Anzahl As Integer = 0
         For i = 0 To DaGr_Erwerber.RowCount - 1
             If DaGr_Erwerber.Rows(i).Visible Then
@@ -1153,6 +1154,21 @@ Partial Public Class frm_Dateneingabe
                 Erwerber(x).flag_Datenweitergabesperre = sperren
                 Return True
             End Function)
+    End Sub
+
+    ''' <summary>
+    ''' IServ Schulserver: E-Mail der angezeigten Datensätze auf vorname.nachname@Domäne setzen
+    ''' (klein, Umlaute und ß ausgeschrieben, Leerzeichen als -); vorher eine Datensicherung.
+    ''' </summary>
+    Private Sub EMailAdressenEinrichtenFürIServSchulserverToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EMailAdressenEinrichtenFürIServSchulserverToolStripMenuItem.Click
+        Dim strDomäne As String = Trim(InputBox("IServ Domäne (z.B. schule.de)", strPI)).ToLower
+        If strDomäne = "" Then Exit Sub
+        Dim IServ As Func(Of String, String) = Function(x) Trim(x).ToLower.Replace("ä", "ae").Replace("ö", "oe").Replace("ü", "ue").Replace("ß", "ss").Replace(" ", "-")
+        Tabelle_bearbeiten("E-Mail Adressen vorname.nachname@" & strDomäne & " einrichten?",
+            Function(x)
+                Erwerber(x).EMail = IServ(Erwerber(x).Vorname) & "." & IServ(Erwerber(x).Nachname) & "@" & strDomäne
+                Return True
+            End Function, "E-Mail Adressen IServ")
     End Sub
 
     Private Sub StartNrGedrucktLöschenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles StartNrGedrucktLöschenToolStripMenuItem.Click
