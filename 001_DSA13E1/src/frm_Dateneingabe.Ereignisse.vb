@@ -171,6 +171,14 @@ Partial Public Class frm_Dateneingabe
         End If
     End Sub
 
+    ''' <summary>
+    ''' Die Tabelle (und die Listen aus ihr) zeigt nur Urkundeninhaber, solange der Haken gesetzt ist.
+    ''' </summary>
+    Private Sub chk_nurUrkundenInhaber_MouseUp(sender As Object, e As MouseEventArgs) Handles chk_nurUrkundenInhaber.MouseUp
+        GridErwerber_füllen()
+        Zeile_DaGr_Erwerber_wählen()
+    End Sub
+
     Private Sub btn_Reset_Grid_Erwerber_Click(sender As Object, e As EventArgs) Handles btn_Reset_Grid_Erwerber.Click
         GridErwerber_Reset()
     End Sub

@@ -259,7 +259,7 @@ Partial Public Class frm_Dateneingabe
 
 #Region "Tabelle Erwerber"
     ''' <summary>
-    ''' Eine Zeile je aktivem Datensatz (FuncArt_DS_anzeigen, Suchbegriff).
+    ''' Eine Zeile je aktivem Datensatz (FuncArt_DS_anzeigen, Suchbegriff, nur Urkundeninhaber).
     ''' </summary>
     Public Sub GridErwerber_füllen()
         With DaGr_Erwerber
@@ -268,7 +268,7 @@ Partial Public Class frm_Dateneingabe
             For i = 0 To DSA.maxDimDaten
                 With Erwerber(i)
                     If .Nachname <> "|" And .byaktiv = 1 Then
-                        If FuncArt_DS_anzeigen(i) And FuncSuchbegriff_passt(i) Then
+                        If FuncArt_DS_anzeigen(i) And FuncSuchbegriff_passt(i) And (Not chk_nurUrkundenInhaber.Checked Or (.byUrkunde > 0 And .byUrkunde < 4)) Then
                             Grid_Zeile_füllen_nach_Filtern(i)
                         End If
                     End If
