@@ -168,7 +168,7 @@ Partial Public Class frm_Dateneingabe
         Datensatz_Sportwerte_setzen()
 
         If DSA.flag_MK_Modus Then GridMK_DK_füllen()
-        If DSA.flag_BJS_Modus Then GridBJS_füllen()
+        If DSA.flag_BJS_Modus And Erwerber(DS).Nachname <> "|" Then GridBJS_füllen()
 
         ToolStripStatusDS.Text = "Datensätze: " & DSA.belegtDaten
         flag_DS_Zwischenspeichern = True

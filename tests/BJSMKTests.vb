@@ -1,0 +1,75 @@
+Imports System.Reflection
+Imports DSA13_E1
+
+''' <summary>
+''' Bundesjugendspiele (BJS) und Mehrkampf (MK): Dateneingabe, Speichern beim Verlassen, BJS-
+''' Einzelstartlisten, Platz auf der MK-Urkunde, Auswertung der abgelegten Disziplinen. Jedes
+''' Szenario läuft in einem eigenen Prozess (Kindprozess), weil die Daten in Modul Start global sind.
+''' </summary>
+Public Class BJSMKTests
+
+    ''' <summary>
+    ''' Freie Datensätze (Nachname "|"), Pfade im Testordner, Jahr 2026 und der Modus; die
+    ''' mitgelieferten Wertedateien des Modus werden wie beim ersten Lauf übernommen.
+    ''' </summary>
+    Private Shared Sub Daten_anlegen(anzahl As Integer, ordner As String, modus As String)
+        Start.DSA.maxDimDaten = anzahl - 1
+        Start.DSA.belegtDaten = 0
+        Start.DSA.akt_Jahr = 2026
+        ReDim Start.Erwerber(anzahl - 1)
+        ReDim Start.Sportwerte(anzahl - 1)
+        ReDim Start.Bestellungen(anzahl - 1)
+        For i As Integer = 0 To anzahl - 1
+            Start.ClassDSA.Erwerber_Default_setzen(i)
+        Next
+        Start.strBehKl = Nothing
+        With Start.ProgVariablen
+            .PfadDaten = ordner & "/"
+            .PfadDSA_Jahr = ordner & "/"
+            .PfadWertedateien = ordner & "/Wertedateien/"
+            .PfadDaten_besteDisziplinen = ordner & "/besteDisziplinen.txt"
+            .PfadDaten_alleDisziplinen = ordner & "/alleDisziplinen.txt"
+        End With
+        Start.DSA.flag_DSA_Modus = modus = "DSA"
+        Start.DSA.flag_BJS_Modus = modus = "BJS"
+        Start.DSA.flag_MK_Modus = modus = "MK"
+        If modus = "BJS" Then
+            mdWertedateien_neu.WerteDateienBJS_undAKs_einlesen("Werte_M_BJS_2026.txt", "Werte_W_BJS_2026.txt")
+        Else
+            mdWertedateien_neu.WerteDateienDSA_undAKs_einlesen()
+        End If
+    End Sub
+
+    Private Shared Sub Erwerber_setzen(i As Integer, nachname As String, alter As Integer)
+        With Start.Erwerber(i)
+            .Nachname = nachname
+            .Vorname = "V" & nachname
+            .intAlter = alter
+            .byAK = Start.ClassDSA.ByAK_feststellen(alter)
+            .AK = Start.ClassDSA.StrAK_feststellen(.byAK, .byGeschlecht)
+            .byaktiv = 1
+        End With
+        Start.DSA.belegtDaten += 1
+    End Sub
+
+    Public Shared Sub Szenarien_eintragen()
+
+        ' BJS: Dateneingabe zeigt den leeren Datensatz einer neuen Einrichtung
+        Szenarien("bjs_leerer_ds") =
+            Sub(args)
+                Daten_anlegen(1, args(0), "BJS")
+                Start.DS = 0
+                Dim f As New frm_Dateneingabe()
+                f.Datensatz_setzen()
+                Console.WriteLine("ANGEZEIGT: " & Ctl(Of DataGridView)(f, "DaGr_BJS").RowCount)
+            End Sub
+
+    End Sub
+
+    <Fact>
+    Public Sub BJS_Dateneingabe_zeigt_leeren_Datensatz()
+        Dim aus = Starte(Nothing, "bjs_leerer_ds", NeuerOrdner())
+        Assert.Contains("ANGEZEIGT: 0", aus)
+    End Sub
+
+End Class
