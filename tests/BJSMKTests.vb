@@ -64,12 +64,36 @@ Public Class BJSMKTests
                 Console.WriteLine("ANGEZEIGT: " & Ctl(Of DataGridView)(f, "DaGr_BJS").RowCount)
             End Sub
 
+        ' "zurück" speichert die BJS- bzw. MK-Werte; die Leser des Programms finden sie wieder
+        Szenarien("zurück_speichert") =
+            Sub(args)
+                Daten_anlegen(1, args(0), args(1))
+                Erwerber_setzen(0, "Adler", 12)
+                Start.DS = 0
+                Start.strMK_Bezeichnung_aus_Listfeld = "3-Kampf - 01.06.2026"
+                Start.byAnzahl_MK = 3
+                Start.strDisziplinMK(1, 0) = "Weitsprung" : Start.strWerteMK(1, 0) = "4,20m" : Start.intPunkteMK(1, 0) = 459
+                Dim f As New frm_Dateneingabe()
+                Aufrufen(f, "btn_zurück_Click", Nothing, EventArgs.Empty)
+                Start.strWerteMK(1, 0) = "" : Start.intPunkteMK(1, 0) = 0
+                If args(1) = "BJS" Then Start.ClassDSA.Sportwerte_BJS_einlesen(args(0) & "/") Else Start.ClassDSA.Sportwerte_MK_einlesen(args(0) & "/")
+                Console.WriteLine("GELESEN: " & Start.strWerteMK(1, 0) & "|" & Start.intPunkteMK(1, 0))
+            End Sub
+
     End Sub
 
     <Fact>
     Public Sub BJS_Dateneingabe_zeigt_leeren_Datensatz()
         Dim aus = Starte(Nothing, "bjs_leerer_ds", NeuerOrdner())
         Assert.Contains("ANGEZEIGT: 0", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Zurück_speichert_BJS_und_MK_Werte()
+        For Each modus As String In {"BJS", "MK"}
+            Dim aus = Starte(Nothing, "zurück_speichert", NeuerOrdner(), modus)
+            Assert.Contains("GELESEN: 4,20m|459", aus)
+        Next
     End Sub
 
 End Class

@@ -122,6 +122,8 @@ Partial Public Class frm_Dateneingabe
             .Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
             .Sportwerte_speichern(ProgVariablen.PfadDSA_Jahr)
             .Bestellungen_speichern(ProgVariablen.PfadDSA_Jahr)
+            If DSA.flag_MK_Modus Then .Sportwerte_MK_speichern()
+            If DSA.flag_BJS_Modus Then .Sportwerte_BJS_speichern()
         End With
         DaGr_Disziplinen_speichern()
         flag_PersDaten_Change = False
