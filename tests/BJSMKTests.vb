@@ -80,6 +80,30 @@ Public Class BJSMKTests
                 Console.WriteLine("GELESEN: " & Start.strWerteMK(1, 0) & "|" & Start.intPunkteMK(1, 0))
             End Sub
 
+        ' BJS: Einzelstartliste Weitsprung für Schüler von 8, 10, 13 und 15 Jahren
+        Szenarien("bjs_startliste") =
+            Sub(args)
+                Daten_anlegen(4, args(0), "BJS")
+                Erwerber_setzen(0, "Acht", 8)
+                Erwerber_setzen(1, "Zehn", 10)
+                Erwerber_setzen(2, "Dreizehn", 13)
+                Erwerber_setzen(3, "Fünfzehn", 15)
+                Dim f As New frm_Ausdrucke()
+                f.Show()
+                Aufrufen(f, "btn_alleDatensätze_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                Aufrufen(f, "btn_Startlisten_Click", Nothing, EventArgs.Empty)
+                Dim anzeige = Ctl(Of DataGridView)(f, "DaGr_Anzeige")
+                Console.WriteLine("ANZEIGE: " & CStr(anzeige.Item(0, 0).Value) & "|" & CStr(anzeige.Item(1, 0).Value))
+                Ctl(Of CheckBox)(f, "chk_Analyse_aktive_Disziplinen").Checked = False   ' wie beim Start ohne aktive Disziplinen
+                Aufrufen(f, "Listenwählen_öffnen", Nothing, EventArgs.Empty)
+                Dim gruppe2 = Ctl(Of DataGridView)(f, "DaGr_Gruppe2")
+                Dim z = Enumerable.Range(0, gruppe2.RowCount).First(Function(r) CStr(gruppe2.Item(1, r).Value) = "Weitsprung")
+                Console.WriteLine("WEITSPRUNG: " & CStr(gruppe2.Item(0, z).Value))
+                Aufrufen(f, "DaGr_Gruppe_CellClick", gruppe2, New DataGridViewCellEventArgs(1, z))
+                Aufrufen(f, "Drucken_Einzelstartliste_BJS", "Weitsprung", CByte(2))
+                Console.WriteLine("LISTE: " & Ctl(Of DataGridView)(f, "DaGr_DisziplinDrucken").RowCount)
+            End Sub
+
     End Sub
 
     <Fact>
@@ -94,6 +118,14 @@ Public Class BJSMKTests
             Dim aus = Starte(Nothing, "zurück_speichert", NeuerOrdner(), modus)
             Assert.Contains("GELESEN: 4,20m|459", aus)
         Next
+    End Sub
+
+    <Fact>
+    Public Sub BJS_Einzelstartliste_enthält_alle_Altersgruppen()
+        Dim aus = Starte(Nothing, "bjs_startliste", NeuerOrdner())
+        Assert.Contains("ANZEIGE: 4|4", aus)
+        Assert.Contains("WEITSPRUNG: 4", aus)
+        Assert.Contains("LISTE: 4", aus)
     End Sub
 
 End Class

@@ -168,10 +168,9 @@ Partial Public Class frm_Ausdrucke
 
 
                 If Erwerber(xAK).byaktiv = 1 Then
-                    ' Tabellenarray wird mit alter angesprungen
-                    alter = Erwerber(xAK).intAlter
-                    ' The condition table is indexed by age, so an age below 1 is read as 1: an
-                    ' age of 0 uses the row for age 1.
+                    ' Tabellenarray wird mit der Altersklasse (BJS: Altersgruppe) angesprungen
+                    alter = Erwerber(xAK).byAK
+                    ' The condition table is indexed by age group, so a group below 1 is read as 1.
                     If alter < 1 Then alter = 1
                     ' Gruppe only decides whether a row can be added at all (1 to 4). The check is
                     ' the same for every group, and any other value adds nothing.
@@ -500,10 +499,10 @@ Partial Public Class frm_Ausdrucke
 
                         ' Startgruppe und DIsziplin checken
 
-                        ' Tabellenarray wird mit alter angesprungen
-                        Varalter = .intAlter
-                        ' This is the same clamp as in the BJS print list: an age below 1 reads
-                        ' the row for age 1.
+                        ' Tabellenarray wird mit der Altersklasse (BJS: Altersgruppe) angesprungen
+                        Varalter = .byAK
+                        ' This is the same clamp as in the BJS print list: a group below 1 reads
+                        ' the row for group 1.
                         If Varalter < 1 Then Varalter = 1
 
                         ' The three buttons are alternatives. If none is checked, flag_ok stays

@@ -108,13 +108,13 @@ Partial Public Class frm_Ausdrucke
                     Select Case byFilterModus_Gruppe
                         Case 0 ' Filter auf Sparte, bzw. gesamt
                             ' The mode flags are tested in this order, so the first flag that is
-                            ' set wins. DSA uses the AK number, BJS the age.
+                            ' set wins. DSA and BJS use the AK number (BJS: the age group), not the age.
                             If DSA.flag_DSA_Modus Then
                                 found = True
                                 zwAK = Erwerber(i).byAK
                             ElseIf DSA.flag_BJS_Modus Then
                                 found = True
-                                zwAK = Erwerber(i).intAlter
+                                zwAK = Erwerber(i).byAK
                             ElseIf DSA.flag_MK_Modus Then
 
                                 If flag_MK_mit_Behinderte = True Then
@@ -154,7 +154,7 @@ Partial Public Class frm_Ausdrucke
                                 ' byaktiv test repeats the one above.
                                 If .byBehindert = 0 And .byaktiv = 1 Then
                                     found = True
-                                    zwAK = Erwerber(i).intAlter
+                                    zwAK = Erwerber(i).byAK
                                 End If
 
                             ElseIf DSA.flag_MK_Modus Then

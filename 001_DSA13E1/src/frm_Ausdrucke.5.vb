@@ -73,14 +73,14 @@ Partial Public Class frm_Ausdrucke
                         str_gefilterte_Sparte = str_DS_Sparte
                         flag_zuDruckende = True
                         If DSA.flag_DSA_Modus Or DSA.flag_MK_Modus Then
-                            ' zwAK indexes byAKgewählt. It holds the age class byAK in DSA and MK
-                            ' mode and the age intAlter in BJS mode, so in BJS mode byAKgewählt
-                            ' must reach the highest age present, or the lookup throws
-                            ' IndexOutOfRangeException. zwAK is a field, so if none of the three
+                            ' zwAK indexes byAKgewählt. It holds the age class byAK in every mode:
+                            ' in BJS mode byAK is the age group, the index by which the BJS value
+                            ' tables and the age-group boxes are filled, not the age itself.
+                            ' zwAK is a field, so if none of the three
                             ' mode flags is set it keeps the value from the previous match.
                             zwAK = Erwerber(i).byAK
                         ElseIf DSA.flag_BJS_Modus Then
-                            zwAK = Erwerber(i).intAlter
+                            zwAK = Erwerber(i).byAK
                         End If
                     End If
 
