@@ -1335,6 +1335,7 @@ Partial Public Class frm_Dateneingabe
 
     Private Sub btn_MK_Laufzettel_drucken_Click(sender As Object, e As EventArgs) Handles btn_MK_Laufzettel_drucken.Click
         If Erwerber(DS).Nachname = "|" Then Exit Sub
+        ClassProgs.CheckFormular_vorhanden(ProgVariablen.PfadFormulare, "Laufzettel_MK_Sporti_2022.jpg")
         DruckHandler_löschen()
         AddHandler PD.PrintPage, AddressOf ClassDSA.Drucken_Laufzettel_MK_Sporti
         strDruckart = "Laufzettel MK"
