@@ -104,6 +104,23 @@ Public Class BJSMKTests
                 Console.WriteLine("LISTE: " & Ctl(Of DataGridView)(f, "DaGr_DisziplinDrucken").RowCount)
             End Sub
 
+        ' MK: Platz auf der Urkunde in der eigenen AK, gleiche Punkte teilen den Platz
+        Szenarien("mk_platz") =
+            Sub(args)
+                Daten_anlegen(5, args(0), "MK")
+                Erwerber_setzen(0, "Adler", 30) : Start.int_BJS_GesamtPunkte(0) = 700
+                Erwerber_setzen(1, "Bauer", 30) : Start.int_BJS_GesamtPunkte(1) = 700
+                Erwerber_setzen(2, "Clausen", 30) : Start.int_BJS_GesamtPunkte(2) = 500
+                Erwerber_setzen(3, "Dorn", 50) : Start.int_BJS_GesamtPunkte(3) = 900
+                Start.Erwerber(4).AK = Start.Erwerber(0).AK : Start.int_BJS_GesamtPunkte(4) = 800   ' freier Datensatz
+                Start.Kundendaten.Organisation = "TV 1891 Dradavik"
+                For Each ds As Integer In {1, 2, 3}
+                    Start.DS = ds
+                    Start.ClassDSA.Ukunde_MK_extern_auswählen()
+                    Console.WriteLine("PLATZ " & Start.Erwerber(ds).Nachname & ": " & Start.Platz)
+                Next
+            End Sub
+
     End Sub
 
     <Fact>
@@ -126,6 +143,14 @@ Public Class BJSMKTests
         Assert.Contains("ANZEIGE: 4|4", aus)
         Assert.Contains("WEITSPRUNG: 4", aus)
         Assert.Contains("LISTE: 4", aus)
+    End Sub
+
+    <Fact>
+    Public Sub MK_Urkunde_zeigt_Platz_in_der_AK()
+        Dim aus = Starte(Nothing, "mk_platz", NeuerOrdner())
+        Assert.Contains("PLATZ Bauer: 1", aus)
+        Assert.Contains("PLATZ Clausen: 3", aus)
+        Assert.Contains("PLATZ Dorn: 1", aus)
     End Sub
 
 End Class

@@ -8,6 +8,12 @@ Partial Public Class ClsDSA
         ' Runs before AddHandler, because every handler attached to PrintPage runs on each page.
         frm_Dateneingabe.DruckHandler_löschen()
         flag_Urkunde_MK_vorhanden = True
+        ' Platz im Mehrkampf: eins mehr als die aktiven Teilnehmer derselben AK mit mehr Gesamtpunkten
+        ' (gleiche Punkte, gleicher Platz)
+        Platz = 1
+        For i As Integer = 0 To DSA.maxDimDaten
+            If Erwerber(i).byaktiv = 1 And Erwerber(i).Nachname <> "|" And Erwerber(i).AK = Erwerber(DS).AK And int_BJS_GesamtPunkte(i) > int_BJS_GesamtPunkte(DS) Then Platz += 1
+        Next
         ' Exact string match; any other spelling reports no certificate.
         Select Case Kundendaten.Organisation
 
