@@ -121,6 +121,21 @@ Public Class BJSMKTests
                 Next
             End Sub
 
+        ' Auswertung "abgelegte aktive Disziplinen" ohne gewählte aktive Disziplinen
+        Szenarien("auswertung_disziplinen") =
+            Sub(args)
+                Daten_anlegen(2, args(0), "DSA")
+                Erwerber_setzen(0, "Adler", 30)
+                Start.Sportwerte(0).Disziplin1 = "800m Lauf"
+                Start.maxAktiveDSA_Disziplinen = -1
+                Dim f As New frm_Auswertungen()
+                Aufrufen(f, "btn_Disziplinenverteilung_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                Dim grid = Ctl(Of DataGridView)(f, "DaGr_SL_Matrix")
+                Console.WriteLine("ZEILEN: " & grid.RowCount)
+                For z As Integer = 0 To grid.RowCount - 1
+                    If CInt(grid.Item(1, z).Value) > 0 Then Console.WriteLine("ABGELEGT: " & CStr(grid.Item(0, z).Value) & "|" & CStr(grid.Item(1, z).Value))
+                Next
+            End Sub
     End Sub
 
     <Fact>
@@ -151,6 +166,13 @@ Public Class BJSMKTests
         Assert.Contains("PLATZ Bauer: 1", aus)
         Assert.Contains("PLATZ Clausen: 3", aus)
         Assert.Contains("PLATZ Dorn: 1", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Disziplinenverteilung_ohne_aktive_Disziplinen_zählt_alle()
+        Dim aus = Starte(Nothing, "auswertung_disziplinen", NeuerOrdner())
+        Assert.Contains("ABGELEGT: 800m Lauf|1", aus)
+        Assert.DoesNotContain("ZEILEN: 0", aus)
     End Sub
 
 End Class

@@ -268,8 +268,11 @@ Partial Public Class frm_Auswertungen
             .Columns.Add("xM", "männlich")
             .Columns.Add("xW", "weiblich")
             .Columns(0).Width = 250
-            For i As Integer = 0 To maxAktiveDSA_Disziplinen
-                Dim strDisziplin As String = strAktiveDSA_Disziplinen(i)
+            ' Keine aktiven Disziplinen gewählt (-1) heißt alle Disziplinen (Tabelle 2: M und W), wie in frm_Ausdrucke.
+            Dim flag_alle As Boolean = maxAktiveDSA_Disziplinen = -1
+            For i As Integer = 0 To If(flag_alle, maxDisziplinen(2), maxAktiveDSA_Disziplinen)
+                Dim strDisziplin As String = If(flag_alle, strSportDisziplin(2, i), strAktiveDSA_Disziplinen(i))
+                If strDisziplin = "" Or strDisziplin = "durch Verband" Then Continue For
                 Dim anz(1) As Integer
                 For n As Integer = 0 To DSA.maxDimDaten
                     If Not FuncAuswertung_Datensatz(n) Then Continue For
