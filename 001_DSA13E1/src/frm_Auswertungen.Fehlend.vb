@@ -312,6 +312,7 @@ Partial Public Class frm_Auswertungen
     Private Sub btn_Prüfer_MouseUp(sender As Object, e As MouseEventArgs) Handles btn_Prüfer.MouseUp
         If DSA.belegtDaten = 0 Then Return
         byDruckDokument = 22
+        strDiagrammtitel = "Prüfer Abnahmen"
         btn_Prüfer.BackColor = Color.LightGreen
         btn_Grafik.Visible = False
         btn_Drucken.Enabled = True
