@@ -127,6 +127,8 @@ Partial Public Class frm_Dateneingabe
             .Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
             .Sportwerte_speichern(ProgVariablen.PfadDSA_Jahr)
             .Bestellungen_speichern(ProgVariablen.PfadDSA_Jahr)
+            If DSA.flag_MK_Modus Then .Sportwerte_MK_speichern()
+            If DSA.flag_BJS_Modus Then .Sportwerte_BJS_speichern()
         End With
         DaGr_Disziplinen_speichern()
         flag_PersDaten_Change = False
@@ -1372,6 +1374,7 @@ Partial Public Class frm_Dateneingabe
 
     Private Sub btn_MK_Laufzettel_drucken_Click(sender As Object, e As EventArgs) Handles btn_MK_Laufzettel_drucken.Click
         If Erwerber(DS).Nachname = "|" Then Exit Sub
+        ClassProgs.CheckFormular_vorhanden(ProgVariablen.PfadFormulare, "Laufzettel_MK_Sporti_2022.jpg")
         DruckHandler_löschen()
         AddHandler PD.PrintPage, AddressOf ClassDSA.Drucken_Laufzettel_MK_Sporti
         strDruckart = "Laufzettel MK"

@@ -1,0 +1,178 @@
+Imports System.Reflection
+Imports DSA13_E1
+
+''' <summary>
+''' Bundesjugendspiele (BJS) und Mehrkampf (MK): Dateneingabe, Speichern beim Verlassen, BJS-
+''' Einzelstartlisten, Platz auf der MK-Urkunde, Auswertung der abgelegten Disziplinen. Jedes
+''' Szenario läuft in einem eigenen Prozess (Kindprozess), weil die Daten in Modul Start global sind.
+''' </summary>
+Public Class BJSMKTests
+
+    ''' <summary>
+    ''' Freie Datensätze (Nachname "|"), Pfade im Testordner, Jahr 2026 und der Modus; die
+    ''' mitgelieferten Wertedateien des Modus werden wie beim ersten Lauf übernommen.
+    ''' </summary>
+    Private Shared Sub Daten_anlegen(anzahl As Integer, ordner As String, modus As String)
+        Start.DSA.maxDimDaten = anzahl - 1
+        Start.DSA.belegtDaten = 0
+        Start.DSA.akt_Jahr = 2026
+        ReDim Start.Erwerber(anzahl - 1)
+        ReDim Start.Sportwerte(anzahl - 1)
+        ReDim Start.Bestellungen(anzahl - 1)
+        For i As Integer = 0 To anzahl - 1
+            Start.ClassDSA.Erwerber_Default_setzen(i)
+        Next
+        Start.strBehKl = Nothing
+        With Start.ProgVariablen
+            .PfadDaten = ordner & "/"
+            .PfadDSA_Jahr = ordner & "/"
+            .PfadWertedateien = ordner & "/Wertedateien/"
+            .PfadDaten_besteDisziplinen = ordner & "/besteDisziplinen.txt"
+            .PfadDaten_alleDisziplinen = ordner & "/alleDisziplinen.txt"
+        End With
+        Start.DSA.flag_DSA_Modus = modus = "DSA"
+        Start.DSA.flag_BJS_Modus = modus = "BJS"
+        Start.DSA.flag_MK_Modus = modus = "MK"
+        If modus = "BJS" Then
+            mdWertedateien_neu.WerteDateienBJS_undAKs_einlesen("Werte_M_BJS_2026.txt", "Werte_W_BJS_2026.txt")
+        Else
+            mdWertedateien_neu.WerteDateienDSA_undAKs_einlesen()
+        End If
+    End Sub
+
+    Private Shared Sub Erwerber_setzen(i As Integer, nachname As String, alter As Integer)
+        With Start.Erwerber(i)
+            .Nachname = nachname
+            .Vorname = "V" & nachname
+            .intAlter = alter
+            .byAK = Start.ClassDSA.ByAK_feststellen(alter)
+            .AK = Start.ClassDSA.StrAK_feststellen(.byAK, .byGeschlecht)
+            .byaktiv = 1
+        End With
+        Start.DSA.belegtDaten += 1
+    End Sub
+
+    Public Shared Sub Szenarien_eintragen()
+
+        ' BJS: Dateneingabe zeigt den leeren Datensatz einer neuen Einrichtung
+        Szenarien("bjs_leerer_ds") =
+            Sub(args)
+                Daten_anlegen(1, args(0), "BJS")
+                Start.DS = 0
+                Dim f As New frm_Dateneingabe()
+                f.Datensatz_setzen()
+                Console.WriteLine("ANGEZEIGT: " & Ctl(Of DataGridView)(f, "DaGr_BJS").RowCount)
+            End Sub
+
+        ' "zurück" speichert die BJS- bzw. MK-Werte; die Leser des Programms finden sie wieder
+        Szenarien("zurück_speichert") =
+            Sub(args)
+                Daten_anlegen(1, args(0), args(1))
+                Erwerber_setzen(0, "Adler", 12)
+                Start.DS = 0
+                Start.strMK_Bezeichnung_aus_Listfeld = "3-Kampf - 01.06.2026"
+                Start.byAnzahl_MK = 3
+                Start.strDisziplinMK(1, 0) = "Weitsprung" : Start.strWerteMK(1, 0) = "4,20m" : Start.intPunkteMK(1, 0) = 459
+                Dim f As New frm_Dateneingabe()
+                Aufrufen(f, "btn_zurück_Click", Nothing, EventArgs.Empty)
+                Start.strWerteMK(1, 0) = "" : Start.intPunkteMK(1, 0) = 0
+                If args(1) = "BJS" Then Start.ClassDSA.Sportwerte_BJS_einlesen(args(0) & "/") Else Start.ClassDSA.Sportwerte_MK_einlesen(args(0) & "/")
+                Console.WriteLine("GELESEN: " & Start.strWerteMK(1, 0) & "|" & Start.intPunkteMK(1, 0))
+            End Sub
+
+        ' BJS: Einzelstartliste Weitsprung für Schüler von 8, 10, 13 und 15 Jahren
+        Szenarien("bjs_startliste") =
+            Sub(args)
+                Daten_anlegen(4, args(0), "BJS")
+                Erwerber_setzen(0, "Acht", 8)
+                Erwerber_setzen(1, "Zehn", 10)
+                Erwerber_setzen(2, "Dreizehn", 13)
+                Erwerber_setzen(3, "Fünfzehn", 15)
+                Dim f As New frm_Ausdrucke()
+                f.Show()
+                Aufrufen(f, "btn_alleDatensätze_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                Aufrufen(f, "btn_Startlisten_Click", Nothing, EventArgs.Empty)
+                Dim anzeige = Ctl(Of DataGridView)(f, "DaGr_Anzeige")
+                Console.WriteLine("ANZEIGE: " & CStr(anzeige.Item(0, 0).Value) & "|" & CStr(anzeige.Item(1, 0).Value))
+                Ctl(Of CheckBox)(f, "chk_Analyse_aktive_Disziplinen").Checked = False   ' wie beim Start ohne aktive Disziplinen
+                Aufrufen(f, "Listenwählen_öffnen", Nothing, EventArgs.Empty)
+                Dim gruppe2 = Ctl(Of DataGridView)(f, "DaGr_Gruppe2")
+                Dim z = Enumerable.Range(0, gruppe2.RowCount).First(Function(r) CStr(gruppe2.Item(1, r).Value) = "Weitsprung")
+                Console.WriteLine("WEITSPRUNG: " & CStr(gruppe2.Item(0, z).Value))
+                Aufrufen(f, "DaGr_Gruppe_CellClick", gruppe2, New DataGridViewCellEventArgs(1, z))
+                Aufrufen(f, "Drucken_Einzelstartliste_BJS", "Weitsprung", CByte(2))
+                Console.WriteLine("LISTE: " & Ctl(Of DataGridView)(f, "DaGr_DisziplinDrucken").RowCount)
+            End Sub
+
+        ' MK: Platz auf der Urkunde in der eigenen AK, gleiche Punkte teilen den Platz
+        Szenarien("mk_platz") =
+            Sub(args)
+                Daten_anlegen(5, args(0), "MK")
+                Erwerber_setzen(0, "Adler", 30) : Start.int_BJS_GesamtPunkte(0) = 700
+                Erwerber_setzen(1, "Bauer", 30) : Start.int_BJS_GesamtPunkte(1) = 700
+                Erwerber_setzen(2, "Clausen", 30) : Start.int_BJS_GesamtPunkte(2) = 500
+                Erwerber_setzen(3, "Dorn", 50) : Start.int_BJS_GesamtPunkte(3) = 900
+                Start.Erwerber(4).AK = Start.Erwerber(0).AK : Start.int_BJS_GesamtPunkte(4) = 800   ' freier Datensatz
+                Start.Kundendaten.Organisation = "TV 1891 Dradavik"
+                For Each ds As Integer In {1, 2, 3}
+                    Start.DS = ds
+                    Start.ClassDSA.Ukunde_MK_extern_auswählen()
+                    Console.WriteLine("PLATZ " & Start.Erwerber(ds).Nachname & ": " & Start.Platz)
+                Next
+            End Sub
+
+        ' Auswertung "abgelegte aktive Disziplinen" ohne gewählte aktive Disziplinen
+        Szenarien("auswertung_disziplinen") =
+            Sub(args)
+                Daten_anlegen(2, args(0), "DSA")
+                Erwerber_setzen(0, "Adler", 30)
+                Start.Sportwerte(0).Disziplin1 = "800m Lauf"
+                Start.maxAktiveDSA_Disziplinen = -1
+                Dim f As New frm_Auswertungen()
+                Aufrufen(f, "btn_Disziplinenverteilung_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                Dim grid = Ctl(Of DataGridView)(f, "DaGr_SL_Matrix")
+                Console.WriteLine("ZEILEN: " & grid.RowCount)
+                For z As Integer = 0 To grid.RowCount - 1
+                    If CInt(grid.Item(1, z).Value) > 0 Then Console.WriteLine("ABGELEGT: " & CStr(grid.Item(0, z).Value) & "|" & CStr(grid.Item(1, z).Value))
+                Next
+            End Sub
+    End Sub
+
+    <Fact>
+    Public Sub BJS_Dateneingabe_zeigt_leeren_Datensatz()
+        Dim aus = Starte(Nothing, "bjs_leerer_ds", NeuerOrdner())
+        Assert.Contains("ANGEZEIGT: 0", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Zurück_speichert_BJS_und_MK_Werte()
+        For Each modus As String In {"BJS", "MK"}
+            Dim aus = Starte(Nothing, "zurück_speichert", NeuerOrdner(), modus)
+            Assert.Contains("GELESEN: 4,20m|459", aus)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub BJS_Einzelstartliste_enthält_alle_Altersgruppen()
+        Dim aus = Starte(Nothing, "bjs_startliste", NeuerOrdner())
+        Assert.Contains("ANZEIGE: 4|4", aus)
+        Assert.Contains("WEITSPRUNG: 4", aus)
+        Assert.Contains("LISTE: 4", aus)
+    End Sub
+
+    <Fact>
+    Public Sub MK_Urkunde_zeigt_Platz_in_der_AK()
+        Dim aus = Starte(Nothing, "mk_platz", NeuerOrdner())
+        Assert.Contains("PLATZ Bauer: 1", aus)
+        Assert.Contains("PLATZ Clausen: 3", aus)
+        Assert.Contains("PLATZ Dorn: 1", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Disziplinenverteilung_ohne_aktive_Disziplinen_zählt_alle()
+        Dim aus = Starte(Nothing, "auswertung_disziplinen", NeuerOrdner())
+        Assert.Contains("ABGELEGT: 800m Lauf|1", aus)
+        Assert.DoesNotContain("ZEILEN: 0", aus)
+    End Sub
+
+End Class
