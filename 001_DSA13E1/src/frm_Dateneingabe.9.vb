@@ -302,7 +302,7 @@ Partial Public Class frm_Dateneingabe
 
 #Region "Historie"
 
-    Private Sub btn_Historie_Click(sender As System.Object, e As System.EventArgs) Handles btn_Historie.Click
+    Private Sub btn_Historie_Click(sender As System.Object, e As System.EventArgs) Handles btn_Historie.Click, HistoriePrüfenToolStripMenuItem.Click
         DruckHandler_löschen()
 
         Hintergrund_freigeben()
