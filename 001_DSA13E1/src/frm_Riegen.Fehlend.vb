@@ -218,7 +218,7 @@ Partial Public Class frm_Riegen
             End With
         End If
 
-        btn_Matrix_nach_Alter.PerformClick()
+        btn_Matrix_nach_Alter_Click(btn_Matrix_nach_Alter, EventArgs.Empty)   ' PerformClick tut nichts, solange das Formular verborgen ist
     End Sub
 
     Private Function FuncTeilnehmer_Matrix(k As Integer) As Boolean
