@@ -34,6 +34,15 @@ Public Class Dateneingabe2Tests
                 Dim gewählt = Ctl(Of GroupBox)(f, "grp_MK_Auswahl").Controls.OfType(Of RadioButton).Where(Function(r) r.Checked).Select(Function(r) r.Text)
                 Console.WriteLine("ANGEZEIGT: " & String.Join(",", gewählt) & "|" & Start.byAnzahl_MK)
             End Sub
+
+        ' Erstinstallation (Programmvorbereitung mit leerem Datenstamm): Registriernummer, weiter DEMO
+        Szenarien("de2_regnr") =
+            Sub(args)
+                Start.Programm_vorbereiten()
+                Dim nr As Long = Start.Einstellungen.RegCodevoll
+                Start.ClassProgs.Einstellungen_einlesen()
+                Console.WriteLine("REGNR: " & (nr > 0) & "|" & (Start.Einstellungen.RegCodevoll = nr) & "|" & Start.flag_Vollversion)
+            End Sub
     End Sub
 
     <Fact>
@@ -46,6 +55,12 @@ Public Class Dateneingabe2Tests
     Public Sub Neuer_Mehrkampf_zeigt_die_Art_die_angelegt_wird()
         Dim aus = Starte(Umgebung_mit_Datenpfad(), "de2_mk_neu")
         Assert.Contains("ANGEZEIGT: 10-Kampf|10", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Erstinstallation_erzeugt_und_speichert_die_Registriernummer()
+        Dim aus = Starte(Umgebung_mit_Datenpfad(), "de2_regnr")
+        Assert.Contains("REGNR: True|True|False", aus)
     End Sub
 
 End Class

@@ -354,6 +354,9 @@ Public Module Start
             .intVersionErwerber = 13
             .intVersionPrüfer = 3
             .maxRiegen_Teilnehmer = 99
+            ' Registriernummer (Lizenzdialog, Bestellformular) wie "neue Reg. Nr. erzeugen": 1 bis 100.000.000
+            Randomize()
+            .RegCodevoll = Int(100000000 * Rnd() + 1)
         End With
         Kundendaten.Vereinsnummer = "0"
         ClassDSA.DSAEinstellungen_speichern()
