@@ -54,12 +54,10 @@ Public Class frm_Freischaltung
             .Text = PD_Bestellung.DocumentName
             .MinimumSize = New Size(375, 250)
             .Document = PD_Bestellung
-            If .ShowDialog() = DialogResult.OK Then
-                PD_Bestellung.Print()
-                Return True
-            End If
+            ' Gedruckt wird aus der Vorschau; ShowDialog liefert dabei kein OK, deshalb die Nachfrage.
+            .ShowDialog()
         End With
-        Return False
+        Return ClassProgs.FuncDokument_gedruckt("Bestellformular")
     End Function
 
     Private Sub Drucken_Bestellformular(sender As Object, e As PrintPageEventArgs)
