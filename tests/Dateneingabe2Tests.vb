@@ -2,7 +2,8 @@ Imports DSA13_E1
 
 ''' <summary>
 ''' Dateneingabe und Hauptmenü, Fehler aus dem Lauf als Nutzer (issue 14): Schwimmnachweis-Art,
-''' neuer Mehrkampf nach dem BJS-Modus. Jedes Szenario läuft in einem eigenen Prozess (Kindprozess).
+''' neuer Mehrkampf nach dem BJS-Modus, Registriernummer der Erstinstallation, Liste der Sparten.
+''' Jedes Szenario läuft in einem eigenen Prozess (Kindprozess).
 ''' </summary>
 Public Class Dateneingabe2Tests
 
@@ -35,6 +36,24 @@ Public Class Dateneingabe2Tests
                 Console.WriteLine("ANGEZEIGT: " & String.Join(",", gewählt) & "|" & Start.byAnzahl_MK)
             End Sub
 
+        ' Sparte: neuer Name beim Verlassen des Feldes in Liste und Datei, "-" löscht den gewählten Eintrag
+        Szenarien("de2_sparten") =
+            Sub(args)
+                DateneingabeTests.Daten_anlegen(2, args(0))
+                DateneingabeTests.Erwerber_setzen(0, "Adler")
+                Start.DS = 0
+                Start.DSA.maxSparten = 0 : Start.strSparten(0) = "Ohne Zuordnung"
+                Dim f As New frm_Dateneingabe()
+                Aufrufen(f, "Listen_füllen")
+                Dim cbo = Ctl(Of ComboBox)(f, "cbo_Sparte")
+                cbo.Text = "Turnen"
+                Aufrufen(f, "cbo_Gruppe_Leave", cbo, EventArgs.Empty)
+                Console.WriteLine("NEU: " & String.Join(",", File.ReadAllLines(args(0) & "/Sparten.txt")))
+                cbo.SelectedItem = "Ohne Zuordnung"
+                Aufrufen(f, "lbl_Gruppe_add_Click", Ctl(Of Label)(f, "lbl_Sparte_add"), EventArgs.Empty)
+                Console.WriteLine("GELÖSCHT: " & String.Join(",", File.ReadAllLines(args(0) & "/Sparten.txt")) & "|" & String.Join(",", cbo.Items.Cast(Of String)))
+            End Sub
+
         ' Erstinstallation (Programmvorbereitung mit leerem Datenstamm): Registriernummer, weiter DEMO
         Szenarien("de2_regnr") =
             Sub(args)
@@ -55,6 +74,13 @@ Public Class Dateneingabe2Tests
     Public Sub Neuer_Mehrkampf_zeigt_die_Art_die_angelegt_wird()
         Dim aus = Starte(Umgebung_mit_Datenpfad(), "de2_mk_neu")
         Assert.Contains("ANGEZEIGT: 10-Kampf|10", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Sparte_kommt_beim_Verlassen_in_die_Liste_und_Minus_löscht_sie()
+        Dim aus = Starte(Nothing, "de2_sparten", NeuerOrdner())
+        Assert.Contains("NEU: Ohne Zuordnung,Turnen" & vbLf, aus)
+        Assert.Contains("GELÖSCHT: Turnen|Turnen" & vbLf, aus)
     End Sub
 
     <Fact>

@@ -484,32 +484,50 @@ Partial Public Class frm_Dateneingabe
     End Sub
 
     Private Sub lbl_Gruppe_add_Click(sender As Object, e As EventArgs) Handles lbl_Sparte_add.Click, lbl_Gruppe1_add.Click, lbl_Gruppe2_add.Click
-        ' Fügt den Text des Feldes der Auswahlliste hinzu.
+        ' "-" (Tooltip "aus Auflistung löschen"): den gewählten Eintrag aus der Auswahlliste und ihrer Datei löschen.
         Dim cbo As ComboBox = cbo_Sparte
         If sender Is lbl_Gruppe1_add Then cbo = cbo_Gruppe1
         If sender Is lbl_Gruppe2_add Then cbo = cbo_Gruppe2
+        If cbo.SelectedIndex < 0 Then Exit Sub
+        cbo.Items.RemoveAt(cbo.SelectedIndex)
+        Auswahlliste_speichern(cbo)
+    End Sub
+
+    ''' <summary>
+    ''' Ein neuer Name im Feld kommt beim Verlassen in die Auswahlliste und ihre Datei (Riegen nach Sparte brauchen ihn).
+    ''' </summary>
+    Private Sub cbo_Gruppe_Leave(sender As Object, e As EventArgs) Handles cbo_Sparte.Leave, cbo_Gruppe1.Leave, cbo_Gruppe2.Leave
+        Dim cbo As ComboBox = CType(sender, ComboBox)
         Dim s As String = Trim(cbo.Text)
         If s = "" Or cbo.Items.Contains(s) Then Exit Sub
         cbo.Items.Add(s)
+        Auswahlliste_speichern(cbo)
+    End Sub
+
+    ''' <summary>Die Einträge der Auswahlliste werden strSparten, strGruppe1 oder strGruppe2 und deren Datei.</summary>
+    Private Sub Auswahlliste_speichern(cbo As ComboBox)
         If cbo Is cbo_Sparte Then
-            DSA.maxSparten += 1
-            strSparten(DSA.maxSparten) = s
+            DSA.maxSparten = cbo.Items.Count - 1
+            cbo.Items.CopyTo(strSparten, 0)
             ClassDSA.Sparten_speichern(ProgVariablen.PfadDaten)
         ElseIf cbo Is cbo_Gruppe1 Then
-            DSA.maxGruppe1 += 1
-            strGruppe1(DSA.maxGruppe1) = s
+            DSA.maxGruppe1 = cbo.Items.Count - 1
+            cbo.Items.CopyTo(strGruppe1, 0)
             ClassDSA.Gruppe1_speichern(ProgVariablen.PfadDaten)
         Else
-            DSA.maxGruppe2 += 1
-            strGruppe2(DSA.maxGruppe2) = s
+            DSA.maxGruppe2 = cbo.Items.Count - 1
+            cbo.Items.CopyTo(strGruppe2, 0)
             ClassDSA.Gruppe2_speichern(ProgVariablen.PfadDaten)
         End If
     End Sub
 
     Private Sub lbl_Ort_add_Click(sender As Object, e As EventArgs) Handles lbl_Ort_add.Click
-        ' "-": Ort aus der Auswahlliste löschen
+        ' "-": Ort aus der Auswahlliste und aus Abnahmeorte.txt löschen
         If cbo_Ort.SelectedIndex < 0 Then Exit Sub
         cbo_Ort.Items.RemoveAt(cbo_Ort.SelectedIndex)
+        maxAbnahmeorte = cbo_Ort.Items.Count - 1
+        cbo_Ort.Items.CopyTo(Abnahmeorte, 0)
+        ClassDSA.Orte_speichern(ProgVariablen.PfadDaten)
     End Sub
 
     Private Sub lbl_Hilfe_Click(sender As Object, e As EventArgs) Handles lbl_Hilfe_DOSB_ID.Click, lbl_Hilfe_familienwertung.Click,
