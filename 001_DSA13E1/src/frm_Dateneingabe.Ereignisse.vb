@@ -115,6 +115,16 @@ Partial Public Class frm_Dateneingabe
     End Sub
 
     ''' <summary>
+    ''' Der gewählte Drucker gilt für alle Ausdrucke (cbo_Drucker des Hauptmenüs) und wird mit den
+    ''' Einstellungen gespeichert; beim nächsten Start setzt das Hauptmenü ihn mit seiner Kalibrierung.
+    ''' </summary>
+    Private Sub cbo_Drucker_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cbo_Drucker.SelectionChangeCommitted
+        Einstellungen.strAkiverDrucker = CStr(cbo_Drucker.SelectedItem)
+        frm_Hauptmenü.cbo_Drucker.Text = Einstellungen.strAkiverDrucker
+        ClassProgs.Einstellungen_speichern()
+    End Sub
+
+    ''' <summary>
     ''' Speichert alles und kehrt ins Hauptmenü zurück.
     ''' </summary>
     Private Sub btn_zurück_Click(sender As Object, e As EventArgs) Handles btn_zurück.Click
