@@ -65,6 +65,8 @@ Partial Public Class frm_Status
                         Else
                             strUrk = strUrkAbk(.byUrkunde)
                         End If
+                    ElseIf .byUrkunde > 3 And .byUrkunde < 7 Then
+                        strUrk = strUrkAbk(.byUrkunde - 3)
                     End If
 
                     Dim strBeh As String = ""
@@ -425,7 +427,7 @@ Partial Public Class frm_Status
         ElseIf rdb_Urkundeninhaber_mit_SNachw.Checked Then
             DSA_Tabelle_filtern(Function(n) FuncUrkunde_vorhanden(n) And Erwerber(n).bySchwimmnachweisOK = 1 And FuncBicolor(n), rdb_Urkundeninhaber_mit_SNachw.Text)
         ElseIf rdb_Urkundeninhaber_ohne_SNachw.Checked Then
-            DSA_Tabelle_filtern(Function(n) FuncUrkunde_vorhanden(n) And Erwerber(n).bySchwimmnachweisOK <> 1 And FuncBicolor(n), rdb_Urkundeninhaber_ohne_SNachw.Text)
+            DSA_Tabelle_filtern(Function(n) Erwerber(n).byUrkunde > 3 And Erwerber(n).byUrkunde < 7 And FuncBicolor(n), rdb_Urkundeninhaber_ohne_SNachw.Text)
         End If
     End Sub
 

@@ -1,0 +1,59 @@
+Imports DSA13_E1
+
+''' <summary>
+''' Status-Tabelle: Urkunden ohne Schwimmnachweis, Schließen mit Riegen. Jedes Szenario läuft in
+''' einem eigenen Prozess (Kindprozess), weil die Programmdaten in Modul Start global sind.
+''' </summary>
+Public Class Status2Tests
+
+    ''' <summary>Legt anzahl Erwerber (Erwachsene, DSA) im Datenordner ordner an.</summary>
+    Private Shared Sub Erwerber_anlegen(anzahl As Integer, ordner As String)
+        Start.DSA.maxDimDaten = anzahl - 1
+        ReDim Start.Erwerber(anzahl - 1)
+        ReDim Start.Sportwerte(anzahl - 1)
+        ReDim Start.Bestellungen(anzahl - 1)
+        For i As Integer = 0 To anzahl - 1
+            With Start.Erwerber(i)
+                .Nachname = "Name" & i : .Vorname = "V" & i : .intAlter = 30 : .byaktiv = 1
+            End With
+        Next
+        Start.DSA.flag_DSA_Modus = True
+        Start.ProgVariablen.PfadDaten = ordner & "/"
+        Start.ProgVariablen.PfadDSA_Jahr = ordner & "/"
+    End Sub
+
+    Public Shared Sub Szenarien_eintragen()
+
+        ' Gold ohne und mit Schwimmnachweis: Urkunde_prüfen, Tabelle, Filter "Urkunden ohne Schwimmn."
+        Szenarien("status_ohne_schwimmnachweis") =
+            Sub(args)
+                Erwerber_anlegen(2, args(0))
+                Start.Erwerber(1).bySchwimmnachweisOK = 1
+                Dim sl As New frm_StartlistenEingabe()
+                For i As Integer = 0 To 1
+                    With Start.Sportwerte(i)
+                        .byStufe1 = 3 : .byStufe2 = 3 : .byStufe3 = 3 : .byStufe4 = 3
+                    End With
+                    Aufrufen(sl, "Urkunde_prüfen", i)
+                Next
+                Dim f As New frm_Status()
+                f.GridErwerber_füllen()
+                Dim grid = Ctl(Of DataGridView)(f, "DaGr_Erwerber")
+                Ctl(Of RadioButton)(f, "rdb_Urkundeninhaber_ohne_SNachw").Checked = True
+                For z As Integer = 0 To grid.RowCount - 1
+                    Console.WriteLine("ZEILE: " & CStr(grid.Item("xNachname", z).Value) & "|" & CStr(grid.Item("Urkunde", z).Value) & "|" & grid.Rows(z).Visible)
+                Next
+                Console.WriteLine("ANZAHL: " & Ctl(Of Label)(f, "lbl_Anzahl_DS_im_Grid").Text)
+            End Sub
+    End Sub
+
+    <Fact>
+    Public Sub Urkunde_ohne_Schwimmnachweis_steht_in_Tabelle_und_Filter()
+        Dim aus = Starte(Nothing, "status_ohne_schwimmnachweis", NeuerOrdner())
+        ' Abkürzung = Urkunde ohne gültigen Schwimmnachweis; nur diese zeigt der Filter
+        Assert.Contains("ZEILE: Name0|G|True", aus)
+        Assert.Contains("ZEILE: Name1|Gold|False", aus)
+        Assert.Contains("ANZAHL: 1", aus)
+    End Sub
+
+End Class
