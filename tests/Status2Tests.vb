@@ -45,6 +45,18 @@ Public Class Status2Tests
                 Next
                 Console.WriteLine("ANZAHL: " & Ctl(Of Label)(f, "lbl_Anzahl_DS_im_Grid").Text)
             End Sub
+
+        ' Riegen in Gebrauch, nur ein Erwerber hat eine Riege: die Status-Seite schließen
+        Szenarien("status_schließen_riegen") =
+            Sub(args)
+                Erwerber_anlegen(4, args(0))
+                Start.Erwerber(0).intRiege = 2
+                Start.flag_Riegeneinteilung_nutzen = True
+                Dim f As New frm_Status()
+                f.GridErwerber_füllen()
+                Aufrufen(f, "btn_Schließen_Click", Nothing, EventArgs.Empty)
+                Console.WriteLine("GESCHLOSSEN: " & File.Exists(Path.Combine(args(0), "DSA_Riege.txt")))
+            End Sub
     End Sub
 
     <Fact>
@@ -54,6 +66,12 @@ Public Class Status2Tests
         Assert.Contains("ZEILE: Name0|G|True", aus)
         Assert.Contains("ZEILE: Name1|Gold|False", aus)
         Assert.Contains("ANZAHL: 1", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Status_schließt_mit_weniger_als_drei_Riegen()
+        Dim aus = Starte(Nothing, "status_schließen_riegen", NeuerOrdner())
+        Assert.Contains("GESCHLOSSEN: True", aus)
     End Sub
 
 End Class

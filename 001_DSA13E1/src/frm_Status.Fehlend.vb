@@ -85,9 +85,6 @@ Partial Public Class frm_Status
                     Dim strSNachweis As String = ""
                     If .intSchwimmnachweis_bis > 0 Then strSNachweis = .intSchwimmnachweis_bis.ToString
 
-                    Dim strRiege As String = ""
-                    If .intRiege > 0 Then strRiege = .intRiege.ToString
-
                     Dim strStNr As String = ""
                     If .intStNr > 0 Then strStNr = .intStNr.ToString
 
@@ -121,7 +118,7 @@ Partial Public Class frm_Status
 
                     lfdNr += 1
                     DaGr_Erwerber.Rows.Add(lfdNr, i, strStNr, strBeh, .BehinderungsKlasse, .flag_Gast,
-                                           .flag_Datenweitergabesperre, .flag_Fotosperre, strRiege,
+                                           .flag_Datenweitergabesperre, .flag_Fotosperre, .intRiege,
                                            .Nachname, .Vorname, .intAlter, .AK, strGS, strEJ,
                                            .Sparte, .Gruppe1, .Gruppe2, .Klasse, byDSAs, strSNachweis,
                                            False, strUrk, strGrp(1), strGrp(2), strGrp(3), strGrp(4),
@@ -175,14 +172,12 @@ Partial Public Class frm_Status
                     End If
                     Dim strGS As String = "W"
                     If .byGeschlecht = 1 Then strGS = "M"
-                    Dim strRiege As String = ""
-                    If .intRiege > 0 Then strRiege = .intRiege.ToString
                     Dim strStNr As String = ""
                     If .intStNr > 0 Then strStNr = .intStNr.ToString
                     Dim strUrk As String = ""
                     If .byBJS_Urkunde > 0 Then strUrk = strBJS_Bez_Urkunde(.byBJS_Urkunde)
 
-                    Dim z As Integer = DaGr_BJS.Rows.Add(lfdNr, i, strStNr, strBeh, strBehKl, strRiege,
+                    Dim z As Integer = DaGr_BJS.Rows.Add(lfdNr, i, strStNr, strBeh, strBehKl, .intRiege,
                                                          .Nachname, .Vorname, .intAlter, strGS, .Klasse,
                                                          .Gruppe1, .Gruppe2, int_BJS_GesamtPunkte(i), strUrk)
 
