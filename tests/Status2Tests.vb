@@ -57,6 +57,33 @@ Public Class Status2Tests
                 Aufrufen(f, "btn_Schließen_Click", Nothing, EventArgs.Empty)
                 Console.WriteLine("GESCHLOSSEN: " & File.Exists(Path.Combine(args(0), "DSA_Riege.txt")))
             End Sub
+
+        ' Start ohne Urkundeneinstellungen.txt, dann die DSA-Urkunde drucken: mehr als das DEMO-Zeichen?
+        Szenarien("urkunde_ohne_konfiguration") =
+            Sub(args)
+                Erwerber_anlegen(1, args(0))
+                Start.Erwerber(0).byUrkunde = 3
+                Start.Sportwerte(0).Disziplin1 = "3000m Lauf" : Start.Sportwerte(0).Wert1 = "14:10"
+                Start.flag_erstInstallation = False
+                With Start.Kundendaten
+                    .LSB = "4 Hessen" : .KSB = "" : .SSV = "" : .Organisation = "TV Test" : .Ort = "Testdorf"
+                End With
+                Aufrufen(New frm_Hauptmenü(), "Kundendaten_setzen")
+                Start.DS = 0
+                Dim punkte = Function(druck As Drawing.Printing.PrintPageEventHandler) As Integer
+                                 Using bmp As New Bitmap(827, 1169), g As Graphics = Graphics.FromImage(bmp)
+                                     g.Clear(Color.White)
+                                     druck(Nothing, New Drawing.Printing.PrintPageEventArgs(g, New Rectangle(0, 0, 827, 1169), New Rectangle(0, 0, 827, 1169), New Drawing.Printing.PageSettings()))
+                                     Return Enumerable.Range(0, 827 * 1169).Count(Function(n) bmp.GetPixel(n Mod 827, n \ 827).R < 128)
+                                 End Using
+                             End Function
+                Dim urkunde = punkte(AddressOf Start.ClassDSA.Drucken_Urkunde_DSA)
+                Dim demo = punkte(Sub(s, e)
+                                      e.Graphics.PageUnit = GraphicsUnit.Millimeter
+                                      Start.ClassDSA.DemoDruck(e, False, False)
+                                  End Sub)
+                Console.WriteLine("FELDER: " & (urkunde > demo))
+            End Sub
     End Sub
 
     <Fact>
@@ -72,6 +99,12 @@ Public Class Status2Tests
     Public Sub Status_schließt_mit_weniger_als_drei_Riegen()
         Dim aus = Starte(Nothing, "status_schließen_riegen", NeuerOrdner())
         Assert.Contains("GESCHLOSSEN: True", aus)
+    End Sub
+
+    <Fact>
+    Public Sub DSA_Urkunde_druckt_ohne_Konfigurationsdatei_die_Felder()
+        Dim aus = Starte(Nothing, "urkunde_ohne_konfiguration", NeuerOrdner())
+        Assert.Contains("FELDER: True", aus)
     End Sub
 
 End Class

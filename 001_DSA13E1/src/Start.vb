@@ -57,7 +57,10 @@ Public Module Start
     Public Einstellungen As Einstellungen1
     Public Kundendaten As Kundendaten1
     Public PLUS As PLUS1
-    Public Urkundeneinstellung As Urkkonfig1
+    ' ohne Urkundeneinstellungen.txt gelten die Vorgaben von frm_Urkundenkonfig (Designer)
+    Public Urkundeneinstellung As New Urkkonfig1 With {.Name = True, .Vereinsname = True, .Abteilung = True, .Gruppe1 = True,
+        .JugendalsWort = True, .UrkundealsWort = True, .AnzahlPrüfungen = True, .UrkundenNummer = True, .Zusatztext_Flag = True,
+        .Sportwerte_drucken = True, .Datum = True, .PX_Korrektur_Datum = 45, .PY_Korrektur_Datum = 175, .PX_Korrektur_Prüfer = 45, .PY_Korrektur_Prüfer = 185}
     Public Preise As Preise1
     Public LSBNr As Integer
     Public int_gesperrteDS, DSPlusglobal As Integer
