@@ -53,6 +53,8 @@ Partial Public Class frm_Hauptmenü
 
     Private Sub btn_Auswertungen_Click(sender As Object, e As EventArgs) Handles btn_Auswertungen.Click
         With frm_Auswertungen
+            ClassDSA.Anzahl_Sperren_feststellen()
+            .lbl_GesperrteDS.Text = CStr(int_gesperrteDS)
             .BringToFront()
             .Show()
         End With
