@@ -2,7 +2,8 @@ Imports DSA13_E1
 
 ''' <summary>
 ''' Dateneingabe und Hauptmenü, Fehler aus dem Lauf als Nutzer (issue 14): Schwimmnachweis-Art,
-''' neuer Mehrkampf nach dem BJS-Modus, Registriernummer der Erstinstallation, Liste der Sparten.
+''' neuer Mehrkampf nach dem BJS-Modus, Registriernummer der Erstinstallation, Liste der Sparten,
+''' Umorganisieren der Sparten.
 ''' Jedes Szenario läuft in einem eigenen Prozess (Kindprozess).
 ''' </summary>
 Public Class Dateneingabe2Tests
@@ -54,6 +55,25 @@ Public Class Dateneingabe2Tests
                 Console.WriteLine("GELÖSCHT: " & String.Join(",", File.ReadAllLines(args(0) & "/Sparten.txt")) & "|" & String.Join(",", cbo.Items.Cast(Of String)))
             End Sub
 
+        ' "Sparte/Klassen/Gruppen umorganisieren" öffnen und schließen, während Adler (DS 0) angezeigt wird
+        Szenarien("de2_umorganisieren") =
+            Sub(args)
+                DateneingabeTests.Daten_anlegen(2, args(0))
+                DateneingabeTests.Erwerber_setzen(0, "Adler")
+                DateneingabeTests.Erwerber_setzen(1, "Bär")
+                Start.Erwerber(0).Sparte = "Turnen" : Start.Erwerber(1).Sparte = "Laufen"
+                Start.DSA.maxSparten = 1 : Start.strSparten(0) = "Turnen" : Start.strSparten(1) = "Laufen"
+                Start.DS = 0
+                Dim f As New frm_Dateneingabe()
+                Aufrufen(f, "Listen_füllen")
+                f.GridErwerber_füllen()
+                f.Datensatz_setzen()
+                Aufrufen(f, "ReOrganisierenToolStrip_Click", Nothing, EventArgs.Empty)
+                Start.Erwerber(0).Sparte = "Gerätturnen"
+                Aufrufen(f, "btn_Sparte_tauschen_schließen_Click", Nothing, EventArgs.Empty)
+                Console.WriteLine("ANGEZEIGT: " & Start.DS & "|" & Ctl(Of TextBox)(f, "tb_Nachname").Text & "|" & Ctl(Of ComboBox)(f, "cbo_Sparte").Text)
+            End Sub
+
         ' Erstinstallation (Programmvorbereitung mit leerem Datenstamm): Registriernummer, weiter DEMO
         Szenarien("de2_regnr") =
             Sub(args)
@@ -81,6 +101,12 @@ Public Class Dateneingabe2Tests
         Dim aus = Starte(Nothing, "de2_sparten", NeuerOrdner())
         Assert.Contains("NEU: Ohne Zuordnung,Turnen" & vbLf, aus)
         Assert.Contains("GELÖSCHT: Turnen|Turnen" & vbLf, aus)
+    End Sub
+
+    <Fact>
+    Public Sub Umorganisieren_lässt_den_angezeigten_Datensatz_aktuell()
+        Dim aus = Starte(Nothing, "de2_umorganisieren", NeuerOrdner())
+        Assert.Contains("ANGEZEIGT: 0|Adler|Gerätturnen" & vbLf, aus)
     End Sub
 
     <Fact>

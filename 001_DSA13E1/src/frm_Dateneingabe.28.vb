@@ -291,6 +291,8 @@ Partial Public Class frm_Dateneingabe
 
         Dim zähler As Integer
         Dim liste_org As New List(Of String)
+        ' Die Zählschleifen laufen über DS: danach gilt wieder der angezeigte Datensatz.
+        Dim DS_angezeigt As Integer = DS
 
         With DaGr_Sparte
             .Rows.Clear()
@@ -383,6 +385,7 @@ Partial Public Class frm_Dateneingabe
             .ClearSelection()
 
         End With
+        DS = DS_angezeigt
         ' Im Designer zusammengeklappt rechts außerhalb der Maske; der Inhalt reicht bis 998 x 501.
         grp_Sparte_tauschen.Bounds = New Rectangle(85, 77, 1008, 511)
         grp_Sparte_tauschen.Visible = True
@@ -501,6 +504,8 @@ Partial Public Class frm_Dateneingabe
         ClassDSA.Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
         Hintergrund_freigeben()
         GridErwerber_Reset()
+        ' Die Maske zeigt den Datensatz mit den umbenannten Bezeichnungen.
+        Datensatz_setzen()
     End Sub
 
     Private Sub btn_OhneZuordnung_Click(sender As Object, e As EventArgs) Handles btn_OhneZuordnung.Click
