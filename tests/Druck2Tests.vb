@@ -39,10 +39,11 @@ Public Class Druck2Tests
     End Sub
 
     Public Shared Sub Szenarien_eintragen()
-        ' Dateneingabe, F6, "Prüfkarte erstellen (F11)": Vorschau und Druck mit der Karte des Erwerbers
+        ' Dateneingabe, F6, "Prüfkarte erstellen (F11)": Vorschau und Druck mit der Karte des Erwerbers, ohne Prüfer
         Szenarien("pk_aus_dateneingabe") =
             Sub(args)
                 Zwei_Erwerber_anlegen(2024)
+                Start.DSA.maxPrüfer = -1 ' wie nach der Installation: noch kein Prüfer angelegt
                 Start.DS = 0
                 Start.ProgVariablen.Pfade_setzen(args(0))
                 Directory.CreateDirectory(Start.ProgVariablen.PfadFormulare)
@@ -80,7 +81,7 @@ Public Class Druck2Tests
     End Sub
 
     <Fact>
-    Public Sub Prüfkarte_aus_der_Dateneingabe_wählbar_und_gedruckt()
+    Public Sub Prüfkarte_aus_der_Dateneingabe_wählbar_und_ohne_Prüfer_gedruckt()
         Dim aus = Starte(Nothing, "pk_aus_dateneingabe", NeuerOrdner())
         Assert.Contains("KNÖPFE: True|True", aus)
         Assert.Contains("KARTE: True", aus)

@@ -26,7 +26,7 @@ Partial Public Class ClsDSA
         Dim PEN As New Pen(Color.Black, 1 / 2)
         Dim Name, Titel, strGbDatum, Disz1, Disz2, Disz3, Disz4, strUrk As String
         Dim X, X1, Y As Single
-        Dim N, PUF, NG As Byte
+        Dim N As Integer, PUF, NG As Byte
         Dim Bild1 As Image = Nothing
         Dim Bild2 As Image = Nothing
         Dim PrüferName As String = ""
@@ -458,7 +458,7 @@ Partial Public Class ClsDSA
                         ' whenever Prüfer_für_Unterschrift is filled in, even if no examiner code
                         ' matches.
                         flag_Bild_gefunden = True
-                        For p As Byte = 0 To DSA.maxPrüfer
+                        For p As Integer = 0 To DSA.maxPrüfer
                             If Erwerber(DS).Prüfer_für_Unterschrift = Prüfer(p).Kürzel Then
                                 PrüferName = Prüfer(p).Name
                                 PrüferLiz = Prüfer(p).Lizenz
@@ -478,7 +478,7 @@ Partial Public Class ClsDSA
                         Dim s() As String = Split(Erwerber(DS).Schwimmnachweis_Art, "*")
                         NG = s.Count
                         If s.Count = 4 Then
-                            For p As Byte = 0 To DSA.maxPrüfer
+                            For p As Integer = 0 To DSA.maxPrüfer
                                 If s(3) = Prüfer(p).Kürzel Then
                                     PrüferName = Prüfer(p).Name
                                     PrüferLiz = Prüfer(p).Lizenz

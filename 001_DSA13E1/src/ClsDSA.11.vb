@@ -29,7 +29,7 @@ Partial Public Class ClsDSA
         Dim tX As String
         Dim strPrüferName As String = ""
         Dim x2 As Single, aPX As Single, aPY As Single
-        Dim z As Byte, bNr As Byte, byTest As Byte
+        Dim z As Integer, bNr As Byte, byTest As Byte
 
         Dim strPrüferLizenz As String = ""
 

@@ -15,7 +15,7 @@ Partial Public Class ClsDSA
         Dim X As Single
         Dim Y As Single
         Dim Titel As String
-        Dim IDX As Byte
+        Dim IDX As Integer
         Dim PrFoto As Image = Nothing
         Dim Grafikstift As New Pen(Color.Black, 1 / 2)
         Dim Schriftart As Font

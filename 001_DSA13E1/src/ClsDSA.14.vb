@@ -223,7 +223,7 @@ Partial Public Class ClsDSA
                     ' With the background this is 166 mm.
                     Dim PY As Single = 166 + (PY_KorrekturQuer) * -1
                     'Prüfer
-                    For iPrüfzahl = 0 To CByte(DSA.maxPrüfer)
+                    For iPrüfzahl = 0 To DSA.maxPrüfer
                         If byPrüferDS = iPrüfzahl Then
                             e.Graphics.DrawString(Prüfer(iPrüfzahl).Name, pr.Font10B, pr.FColor, x_y + 1, PY)
                             e.Graphics.DrawString(Prüfer(iPrüfzahl).Lizenz, pr.Font10B, pr.FColor, x_y + 89, PY)

@@ -25,7 +25,7 @@ Partial Public Class ClsDSA
         bmpPresseunterschrift = Nothing
 
         Dim Druckbuchstabe As String
-        Dim s, Dosage, t As Byte
+        Dim s As Integer, Dosage, t As Byte
         Dim PrüferKürzel As String = ""
         Dim PrüferName As String = ""
         Dim Zeilenabstand, PY_Stufe, PY_Stufe0, PY_Stufe1, PY_Stufe2, PY_Stufe3, PY_Stufe4, PY_Stufe_akt As Single
@@ -243,8 +243,7 @@ Partial Public Class ClsDSA
 
                     If Start.Sportwerte(Start.DS).byStufe1 > 0 Then
                         ' Start.Prüfer(s) is read after this loop with whatever s the loop left,
-                        ' so Prüfer1 has to match a Kürzel in 0..maxPrüfer. s is a Byte, so
-                        ' maxPrüfer must stay below 255 or the loop counter overflows.
+                        ' so Prüfer1 has to match a Kürzel in 0..maxPrüfer.
                         For s = 0 To Start.DSA.maxPrüfer
 
                             If Start.Sportwerte(Start.DS).Prüfer1 = Start.Prüfer(s).Kürzel Then

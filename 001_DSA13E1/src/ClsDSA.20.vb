@@ -22,7 +22,7 @@ Partial Public Class ClsDSA
 
         Dim PX7, PY7 As Single
         Dim StufeSport, z1 As Byte
-        Dim k As Byte
+        Dim k As Integer
         Dim strDatum As String
         Dim strPrüfer_name_fürUnt As String = ""
         Dim strPrüfer_lizenz_fürUnt As String = ""

@@ -15,7 +15,7 @@ Partial Public Class ClsDSA
         Dim bmUnterschrift_BLSV As Image = Nothing
         Dim text As String
         Dim PosStufe, s As Single
-        Dim i, j, k As Byte
+        Dim i As Integer, j, k As Byte
         Dim strPrüfName As String = ""
         Dim strPrüfLizenz As String = ""
         Dim PosSportart As Single = 101

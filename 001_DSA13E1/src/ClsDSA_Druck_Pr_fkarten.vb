@@ -9,7 +9,7 @@ Partial Public Class ClsDSA
         Dim Bild_Unterschrift As System.Drawing.Image = Nothing
         Dim Bild_Unterschrift4 As System.Drawing.Image = Nothing
         Dim G, H As Single
-        Dim i, jj As Byte
+        Dim i As Integer, jj As Byte
         Dim a As Integer
         Dim Altersklasse As Byte
         Dim str As String

@@ -215,7 +215,7 @@ Partial Public Class ClsDSA
                     ' The examiner is found by matching the label text against Kürzel, and the
                     ' first match wins. The signature image is only drawn when its file exists and
                     ' the option is on, and it is disposed straight after drawing.
-                    For j As Byte = 0 To DSA.maxPrüfer
+                    For j As Integer = 0 To DSA.maxPrüfer
                         If frm_Dateneingabe.lbl_MK_Prüfer_Wertungskarte.Text = Prüfer(j).Kürzel Then
                             If File.Exists(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(j).Kürzel & ".tif") And DSA.flag_Prüferunterschrift_nutzen Then
                                 bild = Image.FromFile(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(j).Kürzel & ".tif")
