@@ -336,6 +336,7 @@ Partial Public Class frm_Ausdrucke
     ''' the MouseUp then highlights only the chosen button.
     ''' </summary>
     Private Sub Schalter_alle_zurücksetzen(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles btn_alleDatensätze.MouseDown, btn_nurUrkunden.MouseDown, btn_ohneUrkunde.MouseDown
+        flag_Bestlisten_bearbeiten = False
         Reset_Schalter()
         Reset_Schalter_Listenauswahl()
 
@@ -344,7 +345,6 @@ Partial Public Class frm_Ausdrucke
         flag_Sammellaufzettel = False
 
         Grp_Bestenliste_anzeigen.Visible = False
-        flag_Bestlisten_bearbeiten = False
 
     End Sub
     ''' <summary>
