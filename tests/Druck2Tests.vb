@@ -31,7 +31,7 @@ Public Class Druck2Tests
                 .byaktiv = 1 : .byUrkunde = 2 : .strID_DOSB = ""
             End With
             With Start.Sportwerte(i)
-                .Disziplin1 = "" : .Disziplin3 = "" : .Disziplin4 = ""
+                .Disziplin1 = "" : .Disziplin3 = "" : .Disziplin4 = "" : .Wert1 = "" : .Wert3 = "" : .Wert4 = ""
                 .Abnahmedatum1 = "00.00." : .Abnahmedatum2 = "12.05." : .Abnahmedatum3 = "00.00." : .Abnahmedatum4 = "00.00."
                 .Disziplin2 = "Kugelstoßen" : .Wert2 = If(i = 0, "8,50", "7,20")
             End With
@@ -39,29 +39,37 @@ Public Class Druck2Tests
     End Sub
 
     Public Shared Sub Szenarien_eintragen()
-        ' Dateneingabe, F6, "Prüfkarte erstellen (F11)": Vorschau und Druck mit der Karte des Erwerbers, ohne Prüfer
+        ' Dateneingabe, F6, "Prüfkarte erstellen (F11)": Vorschau und Druck mit der Karte des Erwerbers, ohne Prüfer;
+        ' der zweite Erwerber ist behindert (Karte PK_Behinderung_2024.jpg). Ohne Web-Seite: nur die angelegten Formulare.
         Szenarien("pk_aus_dateneingabe") =
             Sub(args)
                 Zwei_Erwerber_anlegen(2024)
+                Start.Erwerber(1).byBehindert = 1
                 Start.DSA.maxPrüfer = -1 ' wie nach der Installation: noch kein Prüfer angelegt
-                Start.DS = 0
                 Start.ProgVariablen.Pfade_setzen(args(0))
+                Start.ProgVariablen.WebSiteDSA = ""
                 Directory.CreateDirectory(Start.ProgVariablen.PfadFormulare)
-                Using bild As New Bitmap(20, 28)
-                    bild.Save(Start.ProgVariablen.PfadFormulare & "Prüfkarte2024.jpg", Imaging.ImageFormat.Jpeg)
-                End Using
+                For Each Formular In {"Prüfkarte2024.jpg", "PK_Behinderung_2024.jpg"}
+                    Using bild As New Bitmap(20, 28)
+                        bild.Save(Start.ProgVariablen.PfadFormulare & Formular, Imaging.ImageFormat.Jpeg)
+                    End Using
+                Next
+                Start.DS = 0
                 Dim f As New frm_Dateneingabe()
                 f.Show()
                 Ctl(Of Button)(f, "btn_Drucke").PerformClick()
-                Ctl(Of RadioButton)(f, "rdb_Prüfkarte_drucken").PerformClick()
-                Console.WriteLine("KNÖPFE: " & Ctl(Of Button)(f, "btn_Druckvorschau").Enabled & "|" & Ctl(Of Button)(f, "btn_Drucken_Ausführen").Enabled)
-                ' die Vorschau druckt PD so, wie die Auswahl es eingerichtet hat (hier auf eine Bitmap)
-                Start.flag_PK_gedruckt = False
-                Using bmp As New Bitmap(827, 1169), g As Graphics = Graphics.FromImage(bmp)
-                    Dim e As New PrintPageEventArgs(g, New Rectangle(0, 0, 780, 1100), New Rectangle(0, 0, 827, 1169), New PageSettings())
-                    GetType(PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Start.PD, {e})
-                End Using
-                Console.WriteLine("KARTE: " & Start.flag_PK_gedruckt)
+                For ds As Integer = 0 To 1
+                    Start.DS = ds
+                    Ctl(Of RadioButton)(f, "rdb_Prüfkarte_drucken").PerformClick()
+                    Console.WriteLine("KNÖPFE" & ds & ": " & Ctl(Of Button)(f, "btn_Druckvorschau").Enabled & "|" & Ctl(Of Button)(f, "btn_Drucken_Ausführen").Enabled)
+                    ' die Vorschau druckt PD so, wie die Auswahl es eingerichtet hat (hier auf eine Bitmap)
+                    Start.flag_PK_gedruckt = False
+                    Using bmp As New Bitmap(827, 1169), g As Graphics = Graphics.FromImage(bmp)
+                        Dim e As New PrintPageEventArgs(g, New Rectangle(0, 0, 780, 1100), New Rectangle(0, 0, 827, 1169), New PageSettings())
+                        GetType(PrintDocument).GetMethod("OnPrintPage", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Start.PD, {e})
+                    End Using
+                    Console.WriteLine("KARTE" & ds & ": " & Start.flag_PK_gedruckt)
+                Next
             End Sub
     End Sub
 
@@ -81,10 +89,14 @@ Public Class Druck2Tests
     End Sub
 
     <Fact>
-    Public Sub Prüfkarte_aus_der_Dateneingabe_wählbar_und_ohne_Prüfer_gedruckt()
+    Public Sub Prüfkarten_aus_der_Dateneingabe_wählbar_und_ohne_Prüfer_gedruckt()
         Dim aus = Starte(Nothing, "pk_aus_dateneingabe", NeuerOrdner())
-        Assert.Contains("KNÖPFE: True|True", aus)
-        Assert.Contains("KARTE: True", aus)
+        Assert.Contains("KNÖPFE0: True|True", aus)
+        Assert.Contains("KARTE0: True", aus)
+        ' die Karte des Behinderten findet ihr Formular und druckt
+        Assert.Contains("KNÖPFE1: True|True", aus)
+        Assert.Contains("KARTE1: ", aus)
+        Assert.DoesNotContain("nicht vorhanden", aus)
     End Sub
 
 End Class

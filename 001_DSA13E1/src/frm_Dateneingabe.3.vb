@@ -405,7 +405,7 @@ Partial Public Class frm_Dateneingabe
         flag_PK_auf_Original = rdb_Prüfkarte_Orginal_bedrucken.Checked
 
         ' This maps the working year to the form image year. For example, 2019 uses
-        ' PK_Behinderung_2018.jpg and 2026 uses PK_Behinderung_2021.jpg.
+        ' PK_Behinderung_2018.jpg and 2026 uses PK_Behinderung_2024.jpg.
         Select Case DSA.akt_Jahr
             Case 2013 : Jahr = 2013
             Case 2014 : Jahr = 2014
@@ -413,7 +413,8 @@ Partial Public Class frm_Dateneingabe
             Case 2016 : Jahr = 2016
             Case 2017 : Jahr = 2017
             Case 2018, 2019, 2020 : Jahr = 2018
-            Case Is >= 2021 : Jahr = 2021
+            Case 2021, 2022, 2023 : Jahr = 2021
+            Case Is > 2023 : Jahr = 2024
         End Select
 
         ' Printing on the original card needs no background image, so the form file is only
