@@ -83,6 +83,15 @@ Public Class BriefTests
                     Ctl(Of TextBox)(f, "tb_Vorname").Focus()
                     Console.WriteLine("STARTNR" & ds & ": " & Start.Erwerber(ds).intStNr)
                 Next
+                ' Riege 2 für Bauer; "zurück" speichert, der nächste Start liest die Riegen aus der Riegendatei
+                StartNr.Text = "8"
+                Dim Riege = Ctl(Of TextBox)(f, "tb_Riege")
+                Riege.Focus()
+                Riege.Text = "2"
+                Ctl(Of TextBox)(f, "tb_Vorname").Focus()
+                Ctl(Of Button)(f, "btn_zurück").PerformClick()
+                Start.ClassDSA.Riegen_einlesen()
+                Console.WriteLine("RIEGE1: " & Start.Erwerber(1).intRiege)
             End Sub
     End Sub
 
@@ -107,11 +116,12 @@ Public Class BriefTests
     End Sub
 
     <Fact>
-    Public Sub Sportfest_Startnummer_wird_eingegeben_und_doppelt_abgewiesen()
+    Public Sub Sportfest_Startnummer_doppelt_abgewiesen_und_Riege_gespeichert()
         Dim aus = Starte(Nothing, "sportfest_startnummer", NeuerOrdner())
         Assert.Contains("STARTNR0: 7", aus)
         Assert.Contains("Die Startnummer 7 ist schon vergeben", aus)
         Assert.Contains("STARTNR1: 0", aus)
+        Assert.Contains("RIEGE1: 2", aus)
     End Sub
 
 End Class

@@ -137,6 +137,7 @@ Partial Public Class frm_Dateneingabe
             .Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
             .Sportwerte_speichern(ProgVariablen.PfadDSA_Jahr)
             .Bestellungen_speichern(ProgVariablen.PfadDSA_Jahr)
+            .Riegen_speichern() ' die Riegen (tb_Riege) liest der Start aus der Riegendatei, nicht aus Persdaten
             If DSA.flag_MK_Modus Then .Sportwerte_MK_speichern()
             If DSA.flag_BJS_Modus Then .Sportwerte_BJS_speichern()
         End With
