@@ -121,6 +121,25 @@ Public Class BJSMKTests
                 Next
             End Sub
 
+        ' MK: ein neuer Teilnehmer erhält beim Speichern die Disziplinen seiner AK
+        Szenarien("mk_neuer_teilnehmer") =
+            Sub(args)
+                Daten_anlegen(2, args(0), "MK")
+                Start.strMK_Bezeichnung_aus_Listfeld = "3-Kampf - 01.06.2026"
+                Start.byAnzahl_MK = 3
+                mdWertedateien_neu.VersionWerteDateien_MK_prüfen()   ' die MK-Tabellen, wie im MK-Modus
+                Start.flag_Programmierfunktion_eingeschaltet = True   ' ohne die Jahresliste des Hauptmenüs
+                Dim f As New frm_Dateneingabe()
+                Start.flag_Intialisierung = True
+                Aufrufen(f, "btn_NeuerDatensatz_Click", Nothing, EventArgs.Empty)
+                Start.flag_Intialisierung = False
+                Ctl(Of TextBox)(f, "tb_Nachname").Text = "Ernst"
+                Ctl(Of TextBox)(f, "tb_Vorname").Text = "Eva"
+                Ctl(Of TextBox)(f, "tb_Geburtstag").Text = "01.01.1988"
+                Aufrufen(f, "btn_Neueingabe_speichern_Click", Nothing, EventArgs.Empty)
+                Console.WriteLine("DISZIPLIN: " & Start.strDisziplinMK(1, Start.DS) & "|" & Start.Erwerber(Start.DS).byaktiv)
+            End Sub
+
         ' Auswertung "abgelegte aktive Disziplinen" ohne gewählte aktive Disziplinen
         Szenarien("auswertung_disziplinen") =
             Sub(args)
@@ -166,6 +185,12 @@ Public Class BJSMKTests
         Assert.Contains("PLATZ Bauer: 1", aus)
         Assert.Contains("PLATZ Clausen: 3", aus)
         Assert.Contains("PLATZ Dorn: 1", aus)
+    End Sub
+
+    <Fact>
+    Public Sub MK_neuer_Teilnehmer_erhält_Disziplinen()
+        Dim aus = Starte(Nothing, "mk_neuer_teilnehmer", NeuerOrdner())
+        Assert.Contains("DISZIPLIN: Laufen 100m|1", aus)
     End Sub
 
     <Fact>

@@ -231,6 +231,7 @@ Partial Public Class frm_Dateneingabe
             .byGesperrt = 0
         End With
         Alter_setzen()
+        If DSA.flag_MK_Modus Then ClassDSA.MK_Disziplinen_setzen(DS)   ' die MK-Disziplinen seiner AK, wie beim Anlegen des Mehrkampfs
         DSA.belegtDaten += 1
         Vorgabe_Sparte = cbo_Sparte.Text
         Vorgabe_Gruppe1 = cbo_Gruppe1.Text
