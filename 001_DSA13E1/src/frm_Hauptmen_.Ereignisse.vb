@@ -26,6 +26,7 @@ Partial Public Class frm_Hauptmenü
         Me.Enabled = False
         btn_Ausdrucke.BackColor = Color.LightGreen
         With frm_Ausdrucke
+            .lbl_GesperrteDS.Text = CStr(int_gesperrteDS)
             .BringToFront()
             .Show()
         End With
