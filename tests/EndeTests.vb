@@ -13,6 +13,8 @@ Public Class EndeTests
                         If Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType().Name = "MessageBoxForm") Then Exit Sub
                         Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType().Name = "frm_Hauptmenü" AndAlso x.Visible)
                         If f Is Nothing Then Exit Sub
+                        ' nicht aus den DoEvents von frm_Hauptmenü_Load heraus: erst wenn das Laden fertig ist
+                        If New StackTrace().GetFrames().Any(Function(s) s.GetMethod().Name = "frm_Hauptmenü_Load") Then Exit Sub
                         T.Stop()
                         Aufrufen(f, "Ende_Öffnen", f, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
                     End Sub
