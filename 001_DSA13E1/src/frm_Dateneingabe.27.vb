@@ -506,10 +506,9 @@ Partial Public Class frm_Dateneingabe
                                  e.Graphics.DrawString(s, pr.Font12, pr.FColor, PX, PY)
                                  PY += 5 * s.Split(CChar(vbLf)).Length + 3
                              End Sub
-                Dim Stufen() As Byte = {Sportwerte(DS).byStufe1, Sportwerte(DS).byStufe2, Sportwerte(DS).byStufe3, Sportwerte(DS).byStufe4}
                 If chk_Brief_text1.Checked Then Absatz(tb_Brief_Text1.Text)
                 If chk_Brief_mit_Infozeile.Checked Then Absatz("Sportabzeichen " & DSA.akt_Jahr & ": " & strUrkunde(Erwerber(DS).byUrkunde))
-                If chk_Brief_fehlende_Disziplinen.Checked And Stufen.Contains(0) Then Absatz("Es fehlen noch: " & String.Join(", ", {"Ausdauer", "Kraft", "Schnelligkeit", "Koordination"}.Where(Function(g, i) Stufen(i) = 0)))
+                If chk_Brief_fehlende_Disziplinen.Checked And FuncFehlende_Gruppen() <> "" Then Absatz("Es fehlen noch: " & FuncFehlende_Gruppen())
                 If chk_Brief_text2.Checked Then Absatz(tb_Brief_text2.Text)
                 If chk_Brief_mit_Konto.Checked Then PY_Konto = PY - 3 : PY += 16 'Kontodaten wie im Fuß der Rechnung
             End If

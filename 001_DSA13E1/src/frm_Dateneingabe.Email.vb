@@ -25,11 +25,7 @@ Partial Public Class frm_Dateneingabe
             Exit Sub
         End If
         ' Die Gruppe ist im Designer zusammengeklappt: auf ihren Inhalt aufziehen.
-        Dim r As Rectangle = Rectangle.Empty
-        For Each c As Control In grp_Email.Controls
-            r = Rectangle.Union(r, c.Bounds)
-        Next
-        grp_Email.Bounds = New Rectangle(85, 30, r.Right + 10, r.Bottom + 10)
+        Gruppe_aufziehen(grp_Email)
         ' gespeicherte Anreden (ClassDSA.Anreden_speichern) und Texte lesen
         If File.Exists(ProgVariablen.PfadDaten & "Anreden.txt") Then
             cbo_Email_Anreden.Items.Clear()
@@ -203,12 +199,7 @@ Partial Public Class frm_Dateneingabe
             If chk_Mail_Textfeld1.Checked And tb_Mail_Text1.Text <> "" Then strBody &= FuncMailtext(tb_Mail_Text1.Text) & NL & NL
             If chk_Mail_Textfeld2.Checked And tb_Mail_Text2.Text <> "" Then strBody &= FuncMailtext(tb_Mail_Text2.Text) & NL & NL
             If chk_Mail_fehlende_Disziplinen.Checked Then
-                Dim strGruppe() As String = {"Ausdauer", "Kraft", "Schnelligkeit", "Koordination"}
-                Dim byStufe() As Byte = {Sportwerte(DS).byStufe1, Sportwerte(DS).byStufe2, Sportwerte(DS).byStufe3, Sportwerte(DS).byStufe4}
-                Dim strFehlt As String = ""
-                For g = 0 To 3
-                    If byStufe(g) = 0 Then strFehlt &= If(strFehlt = "", "", ", ") & strGruppe(g)
-                Next
+                Dim strFehlt As String = FuncFehlende_Gruppen()
                 If strFehlt <> "" Then strBody &= "Es fehlen noch die Disziplingruppen: " & strFehlt & NL & NL
             End If
             If chk_Mail_Kosten.Checked Then

@@ -1279,16 +1279,31 @@ Partial Public Class frm_Dateneingabe
 #End Region
 
 #Region "Brief"
+    ''' <summary>
+    ''' Eine im Designer zusammengeklappte Gruppe auf ihren Inhalt aufziehen, links oben bei 85, 30.
+    ''' </summary>
+    Private Sub Gruppe_aufziehen(ByVal grp As GroupBox)
+        Dim r As Rectangle = Rectangle.Empty
+        For Each c As Control In grp.Controls
+            r = Rectangle.Union(r, c.Bounds)
+        Next
+        grp.Bounds = New Rectangle(85, 30, r.Right + 10, r.Bottom + 10)
+    End Sub
+
+    ''' <summary>
+    ''' Die Disziplingruppen des aktuellen Datensatzes ohne Stufe, z. B. "Kraft, Koordination" (Brief, E-Mail).
+    ''' </summary>
+    Private Function FuncFehlende_Gruppen() As String
+        Dim Stufen() As Byte = {Sportwerte(DS).byStufe1, Sportwerte(DS).byStufe2, Sportwerte(DS).byStufe3, Sportwerte(DS).byStufe4}
+        Return String.Join(", ", {"Ausdauer", "Kraft", "Schnelligkeit", "Koordination"}.Where(Function(g, i) Stufen(i) = 0))
+    End Function
+
     Private Sub btn_Brief_Click(sender As Object, e As EventArgs) Handles btn_Brief.Click
         If Erwerber(DS).Nachname = "|" Then Exit Sub
         Gruppen_Reset()
         Hintergund_sperren()
         ' Die Gruppe ist im Designer zusammengeklappt: auf ihren Inhalt aufziehen.
-        Dim r As Rectangle = Rectangle.Empty
-        For Each c As Control In grp_Brief.Controls
-            r = Rectangle.Union(r, c.Bounds)
-        Next
-        grp_Brief.Bounds = New Rectangle(85, 30, r.Right + 10, r.Bottom + 10)
+        Gruppe_aufziehen(grp_Brief)
         If Unterschrift_Brief = "" Then Unterschrift_Brief = Kundendaten.Name
         Brief_Unterschrift_anzeigen()
         lbl_Anzahl_Serienbrief.Text = DaGr_Erwerber.RowCount & " Adressen gewählt"
