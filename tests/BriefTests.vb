@@ -32,6 +32,8 @@ Public Class BriefTests
         Start.Kundendaten.KontoNr = ""
         Start.ProgVariablen.PfadDaten = ordner & "/"
         Start.ProgVariablen.PfadDSA_Jahr = ordner & "/"
+        Start.ProgVariablen.PfadDaten_besteDisziplinen = ordner & "/besteDisziplinen.txt"   ' schreibt "zurück"
+        Start.ProgVariablen.PfadDaten_alleDisziplinen = ordner & "/alleDisziplinen.txt"
     End Sub
 
     ''' <summary>Druckt die Seite für Erwerber(0) auf eine Bitmap und gibt die Zahl der dunklen Punkte zurück.</summary>
@@ -68,30 +70,53 @@ Public Class BriefTests
             End Sub
 
         ' Sportfest: Startnummern (Hauptmenü); Startnummer 7 für Adler, dann noch einmal für Bauer
+        ' (die Handler, die das Verlassen der Felder auslöst, direkt: Fokus ist unter Xvfb nicht verlässlich)
         Szenarien("sportfest_startnummer") =
             Sub(args)
                 Zwei_Erwerber_anlegen(args(0))
                 Start.flag_Sportfestmodus_Startnummern = True
                 Dim f As New frm_Dateneingabe()
-                f.Show()
                 Dim StartNr = Ctl(Of TextBox)(f, "tb_StartNr")
                 For ds As Integer = 0 To 1
                     Start.DS = ds
                     f.Datensatz_setzen()
-                    StartNr.Focus()
                     StartNr.Text = "7"
-                    Ctl(Of TextBox)(f, "tb_Vorname").Focus()
+                    Aufrufen(f, "tb_StartNr_Validating", StartNr, New System.ComponentModel.CancelEventArgs())
                     Console.WriteLine("STARTNR" & ds & ": " & Start.Erwerber(ds).intStNr)
                 Next
                 ' Riege 2 für Bauer; "zurück" speichert, der nächste Start liest die Riegen aus der Riegendatei
-                StartNr.Text = "8"
                 Dim Riege = Ctl(Of TextBox)(f, "tb_Riege")
-                Riege.Focus()
                 Riege.Text = "2"
-                Ctl(Of TextBox)(f, "tb_Vorname").Focus()
-                Ctl(Of Button)(f, "btn_zurück").PerformClick()
+                Aufrufen(f, "tb_Riege_Leave", Riege, EventArgs.Empty)
+                Aufrufen(f, "btn_zurück_Click", Nothing, EventArgs.Empty)
                 Start.ClassDSA.Riegen_einlesen()
                 Console.WriteLine("RIEGE1: " & Start.Erwerber(1).intRiege)
+            End Sub
+
+        ' Neuer Datensatz mit Startnummer und Riege: die vergebene 7 wird abgewiesen, 11 und 2 sind nach "zurück" gespeichert
+        Szenarien("sportfest_neu") =
+            Sub(args)
+                DateneingabeTests.Daten_anlegen(3, args(0))
+                DateneingabeTests.Erwerber_setzen(0, "Adler")
+                Start.Erwerber(0).intStNr = 7
+                Start.flag_Sportfestmodus_Startnummern = True
+                Start.flag_Sportfestmodus_Riegen = True
+                Dim f As New frm_Dateneingabe()
+                Start.flag_Intialisierung = True
+                Aufrufen(f, "btn_NeuerDatensatz_Click", Nothing, EventArgs.Empty)
+                Start.flag_Intialisierung = False
+                Ctl(Of TextBox)(f, "tb_Nachname").Text = "Bauer"
+                Ctl(Of TextBox)(f, "tb_Geburtstag").Text = "15.05.1990"
+                Ctl(Of TextBox)(f, "tb_Riege").Text = "2"
+                For Each Nr In {"7", "11"}
+                    Ctl(Of TextBox)(f, "tb_StartNr").Text = Nr
+                    Aufrufen(f, "btn_Neueingabe_speichern_Click", Nothing, EventArgs.Empty)
+                    Console.WriteLine("NEUEINGABE: " & Start.flag_Neueingabe)
+                Next
+                Aufrufen(f, "btn_zurück_Click", Nothing, EventArgs.Empty)
+                Start.ClassDSA.Erwerber_einlesen(args(0) & "/")
+                Start.ClassDSA.Riegen_einlesen()
+                Console.WriteLine("NEU: " & Start.Erwerber(1).Nachname & "|" & Start.Erwerber(1).intStNr & "|" & Start.Erwerber(1).intRiege)
             End Sub
     End Sub
 
@@ -122,6 +147,15 @@ Public Class BriefTests
         Assert.Contains("Die Startnummer 7 ist schon vergeben", aus)
         Assert.Contains("STARTNR1: 0", aus)
         Assert.Contains("RIEGE1: 2", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Sportfest_neuer_Datensatz_speichert_Startnummer_und_Riege()
+        Dim aus = Starte(Nothing, "sportfest_neu", NeuerOrdner())
+        Assert.Contains("Die Startnummer 7 ist schon vergeben", aus)
+        Assert.Contains("NEUEINGABE: True", aus)
+        Assert.Contains("NEUEINGABE: False", aus)
+        Assert.Contains("NEU: Bauer|11|2", aus)
     End Sub
 
 End Class

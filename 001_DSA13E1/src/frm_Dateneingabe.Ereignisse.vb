@@ -223,6 +223,11 @@ Partial Public Class frm_Dateneingabe
             tb_Geburtstag.Focus()
             Exit Sub
         End If
+        If Not FuncStartNr_prüfen(CInt(Val(tb_StartNr.Text))) Then
+            tb_StartNr.BackColor = Color.Yellow
+            tb_StartNr.Focus()
+            Exit Sub
+        End If
         Personendaten_übernehmen()
         With Erwerber(DS)
             .Flag_DS_gelöscht = False
@@ -288,6 +293,22 @@ Partial Public Class frm_Dateneingabe
         Return False
     End Function
 
+    ''' <summary>
+    ''' Eine Startnummer darf nur ein Datensatz haben (0 = keine).
+    ''' </summary>
+    Private Function FuncStartNr_prüfen(ByVal Nr As Integer) As Boolean
+        If Nr > 0 Then
+            For i = 0 To DSA.maxDimDaten
+                If i <> DS And Erwerber(i).Nachname <> "|" And Erwerber(i).intStNr = Nr Then
+                    Beep()
+                    MsgBox("Die Startnummer " & Nr & " ist schon vergeben an" & lf2 & Erwerber(i).Nachname & ", " & Erwerber(i).Vorname, MsgBoxStyle.Exclamation, strPI)
+                    Return False
+                End If
+            Next
+        End If
+        Return True
+    End Function
+
     Private Sub Personendaten_übernehmen()
         With Erwerber(DS)
             .Nachname = Trim(tb_Nachname.Text)
@@ -305,6 +326,10 @@ Partial Public Class frm_Dateneingabe
             .Bemerkung = tb_Bemerkung.Text
             .Bemerkung_intern = tb_Bemerkung_intern.Text
             .Klasse = Trim(tb_Klasse.Text)
+            ' Startnummer und Riege (Sportfest): tb_StartNr_Validating und tb_Riege_Leave lassen den neuen Datensatz aus
+            .intStNr = CInt(Val(tb_StartNr.Text))
+            If Val(tb_Riege.Text) > 255 Then tb_Riege.Text = "255"
+            .intRiege = CInt(Val(tb_Riege.Text))
             If .Sparte = "" Then .Sparte = "Ohne Zuordnung"
             If .Gruppe1 = "" Then .Gruppe1 = "Ohne Gruppe"
             If .Gruppe2 = "" Then .Gruppe2 = "Ohne Gruppe"
@@ -493,15 +518,9 @@ Partial Public Class frm_Dateneingabe
         tb_StartNr.BackColor = Color.White
         If flag_Datensatz_setzen Or Erwerber(DS).Nachname = "|" Then Exit Sub
         Dim Nr As Integer = CInt(Val(tb_StartNr.Text))
-        If Nr > 0 Then
-            For i = 0 To DSA.maxDimDaten
-                If i <> DS And Erwerber(i).Nachname <> "|" And Erwerber(i).intStNr = Nr Then
-                    Beep()
-                    MsgBox("Die Startnummer " & Nr & " ist schon vergeben an" & lf2 & Erwerber(i).Nachname & ", " & Erwerber(i).Vorname, MsgBoxStyle.Exclamation, strPI)
-                    e.Cancel = True
-                    Exit Sub
-                End If
-            Next
+        If Not FuncStartNr_prüfen(Nr) Then
+            e.Cancel = True
+            Exit Sub
         End If
         Erwerber(DS).intStNr = Nr
         Datensatz_Change_prüfen()
