@@ -298,6 +298,8 @@ Partial Public Class frm_Dateneingabe
         Dim strUrk As String = ""
         With Erwerber(ds)
             If .byUrkunde > 0 And .byUrkunde < 4 Then strUrk = strUrkunde(.byUrkunde)
+            ' Urkunde ohne Schwimmnachweis (4-6) abgekürzt wie in der Statustabelle
+            If .byUrkunde > 3 And .byUrkunde < 7 Then strUrk = strUrkAbk(.byUrkunde - 3)
             Return New Object() {ds, .intStNr, .intRiege, strUrk, .Nachname, .Vorname, .dtGeburt.ToString("dd.MM.yyyy"), .intAlter, .AK,
                                  .byDSAsErw + .byDSAsJug, .Sparte, .Gruppe1, .Gruppe2, .Klasse, IIf(.byGesperrt = 1, "X", ""),
                                  IIf(.byBehindert > 0, "X", ""), .BehinderungsKlasse, .flag_Gast, .letzteUrkunde,

@@ -161,7 +161,8 @@ Partial Public Class frm_Status
 
             For i As Integer = 0 To DSA.maxDimDaten
                 With Erwerber(i)
-                    If .Nachname = "|" Or String.IsNullOrEmpty(.Nachname) Then Continue For
+                    ' nur die im BJS-Modus aktiven Datensätze (wie die Startlisten), gesperrte nicht
+                    If .Nachname = "|" Or String.IsNullOrEmpty(.Nachname) Or .byaktiv <> 1 Or .byGesperrt = 1 Then Continue For
 
                     lfdNr += 1
                     Dim strBeh As String = ""
