@@ -525,7 +525,8 @@ Partial Public Class frm_Ausdrucke
 
 #Region "Sparte wählen"
 
-    Private Sub DaGr_Anzeige_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DaGr_Anzeige.CellClick
+    ' On CellMouseUp the clicked row is already selected (Mono raises CellClick before it selects it).
+    Private Sub DaGr_Anzeige_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DaGr_Anzeige.CellMouseUp
         Dim x, y As Integer
         Dim strT As String
 
