@@ -525,7 +525,7 @@ Partial Public Class frm_Ausdrucke
 
 #Region "Sparte wählen"
 
-    ' On CellMouseUp the clicked row is already selected (Mono raises CellClick before it selects it).
+    ' bei CellMouseUp ist die angeklickte Zeile schon markiert (Mono meldet CellClick, bevor es sie markiert)
     Private Sub DaGr_Anzeige_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DaGr_Anzeige.CellMouseUp
         Dim x, y As Integer
         Dim strT As String
