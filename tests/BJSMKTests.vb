@@ -64,7 +64,7 @@ Public Class BJSMKTests
                 Console.WriteLine("ANGEZEIGT: " & Ctl(Of DataGridView)(f, "DaGr_BJS").RowCount)
             End Sub
 
-        ' "zurück" speichert die BJS- bzw. MK-Werte; die Leser des Programms finden sie wieder
+        ' "zurück" speichert die BJS- bzw. MK-Werte; die Leser des Programms finden sie wieder; das Hauptmenü zeigt die Anzahl der Datensätze
         Szenarien("zurück_speichert") =
             Sub(args)
                 Daten_anlegen(1, args(0), args(1))
@@ -78,6 +78,8 @@ Public Class BJSMKTests
                 Start.strWerteMK(1, 0) = "" : Start.intPunkteMK(1, 0) = 0
                 If args(1) = "BJS" Then Start.ClassDSA.Sportwerte_BJS_einlesen(args(0) & "/") Else Start.ClassDSA.Sportwerte_MK_einlesen(args(0) & "/")
                 Console.WriteLine("GELESEN: " & Start.strWerteMK(1, 0) & "|" & Start.intPunkteMK(1, 0))
+                Dim forms = GetType(Start).Assembly.GetType("DSA13_E1.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+                Console.WriteLine("STATUS: " & Ctl(Of ToolStripStatusLabel)(forms.GetType().GetProperty("frm_Hauptmenü").GetValue(forms), "ToolStripStatusDS").Text)
             End Sub
 
         ' BJS: Einzelstartliste Weitsprung für Schüler von 8, 10, 13 und 15 Jahren
@@ -168,6 +170,7 @@ Public Class BJSMKTests
         For Each modus As String In {"BJS", "MK"}
             Dim aus = Starte(Nothing, "zurück_speichert", NeuerOrdner(), modus)
             Assert.Contains("GELESEN: 4,20m|459", aus)
+            Assert.Contains("STATUS: Datensätze: 1", aus)
         Next
     End Sub
 

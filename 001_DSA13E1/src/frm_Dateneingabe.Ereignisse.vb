@@ -13,6 +13,9 @@ Partial Public Class frm_Dateneingabe
         btn_zurück.CausesValidation = False
         btn_Neueingabe_Abbruch.CausesValidation = False
         btn_Gruppe_Löschen.CausesValidation = False
+        ' Mono prüft trotzdem, wenn ein Container zwischen Feld und Schalter prüft; die übrigen Schalter der Gruppen prüfen weiter.
+        grp_SchalterNeueingabe.CausesValidation = False
+        grp_Schalter.CausesValidation = False
         ' Die Gruppen der drei Modi (MODUS_setzen zeigt eine davon) liegen unter den Personendaten.
         grp_Sportwerte.Bounds = New Rectangle(85, 419, 1200, 366)
         grp_MK.Bounds = New Rectangle(85, 419, 1140, 290)
@@ -146,6 +149,7 @@ Partial Public Class frm_Dateneingabe
         flag_Sportwerte_Change = False
         Me.Hide()
         frm_Hauptmenü.Enabled = True
+        frm_Hauptmenü.ToolStripStatusDS.Text = ("Datensätze: " + CStr(DSA.belegtDaten))
         frm_Hauptmenü.btn_Dateneingabe.BackColor = Color.WhiteSmoke
         frm_Hauptmenü.BringToFront()
     End Sub
