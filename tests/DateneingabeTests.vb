@@ -133,7 +133,8 @@ Public Class DateneingabeTests
                 Tabelle_ausgeben(f)
             End Sub
 
-        ' Leer gelassener Nachname wird abgewiesen
+        ' Leer gelassener Nachname wird abgewiesen; ohne Datensätze lässt sich die Neueingabe abbrechen
+        ' (Mono prüft das Feld beim nächsten prüfenden Schalter nach: der Handler direkt, ohne Fokus)
         Szenarien("de_ohne_namen") =
             Sub(args)
                 Daten_anlegen(2, args(0))
@@ -144,6 +145,13 @@ Public Class DateneingabeTests
                 Aufrufen(f, "btn_Neueingabe_speichern_Click", Nothing, EventArgs.Empty)
                 Console.WriteLine("GESPEICHERT: " & File.Exists(Path.Combine(args(0), "Persdaten.txt")))
                 Console.WriteLine("NEUEINGABE: " & Start.flag_Neueingabe)
+                Dim prüfen As New System.ComponentModel.CancelEventArgs()
+                Aufrufen(f, "tb_Nachname_Validating", Nothing, prüfen)
+                Console.WriteLine("NACHNAME_VERLANGT_NEU: " & prüfen.Cancel)
+                Aufrufen(f, "btn_Neueingabe_Abbruch_Click", Nothing, EventArgs.Empty)
+                prüfen = New System.ComponentModel.CancelEventArgs()
+                Aufrufen(f, "tb_Nachname_Validating", Nothing, prüfen)
+                Console.WriteLine("NACHNAME_VERLANGT_ABGEBROCHEN: " & prüfen.Cancel)
             End Sub
 
         ' Leistungen in allen vier Gruppen: Stufe je Gruppe und Urkunde
@@ -243,11 +251,13 @@ Public Class DateneingabeTests
     End Sub
 
     <Fact>
-    Public Sub Neuer_Erwerber_ohne_Nachnamen_wird_abgewiesen()
+    Public Sub Neuer_Erwerber_ohne_Nachnamen_wird_abgewiesen_und_lässt_sich_abbrechen()
         Dim aus = Starte(Nothing, "de_ohne_namen", NeuerOrdner())
         Assert.Contains("Ein Nachname ist zwingend erforderlich", aus)
         Assert.Contains("GESPEICHERT: False", aus)
         Assert.Contains("NEUEINGABE: True", aus)
+        Assert.Contains("NACHNAME_VERLANGT_NEU: True", aus)
+        Assert.Contains("NACHNAME_VERLANGT_ABGEBROCHEN: False", aus)
     End Sub
 
     <Fact>

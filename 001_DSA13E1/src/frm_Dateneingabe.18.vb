@@ -67,6 +67,8 @@ Partial Public Class frm_Dateneingabe
     End Sub
 
     Private Sub tb_Nachname_Validating(sender As Object, e As CancelEventArgs) Handles tb_Nachname.Validating
+        ' An empty slot outside a new entry (after "Neueingabe abbrechen" with no records) is no record.
+        If Not flag_Neueingabe And Erwerber(DS).Nachname = "|" Then Exit Sub
         If Trim(tb_Nachname.Text) = "" Then
             tb_Nachname.BackColor = Color.Yellow
             Beep()
