@@ -264,7 +264,8 @@ Partial Public Class frm_Status
 
             For i As Integer = 0 To DSA.maxDimDaten
                 With Erwerber(i)
-                    If .Nachname = "|" Or String.IsNullOrEmpty(.Nachname) Then Continue For
+                    ' nur die im MK-Modus aktiven Datensätze (wie Dateneingabe und Startlisten), gesperrte nicht
+                    If .Nachname = "|" Or String.IsNullOrEmpty(.Nachname) Or .byaktiv <> 1 Or .byGesperrt = 1 Then Continue For
 
                     lfdNr += 1
                     Dim strBeh As String = ""
