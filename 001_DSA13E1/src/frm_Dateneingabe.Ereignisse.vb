@@ -332,8 +332,7 @@ Partial Public Class frm_Dateneingabe
             .Klasse = Trim(tb_Klasse.Text)
             ' Startnummer und Riege (Sportfest): tb_StartNr_Validating und tb_Riege_Leave lassen den neuen Datensatz aus
             .intStNr = CInt(Val(tb_StartNr.Text))
-            If Val(tb_Riege.Text) > 255 Then tb_Riege.Text = "255"
-            .intRiege = CInt(Val(tb_Riege.Text))
+            Riege_übernehmen()
             If .Sparte = "" Then .Sparte = "Ohne Zuordnung"
             If .Gruppe1 = "" Then .Gruppe1 = "Ohne Gruppe"
             If .Gruppe2 = "" Then .Gruppe2 = "Ohne Gruppe"
@@ -512,10 +511,14 @@ Partial Public Class frm_Dateneingabe
     Private Sub tb_Riege_Leave(sender As Object, e As EventArgs) Handles tb_Riege.Leave
         tb_Riege.BackColor = Color.White
         If flag_Datensatz_setzen Or Erwerber(DS).Nachname = "|" Then Exit Sub
+        Riege_übernehmen()
+        Datensatz_Change_prüfen()
+    End Sub
+
+    Private Sub Riege_übernehmen()
         ' intRiege wird als Byte gespeichert (höchstens 255)
         If Val(tb_Riege.Text) > 255 Then tb_Riege.Text = "255"
         Erwerber(DS).intRiege = CInt(Val(tb_Riege.Text))
-        Datensatz_Change_prüfen()
     End Sub
 
     Private Sub tb_StartNr_Validating(sender As Object, e As CancelEventArgs) Handles tb_StartNr.Validating
