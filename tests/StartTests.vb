@@ -78,6 +78,19 @@ Public Class StartTests
                             Start.ClassDSA.Bestellungen_speichern(Start.ProgVariablen.PfadDSA_Jahr)
                             Start.Einstellungen.LogIn = (args(0) = "login")
                         End If
+                        If args(0) = "bjs_dsa" Then
+                            ' im BJS-Modus gestartet: Ausdrucke öffnen und schließen, zum DSA wechseln, "alle Datensätze"
+                            With Start.Erwerber(0)
+                                .Nachname = "Becker" : .intAlter = 57 : .byGeschlecht = 0
+                            End With
+                            Dim a = Formular("frm_Ausdrucke")
+                            Aufrufen(f, "btn_Ausdrucke_Click", f, EventArgs.Empty)
+                            Aufrufen(a, "btn_Schließen_Click", a, EventArgs.Empty)
+                            Aufrufen(f, "Modus_wechseln", Ctl(Of RadioButton)(f, "rdb_DSA_Modus"), New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                            Aufrufen(f, "btn_Ausdrucke_Click", f, EventArgs.Empty)
+                            Aufrufen(a, "btn_alleDatensätze_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                            Console.WriteLine("AUSDRUCKE: " & String.Join(",", Ctl(Of DataGridView)(a, "DaGr_Namen").Rows.Cast(Of DataGridViewRow).Select(Function(z) CStr(z.Cells(1).Value))))
+                        End If
                         f.GetType().GetMethod("Programmende").Invoke(f, Nothing)
                     End Sub
                 Prüfer.Start()
@@ -117,6 +130,15 @@ Public Class StartTests
         Dim ausgabe = Starte(umg, "start_main", "2")
         Assert.Contains("HAUPTMENÜ: True", ausgabe)
         Assert.Contains("WERTETABELLE: Wertedatei BJS", ausgabe)
+    End Sub
+
+    <Fact>
+    Public Sub Ausdrucke_nach_Wechsel_von_BJS_zu_DSA_führen_die_hohen_Altersklassen()
+        Dim umg = Umgebung_mit_Datenpfad()
+        Starte(umg, "start_main", "bjs")
+
+        Dim ausgabe = Starte(umg, "start_main", "bjs_dsa")
+        Assert.Contains("AUSDRUCKE: Becker", ausgabe)
     End Sub
 
     <Fact>

@@ -19,8 +19,12 @@ Partial Public Class frm_Ausdrucke
     End Sub
 
     Private Sub frm_Ausdrucke_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
-        ' beim Öffnen die Filterliste neu aufbauen
-        If Me.Visible Then DaGr_Anzeige_füllen()
+        ' beim Öffnen die Filterliste neu aufbauen und, wie im Load, Klassenbezeichnungen und
+        ' "alle AK´s" für die Altersklassentabelle des aktuellen Modus setzen (nach einem Moduswechsel)
+        If Not Me.Visible Then Exit Sub
+        DaGr_Anzeige_füllen()
+        AK_Bezeichnungen_setzen()
+        If rdb_alleAKs.Checked Then alleAKs_checked_löschen(rdb_alleAKs, EventArgs.Empty) Else rdb_alleAKs.Checked = True
     End Sub
 
     Private Sub cmd_Hilfe_Click(sender As Object, e As EventArgs) Handles cmd_Hilfe.Click
