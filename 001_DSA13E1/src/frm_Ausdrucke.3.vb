@@ -131,9 +131,9 @@ Partial Public Class frm_Ausdrucke
         Me.Text = "Auswertungen und Ausdrucke                 Drucker: " & frm_Hauptmenü.cbo_Drucker.Text
 
         strFilterSparten = "alle"
-        ' Das Formular entsteht schon in MODUS_setzen (flag_Intialisierung): Geschlecht und AK-Auswahl übernehmen
+        ' Das Formular entsteht schon in MODUS_setzen (flag_Intialisierung): Geschlecht übernehmen;
+        ' Klassenbezeichnungen und "alle AK´s" setzt frm_Ausdrucke_VisibleChanged bei jedem Öffnen
         rdb_Auswahl_GS(rdb_GS_alle, EventArgs.Empty)
-        alleAKs_checked_löschen(rdb_alleAKs, EventArgs.Empty)
     End Sub
 
 

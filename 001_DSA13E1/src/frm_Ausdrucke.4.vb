@@ -109,10 +109,7 @@ Partial Public Class frm_Ausdrucke
                         Case 0 ' Filter auf Sparte, bzw. gesamt
                             ' The mode flags are tested in this order, so the first flag that is
                             ' set wins. DSA and BJS use the AK number (BJS: the age group), not the age.
-                            If DSA.flag_DSA_Modus Then
-                                found = True
-                                zwAK = Erwerber(i).byAK
-                            ElseIf DSA.flag_BJS_Modus Then
+                            If DSA.flag_DSA_Modus Or DSA.flag_BJS_Modus Then
                                 found = True
                                 zwAK = Erwerber(i).byAK
                             ElseIf DSA.flag_MK_Modus Then

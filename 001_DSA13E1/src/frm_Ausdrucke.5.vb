@@ -72,14 +72,12 @@ Partial Public Class frm_Ausdrucke
                     If Erwerber(i).byGesperrt = 0 And Not Erwerber(i).Nachname = "|" And Erwerber(i).byaktiv = 1 And str_aktSparte = str_DS_Sparte Then
                         str_gefilterte_Sparte = str_DS_Sparte
                         flag_zuDruckende = True
-                        If DSA.flag_DSA_Modus Or DSA.flag_MK_Modus Then
+                        If DSA.flag_DSA_Modus Or DSA.flag_MK_Modus Or DSA.flag_BJS_Modus Then
                             ' zwAK indexes byAKgewählt. It holds the age class byAK in every mode:
                             ' in BJS mode byAK is the age group, the index by which the BJS value
                             ' tables and the age-group boxes are filled, not the age itself.
                             ' zwAK is a field, so if none of the three
                             ' mode flags is set it keeps the value from the previous match.
-                            zwAK = Erwerber(i).byAK
-                        ElseIf DSA.flag_BJS_Modus Then
                             zwAK = Erwerber(i).byAK
                         End If
                     End If
