@@ -221,9 +221,10 @@ Partial Public Class ClsDSA
                     x2 = x2 + 5.0
                 Next z
 
-                ' The result column is reset here to 120 mm. PX_Korrektur is added on both paths,
-                ' including the scanned template.
-                aPX = 120 + PX_Korrektur
+                ' The result column is reset here to 120 mm. PX_Korrektur is added only on the
+                ' pre-printed form.
+                aPX = 120
+                If flag_PK_auf_Original Then aPX = aPX + PX_Korrektur
 #Region "Leistungswerte"
                 'ab 2018 auch stufe 4
                 For byTest = 1 To 4
@@ -287,8 +288,8 @@ Partial Public Class ClsDSA
                                     pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert1), aPX, Wkm1 + 22, pr.Font10, e)
                                 End If
                                 ' A value that starts with a letter is also printed in small type
-                                ' as "value/discipline". An empty value makes Substring throw.
-                                tX = Sportwerte(DS).Wert1.Substring(0, 1)
+                                ' as "value/discipline". An empty value prints nothing extra.
+                                tX = (Sportwerte(DS).Wert1 & " ").Substring(0, 1)
                                 If UCase(tX) >= "A" And UCase(tX) <= "Z" Then .DrawString(Sportwerte(DS).Wert1 & "/" & Sportwerte(DS).Disziplin1, pr.Font7, pr.FColor, aPX - 49, Wkm1 + 27)
 
                             End If
@@ -296,6 +297,7 @@ Partial Public Class ClsDSA
                             ' This is cleared for each group so that a signature loaded in an
                             ' earlier group can't be passed on as the swimming examiner's
                             ' signature in this group.
+                            If myImageTemp IsNot Nothing AndAlso myImageTemp IsNot myImage Then myImageTemp.Dispose()
                             myImageTemp = Nothing
                             If Sportwerte(DS).Disziplin2 <> "" Then
                                 If Not DSA.flag_PK_als_Laufzettel Then
@@ -345,12 +347,13 @@ Partial Public Class ClsDSA
                                     .DrawString(strUrkunde(Sportwerte(DS).Wert2), pr.Font10, pr.FColor, aPX - 46, Wkm2 + 22.5)
 
                                 End If
-                                tX = Sportwerte(DS).Wert2.Substring(0, 1)
+                                tX = (Sportwerte(DS).Wert2 & " ").Substring(0, 1)
                                 If UCase(tX) >= "A" And UCase(tX) <= "Z" Then .DrawString(Sportwerte(DS).Wert2 & "/" & Sportwerte(DS).Disziplin2, pr.Font7, pr.FColor, aPX - 50, Wkm2 + 28)
 
                             End If
 
                         Case 3
+                            If myImageTemp IsNot Nothing AndAlso myImageTemp IsNot myImage Then myImageTemp.Dispose()
                             myImageTemp = Nothing
                             If Sportwerte(DS).Disziplin3 <> "" Then
                                 If Not DSA.flag_PK_als_Laufzettel Then
@@ -395,7 +398,7 @@ Partial Public Class ClsDSA
                                     .DrawString(strUrkunde(Sportwerte(DS).Wert3), pr.Font10, pr.FColor, aPX - 46, Wkm3 + 13.5)
 
                                 End If
-                                tX = Sportwerte(DS).Wert3.Substring(0, 1)
+                                tX = (Sportwerte(DS).Wert3 & " ").Substring(0, 1)
                                 ' Group 3 joins the value and the discipline with two spaces in
                                 ' bold, instead of "/".
                                 If UCase(tX) >= "A" And UCase(tX) <= "Z" Then .DrawString(Sportwerte(DS).Wert3 & "  " & Sportwerte(DS).Disziplin3, pr.Font8B, pr.FColor, aPX - 23, Wkm3 + 31)
@@ -403,6 +406,7 @@ Partial Public Class ClsDSA
                             End If
 
                         Case 4
+                            If myImageTemp IsNot Nothing AndAlso myImageTemp IsNot myImage Then myImageTemp.Dispose()
                             myImageTemp = Nothing
                             If Sportwerte(DS).Disziplin4 <> "" Then
                                 If Not DSA.flag_PK_als_Laufzettel Then
@@ -450,7 +454,7 @@ Partial Public Class ClsDSA
                                     .DrawString(strUrkunde(Sportwerte(DS).Wert4), pr.Font10, pr.FColor, aPX - 46, Wkm4 + 27)
                                 End If
 
-                                tX = Sportwerte(DS).Wert4.Substring(0, 1)
+                                tX = (Sportwerte(DS).Wert4 & " ").Substring(0, 1)
                                 If UCase(tX) >= "A" And UCase(tX) <= "Z" Then .DrawString(Sportwerte(DS).Wert4 & "/" & Sportwerte(DS).Disziplin4, pr.Font7, pr.FColor, aPX - 48, Wkm4 + 33)
 
                             End If
@@ -632,7 +636,7 @@ Partial Public Class ClsDSA
                                 .DrawString("X", pr.Font10B, pr.FColor, aPX + 72, Wkm2 + 19)
                             End If
                             If strSportDisziplin(Erwerber(DS).byGeschlecht, intD).Contains("Turnen") Then
-                                .DrawString(strSportDisziplin(Erwerber(DS).byGeschlecht, intD).Substring(7), pr.Font8B, pr.FColor, aPX + 67, Wkm2 + 24)
+                                .DrawString(Mid(strSportDisziplin(Erwerber(DS).byGeschlecht, intD), 8), pr.Font8B, pr.FColor, aPX + 67, Wkm2 + 24)
                             End If
                         End If
 
@@ -650,7 +654,7 @@ Partial Public Class ClsDSA
                                 .DrawString("X", pr.Font10B, pr.FColor, aPX + 66, Wkm3 + 10)
                             End If
                             If strSportDisziplin(Erwerber(DS).byGeschlecht, intD).Contains("Turnen") Then
-                                .DrawString(strSportDisziplin(Erwerber(DS).byGeschlecht, intD).Substring(7), pr.Font8B, pr.FColor, aPX + 67, Wkm3 + 15)
+                                .DrawString(Mid(strSportDisziplin(Erwerber(DS).byGeschlecht, intD), 8), pr.Font8B, pr.FColor, aPX + 67, Wkm3 + 15)
                             End If
 
                         End If
@@ -664,7 +668,7 @@ Partial Public Class ClsDSA
                             If strSportDisziplin(Erwerber(DS).byGeschlecht, intD).Contains("Drehwurf") Then .DrawString("X", pr.Font10B, pr.FColor, aPX + 69, Wkm4 + 16)
                             If strSportDisziplin(Erwerber(DS).byGeschlecht, intD).Contains("Schleuder") Then .DrawString("X", pr.Font10B, pr.FColor, aPX + 69, Wkm4 + 18)
                             If strSportDisziplin(Erwerber(DS).byGeschlecht, intD).Contains("Seil") Then .DrawString(strSportDisziplin(Erwerber(DS).byGeschlecht, intD).Substring(6), pr.Font8B, pr.FColor, aPX + 48, Wkm4 + 23.5)
-                            If strSportDisziplin(Erwerber(DS).byGeschlecht, intD).Contains("Turnen") Then .DrawString(strSportDisziplin(Erwerber(DS).byGeschlecht, intD).Substring(7), pr.Font8B, pr.FColor, aPX + 67, Wkm4 + 27.5)
+                            If strSportDisziplin(Erwerber(DS).byGeschlecht, intD).Contains("Turnen") Then .DrawString(Mid(strSportDisziplin(Erwerber(DS).byGeschlecht, intD), 8), pr.Font8B, pr.FColor, aPX + 67, Wkm4 + 27.5)
                         End If
                     End If
                 Next
@@ -676,6 +680,7 @@ Partial Public Class ClsDSA
             For z = 0 To DSA.maxPrüfer
                 If Prüfer(z).flag_BLSV = True Then
                     If IO.File.Exists(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(z).Kürzel & ".tif") And DSA.flag_Prüferunterschrift_nutzen = True Then
+                        If myImageTemp IsNot Nothing AndAlso myImageTemp IsNot myImage Then myImageTemp.Dispose()
                         myImageTemp = Image.FromFile(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(z).Kürzel & ".tif")
                         .DrawImage(myImageTemp, aPX, 248.0F, 37.0F, 9.0F)
                     End If
@@ -686,6 +691,8 @@ Partial Public Class ClsDSA
                 End If
             Next
         End With
+        If myImageTemp IsNot Nothing AndAlso myImageTemp IsNot myImage Then myImageTemp.Dispose()
+        If myImage IsNot Nothing Then myImage.Dispose()
         myImageTemp = Nothing
         myImage = Nothing
         e.HasMorePages = False
