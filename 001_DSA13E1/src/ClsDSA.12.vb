@@ -36,6 +36,7 @@ Partial Public Class ClsDSA
         Dim rect5 As New Rectangle(4, 4, 196, 287)
         Dim wk As Image = Image.FromFile(ProgVariablen.PfadFormulare & "MK_Wertungskarte_Sporti_2022.jpg")
         MK.DrawImage(wk, rect5)
+        wk.Dispose()
 
 
         'if_Fotosperre
@@ -44,6 +45,7 @@ Partial Public Class ClsDSA
             ' Placed at 115/21 mm, just above the right end of the name field.
             Dim pic1 As New Rectangle(X + 55, Y - 10, 9, 9)  'setze das Bild oberhalb des Namenfeldes rechts
             e.Graphics.DrawImage(pic, pic1)
+            pic.Dispose()
         End If
 
         If DSA.flag_MK_Überschrift_nutzen And DSA.MK_Überschrift_Ausdrucke <> "" Then
@@ -70,7 +72,7 @@ Partial Public Class ClsDSA
         MK.DrawString(Titel, pr.Font14B, pr.FColor, X + 118, Y) 'Geschlecht
 
         'Geburtsdatum und Alter
-        MK.DrawString(Erwerber(DS).dtGeburt.ToString.Substring(6, 4) & "/" & Erwerber(DS).intAlter, pr.Font14B, pr.FColor, X - 2, Y + 8)
+        MK.DrawString(Erwerber(DS).dtGeburt.Year.ToString("0000") & "/" & Erwerber(DS).intAlter, pr.Font14B, pr.FColor, X - 2, Y + 8)
 
         'Sparte
         If Not UCase(Erwerber(DS).Sparte).Contains("OHNE") Then pr.Center(Erwerber(DS).Sparte, X + 81, Y + 9, pr.Font12B, e)
@@ -223,6 +225,7 @@ Partial Public Class ClsDSA
 
         Dim lz As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Laufzettel_MK_Sporti_2022.jpg")
         MK.DrawImage(lz, rect3)
+        lz.Dispose()
 
         If DSA.flag_MK_Überschrift_nutzen And DSA.MK_Überschrift_Ausdrucke <> "" Then
             pr.Center(DSA.MK_Überschrift_Ausdrucke, 100, 2, schriftart, e)
@@ -238,6 +241,7 @@ Partial Public Class ClsDSA
             Dim pic As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Fotoverbot.png")
             Dim pic1 As New Rectangle(X + 55, Y - 10, 9, 9)  'setze das Bild oberhalb des Namenfeldes rechts
             e.Graphics.DrawImage(pic, pic1)
+            pic.Dispose()
         End If
 
         e.Graphics.DrawString(Erwerber(DS).dtGeburt.ToShortDateString, pr.Font10, pr.FColor, X + 125, Y)
