@@ -59,6 +59,7 @@ Partial Public Class ClsDSA
                 rect = New Rectangle(-4, -1, 296, 210)
             End If
             e.Graphics.DrawImage(img, rect)
+            img.Dispose()
             ' Pages 2 and later get a white strip left of the rows. The running row numbers are
             ' printed there at x_y - 3.
             If Seite_Erwerber > 1 Then e.Graphics.FillRectangle(Brushes.White, x_y - 3, x_y_ab + 86, 3, 92)
@@ -215,8 +216,6 @@ Partial Public Class ClsDSA
 
 
                 intDS_Anzahl_pro_Seite += 1
-                ' mylistDS_Gruppenprüfliste must already exist whenever this flag is set.
-                If DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken Then mylistDS_Gruppenprüfliste.Add(DS)
 
                 ' The examiner block is drawn only once the page has at least one qualifying row.
                 If intDS_Anzahl_pro_Seite = 1 And Not flag_2teSeite Then
@@ -249,6 +248,8 @@ Partial Public Class ClsDSA
                     ' Later pages hold 16 rows with the background, or 10 on original forms.
                     If (intDS_Anzahl_pro_Seite = 17 And Not flag_PK_auf_Original) Or (intDS_Anzahl_pro_Seite = 11 And flag_PK_auf_Original) Then Exit For ' Anzahl Zeilen ab zweiter prk-Seite
                 End If
+                ' mylistDS_Gruppenprüfliste must already exist whenever this flag is set.
+                If DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken Then mylistDS_Gruppenprüfliste.Add(DS)
 
                 e.Graphics.DrawString(Erwerber(DS).Nachname & ", " & Erwerber(DS).Vorname, pr.Font8B, pr.FColor, dis_1_NameVorname, x_y_ab + y_dis)
                 ' Row numbers appear only from page 2 on. The first row there shows 11, since page
