@@ -68,6 +68,7 @@ Partial Public Class ClsDSA
                     myRect = New Rectangle(-6, -2, 298, 210)
                 End If
                 .DrawImage(BildVorne, myRect)
+                BildVorne.Dispose()
 
                 If mintGruppe > 1 Then
                     ' Blanks a 3 mm by 90 mm strip at the left edge of the row area on later
@@ -90,6 +91,9 @@ Partial Public Class ClsDSA
             e.Graphics.DrawString("Abzeichen", pr.Font9, pr.FColor, ho + 245, 80, sf)
             e.Graphics.DrawString("Bi-Color", pr.Font9, pr.FColor, ho + 248.4, 83, sf)
             e.Graphics.DrawString("Bandschnalle", pr.Font9, pr.FColor, ho + 252, 76, sf)
+            sf.Dispose()
+            PrintFont.Dispose()
+            dr_Ra.Dispose()
             If (mintGruppe = 1) Then
                 pr.LineV(258, 65, 90, e)
                 pr.LineV(261.3, 65, 90, e)
@@ -209,10 +213,6 @@ Partial Public Class ClsDSA
                     ' Behindert
 
                     y += 1
-                    If DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken Then
-                        mylistDS_Gruppenprüfliste.Add(DS)
-                        Debug.Print(CStr(DS))
-                    End If
 
                     ' On page 1 the examiner, signature and place/date block is drawn once, at the
                     ' first printed row. On preprinted originals flag_Seite_1_fertig stays False,
@@ -244,6 +244,11 @@ Partial Public Class ClsDSA
                         If flag_PK_auf_Original = False Then flag_Seite_1_fertig = True
                     Else
                         If (y = 17 And flag_PK_auf_Original = False) OrElse (y = 11 And flag_PK_auf_Original = True) Then Exit For ' 2. Seite voll
+                    End If
+
+                    If DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken Then
+                        mylistDS_Gruppenprüfliste.Add(DS)
+                        Debug.Print(CStr(DS))
                     End If
 
                     ' Row offsets grow by 5.7 mm each, e.g. the third row is drawn at be + 11.4.
