@@ -78,6 +78,7 @@ Partial Public Class ClsDSA
                 End If
 
                 .DrawImage(imgVorderseite, Rechteck)
+                imgVorderseite.Dispose()
 
                 ' On follow-up pages the rows move down by 1 mm. A white strip clears the left
                 ' margin, where running row numbers are printed at sngZX - 3.
@@ -233,7 +234,7 @@ Partial Public Class ClsDSA
                     ' Only the first examiner with flag_BLSV signs. Its date sits at y = 179,
                     ' while on other pages it sits at y = 177.
                     For byZ = 0 To DSA.maxPrüfer
-                        If Prüfer(byZ).flag_BLSV = True And flag_Erwerber_da_akt_Seite_leer = False Then
+                        If Prüfer(byZ).flag_BLSV = True And (flag_Erwerber_da_akt_Seite_leer = False Or intZ_Erw = 1) Then
                             If File.Exists(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(byZ).Kürzel & ".tif") And DSA.flag_Prüferunterschrift_nutzen Then
                                 imgPrüferunterschriftBoden = Bitmap.FromFile(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(byZ).Kürzel & ".tif")
                                 .DrawImage(imgPrüferunterschriftBoden, sngZX + 180, 172, 42, 11)
@@ -252,6 +253,7 @@ Partial Public Class ClsDSA
                     intZ_Erw = 0
                     flag_Erwerber_da_akt_Seite_leer = False
                     z_Erw = 1
+                    p.Dispose()
 
                     If Not flag_erfolgreich_gedruckt Then
                         ' Skips the grid refresh when the printout was not confirmed.
@@ -286,12 +288,6 @@ Partial Public Class ClsDSA
                 End With
                 If EY Then
                     s += 1
-                    If DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken Then
-                        ' mylistDS_Gruppenprüfliste must already exist when this flag is set,
-                        ' because Add is called on it directly.
-                        mylistDS_Gruppenprüfliste.Add(DS)
-                        Debug.Print(DS)
-                    End If
 
                     ' The examiner block is drawn only once a row qualifies. A page with no
                     ' qualifying athletes gets no examiner data.
@@ -333,6 +329,13 @@ Partial Public Class ClsDSA
                         ElseIf s = 11 And flag_PK_auf_Original Then
                             Exit For
                         End If
+                    End If
+
+                    If DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken Then
+                        ' mylistDS_Gruppenprüfliste must already exist when this flag is set,
+                        ' because Add is called on it directly.
+                        mylistDS_Gruppenprüfliste.Add(DS)
+                        Debug.Print(DS)
                     End If
 
                     .DrawString(UCase(Erwerber(DS).Nachname) & ", " & UCase(Erwerber(DS).Vorname), pr.Font8B, pr.FColor, pk + 2, sngZY + sngVPhilf)
@@ -403,7 +406,7 @@ Partial Public Class ClsDSA
 
                     If Sportwerte(DS).byStufe3 > 0 Then
                         strAbz = "A"
-                        If Sportwerte(DS).Disziplin3.Contains("Lauf") Or Sportwerte(DS).Disziplin1.Contains("Rollstuhlfahren") Then
+                        If Sportwerte(DS).Disziplin3.Contains("Lauf") Or Sportwerte(DS).Disziplin3.Contains("Rollstuhlfahren") Then
                             strAbz = "1"
                         ElseIf Sportwerte(DS).Disziplin3.Contains("Schwimmen") Then
                             strAbz = "2"
@@ -411,7 +414,7 @@ Partial Public Class ClsDSA
                             strAbz = "3"
                         ElseIf Sportwerte(DS).Disziplin3.Contains("Gehen") Then
                             strAbz = "4"
-                        ElseIf strAbz = "" And Sportwerte(DS).Disziplin1.Contains("fahren") Then
+                        ElseIf Sportwerte(DS).Disziplin3.Contains("fahren") Then
                             strAbz = "3"
 
                         End If
@@ -508,6 +511,7 @@ Partial Public Class ClsDSA
 
         ' Any page that does not reach the end marker requests another page. Only the end branch
         ' sets HasMorePages to False.
+        p.Dispose()
         e.HasMorePages = True
         Exit Sub
 
