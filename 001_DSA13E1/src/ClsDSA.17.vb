@@ -86,6 +86,7 @@ Partial Public Class ClsDSA
 					End If
 				End If
 				.DrawImage(imgPrüfkarte, rec)	   'Formular drucken
+				imgPrüfkarte.Dispose()
 
 				If intSeitenzähler > 1 Then
 					'Weißer Balken, der die Musikförderung abdeckt
@@ -310,13 +311,6 @@ Partial Public Class ClsDSA
 
 					ZähEW += 1
 
-					If DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken = True Then
-						' mylistDS_Gruppenprüfliste is not created in this method. It must already
-						' be a list when the appendix flag is set, or Add throws.
-						mylistDS_Gruppenprüfliste.Add(DS)			'Alle ausgedrckten DS der Gruppenprüfkarte merken, um später in die Anlage zucausliste zu exportieren.
-						Debug.Print(DS)
-					End If
-
 
 					' ZähEW is local, so this is the first eligible row of the current page. With
 					' a printed form the flag stays True after page 1, so the examiner header
@@ -364,6 +358,13 @@ Partial Public Class ClsDSA
 						End If
 					End If
 
+
+					If DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken = True Then
+						' mylistDS_Gruppenprüfliste is not created in this method. It must already
+						' be a list when the appendix flag is set, or Add throws.
+						mylistDS_Gruppenprüfliste.Add(DS)			'Alle ausgedrckten DS der Gruppenprüfkarte merken, um später in die Anlage zucausliste zu exportieren.
+						Debug.Print(DS)
+					End If
 
 					.DrawString(UCase(Erwerber(DS).Nachname) & ", " & UCase(Erwerber(DS).Vorname), pr.Font8B, pr.FColor, x1 + 2, y_Korr + x_lfd)
 					If flag_PK_auf_Original = False And intSeitenzähler > 1 Then
@@ -448,7 +449,7 @@ Partial Public Class ClsDSA
 					End If
 					If Sportwerte(DS).byStufe3 > 0 Then
 						y = "A"
-						If Sportwerte(DS).Disziplin3.Contains("Lauf") = True Or Sportwerte(DS).Disziplin1.Contains("Rollstuhlfahren") Then
+						If Sportwerte(DS).Disziplin3.Contains("Lauf") = True Or Sportwerte(DS).Disziplin3.Contains("Rollstuhlfahren") Then
 							y = "1"
 						ElseIf Sportwerte(DS).Disziplin3.Contains("Schwimmen") Then
 							y = "2"
@@ -456,7 +457,7 @@ Partial Public Class ClsDSA
 							y = "3"
 						ElseIf Sportwerte(DS).Disziplin3.Contains("Gehen") Then
 							y = "4"
-						ElseIf y = "" And Sportwerte(DS).Disziplin1.Contains("fahren") Then
+						ElseIf Sportwerte(DS).Disziplin3.Contains("fahren") Then
 							y = "3"
 						End If
 						.DrawString(y, pr.Font10, pr.FColor, x6, y_Korr + x_lfd)
