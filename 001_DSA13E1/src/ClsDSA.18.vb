@@ -72,11 +72,13 @@ Partial Public Class ClsDSA
                 ' For the Obmann this overrides the choice above, so every page uses the
                 ' first-page 2019 form.
                 If Start.DSA.flag_BLSV_Obmann Then
+                    If img IsNot Nothing Then img.Dispose()
                     img = Bitmap.FromFile(Start.ProgVariablen.PfadFormulare & "Gruppenprüfkarte2019.jpg")
                     Destination = New Rectangle(-5, -2, 296, 216)
                 End If
 
                 .DrawImage(img, Destination)
+                img.Dispose()
 
                 ' On later pages everything moves down 1 mm. The strip is blanked where the
                 ' running numbers are drawn at intGrundabstand - 3.
@@ -297,12 +299,6 @@ Partial Public Class ClsDSA
                 If Start.Erwerber(Start.DS).byBehindert = 0 And Start.Erwerber(Start.DS).byUrkunde >= 1 And Start.Erwerber(Start.DS).byUrkunde <= 3 And Start.Erwerber(Start.DS).flag_verbessern = False And Start.Erwerber(Start.DS).bySchwimmnachweisOK = 1 And Start.Erwerber(Start.DS).dtUrkundegedruckt = Nothing And Start.Erwerber(Start.DS).dtPrüfkartegedruckt = Nothing And Start.Erwerber(Start.DS).dtUrkundendatei_geschrieben = Nothing And Start.Erwerber(Start.DS).flag_Datenweitergabesperre = False Then
                     Za += 1
 
-                    ' The list must already exist when this setting is on, because it is not
-                    ' created here.
-                    If Start.DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken Then
-                        mylistDS_Gruppenprüfliste.Add(Start.DS)
-                    End If
-
                     ' Za is incremented before this check, so reaching 11 means 10 rows were
                     ' drawn. The row that triggers Exit For is not drawn. intZähler stays on it,
                     ' so the next page begins with that row.
@@ -320,6 +316,12 @@ Partial Public Class ClsDSA
                         ' or for the Obmann.
                         If Za = 17 And Start.flag_PK_auf_Original = False Then Exit For
                         If Za = 11 And (Start.flag_PK_auf_Original Or Start.DSA.flag_BLSV_Obmann) Then Exit For
+                    End If
+
+                    ' The list must already exist when this setting is on, because it is not
+                    ' created here.
+                    If Start.DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken Then
+                        mylistDS_Gruppenprüfliste.Add(Start.DS)
                     End If
 
                     .DrawString(UCase(Start.Erwerber(Start.DS).Nachname) & ", " & UCase(Start.Erwerber(Start.DS).Vorname), Start.pr.Font8B, Start.pr.FColor, PosLSB + 1, intTeilerHC + Z)
