@@ -52,6 +52,7 @@ Partial Public Class ClsDSA
 
                 bi = Image.FromFile(ProgVariablen.PfadFormulare & "PK_Behinderung_2019.jpg")
                 e.Graphics.DrawImage(bi, rech)
+                bi.Dispose()
 
                 ' im Formular platzsparend die Erläuterungen hinschreiben:
                 e.Graphics.FillRectangle(Brushes.White, PX - 4, PY + 30, 66, 9)
@@ -76,6 +77,7 @@ Partial Public Class ClsDSA
 
                 bi = Image.FromFile(ProgVariablen.PfadFormulare & "PK_Behinderung_2018.jpg")
                 e.Graphics.DrawImage(bi, rech)
+                bi.Dispose()
 
             End If
 
@@ -257,7 +259,8 @@ Partial Public Class ClsDSA
             Next
             ' The absolute x of the result column; right-aligned values end here, and the labels
             ' and examiner data are placed relative to it.
-            PX = 120 + PX_Korrektur
+            PX = 120
+            If Start.flag_PK_auf_Original Then PX += PX_Korrektur
 
             ' die einzelnen erzielten Sportdisziplinen schreiben
 
@@ -348,10 +351,10 @@ Partial Public Class ClsDSA
                         If Sportwerte(DS).Wert1.Contains("Ausgl.") Then
                             pr.Right(Sportwerte(DS).Disziplin1, PX, Y + 28, pr.Font7, e)
                         Else
-                            ' Substring throws when Wert1 is empty. A value that starts with a
+                            ' An empty Wert1 is padded to one blank first. A value that starts with a
                             ' letter is printed as text with its discipline, e.g.
                             ' value/discipline.
-                            strDatum = Sportwerte(DS).Wert1.Substring(0, 1)
+                            strDatum = Sportwerte(DS).Wert1.PadRight(1).Substring(0, 1)
                             If UCase(strDatum) >= "A" And UCase(strDatum) <= "Z" Then
                                 pr.Right(Sportwerte(DS).Wert1 & "/" & Sportwerte(DS).Disziplin1, PX + 2, Y + 33, pr.Font7, e)
                             End If
@@ -409,7 +412,7 @@ Partial Public Class ClsDSA
                                 pr.Right(Sportwerte(DS).Disziplin2, PX, Y2 + 23, pr.Font8, e)
 
                             Else
-                                strDatum = Sportwerte(DS).Wert2.Substring(0, 1)
+                                strDatum = Sportwerte(DS).Wert2.PadRight(1).Substring(0, 1)
                                 If UCase(strDatum) >= "A" And UCase(strDatum) <= "Z" Then
                                     pr.Right(Sportwerte(DS).Wert2 & "/" & Sportwerte(DS).Disziplin2, PX + 1, Y2 + 27, pr.Font7, e)
                                 End If
@@ -447,6 +450,7 @@ Partial Public Class ClsDSA
                                     ' Group 3 does not dispose its signature image, so the same
                                     ' image can be handed on to the swimming section without
                                     ' loading it again.
+                                    If imgUnterschrift_allg IsNot Nothing Then imgUnterschrift_allg.Dispose()
                                     imgUnterschrift_allg = imgUnterschrift
                             End Select
 
@@ -473,7 +477,7 @@ Partial Public Class ClsDSA
                                 pr.Right(Sportwerte(DS).Disziplin3, PX, Y3 + 15, pr.Font8, e)
 
                             Else
-                                strDatum = Sportwerte(DS).Wert3.Substring(0, 1)
+                                strDatum = Sportwerte(DS).Wert3.PadRight(1).Substring(0, 1)
                                 If UCase(strDatum) >= "A" And UCase(strDatum) <= "Z" Then
                                     pr.Right(Sportwerte(DS).Wert3 & "/" & Sportwerte(DS).Disziplin3, PX + 2, Y3 + 18, pr.Font7, e)
                                 End If
@@ -482,6 +486,7 @@ Partial Public Class ClsDSA
                         End If
 
                     Case 4
+                        If imgUnterschrift IsNot Nothing AndAlso imgUnterschrift IsNot imgUnterschrift_allg Then imgUnterschrift.Dispose()
                         imgUnterschrift = Nothing
 
                         'nun die 4. Disziplin eintragen
@@ -493,6 +498,7 @@ Partial Public Class ClsDSA
                                     If System.IO.File.Exists(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(k).Kürzel & ".tif") And DSA.flag_Prüferunterschrift_nutzen = True Then
                                         imgUnterschrift = Image.FromFile(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(k).Kürzel & ".tif")
                                         .DrawImage(imgUnterschrift, PX + 22, Y4 + 1, 35, 8)
+                                        imgUnterschrift.Dispose()
                                     End If
 
                                     pr.Center(Prüfer(k).Name, PX + 44, Y4 + 8, pr.Font8, e)
@@ -574,6 +580,7 @@ Partial Public Class ClsDSA
                             strPrüfer_lizenz_fürUnt = Prüfer(i).Lizenz
 
                             If System.IO.File.Exists(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(i).Kürzel & ".tif") Then
+                                If imgUnterschrift_allg IsNot Nothing Then imgUnterschrift_allg.Dispose()
                                 imgUnterschrift_allg = Image.FromFile(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(i).Kürzel & ".tif")
                             End If
                             Exit For
@@ -624,6 +631,7 @@ Partial Public Class ClsDSA
                     If System.IO.File.Exists(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(k).Kürzel & ".tif") And DSA.flag_Prüferunterschrift_nutzen = True Then
                         imgUnterschrift = Image.FromFile(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(k).Kürzel & ".tif")
                         .DrawImage(imgUnterschrift, PX, 248, 37, 9)
+                        imgUnterschrift.Dispose()
 
                     End If
                     .DrawString(Kundendaten.Organisation, pr.Font10, pr.FColor, PX + 50, 248)
@@ -635,6 +643,7 @@ Partial Public Class ClsDSA
             Next
 
             imgUnterschrift = Nothing
+            If imgUnterschrift_allg IsNot Nothing Then imgUnterschrift_allg.Dispose()
             imgUnterschrift_allg = Nothing
 
             ' The card always fits on one page.
