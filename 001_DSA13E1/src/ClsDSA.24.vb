@@ -288,8 +288,8 @@ Partial Public Class ClsDSA
           ' If both options were checked, the later assignment wins.
           If frm_Bestellungen.rdb_nur_Erwachsene.Checked Then strHilfe = "Filter: nur Erw."
           If frm_Bestellungen.rdb_nur_Jugendliche.Checked Then strHilfe = "Filter: nur Jug."
-          If DSA.flag_Mitglieder_Urkunde_kostenfrei Then strHilfe += "    für Mitglieder DSA kostenfrei  "
-          If DSA.flag_Mitglieder_Abzeichen_kostenfrei Then strHilfe += "    für Mitglieder Urkunden kostenfrei  "
+          If DSA.flag_Mitglieder_Urkunde_kostenfrei Then strHilfe += "    für Mitglieder Urkunden kostenfrei  "
+          If DSA.flag_Mitglieder_Abzeichen_kostenfrei Then strHilfe += "    für Mitglieder DSA kostenfrei  "
           If DSA.flag_Jugend_Kostenfrei_LSB Then strHilfe += "    für Jugendliche DSA kostenfrei  "
           pr.Right(strHilfe, 180, PY + 3, pr.Font9B, e)
 
