@@ -140,6 +140,7 @@ Partial Public Class ClsDSA
                     Dim r1 As Rectangle
                     r1 = New Rectangle(PX + 72, PY - 3, 7, 7)
                     e.Graphics.DrawImage(Bild, r1)
+                    Bild.Dispose()
                 End If
 
 
@@ -216,7 +217,7 @@ Partial Public Class ClsDSA
                         If intLetzteUrkundeJahr = 0 Then
                             intLetzteUrkundeJahr = DSA.akt_Jahr
                         Else
-                            intLetzteUrkundeJahr = intLetzteUrkundeJahr + 1
+                            intLetzteUrkundeJahr = DSA.akt_Jahr
                         End If
                         letzteUrkunde = strUrkunde(Erwerber(DS).byUrkunde)
                     End If
@@ -558,6 +559,10 @@ Partial Public Class ClsDSA
                 DSA.akt_Jahr -= 1
                 If b_suche_Wertedatei_fuer_naechstes_Jahr = True Then Call WerteDateienDSA_undAKs_einlesen()
             End If
+
+            Font7.Dispose()
+            PenB.Dispose()
+            PenPunkt.Dispose()
 
         End With
 
