@@ -410,7 +410,7 @@ Partial Public Class ClsDSA
                         End If
                 End Select
             Case "2000m Lauf"
-                If strWert < "04min 00sec" And strWert > "15min 00sec" Then
+                If strWert < "04min 00sec" Or strWert > "15min 00sec" Then
                     FuncBandbreite_Sportwerte_prüfen = False
                 End If
             Case "Laufen 75m"
