@@ -38,8 +38,8 @@ Partial Public Class ClsDSA
 
         MeterPos = InStr(Wert, "Std")
         If MeterPos > 0 Then
-            MeterWert = Wert.Substring(MeterPos - 1)
-            Zentimeter = Wert.Substring(MeterPos + 4, 2)
+            MeterWert = Wert.Substring(0, MeterPos - 1)
+            Zentimeter = Wert.Substring(MeterPos + 3, 2)
             MeterWert &= "," & Zentimeter
             bolWandeln = True
         End If
@@ -88,8 +88,8 @@ Partial Public Class ClsDSA
         MeterPos = InStr(Wert, "Std")
 
         If MeterPos > 0 Then
-            MeterWert = Wert.Substring(MeterPos - 1)
-            Zentimeter = Wert.Substring(MeterPos + 4, 2)
+            MeterWert = Wert.Substring(0, MeterPos - 1)
+            Zentimeter = Wert.Substring(MeterPos + 3, 2)
             MeterWert &= "," & Zentimeter
             bolWandeln = True
         End If
@@ -179,8 +179,8 @@ Partial Public Class ClsDSA
 
         MeterPos = InStr(Wert, "Std")
         If MeterPos > 0 Then
-            MeterWert = Wert.Substring(MeterPos - 1)
-            Zentimeter = Wert.Substring(MeterPos + 4, 2)
+            MeterWert = Wert.Substring(0, MeterPos - 1)
+            Zentimeter = Wert.Substring(MeterPos + 3, 2)
             MeterWert &= ":" & Zentimeter
             bolWandeln = True
         End If
@@ -299,8 +299,8 @@ Partial Public Class ClsDSA
                         Wert = Wert.Remove(4)
                         Wert = Wert.Insert(4, "0")
                     ElseIf Start.textformat = "###.##sec" Then
-                        Wert = Wert.Remove(4)
-                        Wert = Wert.Insert(4, "0")
+                        Wert = Wert.Remove(5)
+                        Wert = Wert.Insert(5, "0")
                     End If
                 End If
                 'ausgelagert wegen Fehlern beim Verg. 100m Lauf > 100m
@@ -453,14 +453,14 @@ Partial Public Class ClsDSA
                         ' These three checks pad the minutes to three digits. A single digit
                         ' becomes "05" in the second check and then "005" in the third. "45,10"
                         ' gives "045min 10sec".
-                        If CDbl(WertArr(0)) < 99 And Len(WertArr(0)) = 2 Then WertArr(0) = "0" & WertArr(0)
+                        If CDbl(WertArr(0)) < 100 And Len(WertArr(0)) = 2 Then WertArr(0) = "0" & WertArr(0)
                         If CDbl(WertArr(0)) < 10 And Len(WertArr(0)) = 1 Then WertArr(0) = "0" & WertArr(0)
                         If CDbl(WertArr(0)) < 10 And Len(WertArr(0)) = 2 Then WertArr(0) = "0" & WertArr(0)
                         Wert = WertArr(0) & "min " & WertArr(1) & "sec"
                     Else
                         ' "45" gives "045min 00sec".
-                        If CDbl(Wert) < 99 Then
-                            Wert = "0" & Wert & "min 00sec"
+                        If CDbl(Wert) < 100 Then
+                            Wert = Wert.PadLeft(3, "0"c) & "min 00sec"
                         ElseIf CDbl(Wert) < 999 Then
                             Wert = Wert & "min 00sec"
                         End If
@@ -550,7 +550,7 @@ Partial Public Class ClsDSA
                 WertArr = Split(Wert, ":")
 
                 If CDbl(WertArr(1)) < 10 And Len(WertArr(1)) = 1 Then WertArr(1) &= "0"
-                If CDbl(WertArr(0)) < 99 And Len(WertArr(0)) = 2 Then WertArr(0) = "0" & WertArr(0)
+                If CDbl(WertArr(0)) < 100 And Len(WertArr(0)) = 2 Then WertArr(0) = "0" & WertArr(0)
                 If CDbl(WertArr(0)) < 10 And Len(WertArr(0)) = 1 Then WertArr(0) = "0" & WertArr(0)
                 If CDbl(WertArr(0)) < 10 And Len(WertArr(0)) = 2 Then WertArr(0) = "0" & WertArr(0)
                 Wert = WertArr(0) & "min " & WertArr(1) & "sec"
