@@ -61,9 +61,13 @@ Partial Public Class ClsDSA
         If File.Exists(ProgVariablen.PfadDaten & "PLUS_Einstellungen.txt") Then
             Dim FS = New FileStream(ProgVariablen.PfadDaten & "PLUS_Einstellungen.txt", FileMode.Open, FileAccess.Read)
             Dim BF = New BinaryFormatter
-            PLUS = CType(BF.Deserialize(FS), PLUS1)
-
-            FS.Close()
+            Try
+                PLUS = CType(BF.Deserialize(FS), PLUS1)
+            Catch ex As Exception
+                Beep()
+            Finally
+                FS.Close()
+            End Try
 
         Else
             PLUS.PLUS_Anzahl_Org = 0
