@@ -199,7 +199,7 @@ Partial Public Class ClsDSA
             MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in BemerkungenBestellung speichern...")
 
         Finally
-            objWriter.Close()
+            If objWriter IsNot Nothing Then objWriter.Close()
         End Try
 
     End Sub
@@ -259,7 +259,7 @@ Partial Public Class ClsDSA
             Beep()
             MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Länder speichern...")
         Finally
-            objWriter.Close()
+            If objWriter IsNot Nothing Then objWriter.Close()
 
         End Try
 
@@ -331,7 +331,7 @@ Partial Public Class ClsDSA
             Beep()
             MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Gruppe1 speichern...")
         Finally
-            objWriter.Close()
+            If objWriter IsNot Nothing Then objWriter.Close()
 
         End Try
 
@@ -391,7 +391,7 @@ Partial Public Class ClsDSA
             Beep()
             MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Gruppe2 speichern...")
         Finally
-            objWriter.Close()
+            If objWriter IsNot Nothing Then objWriter.Close()
 
         End Try
 
@@ -421,8 +421,9 @@ Partial Public Class ClsDSA
         If System.IO.File.Exists(strDateiname) Then
             Dim buffer As String = ""
 
-            ' This reader is opened outside any Try, so read errors reach the caller instead of a
+            ' This reader is read in a Try without Catch, so read errors reach the caller instead of a
             ' message box.
+            Try
             objReader = My.Computer.FileSystem.OpenTextFileReader(strDateiname, System.Text.Encoding.Default)
 
             With objReader
@@ -455,7 +456,7 @@ Partial Public Class ClsDSA
                             End While
                         End With
 
-                        strKSBSSB(maxKSBSSB) = buffer
+                        If buffer <> Nothing Then strKSBSSB(maxKSBSSB) = buffer
                         ' Every LSB other than 5 gets a fixed last entry after the file's lines.
                         ' With 3 lines in the file, the list holds indices 0 to 3 and maxKSBSSB
                         ' ends at 3.
@@ -465,6 +466,9 @@ Partial Public Class ClsDSA
 
                 .Close()
             End With
+            Finally
+                If objReader IsNot Nothing Then objReader.Close()
+            End Try
         End If
     End Sub
 
