@@ -71,6 +71,7 @@ Partial Public Class ClsDSA
                 End With
             End If
         Next
+        Start.DS = alter_DS
         ' lgUrkunden keeps the count for the certificate total in the e-mail text.
         lgUrkunden = List_DS.Count
         ' With no eligible record, nothing is written and the grid filter is reset.
@@ -244,9 +245,10 @@ Partial Public Class ClsDSA
         Dim SSB As String
         Dim LSB_Str As String = ""
         Dim KSB_Str As String = ""
-        ' Only the first two characters of LSB and KSB are kept.
+        ' Only the first two characters of LSB and KSB are kept; for LSB 5 the first word of KSB
+        ' (the four-digit code) is mapped first.
         SSB = LSB.Substring(0, 2)
-        KSB = KSB.Substring(0, 2)
+        If Start.LSBNr = 5 Then KSB = Split(KSB, " ")(0) Else KSB = KSB.Substring(0, 2)
         If Start.LSBNr = 5 Then '---------------------------------------------- Nur für NRW!!!!!!!!!!
             With Start.Kundendaten
                 If KSB = "1001" Then KSB = "1"
@@ -305,6 +307,7 @@ Partial Public Class ClsDSA
                 If KSB = "5600" Then KSB = "54"
                 If KSB = "5700" Then KSB = "55"
                 If KSB = "6000" Then KSB = "60"
+                If KSB.Length > 2 Then KSB = KSB.Substring(0, 2)
             End With
         End If
         '----------------------------------------------------------------------------------------------------
@@ -365,6 +368,7 @@ Partial Public Class ClsDSA
                                         Ort = TmpStrArr(1)
                                         Weg = .Weg
                                     Else
+                                        Postleitzahl = Start.Kundendaten.PLZ_Verein
                                         Ort = Start.Kundendaten.Ort_Verein
                                         Weg = ""
                                         StellenOrt += 1
@@ -615,6 +619,7 @@ Partial Public Class ClsDSA
                 End If
                 '=============================================================================================================================
                 '=============================================================================================================================
+                If flag_erlaubt = False Then Continue For
                 Dim sDOSBId As String
                 Try
                     If Start.Erwerber(i).intID_DOSB > 0 Then
@@ -643,6 +648,7 @@ Partial Public Class ClsDSA
                     '======================================================================================================================================================================================================
                     swUrkunde.Close()
                     swUrkunde_mit_Disziplin.Close()
+                    Datum_Urkundendatei_löschen()
                     Exit Sub
                 End Try
                 '-----------------------------------------------------------------------------------------------------------
