@@ -188,8 +188,8 @@ Partial Public Class ClsDSA
                 For SP = 0 To max
 
                     frm_Riegen.DaGr_DSA_Matrix.Columns.Add(strAktiveDSA_Disziplinen(SP), strAktiveDSA_Disziplinen(SP))
-                    .Columns.Item(SP).Width = 100
-                    .Columns.Item(SP).SortMode = DataGridViewColumnSortMode.NotSortable
+                    .Columns.Item(SP + 2).Width = 100
+                    .Columns.Item(SP + 2).SortMode = DataGridViewColumnSortMode.NotSortable
 
                 Next SP
 
