@@ -148,14 +148,14 @@ Partial Public Class ClsDSA
             Catch ex As Exception
                 ' The file is closed before the fallback reopens it. Finally runs only after the
                 ' nested read returns.
-                Textdatei.Close()
+                If Textdatei IsNot Nothing Then Textdatei.Close()
                 ' Records that were already read stay in the arrays, and the fallback overwrites
                 ' them.
                 Start.Einstellungen.intVersionErwerber = 11
                 Erwerber_einlesen(Source)
 
             Finally
-                Textdatei.Close()
+                If Textdatei IsNot Nothing Then Textdatei.Close()
             End Try
         Else
             ' With no file present, the arrays keep their current size and contents. Only the
@@ -279,14 +279,14 @@ Partial Public Class ClsDSA
                 Textdatei.Close()
 
             Catch ex As Exception
-                Textdatei.Close()
+                If Textdatei IsNot Nothing Then Textdatei.Close()
                 ' The chain moves down one version on each failure. The version value is changed
                 ' before Erwerber_einlesen is called again with the same path.
                 Start.Einstellungen.intVersionErwerber = 10
                 Erwerber_einlesen(Source)
 
             Finally
-                Textdatei.Close()
+                If Textdatei IsNot Nothing Then Textdatei.Close()
             End Try
         Else
             Start.DSA.belegtDaten = 0
