@@ -101,13 +101,13 @@ Partial Public Class ClsDSA
                 Next
                 SR1.Close()
             Catch ex As Exception
-                SR1.Close()
+                If SR1 IsNot Nothing Then SR1.Close()
                 ' Any exception in the loop, such as CInt or CDate failing on a line of a shorter
                 ' layout, sets the format to 8 and reads again through Erwerber_einlesen.
                 Start.Einstellungen.intVersionErwerber = 8
                 Call Erwerber_einlesen(Source)
             Finally
-                SR1.Close()
+                If SR1 IsNot Nothing Then SR1.Close()
             End Try
         Else
             Start.DSA.belegtDaten = 0
@@ -182,13 +182,13 @@ Partial Public Class ClsDSA
                 Next
                 SR1.Close()
             Catch ex As Exception
-                SR1.Close()
+                If SR1 IsNot Nothing Then SR1.Close()
                 ' On any exception, the format drops to 7 and the file is read again through
                 ' Erwerber_einlesen.
                 Start.Einstellungen.intVersionErwerber = 7
                 Call Erwerber_einlesen(Source)
             Finally
-                SR1.Close()
+                If SR1 IsNot Nothing Then SR1.Close()
             End Try
         Else
             Start.DSA.belegtDaten = 0
@@ -261,13 +261,13 @@ Partial Public Class ClsDSA
                 Next
                 SR1.Close()
             Catch ex As Exception
-                SR1.Close()
+                If SR1 IsNot Nothing Then SR1.Close()
                 ' On any exception, the format drops to 6 and the file is read again through
                 ' Erwerber_einlesen.
                 Start.Einstellungen.intVersionErwerber = 6
                 Call Erwerber_einlesen(Source)
             Finally
-                SR1.Close()
+                If SR1 IsNot Nothing Then SR1.Close()
             End Try
         Else
             Start.DSA.belegtDaten = 0
