@@ -86,7 +86,7 @@ Partial Public Class ClsDSA
                         .byDSAsErw = CByte(objReader.ReadLine)
                         .byDSAsJug = CByte(objReader.ReadLine)
                         .byGesperrt = CByte(objReader.ReadLine)
-                        If .byDSAgesperrt = 1 Then int_gesperrteDS += 1
+                        If .byGesperrt = 1 Then int_gesperrteDS += 1
                         .byBehindert = CByte(objReader.ReadLine)
                         ' This flag is only ever set here, never cleared. A value left over from
                         ' an earlier load survives a file with no such records.
@@ -136,14 +136,14 @@ Partial Public Class ClsDSA
 
                 objReader.Close()
             Catch ex As Exception
-                objReader.Close()
+                If objReader IsNot Nothing Then objReader.Close()
                 ' If any line fails to convert or the read throws, this layout is dropped and the
                 ' file is read again from the start after version 5 is set. Arrays already resized
                 ' and records already overwritten stay as they are until that read replaces them.
                 Einstellungen.intVersionErwerber = 5
                 Erwerber_einlesen(Source)
             Finally
-                objReader.Close()
+                If objReader IsNot Nothing Then objReader.Close()
 
             End Try
         Else
@@ -272,13 +272,13 @@ Partial Public Class ClsDSA
 
                 objReader.Close()
             Catch ex As Exception
-                objReader.Close()
+                If objReader IsNot Nothing Then objReader.Close()
                 ' On failure the next attempt uses layout 4, which lacks several fields present
                 ' here.
                 Einstellungen.intVersionErwerber = 4
                 Erwerber_einlesen(Source)
             Finally
-                objReader.Close()
+                If objReader IsNot Nothing Then objReader.Close()
 
             End Try
         Else
@@ -396,12 +396,12 @@ Partial Public Class ClsDSA
 
                 objReader.Close()
             Catch ex As Exception
-                objReader.Close()
+                If objReader IsNot Nothing Then objReader.Close()
                 ' The last fallback in this file: failure lowers the layout to 3 and reads again.
                 Einstellungen.intVersionErwerber = 3
                 Erwerber_einlesen(Source)
             Finally
-                objReader.Close()
+                If objReader IsNot Nothing Then objReader.Close()
 
             End Try
         Else
