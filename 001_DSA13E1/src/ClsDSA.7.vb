@@ -94,8 +94,11 @@ Partial Public Class ClsDSA
                 errorText = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
                 Beep()
                 MsgBox(errorText, MsgBoxStyle.Critical, "Fehler...")
+                ' nicht speichern, sonst ginge der ungelesene Rest der Datei verloren; die Riegen trotzdem lesen
+                Riegen_einlesen()
+                Exit Sub
             Finally
-                objWriter.Close()
+                If objWriter IsNot Nothing Then objWriter.Close()
                 frm_Dateneingabe.Cursor = Cursors.Default
             End Try
         End If
@@ -203,7 +206,7 @@ Partial Public Class ClsDSA
                 Beep()
                 MsgBox(errorText, MsgBoxStyle.Critical, "Fehler...")
             Finally
-                objWriter.Close()
+                If objWriter IsNot Nothing Then objWriter.Close()
                 frm_Dateneingabe.Cursor = Cursors.Default
             End Try
         End If
@@ -258,9 +261,11 @@ Partial Public Class ClsDSA
                         ' The levels are checked from lowest to highest so the highest level
                         ' reached wins. With thresholds 700/1000/1300 and a total of 1100 the
                         ' level is 2. A total below bronze leaves byMKUrkunde as it was.
-                        If int_BJS_GesamtPunkte(teilnehmer) >= int_BJS_PkteBronze(teilnehmer) Then byMKUrkunde(teilnehmer) = 1
-                        If int_BJS_GesamtPunkte(teilnehmer) >= int_BJS_PkteSilber(teilnehmer) Then byMKUrkunde(teilnehmer) = 2
-                        If int_BJS_GesamtPunkte(teilnehmer) >= int_BJS_PkteGold(teilnehmer) Then byMKUrkunde(teilnehmer) = 3
+                        If int_BJS_PkteBronze(teilnehmer) > 0 Then
+                            If int_BJS_GesamtPunkte(teilnehmer) >= int_BJS_PkteBronze(teilnehmer) Then byMKUrkunde(teilnehmer) = 1
+                            If int_BJS_GesamtPunkte(teilnehmer) >= int_BJS_PkteSilber(teilnehmer) Then byMKUrkunde(teilnehmer) = 2
+                            If int_BJS_GesamtPunkte(teilnehmer) >= int_BJS_PkteGold(teilnehmer) Then byMKUrkunde(teilnehmer) = 3
+                        End If
 
                         ' The stored level is read and discarded in favour of the one just
                         ' derived.
@@ -288,10 +293,13 @@ Partial Public Class ClsDSA
                 errorText = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
                 Beep()
                 MsgBox(errorText, MsgBoxStyle.Critical, "Fehler...")
+                Exit Sub
             Finally
-                objWriter.Close()
+                If objWriter IsNot Nothing Then objWriter.Close()
                 frm_Dateneingabe.Cursor = Cursors.Default
             End Try
+        Else
+            Exit Sub
         End If
         ' The data is saved into the file of the currently selected competition, not into the
         ' source file.
@@ -428,6 +436,7 @@ Partial Public Class ClsDSA
 
         If DSA.flag_MK_Modus Then
             'MK-Bezeichnung wird in einlesen MK gelesen()
+            Pfad = ProgVariablen.PfadDSA_Jahr & strMK_Bezeichnung_aus_Listfeld & "_Riege.txt"
         ElseIf DSA.flag_BJS_Modus Then
             Pfad = ProgVariablen.PfadDSA_Jahr & "BJS_Riege.txt"
         End If
@@ -474,6 +483,8 @@ Partial Public Class ClsDSA
                 errorText = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
                 Beep()
                 MsgBox(errorText, MsgBoxStyle.Critical, "Fehler bei MK Riegen lesen...")
+            Finally
+                If objWriter IsNot Nothing Then objWriter.Close()
             End Try
 
         End If
@@ -535,7 +546,7 @@ Partial Public Class ClsDSA
                                 End If
                             End If
                         End If
-                        If akt_Gruppe > byAnzahl_MK Then Exit For
+                        If akt_Gruppe >= byAnzahl_MK Then Exit For
                     End If
                 Next
             End If
@@ -555,6 +566,7 @@ Partial Public Class ClsDSA
             int_BJS_GesamtPunkte(xds) = 0
             int_BJS_PkteGold(xds) = 0
             int_BJS_PkteSilber(xds) = 0
+            int_BJS_PkteBronze(xds) = 0
             BJS_Laufzettel_gedruckt(xds) = ""
             BJS_Urkunde_gedruckt(xds) = ""
             For i As Integer = 1 To byAnzahl_MK
