@@ -137,6 +137,12 @@ Partial Public Class ClsDSA
         pr.Center(strAuslegung(2) & ", den " & strDatum_für_Ausdrucke, X_Mitte, PY + 77, font_normal, e)
         '****************************************
 
+        font_sehr_klein.Dispose()
+        font_klein.Dispose()
+        font_normal.Dispose()
+        font_gross.Dispose()
+        font_sehr_gross.Dispose()
+
         e.HasMorePages = False
         graph_Settings = Nothing
 
@@ -196,7 +202,7 @@ Partial Public Class ClsDSA
         ' all for 0 points.
         pr.Center(Format(int_BJS_GesamtPunkte(DS), "#,###"), X0 + 52, PY + 65, font_sehr_gross, e)
 
-        YR = 35 + PY_Korrektur * -1
+        YR = 35
 
         ' Entries with an empty value are skipped without leaving a gap. Each printed entry takes
         ' 8 mm: the name, then value and points 4 mm lower.
@@ -212,6 +218,14 @@ Partial Public Class ClsDSA
         ' This prints today's date in the current culture's short format, not
         ' strDatum_für_Ausdrucke.
         pr.Center(DateTime.Today.ToString("d"), X0 - 3, PY + 92, font_sehr_gross, e)
+
+        font.Dispose()
+        font_sehr_klein.Dispose()
+        font_klein.Dispose()
+        font_normal.Dispose()
+        font_gross.Dispose()
+        font_sehr_gross.Dispose()
+        font_groesser.Dispose()
 
         e.HasMorePages = False
     End Sub
