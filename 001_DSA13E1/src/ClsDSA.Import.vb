@@ -21,6 +21,7 @@ Partial Public Class ClsDSA
         Dim intDS_unterschiedlicheDSA As Integer = 0
         Dim strUrkNr As String
         Dim strTeile() As String
+        Dim strTeileVerein() As String
         Dim i As Integer
         Dim ii As Integer
         Dim intAlter As Integer
@@ -81,8 +82,8 @@ Partial Public Class ClsDSA
                     ' ".zip": "Erwerber-1.csv.zip" gives "Erwerber-1.csv", and "Erwerber-1.zip"
                     ' gives "Erwerber-1.csv". If the archive holds a file with another name, the
                     ' open below fails and the method stops.
-                    If strImportDateiname.Contains(".csv") Then strUmbenennen = Replace(strImportDateiname, ".zip", "")
-                    If Not strImportDateiname.Contains(".csv") Then strUmbenennen = Replace(strImportDateiname, ".zip", ".csv")
+                    If UCase(strImportDateiname).Contains(".CSV") Then strUmbenennen = Replace(strImportDateiname, ".zip", "", Compare:=CompareMethod.Text)
+                    If Not UCase(strImportDateiname).Contains(".CSV") Then strUmbenennen = Replace(strImportDateiname, ".zip", ".csv", Compare:=CompareMethod.Text)
                     ' Removing an earlier copy first means the file opened afterwards can only
                     ' come from this extraction.
                     If IO.File.Exists(strUmbenennen) Then IO.File.Delete(strUmbenennen)
@@ -123,6 +124,7 @@ Partial Public Class ClsDSA
         End Try
         strZeile = objStreamReader_Datenbasis.ReadLine
         strTeile = Split(objStreamReader_Datenbasis.ReadLine, ";")
+        strTeileVerein = strTeile
         If flag_PlusVersion = False Then
             ' The club number must match exactly after trimming; the user can still accept a
             ' mismatch.
@@ -192,12 +194,12 @@ Partial Public Class ClsDSA
                 End If
             Catch ex As Exception
             End Try
-            ' This runs outside the Try, so a row with fewer than 20 fields throws here. The year
+            ' This runs outside the Try; a row with fewer than 20 fields is not counted. The year
             ' is matched as text anywhere in field 19.
-            If strTeile(19).Contains(CStr(Start.DSA.akt_Jahr)) Then i += 1
+            If strTeile.Length > 19 AndAlso strTeile(19).Contains(CStr(Start.DSA.akt_Jahr)) Then i += 1
         Loop
         objStreamReader_Erwerber.Close()
-        If i > 0 Then
+        If i > 0 AndAlso blnSVorhanden = False Then
             Beep()
             rückmeldung = MessageBox.Show("Die Erwerberdatei, die Sie einlesen beinhaltet Datensätze," &
                                           vbLf & "die bereits in diesem Jahr eine Urkunde erhalten haben." & lf2 &
@@ -256,6 +258,7 @@ Partial Public Class ClsDSA
             Else
                 'alte Daten löschen, Historie löschen
                 flag_Überschreiben = True
+                Call Datensicherung_anlegen("Erstbefüllung", 1)
                 ' Overwrite mode resets every slot in memory first. An exit from the Try blocks
                 ' below leaves them reset, and this method saves nothing before such an exit.
                 For ii = 0 To Start.DSA.maxDimDaten
@@ -311,8 +314,8 @@ Partial Public Class ClsDSA
             Exit Sub
         Else
             ' The backup is taken only once the import will run, before the first record is
-            ' touched.
-            Call Datensicherung_anlegen("Erstbefüllung", 1)
+            ' touched; in overwrite mode it was already taken before the deletion.
+            If flag_Überschreiben = False Then Call Datensicherung_anlegen("Erstbefüllung", 1)
             'Inhalt der CSV Datei einlesen
             'Datenfeldsuche, Überschreiben oder Integrieren verwalten
             objStreamReader_Erwerber = My.Computer.FileSystem.OpenTextFileReader(strImportDateiname, System.Text.Encoding.Default)
@@ -369,6 +372,7 @@ Partial Public Class ClsDSA
             ' the very end.
             intOriginalDS = Start.DS
             ' Using disposes the reader at the end of the block, also when a row throws.
+            Try
             Using objStreamReader_Erwerber
                 If Start.flag_PlusVersion = False Then
                     With frm_Dateneingabe
@@ -394,7 +398,7 @@ Partial Public Class ClsDSA
                     ' The stored DOSB ID is set only when none exists yet; a non-zero number is
                     ' kept.
                     If Start.Kundendaten.IDNrDOSB = 0 Then
-                        Start.Kundendaten.IDNrDOSB = CInt(strTeile(0))
+                        Start.Kundendaten.IDNrDOSB = CInt(strTeileVerein(0))
                         frm_Hauptmenü.tb_IdentNr.Text = CStr(Start.Kundendaten.IDNrDOSB)
                     End If
                 End If
@@ -424,14 +428,14 @@ Partial Public Class ClsDSA
                         End Try
                         ' An empty or non-numeric field 18 becomes "0", so the later Val and CInt
                         ' on it do not fail.
-                        If Val(strTeile(18)) = 0 Then strTeile(18) = 0
+                        If strTeile.Length > 18 AndAlso Val(strTeile(18)) = 0 Then strTeile(18) = 0
                         ' A non-empty line without ";" ends the loop, and lines after it are not
                         ' read.
                         If strTeile.Length > 1 Then
                             ' Age is year-based. The birth year is characters 7 to 10 of the date
                             ' text, which assumes dd.MM.yyyy formatting. Born 2008 with akt_Jahr
                             ' 2024 gives 16, whatever the birthday.
-                            intAlter = CInt(Start.DSA.akt_Jahr - CDate(strTeile(10)).ToString.Substring(6, 4))
+                            intAlter = CInt(Start.DSA.akt_Jahr - CDate(strTeile(10)).Year)
                             strTeile(5) = strTeile(5).Substring(0, 1)
                             ' Match key: surname (field 8), first name (field 7), birth date and
                             ' first letter of gender, upper-cased. The stored side builds the same
@@ -446,7 +450,7 @@ Partial Public Class ClsDSA
                                         'suchen nach DOSB_ID (Import) und Erwerber(Q).intID_DOSB
                                         If CDbl(strTeile(0)) = Erwerber(Q).intID_DOSB Then
                                             blnDS_gefunden = True
-                                            If CDbl(strTeile(10)) = Start.DSA.akt_Jahr AndAlso strTeile(14) <> Nothing Then
+                                            If strTeile(19).Contains(CStr(Start.DSA.akt_Jahr)) AndAlso strTeile(14) <> Nothing Then
                                                 Erwerber(Q).UrkNr = Replace(strTeile(14), " ", "")
                                                 ' The first six characters of the certificate number
                                                 ' are read as yymmdd: "240315..." becomes 15.03.24.
@@ -456,13 +460,14 @@ Partial Public Class ClsDSA
                                                 ' In the Plus version, the same ID under another
                                                 ' Sparte is logged, and the person gets a separate
                                                 ' record.
-                                                If flag_PlusVersion = True And Organisation <> Erwerber(Q).Sparte Then
+                                                If flag_PlusVersion = True And Organisation <> Erwerber(Q).Sparte And OrgName <> Erwerber(Q).Sparte Then
                                                     objStreamWriter_AllgemeineProtokolleintrag.WriteLine(Format(Start.DS, "DS 0000  ") & Format(.intID_DOSB, "ID-DOSB 00000000  ") & .Nachname & ", " & .Vorname & " bereits in " & .Sparte & " enthalten")
                                                     intAllgemeineProtokolleintrag += 1
                                                     blnDS_gefunden = False      ' DS wird eigenständig angelegt
                                                     Exit For
                                                 End If
                                             End With
+                                            intDatensätze_mit_ID_vorhanden += 1
                                             Exit For
                                         Else  'ID nicht vorhanden, Abgleich mit Nachname, Vorname, Geburtsdatum
                                             Dim strGeschlecht As String = "M"
@@ -488,7 +493,7 @@ Partial Public Class ClsDSA
                                                     ' already stored is kept; older ones are replaced by
                                                     ' the file's values.
                                                     If .intLetzteUrkundeJahr <> Start.DSA.akt_Jahr Then
-                                                        .intLetzteUrkundeJahr = CInt(strTeile(10))
+                                                        .intLetzteUrkundeJahr = CInt(strTeile(19).Substring(6, 4))
                                                         .letzteUrkNr = Replace(strTeile(14), " ", "")
                                                         If strTeile(17) <> Nothing Then .letzteUrkunde = strUrkunde(CInt(strTeile(17)))
                                                     End If
@@ -588,7 +593,7 @@ Partial Public Class ClsDSA
                                     .Gruppe1 = "Ohne Zuordnung"
                                     .Gruppe2 = "OhneZuordnung"
                                     .byaktiv = 1
-                                    .intID_DOSB = CInt(strTeile(1))
+                                    .intID_DOSB = CInt(strTeile(0))
                                     .strID_DOSB = strTeile(2)
                                     .Vorname = strTeile(7)
                                     .Nachname = strTeile(8)
@@ -604,7 +609,7 @@ Partial Public Class ClsDSA
                                     .Bemerkung &= " * Erstbef.-" & Now.ToString("d")
                                     ' This is the same year-based age as above, now taken from the
                                     ' stored birth date.
-                                    intAlter = CInt(Start.DSA.akt_Jahr - CInt(CStr(.dtGeburt).Substring(6, 4)))
+                                    intAlter = CInt(Start.DSA.akt_Jahr - .dtGeburt.Year)
                                     .intAlter = intAlter
                                     .byAK = ClassDSA.ByAK_feststellen(intAlter)
                                     ' Only "W" gives female; any other letter is stored as male.
@@ -788,6 +793,7 @@ Partial Public Class ClsDSA
                     End If
                 Loop
             End Using
+            Finally
             FileClose()
             objStreamReader_Erwerber.Close()
             objStreamWriterNEU.Close()
@@ -796,6 +802,7 @@ Partial Public Class ClsDSA
             objStreamWriter_mitID.Close()
             objStreamWriter_DSAgeändert.Close()
             objStreamWriter_SchwimmnachweiseGeändert.Close()
+            End Try
             ' A failed delete only beeps, and the extracted file stays in PfadFirma.
             If flag_Zipdatei = True Then
                 Try
@@ -838,7 +845,7 @@ Partial Public Class ClsDSA
             Else
                 If File.Exists(StrPfadDSAgeändert) Then File.Delete(StrPfadDSAgeändert)
             End If
-            If intDatensätze_mit_ID_vorhanden > 0 Then
+            If intDatensätze_mit_ID > 0 Then
                 If MessageBox.Show(intDatensätze_mit_ID_vorhanden & " Datensätze mit ID DOSB bereits vorhanden" & lf2 & intDatensätze_neu & " neue Datensätze übernommen" & lf2 & intDatensätze_mit_ID & " Datensätze waren vorhanden und wurden mit einer ID DOSB versehen" & lf2 & "Liste anzeigen?", "Erstbefüllung", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                     Call ClassProgs.OpenDocument(StrPfadmitID, "C:\Windows\Notepad.exe")
                 End If
