@@ -496,8 +496,8 @@ Partial Public Class frm_Hauptmenü
         'nun wird nach anderen Sicherungen auf den Laufwerken gesucht und aufgelistet
 
         DaGr_Backup_PC.Rows.Clear()
-        Try
-            For Each DI As DriveInfo In DriveInfo.GetDrives()
+        For Each DI As DriveInfo In DriveInfo.GetDrives()
+            Try
                 If DI.IsReady Then
                     Dim sPfad As String = DI.Name
                     Dim DirSicherungen As New DirectoryInfo(sPfad)
@@ -511,11 +511,11 @@ Partial Public Class frm_Hauptmenü
                         Next
                     End If
                 End If
-            Next
-        Catch ex As Exception
-            Beep()
-            Exit Try
-        End Try
+            Catch ex As Exception
+                Beep()
+                Exit Try
+            End Try
+        Next
 
         With DaGr_Backup_PC  'Tabelle nach Datum sortieren, neuestes Datum oben
             If .Rows.Count > 0 Then
