@@ -35,11 +35,13 @@ Partial Public Class ClsDSA
             ' Image.FromFile throws if the file is missing.
             Dim ImageVorderseite As Image = Image.FromFile(ProgVariablen.PfadFormulare & "PK_MK_2015.jpg")
             .DrawImage(ImageVorderseite, zr)
+            ImageVorderseite.Dispose()
 
             If Erwerber(DS).flag_Fotosperre Then
                 Dim ImageFotosperre As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Fotoverbot.png")
                 Dim zr10 As New Rectangle(posX1 - 38, posY1 - 9, 12, 12)
                 e.Graphics.DrawImage(ImageFotosperre, zr10)
+                ImageFotosperre.Dispose()
             End If
 
 
@@ -69,10 +71,8 @@ Partial Public Class ClsDSA
             Else : strName = Erwerber(DS).Nachname & ", " & Erwerber(DS).Vorname
             End If
             .DrawString(strName, pr.Font12B, pr.FColor, posX1, posY1)
-            ' Takes the year as four characters from index 6 of the date text, which assumes a
-            ' dd.MM.yyyy layout: 14.03.2008 gives 2008. A date string shorter than ten characters
-            ' throws.
-            .DrawString(Erwerber(DS).dtGeburt.ToString.Substring(6, 4), pr.Font14B, pr.FColor, posX1 - 5, posY1 + 8)
+            ' Geburtsjahr vierstellig, unabhängig vom Datumsformat der Kultur
+            .DrawString(Erwerber(DS).dtGeburt.Year.ToString("0000"), pr.Font14B, pr.FColor, posX1 - 5, posY1 + 8)
 
             If Kundendaten.Organisation = "BSN Niedersachsen" Then
                 If Not UCase(Erwerber(DS).Sparte).Contains("OHNE") Then .DrawString(Erwerber(DS).Sparte, pr.Font12B, pr.FColor, posX1 + 52, posY1 + 9)
@@ -231,6 +231,7 @@ Partial Public Class ClsDSA
                     Next
                 End If
 
+                posX1 = 19
                 posY1 = 259
                 ' The medal crosses sit at x = 19, 55 and 94 mm, and the fabric and metal rows are
                 ' 16 mm apart.
