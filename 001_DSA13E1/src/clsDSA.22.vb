@@ -27,6 +27,7 @@ Partial Public Class ClsDSA
             Dim formularrahmen As New Pen(Color.Black, 1)
             Dim d As New Rectangle(-3, -4, 210, 295)
             Graf.DrawImage(bild, d)
+            bild.Dispose()
         Else
             PY_Korrektur *= -1
             PY = 67 + PY_Korrektur : PX = 12 + PX_Korrektur
@@ -122,7 +123,7 @@ Partial Public Class ClsDSA
             ' This subtracts only the four year digits at positions 6 to 9, which assumes
             ' dd.MM.yyyy. For example, 15.03.2024 against 20.11.2010 gives 14, even though that
             ' birthday had not yet come.
-            Dim intAlter = CInt(Erwerber(DS).dtSchwimmnachweis_am.ToString.Substring(6, 4) - Erwerber(DS).dtGeburt.ToString.Substring(6, 4))
+            Dim intAlter = Erwerber(DS).dtSchwimmnachweis_am.Year - Erwerber(DS).dtGeburt.Year
             Graf.DrawString("Alter bei Ablegen des Schwimmnachweises: " & intAlter, pr.Font8, pr.FColor, PX, PY + 173)
 
             If Erwerber(DS).Prüfer_für_Unterschrift <> "" Then
@@ -189,6 +190,7 @@ Partial Public Class ClsDSA
 
         Dim r As New Rectangle(0, -5, 210, 299)
         Graf.DrawImage(bild, r)
+        bild.Dispose()
 
         ClassDSA.DemoDruck(e, False, False)
 
