@@ -22,9 +22,10 @@ Partial Public Class ClsDSA
         Dim txt As String : txt = ""
         If Erwerber(DS).flag_Datenweitergabesperre Then e.Graphics.DrawString("Datenweitergabesperre", pr.Font10B, pr.FColor, PX - 5, PY - 5)
         If Erwerber(DS).flag_Fotosperre Then
-            Dim bild As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Fotoverbot.png")
-            Dim rect As New Rectangle(CInt(PX + 77), CInt(PY - 12), 10, 10)
-            e.Graphics.DrawImage(bild, rect)
+            Using bild As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Fotoverbot.png")
+                Dim rect As New Rectangle(CInt(PX + 77), CInt(PY - 12), 10, 10)
+                e.Graphics.DrawImage(bild, rect)
+            End Using
         End If
 
         PY = 20 : pr.LineH(10, PY, 190, e) ' Linie oben
@@ -37,12 +38,13 @@ Partial Public Class ClsDSA
         pr.LineH(10, PY + 10, 190, e) ' Linie
 
         g.DrawString("GEBURTSDATUM: " & Erwerber(DS).dtGeburt & "      Alter: " & Erwerber(DS).intAlter & "         ALTERSKLASSE: " & Erwerber(DS).AK, pr.Font10, pr.FColor, PX, PY + 12)
+        ' Wertetabellen und strBehKl zum Datensatz setzen (wie beim Aufruf in der Dateneingabe)
+        Wertedatei_zum_DS_setzen(DS)
         If Erwerber(DS).byBehindert > 0 Then
             e.Graphics.DrawImage(frm_Status.ImageList1.Images(0), PX + 145, PY + 12)
 
             If strBehKl <> Nothing Then
                 g.DrawString(" - Klasse: " & strBehindertenklasse(Erwerber(DS).byBehindert), pr.Font10, pr.FColor, PX + 150, PY + 12)
-                strBehKl = strBehindertenklasse(Erwerber(DS).byBehindert)
             End If
 
         Else : strBehKl = ""
