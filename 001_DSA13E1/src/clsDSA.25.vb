@@ -90,6 +90,7 @@ Partial Public Class ClsDSA
                 Bild = Image.FromFile(ProgVariablen.PfadFormulare & "Fotoverbot.png")
                 Dim dest As New Rectangle(PX + 77, PY, 7, 7)
                 e.Graphics.DrawImage(Bild, dest)
+                Bild.Dispose()
 
             End If
 
@@ -150,16 +151,12 @@ Partial Public Class ClsDSA
 
 
             ' Only when byUrkunde is 1 to 3 are the counters raised by one. The year then becomes
-            ' akt_Jahr + 1 if none was stored, and otherwise the stored year plus 2.
+            ' akt_Jahr, the year of this certificate.
             If flag_nächstes_Jahr_drucken = True Then
                 If Erwerber(DS).byUrkunde > 0 And Erwerber(DS).byUrkunde < 4 Then
                     bErw += 1     '   Urkunde wird als nächstes Jahr inkrementiert
                     bKinder += 1
-                    If iJahr = 0 Then
-                        iJahr = DSA.akt_Jahr
-                    Else : iJahr += 1
-                    End If
-                    iJahr += 1
+                    iJahr = DSA.akt_Jahr
                     sAbzeichen = strUrkunde(Erwerber(DS).byUrkunde)
                 End If
             End If
@@ -235,7 +232,7 @@ Partial Public Class ClsDSA
 
         Dim zs As Single
         PY = 28
-        Dim RandOben As Single = 0
+        Dim RandOben As Single = PY + 4
 
         For G = 1 To maxGruppen
             pr.LineV(65, 27.0, 168, e)        ' geht nur einmal
@@ -321,6 +318,7 @@ Partial Public Class ClsDSA
 
                 If byGruppe(xGS, d) = G And strSportDisziplin(xGS, d) <> "durch Verband" Then
 
+                    flagZw = True
                     ' Discipline numbers 230 to 233 are hidden by default. With
                     ' flag_nur_erwLK_drucken set, only those are printed.
                     If flag_nur_erwLK_drucken = False AndAlso (intDisziplinNr(xGS, d) = 230 Or
@@ -498,7 +496,7 @@ Partial Public Class ClsDSA
         ' The sheet is always a single page.
         e.HasMorePages = False
 
-        If flag_nächstes_Jahr_drucken Then
+        If flag_nächstes_Jahr_drucken And Not flag_blanko_Laufzettel Then
             DSA.akt_Jahr -= 1
             ' The reload happens after the year is decremented, so the value tables match the
             ' current year again.
@@ -508,6 +506,8 @@ Partial Public Class ClsDSA
 
         End If
 
+        GruppeRand.Dispose()
+        f7.Dispose()
         graph = Nothing
 
     End Sub
