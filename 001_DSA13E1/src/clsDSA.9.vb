@@ -47,6 +47,7 @@ Partial Public Class ClsDSA
             PfadFormularB = Start.ProgVariablen.PfadFormulare & "Prüfkarte2016.jpg"
             Dim formB As Image = Image.FromFile(PfadFormularB)
             g.DrawImage(formB, orect)
+            formB.Dispose()
         Else 'Korrektur mit auf das Formular gedruckt.
             ' The correction is applied only when printing onto a pre-printed card, and the y
             ' correction is subtracted, so PY_Korrektur = 2 moves everything 2 mm up.
@@ -201,8 +202,8 @@ Partial Public Class ClsDSA
             xAbst += 5
         Next
         ' From here on the x position is absolute, with the result column 120 mm from the left
-        ' plus PX_Korrektur, and no longer builds on the earlier ZeilenOffset.
-        ZeilenOffset = 120 + PX_Korrektur
+        ' plus PX_Korrektur on a pre-printed card, and no longer builds on the earlier ZeilenOffset.
+        ZeilenOffset = 120 + If(Start.flag_PK_auf_Original, PX_Korrektur, 0)
         For ii = 1 To 4
             Select Case ii
                 Case Is = 1
@@ -261,20 +262,22 @@ Partial Public Class ClsDSA
                             ' Prüferoffset still points at the examiner found above only because
                             ' the lookup loop ends with Exit For; the swim examiner is kept here
                             ' for the swim proof at the bottom of the card.
-                            PrüferName = Start.Prüfer(Prüferoffset).Name
-                            PrüferLiz = Start.Prüfer(Prüferoffset).Lizenz
-                            ' This shares the image object with PrüferUnterschrift rather than
-                            ' loading the file again.
-                            PrüferUnterschrift_Schwimmen = PrüferUnterschrift
+                            If Not DSA.flag_PK_als_Laufzettel AndAlso Prüferoffset <= DSA.maxPrüfer Then
+                                PrüferName = Start.Prüfer(Prüferoffset).Name
+                                PrüferLiz = Start.Prüfer(Prüferoffset).Lizenz
+                                ' This shares the image object with PrüferUnterschrift rather than
+                                ' loading the file again.
+                                PrüferUnterschrift_Schwimmen = PrüferUnterschrift
+                            End If
                         ElseIf Start.Sportwerte(DS).Disziplin1.Contains("Radfahren") Then
                             g.DrawString(Start.Sportwerte(DS).Disziplin1.Substring(10), Start.pr.Font8, Start.pr.FColor, ZeilenOffset - 82, D1 + 22)
                             Start.pr.Right(FuncWertenach_Prüfkarte_wandeln(Start.Sportwerte(DS).Wert1), ZeilenOffset, D1 + 22, Start.pr.Font10, e)
                         End If
 
                         ' A first character from A to Z marks a text entry rather than a measured
-                        ' value; it is printed as value/discipline in a small font. Wert1 must not
-                        ' be empty, or Substring(0, 1) throws.
-                        ZeileDaten = Start.Sportwerte(DS).Wert1.Substring(0, 1)
+                        ' value; it is printed as value/discipline in a small font. An empty Wert1
+                        ' gives an empty first character and is not marked.
+                        ZeileDaten = Microsoft.VisualBasic.Left(Start.Sportwerte(DS).Wert1, 1)
                         If UCase(ZeileDaten) >= "A" And UCase(ZeileDaten) <= "Z" Then
                             g.DrawString(Start.Sportwerte(DS).Wert1 & "/" & Start.Sportwerte(DS).Disziplin1, Start.pr.Font7, Start.pr.FColor, ZeilenOffset - 49, D1 + 27)
                         End If
@@ -283,6 +286,7 @@ Partial Public Class ClsDSA
                 Case Is = 2
                     ' Cleared per group so that a group without a signature file can't pass the
                     ' previous group's image on to the swim examiner in group 3.
+                    If PrüferUnterschrift IsNot Nothing AndAlso PrüferUnterschrift IsNot PrüferUnterschrift_Schwimmen Then PrüferUnterschrift.Dispose()
                     PrüferUnterschrift = Nothing
                     If Not Start.Sportwerte(DS).Disziplin2 = "" Then
                         If Not DSA.flag_PK_als_Laufzettel Then
@@ -328,13 +332,14 @@ Partial Public Class ClsDSA
                             g.DrawString(Start.strUrkunde(CInt(Start.Sportwerte(DS).Wert2)), Start.pr.Font10, Start.pr.FColor, ZeilenOffset - 46, D2 + 22.5)
                         End If
 
-                        ZeileDaten = Start.Sportwerte(DS).Wert2.Substring(0, 1)
+                        ZeileDaten = Microsoft.VisualBasic.Left(Start.Sportwerte(DS).Wert2, 1)
                         If UCase(ZeileDaten) >= "A" And UCase(ZeileDaten) <= "Z" Then
                             g.DrawString(Start.Sportwerte(DS).Wert2 & "/" & Start.Sportwerte(DS).Disziplin2, Start.pr.Font7, Start.pr.FColor, ZeilenOffset - 50, D2 + 28)
                         End If
                     End If
 
                 Case Is = 3
+                    If PrüferUnterschrift IsNot Nothing AndAlso PrüferUnterschrift IsNot PrüferUnterschrift_Schwimmen Then PrüferUnterschrift.Dispose()
                     PrüferUnterschrift = Nothing
                     If Not Start.Sportwerte(DS).Disziplin3 = "" Then
                         If Not DSA.flag_PK_als_Laufzettel Then
@@ -357,9 +362,11 @@ Partial Public Class ClsDSA
                         Select Case Start.Sportwerte(DS).Disziplin3
                             Case Is = "Schwimmen 25m"
                                 Start.pr.Right(FuncWertenach_Prüfkarte_wandeln(Start.Sportwerte(DS).Wert3), ZeilenOffset, D3 + 4, Start.pr.Font10, e)
-                                PrüferName = Start.Prüfer(Prüferoffset).Name
-                                PrüferLiz = Start.Prüfer(Prüferoffset).Lizenz
-                                PrüferUnterschrift_Schwimmen = PrüferUnterschrift
+                                If Not DSA.flag_PK_als_Laufzettel AndAlso Prüferoffset <= DSA.maxPrüfer Then
+                                    PrüferName = Start.Prüfer(Prüferoffset).Name
+                                    PrüferLiz = Start.Prüfer(Prüferoffset).Lizenz
+                                    PrüferUnterschrift_Schwimmen = PrüferUnterschrift
+                                End If
                         End Select
                         If InStr(Start.Sportwerte(DS).Disziplin3, "Laufen") <> 0 Then
                             g.DrawString(Start.Sportwerte(DS).Disziplin3.Substring(7), Start.pr.Font8, Start.pr.FColor, ZeilenOffset - 80, D3)
@@ -374,7 +381,7 @@ Partial Public Class ClsDSA
                             g.DrawString(Start.strUrkunde(CInt(Start.Sportwerte(DS).Wert3)), Start.pr.Font10, Start.pr.FColor, ZeilenOffset - 46, D3 + 13.5)
                         End If
 
-                        ZeileDaten = Start.Sportwerte(DS).Wert3.Substring(0, 1)
+                        ZeileDaten = Microsoft.VisualBasic.Left(Start.Sportwerte(DS).Wert3, 1)
                         If UCase(ZeileDaten) >= "A" And UCase(ZeileDaten) <= "Z" Then
                             g.DrawString(Start.Sportwerte(DS).Wert3 & "  " & Start.Sportwerte(DS).Disziplin3, Start.pr.Font8B, Start.pr.FColor, ZeilenOffset - 23, D3 + 31)
                         End If
@@ -382,6 +389,7 @@ Partial Public Class ClsDSA
 
                 Case Is = 4
                     '25.02.2013 änderungen Juli 2012
+                    If PrüferUnterschrift IsNot Nothing AndAlso PrüferUnterschrift IsNot PrüferUnterschrift_Schwimmen Then PrüferUnterschrift.Dispose()
                     PrüferUnterschrift = Nothing
                     If Not Start.Sportwerte(DS).Disziplin4 = "" Then
                         If Not DSA.flag_PK_als_Laufzettel Then
@@ -429,7 +437,7 @@ Partial Public Class ClsDSA
                             g.DrawString(Start.strUrkunde(CInt(Start.Sportwerte(DS).Wert4)), Start.pr.Font10, Start.pr.FColor, ZeilenOffset - 46, D4 + 27)
                         End If
 
-                        ZeileDaten = Start.Sportwerte(DS).Wert4.Substring(0, 1)
+                        ZeileDaten = Microsoft.VisualBasic.Left(Start.Sportwerte(DS).Wert4, 1)
                         If UCase(ZeileDaten) >= "A" And UCase(ZeileDaten) <= "Z" Then
                             g.DrawString(Start.Sportwerte(DS).Wert4 & "/" & Start.Sportwerte(DS).Disziplin4, Start.pr.Font7, Start.pr.FColor, ZeilenOffset - 48, D4 + 33)
                         End If
@@ -439,9 +447,9 @@ Partial Public Class ClsDSA
         Next
 
         'Prüfername und Prüferlizenz
-        ZeilenOffset = 10 + PX_Korrektur
+        ZeilenOffset = 10 + If(Start.flag_PK_auf_Original, PX_Korrektur, 0)
         ' The swim proof block sits 225 mm down and uses the same inverted y correction as above.
-        SpaltenOffset = 225 + (PY_Korrektur * -1)
+        SpaltenOffset = 225 + If(Start.flag_PK_auf_Original, PY_Korrektur * -1, 0)
         'meint die Unterschrift, mit der bestätigt wird, dass der oder die Teilnehmer_in geschwommen ist.
         If Start.Erwerber(DS).bySchwimmnachweisOK = 1 Then
             g.DrawString("X", Start.pr.Font10B, Start.pr.FColor, ZeilenOffset, SpaltenOffset)
@@ -638,6 +646,7 @@ Partial Public Class ClsDSA
 
         End If
         If PrüferUnterschrift IsNot Nothing Then PrüferUnterschrift.Dispose()
+        If PrüferUnterschrift_Schwimmen IsNot Nothing AndAlso PrüferUnterschrift_Schwimmen IsNot PrüferUnterschrift Then PrüferUnterschrift_Schwimmen.Dispose()
         ' The card always fits on one page.
         e.HasMorePages = False
         g = Nothing
