@@ -54,10 +54,12 @@ Partial Public Class ClsDSA
                 ' In Obmann mode every page uses the first-page form, which matches the 10-row
                 ' limit used in that mode.
                 If DSA.flag_BLSV_Obmann Then
+                    pmg.Dispose()
                     pmg = Image.FromFile(ProgVariablen.PfadFormulare + "Gruppenprüfkarte2024.jpg")
                     rectImage = New Rectangle(-7, -6, 304, 216)
                 End If
                 .DrawImage(pmg, rectImage)
+                pmg.Dispose()
 
                 ' Erläuterungen drucken
                 .FillRectangle(Brushes.White, XVersatz - 4.0!, YVersatz + 30.0!, 66.0!, 9.0!)
@@ -283,12 +285,6 @@ Partial Public Class ClsDSA
                 zw1 = zw1 + 1
 
 
-                If DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken Then
-                    ' Collected only when the appendix list is wanted. The list has to exist
-                    ' before printing, since Add is called on it directly.
-                    mylistDS_Gruppenprüfliste.Add(DS)
-                End If
-
                 ' Row limits per page: 10 on the first page, and 16 on later pages of the blank
                 ' form. On the original form, or in Obmann mode, later pages also hold 10.
                 If ee = 1 Then
@@ -302,6 +298,12 @@ Partial Public Class ClsDSA
                     ElseIf zw1 = 11 And (flag_PK_auf_Original Or DSA.flag_BLSV_Obmann) Then
                         Exit For
                     End If
+                End If
+
+                If DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken Then
+                    ' Collected only when the appendix list is wanted. The list has to exist
+                    ' before printing, since Add is called on it directly.
+                    mylistDS_Gruppenprüfliste.Add(DS)
                 End If
 
                 e.Graphics.DrawString(UCase(Erwerber(DS).Nachname) & ", " & UCase(Erwerber(DS).Vorname), pr.Font8B, pr.FColor, XName + 2, YVersatz + Satzspiegelfehler)
