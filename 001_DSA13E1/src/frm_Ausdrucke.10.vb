@@ -685,6 +685,14 @@ Partial Public Class frm_Ausdrucke
         Name2 = ""
         DaGr_Serie.Rows.Clear()
 
+        Dim von As Integer
+        Dim bis As Integer
+        If Not Integer.TryParse(tb_Startnummer_von.Text, von) Or
+           Not Integer.TryParse(tb_Startnummer_bis.Text, bis) Then
+            MsgBox("keine Datensätze entsprechen den Vorgaben.", vbInformation + vbOKOnly, Start.strPI)
+            Reset_Schalter_Listenauswahl()
+            Exit Sub
+        End If
 
         For Start.DS = 0 To Start.DSA.maxDimDaten
             With Start.Erwerber(Start.DS)
@@ -693,14 +701,14 @@ Partial Public Class frm_Ausdrucke
                     ' "|" nor blocked, as a side effect of building the list.
                     .byaktiv = 1
                 End If
-                ' This check is outside the blocked and "|" test, so such records are still listed
-                ' if they have an unprinted start number in range.
-                If Start.Erwerber(Start.DS).flag_StartNr_Gedruckt = False Then
+                ' Records marked "|" or blocked are not listed, even with an unprinted start
+                ' number in range.
+                If .Nachname <> "|" And .byGesperrt = 0 And Start.Erwerber(Start.DS).flag_StartNr_Gedruckt = False Then
                     If Start.Erwerber(Start.DS).intStNr > 0 Then
-                        ' Both text boxes must hold integer text or CInt raises an exception. The
+                        ' Both text boxes were read as integers before the loop. The
                         ' range is inclusive: from 10 to 20 includes numbers 10 and 20.
-                        If Start.Erwerber(Start.DS).intStNr >= CInt(tb_Startnummer_von.Text) And
-                            Start.Erwerber(Start.DS).intStNr <= CInt(tb_Startnummer_bis.Text) Then
+                        If Start.Erwerber(Start.DS).intStNr >= von And
+                            Start.Erwerber(Start.DS).intStNr <= bis Then
 
                             DaGr_Serie.Rows.Add(Start.DS, .Nachname & ", " &
                                                         .Vorname,
