@@ -374,7 +374,7 @@ Partial Public Class frm_Ausdrucke
 					' Takes the year from characters 6 to 9 of the date text, which requires the
 					' dd.MM.yyyy form. The resulting age in the current DSA year picks the age
 					' class whose requirements are listed below.
-					iAlterErwerber = Start.DSA.akt_Jahr - CInt(CStr(Erwerber(i).dtGeburt).Substring(6, 4))
+					iAlterErwerber = Start.DSA.akt_Jahr - Erwerber(i).dtGeburt.Year
 					Dim byAK As Byte = Start.ClassDSA.ByAK_feststellen(iAlterErwerber)
 
 					Start.PX = iKopfPos + 80
@@ -562,10 +562,10 @@ Partial Public Class frm_Ausdrucke
 						Start.PX += 55
 					Next bySpalte
 
-					' Up to 7 lines the block is 15 mm high; above that it grows by 1 mm per extra
-					' line plus 3 mm. For example, 10 lines give 15 + 3 + 3 = 21 mm.
+					' Up to 7 lines the block is 15 mm high; above that it grows by 2 mm per extra
+					' line plus 3 mm. For example, 10 lines give 15 + 6 + 3 = 24 mm.
 					If byZeile_Disziplinen > 7 Then 'Die PY wird um die höchste Tabelle erweitert
-						Start.PY += 15 + (byZeile_Disziplinen - 7) + 3
+						Start.PY += 15 + (byZeile_Disziplinen - 7) * 2 + 3
 					Else
 						Start.PY += 15
 					End If
