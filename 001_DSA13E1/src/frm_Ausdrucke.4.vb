@@ -132,13 +132,12 @@ Partial Public Class frm_Ausdrucke
 
                             End If
                         ' Also taken for mode values above 3. In DSA mode the test below always
-                        ' holds for modes 1 and 2, because strGruppe was just copied from Gruppe1
-                        ' or Gruppe2 of the same record. For mode 3 it holds only when Sparte,
-                        ' Gruppe1 or Gruppe2 equals the Riege number as text.
+                        ' holds for modes 1 to 3, because strGruppe was just copied from Gruppe1,
+                        ' Gruppe2 or the Riege number of the same record.
                         Case Is > 0
 
                             If DSA.flag_DSA_Modus Then
-                                If .Sparte = strGruppe Or .Gruppe1 = strGruppe Or .Gruppe2 = strGruppe Then
+                                If .Sparte = strGruppe Or .Gruppe1 = strGruppe Or .Gruppe2 = strGruppe Or .intRiege.ToString = strGruppe Then
                                     found = True
                                     zwAK = Erwerber(i).byAK
                                 End If
