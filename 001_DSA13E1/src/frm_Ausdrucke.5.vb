@@ -278,12 +278,11 @@ Partial Public Class frm_Ausdrucke
                                                     zw += 1
                                                     DaGr_Namen_Zeile_hinzufügen(i)
                                                 End If
-                                                ' These BJS winner blocks split by disability also
-                                                ' require byUrkunde < 4 and bySchwimmnachweisOK = 1,
-                                                ' in addition to byBJS_Urkunde > 0.
+                                                ' These BJS winner blocks split by disability
+                                                ' require byBJS_Urkunde > 0, like the other BJS
+                                                ' winner blocks.
                                                 If rdb_nicht_behinderteDS.Checked And Erwerber(i).byBehindert = 0 And
                                                     byAKgewählt(zwAK) = 1 And Erwerber(i).byBJS_Urkunde > 0 And
-                                                    Erwerber(i).byUrkunde < 4 And Erwerber(i).bySchwimmnachweisOK = 1 And
                                                     Erwerber(i).byGeschlecht = GS Then
 
                                                     zw += 1
@@ -291,7 +290,6 @@ Partial Public Class frm_Ausdrucke
                                                 End If
                                                 If rdb_behinderteDS.Checked And Erwerber(i).byBehindert > 0 And
                                                     byAKgewählt(zwAK) = 1 And Erwerber(i).byBJS_Urkunde > 0 And
-                                                    Erwerber(i).byUrkunde < 4 And Erwerber(i).bySchwimmnachweisOK = 1 And
                                                     Erwerber(i).byGeschlecht = GS Then
 
                                                     zw += 1
@@ -563,24 +561,24 @@ Partial Public Class frm_Ausdrucke
                                         Case 0 ' für Teilnehmerurkunden
 
                                             ' In the selected-row branch DSA and MK share one
-                                            ' test, byUrkunde = 0, so a DSA value of 4 or higher
-                                            ' is not listed here.
+                                            ' block; DSA lists byUrkunde 0 and 4 or higher, MK
+                                            ' only byUrkunde = 0.
                                             If DSA.flag_DSA_Modus Or DSA.flag_MK_Modus Then
-                                                If rdb_alle_DS.Checked And byAKgewählt(zwAK) = 1 And Erwerber(i).byUrkunde = 0 And
+                                                If rdb_alle_DS.Checked And byAKgewählt(zwAK) = 1 And (Erwerber(i).byUrkunde = 0 Or (DSA.flag_DSA_Modus And Erwerber(i).byUrkunde > 3)) And
                                                     Erwerber(i).byGeschlecht = GS Then
 
                                                     zw += 1
                                                     DaGr_Namen_Zeile_hinzufügen(i)
                                                 End If
                                                 If rdb_nicht_behinderteDS.Checked And Erwerber(i).byBehindert = 0 And
-                                                    byAKgewählt(zwAK) = 1 And Erwerber(i).byUrkunde = 0 And
+                                                    byAKgewählt(zwAK) = 1 And (Erwerber(i).byUrkunde = 0 Or (DSA.flag_DSA_Modus And Erwerber(i).byUrkunde > 3)) And
                                                     Erwerber(i).byGeschlecht = GS Then
 
                                                     zw += 1
                                                     DaGr_Namen_Zeile_hinzufügen(i)
                                                 End If
                                                 If rdb_behinderteDS.Checked And Erwerber(i).byBehindert > 0 And
-                                                    byAKgewählt(zwAK) = 1 And Erwerber(i).byUrkunde = 0 And
+                                                    byAKgewählt(zwAK) = 1 And (Erwerber(i).byUrkunde = 0 Or (DSA.flag_DSA_Modus And Erwerber(i).byUrkunde > 3)) And
                                                     Erwerber(i).byGeschlecht = GS Then
 
                                                     zw += 1
