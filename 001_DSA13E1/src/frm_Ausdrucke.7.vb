@@ -25,7 +25,7 @@ Partial Public Class frm_Ausdrucke
         pr.LineH(10, PY + 10, 190, e)
         e.Graphics.DrawString("GEBURTSDATUM: " & Erwerber(DS).dtGeburt, pr.Font10, pr.FColor, PX, PY + 12)
         strSparte = UCase(Erwerber(DS).Sparte)
-        If strSparte.Contains("ohne") Then strSparte = ""
+        If strSparte.Contains("OHNE") Then strSparte = ""
         e.Graphics.DrawString("SPARTE: " & strSparte, pr.Font10, pr.FColor, PX + 60, PY + 12)
 
         e.Graphics.DrawString("WOHNORT: " & Erwerber(DS).Ort & ", " & Erwerber(DS).Weg & ", " & Erwerber(DS).Land, pr.Font10, pr.FColor, PX, PY + 19)
@@ -119,6 +119,7 @@ Partial Public Class frm_Ausdrucke
                 ' again.
                 DaGr_Namen_Datensatz = 0
                 intSeitenNr = 0
+                alpha = ""
                 Exit Sub
             End If
             ' A row that no longer fits is not drawn. Exit For leaves the Static index on that
@@ -283,6 +284,7 @@ Partial Public Class frm_Ausdrucke
             .PrinterSettings.PrinterName = frm_Hauptmenü.cbo_Drucker.Text
             .DefaultPageSettings.Landscape = False
         End With
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog()
         With PrintPreviewDialog1 'diese Objekteigenschaften passt Windows automatisch an, so dass den User nichts stört, wenn er eine breitere PV will
             ' The preview draws the document once through the PrintPage handler. PD.Print then
@@ -302,6 +304,7 @@ Partial Public Class frm_Ausdrucke
             .PrinterSettings.PrinterName = frm_Hauptmenü.cbo_Drucker.Text
             .DefaultPageSettings.Landscape = False
         End With
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog()
         With PrintPreviewDialog1 'diese Objekteigenschaften passt Windows automatisch an, so dass den User nichts stört, wenn er eine breitere PV will
             .Size = New Size(PrintviewWidth, printviewHeight) : .Text = PD.DocumentName : .MinimumSize = New System.Drawing.Size(375, 250) : .Document = PD
@@ -380,6 +383,7 @@ Partial Public Class frm_Ausdrucke
             .PrinterSettings.PrinterName = frm_Hauptmenü.cbo_Drucker.Text
             .DefaultPageSettings.Landscape = False
         End With
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog()
         With PrintPreviewDialog1 'diese Objekteigenschaften passt Windows automatisch an, so dass den User nichts stört, wenn er eine breitere PV will
             .Size = New Size(PrintviewWidth, printviewHeight) : .Text = PD.DocumentName : .MinimumSize = New System.Drawing.Size(375, 250) : .Document = PD
