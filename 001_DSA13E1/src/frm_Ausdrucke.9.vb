@@ -9,7 +9,7 @@ Partial Public Class frm_Ausdrucke
 
     Private Sub Druck_Abschlussbericht_biColor(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
         Static BezugsDS As Integer = 0
-        Static i As Integer = 1, intZahl As Integer = 5
+        Static i As Integer = 1, intZahl As Integer = 5, intNamenAb As Integer = 0
 
         Dim Seite As Integer = 0
         Dim intDSz As Integer, Erreicht As Boolean
@@ -58,8 +58,8 @@ Partial Public Class frm_Ausdrucke
         ' i, intZahl and BezugsDS are Static, so each PrintPage call resumes at the repeat-count
         ' group where the previous page stopped. Invariant: intZahl = 5 * i, so biColor(2) is
         ' printed as "Zahl 10".
-        For i = i To 16
-            If i = 16 Then
+        For i = i To 17
+            If i = 17 Then
                 e.HasMorePages = False
                 ' The next print run restarts at i = 0 with intZahl = 0. biColor(0) is never
                 ' counted, so that pass only raises intZahl to 5 and i to 1, which restores
@@ -67,6 +67,7 @@ Partial Public Class frm_Ausdrucke
                 i = 0
                 BezugsDS = 0
                 intZahl = 0
+                intNamenAb = 0
                 Exit Sub
             End If
             If biColor(i) > 0 Then
@@ -92,7 +93,7 @@ Partial Public Class frm_Ausdrucke
                 ' print alphabetically.
                 DaGr_Namen.Sort(DaGr_Namen.Columns("xNamen"), System.ComponentModel.ListSortDirection.Ascending)
 
-                For intDSz = 0 To DaGr_Namen.RowCount - 1
+                For intDSz = intNamenAb To DaGr_Namen.RowCount - 1
                     DS = CInt(DaGr_Namen(0, intDSz).Value)
 
                     With Erwerber(DS)
@@ -107,6 +108,7 @@ Partial Public Class frm_Ausdrucke
                         ' mm.
                         If PY > 250 Then
                             Erreicht = True
+                            intNamenAb = intDSz + 1
                             Exit For
                         End If
                     End With
@@ -114,13 +116,13 @@ Partial Public Class frm_Ausdrucke
                 PY += 10
             End If
             ' On a page break the loop exits before i and intZahl advance. The next page starts
-            ' this same group again and rebuilds its name list from the first name.
+            ' this same group again, rebuilds its name list and continues after the last printed name.
             If Erreicht Then Erreicht = False : Exit For
-            BezugsDS = 0 : intZahl += 5
+            BezugsDS = 0 : intZahl += 5 : intNamenAb = 0
         Next
 
         ' This is reached only after a page break, because the loop itself always leaves through
-        ' the i = 16 branch.
+        ' the i = 17 branch.
         e.HasMorePages = True
 
     End Sub
@@ -248,6 +250,7 @@ Partial Public Class frm_Ausdrucke
 
             x = 0
             GenMarkierung = False
+            GenAlt = -1
 
             For y = 0 To DaGr_Namen.RowCount - 1
                 DS = CInt(DaGr_Namen(0, y).Value)
@@ -328,7 +331,7 @@ Partial Public Class frm_Ausdrucke
             End If
         Next
 
-        e.HasMorePages = True
+        e.HasMorePages = DaGr_Serie.RowCount > 0
     End Sub
 
     ''' <summary>
