@@ -54,6 +54,7 @@ Partial Public Class frm_Ausdrucke
             PD.DocumentName = "Gruppenprüfkarte"
 
             'PrintPreview einblenden
+            If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
             PrintPreviewDialog1 = New PrintPreviewDialog
 
             PrintPreviewDialog1.WindowState = System.Windows.Forms.FormWindowState.Maximized
@@ -94,11 +95,12 @@ Partial Public Class frm_Ausdrucke
             PD.PrinterSettings.PrinterName = frm_Hauptmenü.cbo_Drucker.Text
             PD.DocumentName = "Gruppenprüfkarte_Anhang"
 
-            ' The appendix is printed only when the preview box is checked. Without it, nothing is
-            ' sent to the printer.
+            ' With the preview box checked the appendix is shown in the preview first. Without it,
+            ' the appendix is sent straight to the printer.
             If chk_Druckvorschau.Checked Then
                 'PrintPreview einblenden
 
+                If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
                 PrintPreviewDialog1 = New PrintPreviewDialog
 
                 PrintPreviewDialog1.WindowState = System.Windows.Forms.FormWindowState.Maximized
@@ -111,6 +113,8 @@ Partial Public Class frm_Ausdrucke
 
                 End If
 
+            Else
+                PD.Print()
             End If
 
         End With
@@ -223,12 +227,12 @@ Partial Public Class frm_Ausdrucke
 
                                             strGruppe1 = ""
                                             ' A group name containing "ohne" is shown blank.
-                                            If Not .Gruppe1.Contains("ohne") Then
+                                            If Not UCase(.Gruppe1).Contains("OHNE") Then
                                                 strGruppe1 = .Gruppe1
                                             End If
 
                                             strGruppe2 = ""
-                                            If Not .Gruppe2.Contains("ohne") Then
+                                            If Not UCase(.Gruppe2).Contains("OHNE") Then
                                                 strGruppe2 = .Gruppe2
                                             End If
 
@@ -313,7 +317,7 @@ Partial Public Class frm_Ausdrucke
                                     If strWert <> "" Then
 
                                         strGruppe1 = ""
-                                        If Not Erwerber(i).Gruppe1.Contains("ohne") Then
+                                        If Not UCase(Erwerber(i).Gruppe1).Contains("OHNE") Then
                                             strGruppe1 = Erwerber(i).Gruppe1
                                         End If
 
@@ -566,11 +570,12 @@ Partial Public Class frm_Ausdrucke
             PD.PrinterSettings.PrinterName = frm_Hauptmenü.cbo_Drucker.Text
             PD.DocumentName = "Bestenliste " & lst_Disziplinen_Bestenliste.Text
 
-            ' As with the appendix, the list is printed only through the preview. With the box
-            ' unchecked this handler does nothing after setting up PD.
+            ' As with the appendix, the list is shown in the preview when the box is checked. With
+            ' the box unchecked it is sent straight to the printer.
             If chk_Druckvorschau.Checked Then
 
                 'PrintPreview einblenden
+                If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
                 PrintPreviewDialog1 = New PrintPreviewDialog
 
                 PrintPreviewDialog1.WindowState = System.Windows.Forms.FormWindowState.Maximized
@@ -583,6 +588,8 @@ Partial Public Class frm_Ausdrucke
 
                 End If
 
+            Else
+                PD.Print()
             End If
 
         End With
