@@ -195,9 +195,8 @@ Partial Public Class frm_Auswertungen
             ' row 3. Each club fills three rows, but AnzMitLeer grows by only 2 because X supplies
             ' the third step. Club X therefore starts at row X + AnzMitLeer = 3 + 3X. For example,
             ' club 0 uses rows 3, 4 and 5, and club 1, with AnzMitLeer = 5, uses rows 6, 7 and 8.
-            ' As a Byte it holds at most 255, which is 3 + 2 × 126, so the increment after the
-            ' 127th club goes past that range.
-            Dim AnzMitLeer As Byte = 3
+            ' As an Integer it has room for far more clubs than the list can hold.
+            Dim AnzMitLeer As Integer = 3
             For X = 0 To DaGr_Vereine.RowCount - 1
                 ' The name in column 0 of DaGr_Vereine must equal a record's Verein for that
                 ' record to count toward the club.
@@ -558,8 +557,8 @@ Partial Public Class frm_Auswertungen
             DaGr_Urkunden_DSA.Item(0, 2).Style.Alignment = DataGridViewContentAlignment.MiddleRight
 
             ' The row layout is the same as in the DSA branch: club X starts at row 3 + 3X, and
-            ' the Byte limit applies in the same way.
-            Dim AnzMitLeer As Byte = 3
+            ' the counter is an Integer in the same way.
+            Dim AnzMitLeer As Integer = 3
             For X = 0 To DaGr_Vereine.RowCount - 1
                 strVerein = CStr(DaGr_Vereine.Item(0, X).Value)
 
