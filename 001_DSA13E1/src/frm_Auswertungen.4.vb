@@ -111,7 +111,7 @@ Partial Public Class frm_Auswertungen
             zaehler = 0
             For n As Integer = 0 To DSA.maxDimDaten
                 ' The group total compares against strVergleich as set for record n. The male and
-                ' female passes compare .Sparte directly.
+                ' female passes compare it the same way.
                 Call StrVergleich_setzen(n)
                 If Erwerber(n).byaktiv = 1 And
                    Erwerber(n).byGesperrt = 0 And
@@ -136,7 +136,7 @@ Partial Public Class frm_Auswertungen
                 If Erwerber(n).byaktiv = 1 And
                    Erwerber(n).byGesperrt = 0 And
                    Erwerber(n).byGeschlecht = 1 And
-                   sparte = Erwerber(n).Sparte And
+                   sparte = strVergleich And
                    Erwerber(n).byUrkunde > 0 And Erwerber(n).byUrkunde < 4 And Erwerber(n).bySchwimmnachweisOK = 1 Then
 
                     AnzahlAK(Erwerber(n).byAK) += 1
@@ -156,7 +156,7 @@ Partial Public Class frm_Auswertungen
                 If Erwerber(n).byaktiv = 1 And
                    Erwerber(n).byGesperrt = 0 And
                    Erwerber(n).byGeschlecht = 0 And
-                   sparte = Erwerber(n).Sparte And
+                   sparte = strVergleich And
                    Erwerber(n).byUrkunde > 0 And Erwerber(n).byUrkunde < 4 And Erwerber(n).bySchwimmnachweisOK = 1 Then
 
                     AnzahlAK(Erwerber(n).byAK) += 1
