@@ -278,6 +278,7 @@ Partial Public Class frm_Bestellungen
         pr.Right(Format(SummeGes, "Gesamtsumme =  #0.00 €"), PX + 175, PY + iY + 21, pr.Font12B, e)
 
         G.DrawString("Version: " & strVersion, fo12, pr.FColor, PX, PY + iY + 40)
+        fo12.Dispose()
 
         ' Only drops the local reference. The Graphics object belongs to the print event.
         G = Nothing
