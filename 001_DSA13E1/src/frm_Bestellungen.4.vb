@@ -148,6 +148,7 @@ Partial Public Class frm_Bestellungen
                 PD.Print()
             End If
         End With
+        PrintPreviewDialog1.Dispose()
 
     End Sub
 
