@@ -28,9 +28,9 @@ Partial Public Class frm_Bestellungen
                             ' past their end.
                             If Taste <= Len(strWort) Then
                                 If (strWort.Substring(0, Taste) = strSuchbegriff) Then
-                                    ' Only the first match counts. If that row is hidden, the
-                                    ' search stops without scrolling.
-                                    If .Rows(Zeilenzahl).Visible = False Then Exit Sub
+                                    ' Only the first visible match counts. Hidden rows are
+                                    ' passed over.
+                                    If .Rows(Zeilenzahl).Visible = False Then Continue For
                                     .FirstDisplayedScrollingRowIndex = Zeilenzahl
                                     Exit Sub
                                 End If
