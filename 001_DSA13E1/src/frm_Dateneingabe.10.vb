@@ -316,12 +316,13 @@ Partial Public Class frm_Dateneingabe
 
 	Private Sub btn_Adressenelemente_setzen_OK_MouseUp(sender As Object, e As MouseEventArgs) Handles btn_Adressenelemente_setzen_OK.MouseUp
 
-		' The clipboard is read again here, and parts 0 to 7 are used without a count check. The
-		' clipboard must still hold the 8-part text that was shown in the preview.
+		' The clipboard is read again here, and parts 0 to 7 are used only if at least 8 parts are
+		' present. The clipboard must still hold the 8-part text that was shown in the preview.
 		If My.Computer.Clipboard.GetText = Nothing Then Exit Sub
 
 		Dim Werte_Teile() As String
 		Werte_Teile = Split(My.Computer.Clipboard.GetText, "*")
+		If Werte_Teile.Count < 8 Then Exit Sub
 
 		With Erwerber(DS)
 
