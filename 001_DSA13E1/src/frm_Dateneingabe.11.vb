@@ -22,7 +22,7 @@ Partial Public Class frm_Dateneingabe
 
         intWert = DaGr_Erwerber(0, m).Value
         If DSA.flag_DSA_Modus Then
-            eintrag = MessageBox.Show(DaGr_Erwerber.RowCount & " Datensätze, die in der Tabelle angezeigt werden, können in eine .csv Datei exportiert werden." & lf2 _
+            eintrag = MessageBox.Show(DaGr_Erwerber.Rows.GetRowCount(DataGridViewElementStates.Visible) & " Datensätze, die in der Tabelle angezeigt werden, können in eine .csv Datei exportiert werden." & lf2 _
                       & "Hinweis:" & vbLf & "In diese Datei werden die im Moment der Erstellung tatsächliche Anzahl von DSA´s geschrieben." & lf2 _
                       & "Achtung:" & vbLf & "Diese Datei kann nicht wieder in das Programm importiert werden." & vbLf & "Sie dient nur zur individuellen externen weiteren Verarbeitung." & lf2 _
                       & "Mit dieser Datei können KEINE Urkunden beim KSB/SK bestellt werden." & vbLf & "Dies geht über die Funktion ""Status Sportabzeichen""" & lf2 _
@@ -30,7 +30,7 @@ Partial Public Class frm_Dateneingabe
                             MessageBoxDefaultButton.Button1, 0, ProgVariablen.PfadHilfedatei, HelpNavigator.TopicId, "47")
             If eintrag = DialogResult.Cancel Then Exit Sub
         ElseIf DSA.flag_BJS_Modus Or DSA.flag_MK_Modus Then
-            eintrag = MessageBox.Show(DaGr_Erwerber.RowCount & " Datensätze, die in der Tabelle angezeigt werden, können in eine .csv Datei exportiert werden." & lf2 _
+            eintrag = MessageBox.Show(DaGr_Erwerber.Rows.GetRowCount(DataGridViewElementStates.Visible) & " Datensätze, die in der Tabelle angezeigt werden, können in eine .csv Datei exportiert werden." & lf2 _
                       & "Achtung:" & vbLf & "Diese Datei kann nicht wieder in das Programm importiert werden." & vbLf & "Sie dient nur zur individuellen externen weiteren Verarbeitung." & lf2 _
                       & "Wählen Sie nun im nächsten Schritt den Speicherort und Dateinamen.", strPA, MessageBoxButtons.OKCancel, MessageBoxIcon.Question,
                             MessageBoxDefaultButton.Button1, 0, ProgVariablen.PfadHilfedatei, HelpNavigator.TopicId, "47")
@@ -275,6 +275,7 @@ Partial Public Class frm_Dateneingabe
                                         newVal = Val(.Ort)
                                         strPLZ = CStr(newVal)
                                         If newVal > 0 Then
+                                            strPLZ = .Ort.Substring(0, .Ort.Length - .Ort.TrimStart("0123456789".ToCharArray()).Length)
                                             strOrt = Trim(.Ort.Substring(Len(strPLZ)))
                                         Else
                                             strOrt = .Ort
@@ -348,7 +349,7 @@ Partial Public Class frm_Dateneingabe
                                             Datei.WriteLine(m + 1 & ";" & intWert & ";" & Erwerber(intWert).strID_DOSB & ";" & Erwerber(intWert).intID_DOSB & ";" &
                                                        .intStNr & ";" & .intRiege & ";" & strGesperrt & ";" & .Nachname & ";" & .Vorname & ";" & .Sparte & ";" & .dtGeburt & ";" & .intAlter & ";" &
                                                        .AK & ";" & strNummer & ";" & strPLZ & ";" & strOrt & ";" & .Weg & ";" & .Land & ";" & .Telefon & ";" & .EMail & ";" & strDSA & ";" & byDSAs & ";" & strZuweisungBestätigung & ";" & strBehinderung & ";" &
-                                                       strBehindertenklasse(.byBehindert) & ";" & .dtSchwimmnachweis_am & ";" & .intSchwimmnachweis_bis & ";" & urkunde & ";" & .UrkNr & ";" & .letzteUrkunde & ";" & .intLetzteUrkundeJahr & ";" & .letzteUrkNr & "; " & strGruppe1 & ";" & strGruppe2 & ";" &
+                                                       strBehindertenklasse(.byBehindert) & ";" & .dtSchwimmnachweis_am & ";" & .intSchwimmnachweis_bis & ";" & urkunde & ";" & .UrkNr & ";" & .letzteUrkunde & ";" & .intLetzteUrkundeJahr & ";" & .letzteUrkNr & ";" & strGruppe1 & ";" & strGruppe2 & ";" &
                                                        strUrkundegedruckt & ";" & strUrkundendatei_geschrieben & ";" & strPrüfkartegedruckt & ";" & strFamilieNr & ";" & strFamilienvorstand & ";" & strFamilieUrk & ";" &
                                                        Sportwerte(intWert).Disziplin1 & ";" & Sportwerte(intWert).Wert1 & ";" & strUrkAbk(Sportwerte(intWert).byStufe1) & ";" & Sportwerte(intWert).Prüfer1 & ";" & strAbnahme(1) & ";" & Sportwerte(intWert).AbnahmeOrt1 & ";" &
                                                        Sportwerte(intWert).Disziplin2 & ";" & Sportwerte(intWert).Wert2 & ";" & strUrkAbk(Sportwerte(intWert).byStufe2) & ";" & Sportwerte(intWert).Prüfer2 & ";" & strAbnahme(2) & ";" & Sportwerte(intWert).AbnahmeOrt2 & ";" &
@@ -460,12 +461,12 @@ Partial Public Class frm_Dateneingabe
                                                         strBJS_PunkteLaufen_Zeit(15) = strWerteMK(i, intWert)
                                                         If intPunkteMK(i, intWert) = 0 Then strBJS_PunkteLaufen_Pkte(15) = "+"
                                                     End If
-                                                    If strDisziplinMK(i, intWert).Contains("6kg") Then
+                                                    If strDisziplinMK(i, intWert).Contains("6kg") AndAlso Not strDisziplinMK(i, intWert).Contains("7,26kg") Then
                                                         strBJS_PunkteLaufen_Pkte(16) = intPunkteMK(i, intWert) & " Pkte"
                                                         strBJS_PunkteLaufen_Zeit(16) = strWerteMK(i, intWert)
                                                         If intPunkteMK(i, intWert) = 0 Then strBJS_PunkteLaufen_Pkte(16) = "+"
                                                     End If
-                                                    If strDisziplinMK(i, intWert).Contains("7kg") Then
+                                                    If strDisziplinMK(i, intWert).Contains("7kg") Or strDisziplinMK(i, intWert).Contains("7,26kg") Then
                                                         strBJS_PunkteLaufen_Pkte(17) = intPunkteMK(i, intWert) & " Pkte"
                                                         strBJS_PunkteLaufen_Zeit(17) = strWerteMK(i, intWert)
                                                         If intPunkteMK(i, intWert) = 0 Then strBJS_PunkteLaufen_Pkte(17) = "+"
@@ -594,12 +595,12 @@ Partial Public Class frm_Dateneingabe
                                                             strMK_PunkteLaufen_Zeit(17) = strWerteMK(i, intWert)
                                                             If intPunkteMK(i, intWert) = 0 Then strMK_PunkteLaufen_Pkte(17) = "+"
                                                         End If
-                                                        If strDisziplinMK(i, intWert).Contains("6kg") Then
+                                                        If strDisziplinMK(i, intWert).Contains("6kg") AndAlso Not strDisziplinMK(i, intWert).Contains("7,26kg") Then
                                                             strMK_PunkteLaufen_Pkte(18) = intPunkteMK(i, intWert) & " Pkte"
                                                             strMK_PunkteLaufen_Zeit(18) = strWerteMK(i, intWert)
                                                             If intPunkteMK(i, intWert) = 0 Then strMK_PunkteLaufen_Pkte(18) = "+"
                                                         End If
-                                                        If strDisziplinMK(i, intWert).Contains("7kg") Or strDisziplinMK(i, intWert).Contains("7,62kg") Then
+                                                        If strDisziplinMK(i, intWert).Contains("7kg") Or strDisziplinMK(i, intWert).Contains("7,26kg") Then
                                                             strMK_PunkteLaufen_Pkte(19) = intPunkteMK(i, intWert) & " Pkte"
                                                             strMK_PunkteLaufen_Zeit(19) = strWerteMK(i, intWert)
                                                             If intPunkteMK(i, intWert) = 0 Then strMK_PunkteLaufen_Pkte(19) = "+"
