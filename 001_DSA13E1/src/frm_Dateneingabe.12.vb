@@ -86,6 +86,8 @@ Partial Public Class frm_Dateneingabe
                 Exit Sub
             End If
 
+        Else
+            SR.Close()
         End If
 
         '--------------------------------
@@ -142,6 +144,7 @@ Partial Public Class frm_Dateneingabe
 
             Anz_belegt += 1
             ZeileEinlesen = SR.ReadLine()
+            If Len(ZeileEinlesen) < 10 Then Exit Do
             SpalteZeile = Split(ZeileEinlesen, ";")
             byGeschl = 0
             If UCase(SpalteZeile(4)).Contains("M") Then byGeschl = 1
@@ -207,6 +210,7 @@ Partial Public Class frm_Dateneingabe
         ZeileEinlesen = SR.ReadLine()
         SpalteZeile = Split(ZeileEinlesen, ";")
 
+        Try
         Do Until SR.EndOfStream
 
             Anz_belegt += 1
@@ -256,9 +260,9 @@ Partial Public Class frm_Dateneingabe
             If UCase(strGeschl).Contains("M") Then byGeschl = 1
             ' The key is the gender digit, surname, first name and birth date as text. Stored
             ' dates are cut to their first 10 characters to match this format.
-            strNr = byGeschl & strNa & strVor & dtGeb
+            strNr = byGeschl & strNa & Replace(strVor, ",", "") & dtGeb
 
-            flagDOD = False
+            flagDOD = True
 
             For iNr = 0 To DSA.maxDimDaten
                 With Erwerber(iNr)
@@ -267,7 +271,7 @@ Partial Public Class frm_Dateneingabe
                     If Not Erwerber(iNr).Nachname = "|" And akInaktiv(iNr) = False Then
 
                         flagDOD = True
-                        iNrSchülerfile = .byGeschlecht & .Nachname & .Vorname &
+                        iNrSchülerfile = .byGeschlecht & .Nachname & Replace(.Vorname, ",", "") &
                                                     .dtGeburt.ToString.Substring(0, 10)
                         If strNr = iNrSchülerfile Then
                             flagDOD = False
@@ -286,13 +290,13 @@ Partial Public Class frm_Dateneingabe
                                 End If
 
                                 .Sparte = strSpa
-                                .Gruppe1 = strGr1Schüler
+                                If flagKursnr Then .Gruppe1 = strGr1Schüler
                                 Exit For
 
                             End If
 
                             If Not .Gruppe2 = strSpa Then
-                                .Bemerkung = "* von " & .Sparte & " nach " & strSpa & "  " &
+                                .Bemerkung = "* von " & .Gruppe2 & " nach " & strSpa & "  " &
                                              Date.Now.ToShortDateString
                                 ProtKndereignungAk.WriteLine(iNr & " " & .Nachname & ", " &
                                                              .Vorname & "  " & .Bemerkung)
@@ -316,7 +320,7 @@ Partial Public Class frm_Dateneingabe
             If flagDOD Then
                 For s = 0 To DSA.maxDimDaten
 
-                    If strNr = Erwerber(s).byGeschlecht & Erwerber(s).Nachname & Erwerber(s).Vorname &
+                    If strNr = Erwerber(s).byGeschlecht & Erwerber(s).Nachname & Replace(Erwerber(s).Vorname, ",", "") &
                             Erwerber(s).dtGeburt.ToString.Substring(0, 10) Then
                         Beep()
                         flagDOD = False
@@ -376,7 +380,7 @@ Partial Public Class frm_Dateneingabe
 
                         ' Day and month are kept and the year is set to 1900. The internal remark
                         ' and the log line mark the record for correction.
-                        Erwerber(iNr).dtGeburt = CDate(CStr(Erwerber(iNr).dtGeburt).Substring(0, 6) & ".1900")
+                        Erwerber(iNr).dtGeburt = CDate(CStr(Erwerber(iNr).dtGeburt).Substring(0, 6) & "1900")
                         PosAlter = DSA.akt_Jahr - Erwerber(iNr).dtGeburt.Year
                         .Bemerkung_intern = "falsche Geburtsjahr"
                         ProtZuJung.WriteLine("Geburtsdatum auf " & Erwerber(iNr).dtGeburt & " gesetzt. BITTE BERICHTIGEN.")
@@ -402,10 +406,12 @@ Partial Public Class frm_Dateneingabe
 
         Loop
 
-        SR.Close()
-        ProtNeuerDS.Close()
-        ProtKndereignungAk.Close()
-        ProtZuJung.Close()
+        Finally
+            SR.Close()
+            ProtNeuerDS.Close()
+            ProtKndereignungAk.Close()
+            ProtZuJung.Close()
+        End Try
 
         ClassDSA.Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
         ClassDSA.Erwerber_einlesen(ProgVariablen.PfadDSA_Jahr)
