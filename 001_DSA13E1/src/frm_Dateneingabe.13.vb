@@ -60,6 +60,11 @@ Partial Public Class frm_Dateneingabe
         Zeile = IOReader_csv.ReadLine
         ' zweite Zeile einlesen um Trenner zu prüfen
         Zeile = IOReader_csv.ReadLine
+        If Zeile Is Nothing Then
+            IOReader_csv.Close()
+            MsgBox("Die Datei enthält keine Schülerdaten." & lf2 & "die Funktion wird abgebrochen", vbCritical, "Fehler...")
+            Return
+        End If
         If Not Zeile.Contains(";") Then
             Trenn = vbTab
         End If
@@ -133,6 +138,7 @@ Partial Public Class frm_Dateneingabe
         ' Skip the header line.
         Zeile = IOReader_csv.ReadLine
 
+        Try
         Do Until IOReader_csv.EndOfStream
             ProgBar1.Value = AufSpl
             ' Keeps the form responsive and lets the progress bar repaint during the long loop.
@@ -156,7 +162,7 @@ Partial Public Class frm_Dateneingabe
             Dim Gesch As Byte = 0
             ' For "D" the gender comes from funcDivers. Gesch becomes 1 only for "M", so every
             ' other value is stored as 0.
-            If Trim(Zeile_A(4)) = "D" Then
+            If GeschI = "D" Then
                 GeschI = funcDivers(Vname, Nname)
             End If
             If UCase(GeschI) = "M" Then
@@ -235,6 +241,20 @@ Partial Public Class frm_Dateneingabe
                 orSchüler += 1
             End If
         Loop
+        Catch ex As Exception
+            IOReader_csv.Close()
+            IOWriter_neu.Close()
+            IOWriter_wech.Close()
+            ' gespeicherten Stand wieder einlesen
+            ClassDSA.Erwerber_einlesen(ProgVariablen.PfadDSA_Jahr)
+            ClassDSA.Sportwerte_einlesen(ProgVariablen.PfadDSA_Jahr)
+            GridErwerber_füllen()
+            Datensatz_setzen()
+            ProgBar1.Visible = False
+            Beep()
+            MsgBox(ex.Message.ToString & lf2 & "die Funktion wird abgebrochen", vbCritical, "Fehler...")
+            Return
+        End Try
         IOReader_csv.Close()
         IOWriter_neu.Close()
         IOWriter_wech.Close()
