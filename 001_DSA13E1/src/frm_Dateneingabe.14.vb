@@ -166,7 +166,7 @@ Partial Public Class frm_Dateneingabe
                 check_Ort = Trim(spc_14(0)) & Trim(spc_14(1)) & spc_14(2) & UCase(Trim(spc_14(12)))
             Catch ex As Exception
 
-                FileWriter.Close()
+                FileWriter1.Close()
                 Beep()
                 If Antwort1 = True Then
                     MsgBox("in der Datei ist ein falsches Trennzeichen." & lf2 & "Statt ein SEMIKOLON ist ein KOMMA." & lf2 & "Die Datei kann nicht verwendet werden.", MsgBoxStyle.Critical, strPI)
@@ -232,7 +232,7 @@ Partial Public Class frm_Dateneingabe
                             Try
                                 ' A participant is active when at least 6 years old by birth year
                                 ' in the current year.
-                                If (DSA.akt_Jahr - CDate(spc_14(2)).Year) >= 6 Then
+                                If (DSA.akt_Jahr - CDate(If(spc_14(2).Length = 4, "01.01." & spc_14(2), spc_14(2))).Year) >= 6 Then
                                     .byaktiv = 1
                                 Else
                                     .byaktiv = 0
@@ -291,7 +291,7 @@ Partial Public Class frm_Dateneingabe
                                 FileWriter1.WriteLine("neu: " & i & "  " & check_Geschlecht & "  " & .Nachname & ", " & .Vorname & " " & .dtGeburt)
                             Catch ex As Exception
                                 ClassDSA.Erwerber_Default_setzen(i)
-                                FileWriter.Close()
+                                FileWriter1.Close()
                                 Beep()
                                 MsgBox("in Zeile " & k + 1 & " scheint ein Fehler zu sein." & lf2 & "Bitte prüfen Sie die Elemente in dieser Zeile", MsgBoxStyle.Critical, "Funktions Abbruch")
                                 FileReader.Close()
@@ -312,8 +312,8 @@ Partial Public Class frm_Dateneingabe
                             ' positive. A longer year value is read from position 7 on, as in
                             ' dd.mm.yyyy.
                             If Val(spc_14(9)) > 0 And Val(spc_14(10)) > 0 Then
-                                If Len(spc_14(10)) = 4 Then
-                                    .intLetzteUrkundeJahr = spc_14(10)
+                                If Len(spc_14(10)) < 7 Then
+                                    .intLetzteUrkundeJahr = Val(spc_14(10))
                                 Else
                                     .intLetzteUrkundeJahr = spc_14(10).ToString.Substring(6)
                                 End If
@@ -331,7 +331,7 @@ Partial Public Class frm_Dateneingabe
                                 Dim Jahr_akt_Urkunde As Integer
                                 ' Characters 7–10 of the birth date string are read as the year,
                                 ' so the string must be dd.mm.yyyy.
-                                Dim geb_year As Integer = Val(.dtGeburt.ToString.Substring(6, 4))
+                                Dim geb_year As Integer = .dtGeburt.Year
                                 cnt = 0
                                 ' The start value reduces to the badge count, so y runs from the
                                 ' count down to 1. Each pass writes year, age class, medal and
@@ -480,7 +480,7 @@ Partial Public Class frm_Dateneingabe
                 If IsDate(dtAbnahmedatum) Then
                     ' The stored discipline dates hold day and month only, so the current year is
                     ' appended before comparing. A newer swimming result replaces the proof type.
-                    If UCase(.Disziplin1).Contains("SCHWIMMEN") And (CDate(.Abnahmedatum1 & DSA.akt_Jahr) > CDate(Erwerber(DS).dtSchwimmnachweis_am.ToShortDateString)) Then
+                    If UCase(.Disziplin1).Contains("SCHWIMMEN") AndAlso IsDate(.Abnahmedatum1 & DSA.akt_Jahr) AndAlso (CDate(.Abnahmedatum1 & DSA.akt_Jahr) > CDate(Erwerber(DS).dtSchwimmnachweis_am.ToShortDateString)) Then
                         lbl_Schwimmachweis_durch.Text = "DSA*" & .Disziplin1 & "*" & .Wert1 & "*" & .Prüfer1
                         Erwerber(DS).Schwimmnachweis_Art = lbl_Schwimmachweis_durch.Text
                     End If
