@@ -144,17 +144,17 @@ Partial Public Class frm_Dateneingabe
                                         ' the stored value still beats the new one. Equal values
                                         ' trigger neither, and after the first step both cannot
                                         ' fire.
-                                        If .Wert1 > DaGr_beste_Disziplinen.Item(4, i).Value.ToString Then
+                                        If FuncWerte_vergleichen(.Wert1, DaGr_beste_Disziplinen.Item(4, i).Value.ToString) > 0 Then
                                             DaGr_beste_Disziplinen.Item(4, i).Value = .Wert1
                                         End If
-                                        If DaGr_beste_Disziplinen.Item(4, i).Value.ToString > .Wert1 Then
+                                        If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item(4, i).Value.ToString, .Wert1) > 0 Then
                                             updateWert = True
                                         End If
                                     ElseIf strOperator = "<" Then
-                                        If .Wert1 < DaGr_beste_Disziplinen.Item(4, i).Value.ToString Then
+                                        If FuncWerte_vergleichen(.Wert1, DaGr_beste_Disziplinen.Item(4, i).Value.ToString) < 0 Then
                                             DaGr_beste_Disziplinen.Item(4, i).Value = .Wert1
                                         End If
-                                        If DaGr_beste_Disziplinen.Item(4, i).Value.ToString < .Wert1 Then
+                                        If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item(4, i).Value.ToString, .Wert1) < 0 Then
                                             updateWert = True
                                         End If
                                     End If
@@ -171,11 +171,9 @@ Partial Public Class frm_Dateneingabe
                                         lbl_Abnahmeort1.Text = .AbnahmeOrt1
                                     End If
                                     flag_Disziplin_gefunden = True
-                                    ' The level column is always overwritten with the level
-                                    ' currently set for group 1, even when the stored value was
-                                    ' kept above. So lbl_Ergebnis1 shows the stored row's old
-                                    ' level text while the row itself now carries the new one.
-                                    DaGr_beste_Disziplinen.Item(2, i).Value = strUrkunde(.byStufe1)
+                                    ' The level column is overwritten with the level currently
+                                    ' set for group 1, unless the stored value was kept above.
+                                    If updateWert = False Then DaGr_beste_Disziplinen.Item(2, i).Value = strUrkunde(.byStufe1)
                                     DaGr_beste_Disziplinen.Item(5, i).Value = .Abnahmedatum1
                                     DaGr_beste_Disziplinen.Item(6, i).Value = cbo_Prüfer.Text
                                     DaGr_beste_Disziplinen.Item(7, i).Value = .AbnahmeOrt1
@@ -199,17 +197,17 @@ Partial Public Class frm_Dateneingabe
 
                                     If strOperator = ">" Then
 
-                                        If .Wert2 > DaGr_beste_Disziplinen.Item(4, i).Value.ToString Then
+                                        If FuncWerte_vergleichen(.Wert2, DaGr_beste_Disziplinen.Item(4, i).Value.ToString) > 0 Then
                                             DaGr_beste_Disziplinen.Item(4, i).Value = .Wert2
                                         End If
-                                        If DaGr_beste_Disziplinen.Item(4, i).Value.ToString > .Wert2 Then
+                                        If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item(4, i).Value.ToString, .Wert2) > 0 Then
                                             updateWert = True
                                         End If
                                     ElseIf strOperator = "<" Then
-                                        If .Wert2 < DaGr_beste_Disziplinen.Item(4, i).Value.ToString Then
+                                        If FuncWerte_vergleichen(.Wert2, DaGr_beste_Disziplinen.Item(4, i).Value.ToString) < 0 Then
                                             DaGr_beste_Disziplinen.Item(4, i).Value = .Wert2
                                         End If
-                                        If DaGr_beste_Disziplinen.Item(4, i).Value.ToString < .Wert2 Then
+                                        If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item(4, i).Value.ToString, .Wert2) < 0 Then
                                             updateWert = True
                                         End If
                                     End If
@@ -224,7 +222,7 @@ Partial Public Class frm_Dateneingabe
                                         lbl_Abnahmeort2.Text = .AbnahmeOrt2
                                     End If
                                     flag_Disziplin_gefunden = True
-                                    DaGr_beste_Disziplinen.Item(2, i).Value = strUrkunde(.byStufe2)
+                                    If updateWert = False Then DaGr_beste_Disziplinen.Item(2, i).Value = strUrkunde(.byStufe2)
                                     DaGr_beste_Disziplinen.Item(5, i).Value = .Abnahmedatum2
                                     DaGr_beste_Disziplinen.Item(6, i).Value = cbo_Prüfer.Text
                                     DaGr_beste_Disziplinen.Item(7, i).Value = .AbnahmeOrt2
@@ -244,17 +242,17 @@ Partial Public Class frm_Dateneingabe
                                 If CStr(DaGr_beste_Disziplinen.Item(3, i).Value) = .Disziplin3 And CInt(DaGr_beste_Disziplinen.Item(0, i).Value) = DS Then
                                     If strOperator = ">" Then
 
-                                        If .Wert3 > DaGr_beste_Disziplinen.Item(4, i).Value.ToString Then
+                                        If FuncWerte_vergleichen(.Wert3, DaGr_beste_Disziplinen.Item(4, i).Value.ToString) > 0 Then
                                             DaGr_beste_Disziplinen.Item(4, i).Value = .Wert3
                                         End If
-                                        If DaGr_beste_Disziplinen.Item(4, i).Value.ToString > .Wert3 Then
+                                        If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item(4, i).Value.ToString, .Wert3) > 0 Then
                                             updateWert = True
                                         End If
                                     ElseIf strOperator = "<" Then
-                                        If .Wert3 < DaGr_beste_Disziplinen.Item(4, i).Value.ToString Then
+                                        If FuncWerte_vergleichen(.Wert3, DaGr_beste_Disziplinen.Item(4, i).Value.ToString) < 0 Then
                                             DaGr_beste_Disziplinen.Item(4, i).Value = .Wert3
                                         End If
-                                        If DaGr_beste_Disziplinen.Item(4, i).Value.ToString < .Wert3 Then
+                                        If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item(4, i).Value.ToString, .Wert3) < 0 Then
                                             updateWert = True
                                         End If
                                     End If
@@ -269,7 +267,7 @@ Partial Public Class frm_Dateneingabe
                                         lbl_Abnahmeort3.Text = .AbnahmeOrt3
                                     End If
                                     flag_Disziplin_gefunden = True
-                                    DaGr_beste_Disziplinen.Item(2, i).Value = strUrkunde(.byStufe3)
+                                    If updateWert = False Then DaGr_beste_Disziplinen.Item(2, i).Value = strUrkunde(.byStufe3)
                                     DaGr_beste_Disziplinen.Item(5, i).Value = .Abnahmedatum3
                                     DaGr_beste_Disziplinen.Item(6, i).Value = cbo_Prüfer.Text
                                     DaGr_beste_Disziplinen.Item(7, i).Value = .AbnahmeOrt3
@@ -289,15 +287,15 @@ Partial Public Class frm_Dateneingabe
                                 If CStr(DaGr_beste_Disziplinen.Item(3, i).Value) = .Disziplin4 And CInt(DaGr_beste_Disziplinen.Item(0, i).Value) = DS Then
                                     ' For the whole-number formats "", "#" and "##", both sides go
                                     ' through CInt and are compared as numbers. CInt throws
-                                    ' InvalidCastException if either value is not numeric text.
+                                    ' InvalidCastException if either value is non-empty text
+                                    ' that is not numeric.
                                     If textformat = "" Or textformat = "#" Or textformat = "##" Then
                                         Dim test As Integer
                                         Dim vgl As Integer
-                                        ' test holds the entered value and vgl the stored one. The
-                                        ' stored cell is read without ToString, so an empty cell
-                                        ' gives CInt(Nothing), which is 0.
-                                        test = CInt(Sportwerte(DS).Wert4)
-                                        vgl = CInt(DaGr_beste_Disziplinen.Item(4, i).Value)
+                                        ' test holds the entered value and vgl the stored one. An
+                                        ' empty entered or stored value counts as 0.
+                                        If Sportwerte(DS).Wert4 <> "" Then test = CInt(Sportwerte(DS).Wert4)
+                                        If CStr(DaGr_beste_Disziplinen.Item(4, i).Value) <> "" Then vgl = CInt(DaGr_beste_Disziplinen.Item(4, i).Value)
                                         If strOperator = ">" Then
                                             If test > vgl Then
                                                 DaGr_beste_Disziplinen.Item(4, i).Value = .Wert4
@@ -343,7 +341,7 @@ Partial Public Class frm_Dateneingabe
                                         lbl_Abnahmeort4.Text = .AbnahmeOrt4
                                     End If
                                     flag_Disziplin_gefunden = True
-                                    DaGr_beste_Disziplinen.Item(2, i).Value = strUrkunde(.byStufe4)
+                                    If updateWert = False Then DaGr_beste_Disziplinen.Item(2, i).Value = strUrkunde(.byStufe4)
                                     DaGr_beste_Disziplinen.Item(5, i).Value = .Abnahmedatum4
                                     DaGr_beste_Disziplinen.Item(6, i).Value = cbo_Prüfer.Text
                                     DaGr_beste_Disziplinen.Item(7, i).Value = .AbnahmeOrt4
@@ -394,4 +392,16 @@ Partial Public Class frm_Dateneingabe
         ' participants leaves it unchanged.
         strzwurkunde = strUrkunde(Sportwerte(DS).byStufe2)
     End Sub
+
+    ''' <summary>
+    ''' Vergleicht zwei Werte derselben Disziplin wie CompareTo: zuerst die führende Zahl
+    ''' ("9" &lt; "10", "9,80m" &lt; "10,20m"), bei gleicher Zahl Zeichen für Zeichen
+    ''' ("03min 10sec" &lt; "03min 20sec").
+    ''' </summary>
+    Friend Shared Function FuncWerte_vergleichen(ByVal Wert1 As String, ByVal Wert2 As String) As Integer
+        Dim Zahl1 As Double = Val(Replace(Wert1, ",", "."))
+        Dim Zahl2 As Double = Val(Replace(Wert2, ",", "."))
+        If Zahl1 <> Zahl2 Then Return Zahl1.CompareTo(Zahl2)
+        Return String.CompareOrdinal(Wert1, Wert2)
+    End Function
 End Class
