@@ -267,9 +267,12 @@ Partial Public Class frm_Dateneingabe
         Try
             streamWriter1 = My.Computer.FileSystem.OpenTextFileWriter(strPfad_Protokoll, False, System.Text.Encoding.Default)
         Catch ex
-            streamWriter1.Close()
-            streamWriter1 = My.Computer.FileSystem.OpenTextFileWriter(strPfad_Protokoll, False, System.Text.Encoding.Default)
+            MessageBox.Show(ex.Message, strPI, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ProgBar1.Visible = False
+            lbl_Info_Aktion.Visible = False
+            Exit Sub
         End Try
+        Try
         streamWriter1.WriteLine("weitere Prüfungen")
         streamWriter1.WriteLine()
 
@@ -564,11 +567,11 @@ Partial Public Class frm_Dateneingabe
                         If Len(.Titel) < 2 Then .Titel = "" 'fehlerhafter Eintrag wird gelöscht
 
                         'Schwimmnachweis löschen
-                        If .intAlter = 18 And .dtSchwimmnachweis_am.Year <> 1 Then
+                        If CInt(DSA.akt_Jahr - CInt(.dtGeburt.ToString.Substring(6, 4))) = 18 And .dtSchwimmnachweis_am.Year <> 1 Then
                             ' Reached only when a proof date is set; year 1 is the empty default
                             ' date. At age 18 a swim proof dated before the current year is
                             ' revoked.
-                            If .intAlter = 18 And .dtSchwimmnachweis_am.Year < DSA.akt_Jahr Then
+                            If CInt(DSA.akt_Jahr - CInt(.dtGeburt.ToString.Substring(6, 4))) = 18 And .dtSchwimmnachweis_am.Year < DSA.akt_Jahr Then
                                 .bySchwimmnachweisOK = 0
                                 .intSchwimmnachweis_bis = 0
                                 .Schwimmnachweis_Art = ""
@@ -855,9 +858,11 @@ Partial Public Class frm_Dateneingabe
             Next
 
         End If
-        ' One writer collects both the further checks and the level checks, so they share one
-        ' protocol file.
-        streamWriter1.Close()
+        Finally
+            ' One writer collects both the further checks and the level checks, so they share one
+            ' protocol file.
+            streamWriter1.Close()
+        End Try
 
         ' The heading is always built, but the message is shown only when pk or anzahl is above
         ' zero.
