@@ -11,6 +11,7 @@ Partial Public Class frm_Dateneingabe
     ''' </summary>
     Public Shared Function Func_Punkte_BJS_Beh_mtr(Meter As Double, Wettkampf As String) As Double
         Dim GS As Byte = Start.Erwerber(Start.DS).byGeschlecht
+        Dim Eingabe As Double = Meter
         ' Contains is case-sensitive and the branches are tested in order. "Kugelstossen" is
         ' caught here, and every name containing lowercase "ball" goes to the next branch.
         ' "Standweitsprung" has a lowercase "w", so it matches no branch and is returned unscaled.
@@ -175,8 +176,8 @@ Partial Public Class frm_Dateneingabe
             End Select
         End If
 
-        ' Only an exact product of 9999 is reset to 0.
-        If Meter = 9999 Then Meter = 0
+        ' A distance scaled by the factor 9999 is reset to 0.
+        If Meter = Eingabe * 9999 Then Meter = 0
 
         Func_Punkte_BJS_Beh_mtr = Meter
     End Function
