@@ -117,6 +117,7 @@ Partial Public Class frm_Dateneingabe
         ' missing file makes Image.FromFile throw.
         Dim da As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Gutachten_Behindert.jpg")
         e.Graphics.DrawImage(da, ziel)
+        da.Dispose()
 
         With Erwerber(DS)
             e.Graphics.DrawString(Kundendaten.Organisation, pr.Font9, pr.FColor, 10, 5)
@@ -190,7 +191,7 @@ Partial Public Class frm_Dateneingabe
                         Case "Vorname"
                             If UCase(Erwerber(i).Vorname.Substring(0, 1)) <> fm Then
                                 ' Abschnitt anfügen, da Vorname beginnt mit neuem Anfangsbuchstaben
-                                fm = Erwerber(i).Vorname.Substring(0, 1)
+                                fm = UCase(Erwerber(i).Vorname.Substring(0, 1))
                                 e.Graphics.DrawString(fm, pr.Font10B, pr.FColor, PX + 30, PY + 2)
                                 PY += 5
                             End If
@@ -206,8 +207,8 @@ Partial Public Class frm_Dateneingabe
                         .DrawString(Erwerber(i).AK, pr.Font8, pr.FColor, PX + 52, PY + 2)
                         .DrawString(Erwerber(i).dtGeburt.ToString("d") & " /" & Erwerber(i).intAlter, pr.Font8, pr.FColor, PX + 65, PY + 2)
                         strSparte = Erwerber(i).Sparte
-                        ' A Sparte containing "ohne" is printed as an empty field.
-                        If strSparte.Contains("ohne") Then strSparte = ""
+                        ' A Sparte containing "ohne" (any case) is printed as an empty field.
+                        If UCase(strSparte).Contains("OHNE") Then strSparte = ""
                         .DrawString(strSparte, pr.Font8, pr.FColor, PX + 85, PY + 2)
                         strBd = "" : If Erwerber(i).byFamilie > 0 Then strBd = Erwerber(i).byFamilie.ToString
                         .DrawString(strBd, pr.Font8B, pr.FColor, PX + 118, PY + 2)
@@ -287,7 +288,7 @@ Partial Public Class frm_Dateneingabe
                         Case "Vorname"
                             If UCase(Erwerber(i).Vorname.Substring(0, 1)) <> fp Then
                                 ' Abschnitt anfügen, da Vorname beginnt mit neuem Anfangsbuchstaben
-                                fp = Erwerber(i).Vorname.Substring(0, 1)
+                                fp = UCase(Erwerber(i).Vorname.Substring(0, 1))
                                 e.Graphics.DrawString(fp, pr.Font10B, pr.FColor, PX + 40, PY + 2)
                                 PY += 5
                             End If
@@ -305,6 +306,7 @@ Partial Public Class frm_Dateneingabe
                             Dim da As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Fotoverbot.png")
                             Dim ziel As New Rectangle(PX + 50, PY + 2, 6, 6)
                             e.Graphics.DrawImage(da, ziel)
+                            da.Dispose()
                         End If
 
                         e.Graphics.DrawString(.Nachname & ", " & .Vorname, pr.Font8, pr.FColor, PX + 2, PY + 2)
@@ -316,14 +318,14 @@ Partial Public Class frm_Dateneingabe
                         strBd = "" : If Erwerber(i).byFamilie > 0 Then strBd = .byFamilie.ToString
                         e.Graphics.DrawString(strBd, pr.Font8B, pr.FColor, PX + 130, PY + 2)
                         strSparte = .Sparte
-                        If strSparte.Contains("ohne") Then strSparte = ""
+                        If UCase(strSparte).Contains("OHNE") Then strSparte = ""
                         e.Graphics.DrawString(strSparte, pr.Font8, pr.FColor, PX + 137, PY + 2)
                         strBd = .Gruppe1
-                        If strBd.Contains("ohne") Then strBd = ""
+                        If UCase(strBd).Contains("OHNE") Then strBd = ""
 
                         e.Graphics.DrawString(strBd, pr.Font8, pr.FColor, PX + 198, PY + 2)
                         strBd = .Gruppe2
-                        If strBd.Contains("ohne") Then strBd = ""
+                        If UCase(strBd).Contains("OHNE") Then strBd = ""
 
                         e.Graphics.DrawString(strBd, pr.Font8, pr.FColor, PX + 198, PY + 6)
                         If .flag_Gast = True Then
@@ -495,7 +497,7 @@ Partial Public Class frm_Dateneingabe
                 .DrawString(strUrkAbk(Sportwerte(n).byStufe1), pr.Font8, pr.FColor, PX + 125, PY + 4)
                 strNN = Sportwerte(n).Disziplin1
                 ' Sonderb Turnen
-                If strNN.Contains("Turnen") Then strNN = strNN.Substring(0, 12)
+                If strNN.Contains("Turnen") Then strNN = strNN.Substring(0, Math.Min(12, strNN.Length))
 
                 If Len(strNN) > NN_Kürzungslänge Then
                     .DrawString(strNN, pr.Font6, pr.FColor, PX + 130, PY + 2)
@@ -509,7 +511,7 @@ Partial Public Class frm_Dateneingabe
                 ' Disziplin 2 und Zeit 2 in Listenausdruck
                 strNN = Sportwerte(n).Disziplin2
                 ' Sonderb Turnen
-                If strNN.Contains("Turnen") Then strNN = strNN.Substring(0, 12)
+                If strNN.Contains("Turnen") Then strNN = strNN.Substring(0, Math.Min(12, strNN.Length))
 
                 ' Discipline columns are 36 mm apart, at PX + 130, 166, 202 and 238, with the
                 ' level abbreviation 5 mm to the left.
@@ -523,7 +525,7 @@ Partial Public Class frm_Dateneingabe
                 ' Zeit3
                 strNN = Sportwerte(n).Disziplin3
                 ' Sonderb Turnen
-                If strNN.Contains("Turnen") Then strNN = strNN.Substring(0, 12)
+                If strNN.Contains("Turnen") Then strNN = strNN.Substring(0, Math.Min(12, strNN.Length))
 
                 .DrawString(strUrkAbk(Sportwerte(n).byStufe3), pr.Font8, pr.FColor, PX + 197, PY + 4)
                 If Len(strNN) > NN_Kürzungslänge Then
@@ -536,7 +538,7 @@ Partial Public Class frm_Dateneingabe
                 ' Zeit4
                 strNN = Sportwerte(n).Disziplin4
                 ' Sonderb Turnen
-                If strNN.Contains("Turnen") Then strNN = strNN.Substring(0, 12)
+                If strNN.Contains("Turnen") Then strNN = strNN.Substring(0, Math.Min(12, strNN.Length))
 
                 .DrawString(strUrkAbk(Sportwerte(n).byStufe4), pr.Font8, pr.FColor, PX + 233, PY + 4)
                 If Len(strNN) > NN_Kürzungslänge Then
