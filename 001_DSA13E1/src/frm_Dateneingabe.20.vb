@@ -145,12 +145,12 @@ Partial Public Class frm_Dateneingabe
                 Case "60m Lauf Hürden"
                     dMeter = 60.0
                     dWert = Replace(Ergebnis, "sec", "", 1, -1, CompareMethod.Binary)
-                    Faktor(Gehrie) = 20.5173
-                    Zielwert(Gehrie) = 15.5
-                    Exponent(Gehrie) = 1.92
-                    Faktor(Frau) = 20.0479
-                    Zielwert(Frau) = 17
-                    Exponent(Frau) = 1.835
+                    Faktor(Gehrie) = 20.0479
+                    Zielwert(Gehrie) = 17
+                    Exponent(Gehrie) = 1.835
+                    Faktor(Frau) = 20.5173
+                    Zielwert(Frau) = 15.5
+                    Exponent(Frau) = 1.92
                 Case "100m Lauf Hürden"
                     dMeter = 100.0
                     dWert = Replace(Ergebnis, "sec", "", 1, -1, CompareMethod.Binary)
@@ -409,6 +409,7 @@ Partial Public Class frm_Dateneingabe
 
         End If
 
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog
         With PrintPreviewDialog1
 
@@ -675,6 +676,7 @@ Partial Public Class frm_Dateneingabe
             .DefaultPageSettings.Landscape = False
         End With
 
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog
         With PrintPreviewDialog1
             .Size = New Size(PrintviewWidth, printviewHeight)
