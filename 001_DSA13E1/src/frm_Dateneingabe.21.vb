@@ -65,6 +65,7 @@ Partial Public Class frm_Dateneingabe
                 Dim oImage As Image = Image.FromFile(cpfad)
                 Dim oRect As New Rectangle(CInt(PX + 90), CInt(PY - 12), 10, 10)
                 e.Graphics.DrawImage(oImage, oRect)
+                oImage.Dispose()
             End If
 
             strSportART = UCase(Erwerber(DS).Sparte)
@@ -226,6 +227,7 @@ Partial Public Class frm_Dateneingabe
 
 
         'DRUCKVORSCHAU
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog()
         With PrintPreviewDialog1
             .Size = New Size(PrintviewWidth, printviewHeight)
@@ -383,6 +385,11 @@ Partial Public Class frm_Dateneingabe
 
             e.HasMorePages = False
 
+            font8.Dispose()
+            font10.Dispose()
+            font12.Dispose()
+            font14.Dispose()
+
             ' The print date is stored only for real printing; rendering for the preview runs with
             ' IsPreview set. The date uses the current culture's short date format.
             If PD.PrintController.IsPreview = False Then
@@ -471,7 +478,7 @@ Partial Public Class frm_Dateneingabe
                 Next
 
                 'Liste beginnt erst zeilenweit nach den Fettgedruckten
-                If Not Einstellungen.flag_Bundesjugendspiele_Druck_allePlätze Then
+                If Einstellungen.flag_Bundesjugendspiele_Druck_allePlätze Then
                     Dim j As Integer
                     For j = 1 To byAnzahl_MK
                         'Berücksichtigen, daß MK(1 - 3) nur aufgedruckt werden soll, wenn eine Sportart dort beschrieben ist
@@ -495,6 +502,11 @@ Partial Public Class frm_Dateneingabe
             End If
 
             e.HasMorePages = False
+
+            font8.Dispose()
+            font10.Dispose()
+            font12.Dispose()
+            font14.Dispose()
 
             If PD.PrintController.IsPreview = False Then
                 BJS_Urkunde_gedruckt(DS) = Date.Now.ToShortDateString
@@ -658,7 +670,7 @@ Partial Public Class frm_Dateneingabe
                 If DSA.akt_Jahr >= 2017 Then
                     'Generation 'KIND' darf keinen Sportwert erhalten, falls Alter zu hoch
                     If .intAlter >= DSA.Fam_Alter_Generation_Kind Then
-                        If MessageBox.Show("Als Generation " & Chr(34) & "KIND" & Chr(34) & " muss das Alter <= " & CStr(DSA.Fam_Alter_Generation_Kind) & " sein" & lf2 & "Datensatz aus der Familie entfernen?", strPA, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
+                        If MessageBox.Show("Als Generation " & Chr(34) & "KIND" & Chr(34) & " muss das Alter < " & CStr(DSA.Fam_Alter_Generation_Kind) & " sein" & lf2 & "Datensatz aus der Familie entfernen?", strPA, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
                             ' Answering Yes removes the record from its family, and the families
                             ' are then checked again.
                             Erwerber(DS).byFamilie = 0
@@ -729,6 +741,7 @@ Partial Public Class frm_Dateneingabe
         End With
 
         'DRUCKVORSCHAU
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog()
         With PrintPreviewDialog1
             .Size = New Size(PrintviewWidth, printviewHeight)
