@@ -93,6 +93,8 @@ Partial Public Class frm_Dateneingabe
         grafx.DrawString("letztmalig:", pr.Font8B, pr.FColor, PX + 41, PY + 32)
         e.Graphics.DrawRectangle(PenU1, 49, 42, 20, 8)
         e.Graphics.DrawRectangle(PenU1, 69, 42, 110, 8)
+        PenU1.Dispose()
+        PenU2.Dispose()
 
 
         ' Behindertenklasse
@@ -111,6 +113,7 @@ Partial Public Class frm_Dateneingabe
             Dim bildkreuz As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Fotoverbot.png")
             Dim rectkreuz As New Rectangle(CInt(PX + 110), CInt(PY + 31), 10, 10)
             e.Graphics.DrawImage(bildkreuz, rectkreuz)
+            bildkreuz.Dispose()
         End If
 
         pr.LineH(170, 26, 210, e)
