@@ -116,8 +116,8 @@ Partial Public Class frm_Dateneingabe
             ProgBar2.Minimum = 0
             With ProgBar2
                 .Value = 0
-                ' This second assignment sets the final maximum, for example 25 entries gives 35.
-                .Maximum = byBJS_Daten + 10
+                ' This second assignment sets the final maximum to the last record index of the loop.
+                .Maximum = DSA.maxDimDaten
                 .Visible = True
             End With
 
@@ -192,9 +192,9 @@ Partial Public Class frm_Dateneingabe
                                             Dim strOperator As String = Start.strOperator
                                             Select Case strOperator
                                                 Case ">"
-                                                    If strBJS_Zeit_akt > .Wert1 Then checked = True
+                                                    If FuncWerte_vergleichen(strBJS_Zeit_akt, .Wert1) > 0 Then checked = True
                                                 Case "<"
-                                                    If strBJS_Zeit_akt < .Wert1 Then checked = True
+                                                    If FuncWerte_vergleichen(strBJS_Zeit_akt, .Wert1) < 0 Then checked = True
 
                                             End Select
                                         End If
@@ -220,9 +220,9 @@ Partial Public Class frm_Dateneingabe
                                             Dim strOperator As String = Start.strOperator
                                             Select Case strOperator
                                                 Case ">"
-                                                    If strBJS_Zeit_akt > .Wert2 Then checked = True
+                                                    If FuncWerte_vergleichen(strBJS_Zeit_akt, .Wert2) > 0 Then checked = True
                                                 Case "<"
-                                                    If strBJS_Zeit_akt < .Wert2 Then checked = True
+                                                    If FuncWerte_vergleichen(strBJS_Zeit_akt, .Wert2) < 0 Then checked = True
 
                                             End Select
                                         End If
@@ -249,9 +249,9 @@ Partial Public Class frm_Dateneingabe
                                             Dim strOperator As String = Start.strOperator
                                             Select Case strOperator
                                                 Case ">"
-                                                    If strBJS_Zeit_akt > .Wert3 Then checked = True
+                                                    If FuncWerte_vergleichen(strBJS_Zeit_akt, .Wert3) > 0 Then checked = True
                                                 Case "<"
-                                                    If strBJS_Zeit_akt < .Wert3 Then checked = True
+                                                    If FuncWerte_vergleichen(strBJS_Zeit_akt, .Wert3) < 0 Then checked = True
 
                                             End Select
                                         End If
@@ -278,9 +278,9 @@ Partial Public Class frm_Dateneingabe
                                             Dim strOperator As String = Start.strOperator
                                             Select Case strOperator
                                                 Case ">"
-                                                    If strBJS_Zeit_akt > .Wert4 Then checked = True
+                                                    If FuncWerte_vergleichen(strBJS_Zeit_akt, .Wert4) > 0 Then checked = True
                                                 Case "<"
-                                                    If strBJS_Zeit_akt < .Wert4 Then checked = True
+                                                    If FuncWerte_vergleichen(strBJS_Zeit_akt, .Wert4) < 0 Then checked = True
 
                                             End Select
                                         End If
