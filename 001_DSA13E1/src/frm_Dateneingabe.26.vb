@@ -10,7 +10,7 @@ Partial Public Class frm_Dateneingabe
         Dim Nachricht As String
         Dim Antwort1, Antwort4 As DialogResult
         Dim Antwort3 As MsgBoxResult
-        Dim DiszNr, I, k, n, zz, b, Z, aktDS, Ergebnis, Jahr, pr As Integer
+        Dim DiszNr, I, k, n, zz, b, Z, aktDS, Ergebnis, Jahr, pr, bz As Integer
         Dim byStufe As Byte
         Dim Bemerkung As Byte
         Dim strPrüfer, AktDatum, strOrt, strdisziplin, strGeburt, strWert As String
@@ -72,7 +72,8 @@ Partial Public Class frm_Dateneingabe
         strPrüfer = ""
         strOrt = ""
         strGeburt = ""
-        ' Holds at most 101 mappings, indices 0 to 100, and the payment pass searches all of them.
+        ' Starts with 101 slots and grows as mappings are added; the payment pass searches the
+        ' filled ones.
         ReDim Bezahltliste(100)
         eingabeDatei = Nothing
         BDatei = Nothing
@@ -118,9 +119,9 @@ Partial Public Class frm_Dateneingabe
                     ' tablet record 9003 to Erwerber(57), and the payment pass reuses the same
                     ' mapping.
                     If aktDS > 9000 Then       'wenn DS neu angelegt wird
-                        ' pr is the count of records created so far, and the search also visits
-                        ' slot pr itself.
-                        For k = 0 To pr           'Durchlauf durch neu angelegte DS
+                        ' bz is the count of mappings stored so far, and the search also visits
+                        ' slot bz itself.
+                        For k = 0 To bz           'Durchlauf durch neu angelegte DS
                             flag_neueDS = False
                             ' Val stops at the hyphen, so "9003-57" yields 9003. Empty slots yield
                             ' 0 and can never match a number above 9000.
@@ -131,6 +132,7 @@ Partial Public Class frm_Dateneingabe
                             End If
                         Next
                         If Not flag_neueDS Then     'wenn neue DS noch nicht angelegt wurde
+                            If bz >= UBound(Bezahltliste) Then ReDim Preserve Bezahltliste(bz + 1)
                             z_doppeltDS = True
                             For n = 0 To DSA.maxDimDaten
                                 With Erwerber(n)
@@ -148,7 +150,8 @@ Partial Public Class frm_Dateneingabe
                                         ' the mapping. Yes keeps searching, and unless a later
                                         ' match is refused, a new record is created below.
                                         If MessageBox.Show("Der Erwerber/in:" & lf2 & .Nachname & ", " & .Vorname & " geb: " & .dtGeburt & lf2 & "ist bereits vorhanden." & lf2 & "Trotzdem neu anlegen?", AktDatum, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = System.Windows.Forms.DialogResult.No Then
-                                            Bezahltliste(pr) = str1(0) & "-" & n
+                                            Bezahltliste(bz) = str1(0) & "-" & n
+                                            bz = bz + 1
                                             aktDS = n
                                             z_doppeltDS = False
                                             Exit For
@@ -184,12 +187,12 @@ Partial Public Class frm_Dateneingabe
                                             End If
                                             .AK = ClassDSA.StrAK_feststellen(.byAK, .byGeschlecht)          'Geschlecht hinzufügen
                                             Protokolldatei_neueDS.WriteLine("Neu: DS Nr.: " & zz & " " & .Nachname & ", " & .Vorname & " " & .dtGeburt)
-                                            ' The mapping is stored at slot pr before pr is
-                                            ' incremented, so the first created record lands in
-                                            ' slot 0.
-                                            Bezahltliste(pr) = str1(0) & "-" & zz
+                                            ' The mapping is stored at slot bz before bz is
+                                            ' incremented.
+                                            Bezahltliste(bz) = str1(0) & "-" & zz
                                             .byaktiv = 1
                                             pr = pr + 1
+                                            bz = bz + 1
                                             aktDS = zz
 
                                             Exit For
@@ -210,9 +213,8 @@ Partial Public Class frm_Dateneingabe
                             strGeburt = str1(3).Substring(0, 6)
                             strPrüfer = str1(4)
                             strOrt = str1(5)
-                            ' strdisziplin is assigned only further down, so here it still holds
-                            ' the discipline of the previous row. On the first row it is empty.
-                            If strdisziplin.Contains("Schw") And DSA.Schwimmort <> "" Then
+                            ' The discipline name is looked up from the current row's number.
+                            If Disziplinname_suchen(DiszNr).Contains("Schw") And DSA.Schwimmort <> "" Then
                                 strOrt = DSA.Schwimmort
                             End If
                             If strOrt = "" Then              'wenn kein Ort angegeben ist
@@ -273,9 +275,9 @@ Partial Public Class frm_Dateneingabe
                                                 If .Disziplin1 = strdisziplin And Not flag_Disziplin_erfüllt Then
                                                     Select Case strOperator        'Operator suchen
                                                         Case ">"
-                                                            If strWert > .Wert1 Then flag_Disziplin_erfüllt = True
+                                                            If FuncWerte_vergleichen(strWert, .Wert1) > 0 Then flag_Disziplin_erfüllt = True
                                                         Case "<"
-                                                            If strWert < .Wert1 Then flag_Disziplin_erfüllt = True
+                                                            If FuncWerte_vergleichen(strWert, .Wert1) < 0 Then flag_Disziplin_erfüllt = True
                                                     End Select
                                                 End If
                                                 ' lgNeu counts every stored improvement, including
@@ -307,9 +309,9 @@ Partial Public Class frm_Dateneingabe
                                                             flag_Disziplin_gefunden = True  'DS und Disziplin sind schon vorhanden
                                                             Select Case strOperator        'Operator suchen
                                                                 Case ">"
-                                                                    If strWert > DaGr_beste_Disziplinen.Item(4, k).Value.ToString Then flag_Disziplin_erfüllt = True
+                                                                    If FuncWerte_vergleichen(strWert, DaGr_beste_Disziplinen.Item(4, k).Value.ToString) > 0 Then flag_Disziplin_erfüllt = True
                                                                 Case "<"
-                                                                    If strWert < DaGr_beste_Disziplinen.Item(4, k).Value.ToString Then flag_Disziplin_erfüllt = True
+                                                                    If FuncWerte_vergleichen(strWert, DaGr_beste_Disziplinen.Item(4, k).Value.ToString) < 0 Then flag_Disziplin_erfüllt = True
                                                             End Select
 
                                                             If flag_Disziplin_erfüllt Then      'wenn Disziplin nach Datenquelle besser ist, dann neu eintragen
@@ -362,9 +364,9 @@ Partial Public Class frm_Dateneingabe
                                                 If .Disziplin2 = strdisziplin And Not flag_Disziplin_erfüllt Then
                                                     Select Case strOperator        'Operator suchen
                                                         Case ">"
-                                                            If strWert > .Wert2 Then flag_Disziplin_erfüllt = True
+                                                            If FuncWerte_vergleichen(strWert, .Wert2) > 0 Then flag_Disziplin_erfüllt = True
                                                         Case "<"
-                                                            If strWert < .Wert2 Then flag_Disziplin_erfüllt = True
+                                                            If FuncWerte_vergleichen(strWert, .Wert2) < 0 Then flag_Disziplin_erfüllt = True
                                                     End Select
                                                 End If
                                                 If flag_Disziplin_erfüllt Then
@@ -390,9 +392,9 @@ Partial Public Class frm_Dateneingabe
                                                             flag_Disziplin_gefunden = True  'DS und Disziplin sind schon vorhanden
                                                             Select Case strOperator        'Operator suchen
                                                                 Case ">"
-                                                                    If strWert > DaGr_beste_Disziplinen.Item(4, k).Value.ToString Then flag_Disziplin_erfüllt = True
+                                                                    If FuncWerte_vergleichen(strWert, DaGr_beste_Disziplinen.Item(4, k).Value.ToString) > 0 Then flag_Disziplin_erfüllt = True
                                                                 Case "<"
-                                                                    If strWert < DaGr_beste_Disziplinen.Item(4, k).Value.ToString Then flag_Disziplin_erfüllt = True
+                                                                    If FuncWerte_vergleichen(strWert, DaGr_beste_Disziplinen.Item(4, k).Value.ToString) < 0 Then flag_Disziplin_erfüllt = True
                                                             End Select
 
                                                             If flag_Disziplin_erfüllt Then      'wenn Disziplin nach Datenquelle besser ist, dann neu eintragen
@@ -421,9 +423,9 @@ Partial Public Class frm_Dateneingabe
                                                 If .Disziplin3 = strdisziplin And Not flag_Disziplin_erfüllt Then
                                                     Select Case strOperator        'Operator suchen
                                                         Case ">"
-                                                            If strWert > .Wert3 Then flag_Disziplin_erfüllt = True
+                                                            If FuncWerte_vergleichen(strWert, .Wert3) > 0 Then flag_Disziplin_erfüllt = True
                                                         Case "<"
-                                                            If strWert < .Wert3 Then flag_Disziplin_erfüllt = True
+                                                            If FuncWerte_vergleichen(strWert, .Wert3) < 0 Then flag_Disziplin_erfüllt = True
                                                     End Select
                                                 End If
                                                 If flag_Disziplin_erfüllt Then
@@ -449,9 +451,9 @@ Partial Public Class frm_Dateneingabe
                                                             flag_Disziplin_gefunden = True  'DS und Disziplin sind schon vorhanden
                                                             Select Case strOperator        'Operator suchen
                                                                 Case ">"
-                                                                    If strWert > DaGr_beste_Disziplinen.Item(4, k).Value.ToString Then flag_Disziplin_erfüllt = True
+                                                                    If FuncWerte_vergleichen(strWert, DaGr_beste_Disziplinen.Item(4, k).Value.ToString) > 0 Then flag_Disziplin_erfüllt = True
                                                                 Case "<"
-                                                                    If strWert < DaGr_beste_Disziplinen.Item(4, k).Value.ToString Then flag_Disziplin_erfüllt = True
+                                                                    If FuncWerte_vergleichen(strWert, DaGr_beste_Disziplinen.Item(4, k).Value.ToString) < 0 Then flag_Disziplin_erfüllt = True
                                                             End Select
 
                                                             If flag_Disziplin_erfüllt Then      'wenn Disziplin nach Datenquelle besser ist, dann neu eintragen
@@ -468,7 +470,7 @@ Partial Public Class frm_Dateneingabe
                                                         DaGr_beste_Disziplinen.Rows.Add(aktDS, BJS_Gruppe, strUrkunde(byStufe), strdisziplin, strWert, strGeburt, strPrüfer, strOrt)
                                                         lgneueDisziplinen += 1       'Zähler
                                                         flag_Disziplin_erfüllt = True
-                                                        If strdisziplin.Contains("Schwimmen") Then     'Schwimmnachweis eintragen
+                                                        If strdisziplin.Contains("Schwimmen") And byStufe > 0 Then     'Schwimmnachweis eintragen
                                                             Erwerber(aktDS).Schwimmnachweis_Art = "DSA*" & strdisziplin & "*" & strWert & "*" & strPrüfer 'Schwimmnachweis Vermerk
                                                             Erwerber(aktDS).bySchwimmnachweisOK = 1
                                                             Erwerber(aktDS).dtSchwimmnachweis_am = CDate(strGeburt & DSA.akt_Jahr)
@@ -490,9 +492,9 @@ Partial Public Class frm_Dateneingabe
                                                 If .Disziplin4 = strdisziplin And Not flag_Disziplin_erfüllt Then
                                                     Select Case strOperator        'Operator suchen
                                                         Case ">"
-                                                            If strWert > .Wert4 Then flag_Disziplin_erfüllt = True
+                                                            If FuncWerte_vergleichen(strWert, .Wert4) > 0 Then flag_Disziplin_erfüllt = True
                                                         Case "<"
-                                                            If strWert < .Wert4 Then flag_Disziplin_erfüllt = True
+                                                            If FuncWerte_vergleichen(strWert, .Wert4) < 0 Then flag_Disziplin_erfüllt = True
                                                     End Select
                                                 End If
                                                 If flag_Disziplin_erfüllt Then
@@ -518,9 +520,9 @@ Partial Public Class frm_Dateneingabe
                                                             flag_Disziplin_gefunden = True  'DS und Disziplin sind schon vorhanden
                                                             Select Case strOperator        'Operator suchen
                                                                 Case ">"
-                                                                    If strWert > DaGr_beste_Disziplinen.Item(4, k).Value.ToString Then flag_Disziplin_erfüllt = True
+                                                                    If FuncWerte_vergleichen(strWert, DaGr_beste_Disziplinen.Item(4, k).Value.ToString) > 0 Then flag_Disziplin_erfüllt = True
                                                                 Case "<"
-                                                                    If strWert < DaGr_beste_Disziplinen.Item(4, k).Value.ToString Then flag_Disziplin_erfüllt = True
+                                                                    If FuncWerte_vergleichen(strWert, DaGr_beste_Disziplinen.Item(4, k).Value.ToString) < 0 Then flag_Disziplin_erfüllt = True
                                                             End Select
 
                                                             If flag_Disziplin_erfüllt Then      'wenn Disziplin nach Datenquelle besser ist, dann neu eintragen
@@ -590,7 +592,7 @@ Partial Public Class frm_Dateneingabe
                     ' Tablet record numbers are translated with the mapping built in the first
                     ' pass.
                     If aktDS > 9000 Then
-                        For b = 0 To 100
+                        For b = 0 To bz - 1
                             Dim str2() As String
                             str2 = Split(Bezahltliste(b), "-")
                             If CDbl(str2(0)) = aktDS Then
@@ -598,6 +600,7 @@ Partial Public Class frm_Dateneingabe
                                 Exit For
                             End If
                         Next
+                        If aktDS > 9000 Then Continue While
                     End If
                     ' A "-" in field 2 marks the record unpaid, and the paid date is reset to the
                     ' minimum Date value. Any other text is taken as the paid date.
@@ -679,5 +682,12 @@ Partial Public Class frm_Dateneingabe
         btn_zurück.PerformClick()
 
     End Sub
+
+    Private Function Disziplinname_suchen(ByVal Nr As Integer) As String
+        For x As Integer = 0 To 80
+            If intDisziplinNr(2, x) = Nr Then Return CStr(strSportDisziplin(2, x))
+        Next
+        Return ""
+    End Function
 
 End Class
