@@ -464,12 +464,11 @@ Partial Public Class frm_Dateneingabe
                         PY = PY + 5
                     End If
                 End If
-                ' The guest fee row is printed whenever the fee is set, but it enters the total
-                ' only if something else was charged, or when byAK is below 7 with the youth-free
-                ' flag and a zero total. Example: Urkunde_Erw 5.00 plus fee 2.00 gives 7.00; with
-                ' nothing else charged and byAK 7 or more, the row shows 2.00 while the total
-                ' stays 0.00.
-                If .flag_Gast = True And DSA.Pauschale_Gäste_erw > 0 Then ' Vereinbeitrag   berechnen
+                ' The guest fee row is printed and enters the total only if something else was
+                ' charged, or when byAK is below 7 with the youth-free flag and a zero total.
+                ' Example: Urkunde_Erw 5.00 plus fee 2.00 gives 7.00; with nothing else charged
+                ' and byAK 7 or more, no fee row is printed and the total stays 0.00.
+                If .flag_Gast = True And DSA.Pauschale_Gäste_erw > 0 And (Summe > 0 Or (.byAK < 7 And DSA.flag_Jugend_Kostenfrei_LSB = True)) Then ' Vereinbeitrag   berechnen
                     e.Graphics.DrawString("Unkostenbeitrag für Gäste:", pr.Font10B, pr.FColor, PX + 40, PY)
                     pr.Right(Format(DSA.Pauschale_Gäste_erw, "#0.00 €"), P_Artikel, PY, pr.Font12B, e) 'Preis für Vereinspauschale
                     If Summe > 0 Then
