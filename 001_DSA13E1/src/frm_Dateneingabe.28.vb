@@ -132,6 +132,7 @@ Partial Public Class frm_Dateneingabe
 
         DaGr_BJS.Visible = False
         Dim j As Integer
+        Dim DS_vorher As Integer = DS
 
         For DSNr As Integer = 0 To DSA.maxDimDaten
             ' Records whose Nachname is "|" are skipped.
@@ -145,8 +146,7 @@ Partial Public Class frm_Dateneingabe
                             End If
                         Next
                         ' This loop overwrites the shared DS for every record. Afterwards DS
-                        ' points at the last record processed, not at the one selected before the
-                        ' menu was used.
+                        ' is set back to the record selected before the menu was used.
                         DS = DSNr
                         GridBJS_füllen()
                     End If
@@ -154,6 +154,8 @@ Partial Public Class frm_Dateneingabe
             End If
         Next
         ClassDSA.Sportwerte_BJS_speichern()
+        DS = DS_vorher
+        GridBJS_füllen()
         DaGr_BJS.Visible = True
         MsgBox("Funktion beendet")
     End Sub
