@@ -12,7 +12,7 @@ Partial Public Class frm_Dateneingabe
 
         ' Row index -1 is the header row, which has no data cell to read. All move buttons stay
         ' disabled after the reset above.
-        If e.RowIndex = -1 Then
+        If e.RowIndex = -1 OrElse e.ColumnIndex = -1 Then
             DaGr_Sparte.ClearSelection()
             Exit Sub
         End If
@@ -41,7 +41,7 @@ Partial Public Class frm_Dateneingabe
         DaGr_Sparte.ClearSelection()
         DaGr_Gruppe2.ClearSelection()
         UmOrganisieren_Reset()
-        If e.RowIndex = -1 Then
+        If e.RowIndex = -1 OrElse e.ColumnIndex = -1 Then
             DaGr_Gruppe1.ClearSelection()
             Exit Sub
         End If
@@ -67,7 +67,7 @@ Partial Public Class frm_Dateneingabe
         UmOrganisieren_Reset()
         DaGr_Gruppe1.ClearSelection()
         DaGr_Sparte.ClearSelection()
-        If e.RowIndex = -1 Then
+        If e.RowIndex = -1 OrElse e.ColumnIndex = -1 Then
             DaGr_Gruppe2.ClearSelection()
             Exit Sub
         End If
