@@ -442,8 +442,8 @@ Partial Public Class frm_Dateneingabe
 
                 With Erwerber(iErg)
 
-                    If File.Exists(Pfad & "/Daten/Historie/DS_" & ZielHistorieNr & ".txt") Then
-                        File.Copy(Pfad & "/Daten/Historie/DS_" & ZielHistorieNr & ".txt", ProgVariablen.PfadHistorie & "DS_" & iErg & ".txt", True)
+                    If File.Exists(Auswahl & "Historie\DS_" & ZielHistorieNr & ".txt") Then
+                        File.Copy(Auswahl & "Historie\DS_" & ZielHistorieNr & ".txt", ProgVariablen.PfadHistorie & "DS_" & iErg & ".txt", True)
                     End If
 
                     .byaktiv = 1 ' 1, da die DS ja einzulesende ist.
