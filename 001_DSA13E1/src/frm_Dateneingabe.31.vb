@@ -170,14 +170,21 @@ Partial Public Class frm_Dateneingabe
                         ' entirely. They change no values and are not counted.
                         If juhu = True Then
                             ' DS-Nummer feststellen
+                            Dim disziplinGefunden As Boolean = False
                             For x = 0 To 80
                                 If DS_Name = strSportDisziplin(2, x) Then
                                     disziplinNummer = intDisziplinNr(2, x)
                                     DS = DS_Nr
                                     ClassDSA.Daten_Disziplin_setzen(DS_Name)
+                                    disziplinGefunden = True
                                     Exit For
                                 End If
                             Next
+                            If Not disziplinGefunden Then
+                                f_fehltDisziplin += 1
+                                Protokoll_DS.WriteLine(DS_Nr & ";" & DS_Name)
+                                Continue While
+                            End If
                             ' The hundreds digit of the discipline number selects group 1 to 4
                             ' for the club badge. Numbers outside these four ranges skip this
                             ' call.
@@ -222,11 +229,11 @@ Partial Public Class frm_Dateneingabe
                                             ' operator never updates.
                                             Select Case strOperator
                                                 Case ">"
-                                                    If Wert > Sportwerte(DS_Nr).Wert1 Then
+                                                    If FuncWerte_vergleichen(Wert, Sportwerte(DS_Nr).Wert1) > 0 Then
                                                         flag_Update = True
                                                     End If
                                                 Case "<"
-                                                    If Wert < Sportwerte(DS_Nr).Wert1 Then
+                                                    If FuncWerte_vergleichen(Wert, Sportwerte(DS_Nr).Wert1) < 0 Then
                                                         flag_Update = True
                                                     End If
                                             End Select
@@ -273,13 +280,13 @@ Partial Public Class frm_Dateneingabe
 
                                                         Case ">"
                                                             ' Zeit1 > zeit2 ist schlechter
-                                                            If Wert > DaGr_beste_Disziplinen.Item(4, z0).Value.ToString Then
+                                                            If FuncWerte_vergleichen(Wert, DaGr_beste_Disziplinen.Item(4, z0).Value.ToString) > 0 Then
                                                                 flag_Update = True
                                                             End If
 
                                                         Case "<"
                                                             ' Zeit1 < zeit2 ist besser
-                                                            If Wert < DaGr_beste_Disziplinen.Item(4, z0).Value.ToString Then
+                                                            If FuncWerte_vergleichen(Wert, DaGr_beste_Disziplinen.Item(4, z0).Value.ToString) < 0 Then
                                                                 flag_Update = True
                                                             End If
                                                     End Select
@@ -348,11 +355,11 @@ Partial Public Class frm_Dateneingabe
                                         If Sportwerte(DS_Nr).Disziplin2 = DS_Name And Not flag_Update Then
                                             Select Case strOperator
                                                 Case ">"
-                                                    If Wert > Sportwerte(DS_Nr).Wert2 Then
+                                                    If FuncWerte_vergleichen(Wert, Sportwerte(DS_Nr).Wert2) > 0 Then
                                                         flag_Update = True
                                                     End If
                                                 Case "<"
-                                                    If Wert < Sportwerte(DS_Nr).Wert2 Then
+                                                    If FuncWerte_vergleichen(Wert, Sportwerte(DS_Nr).Wert2) < 0 Then
                                                         flag_Update = True
                                                     End If
                                             End Select
@@ -385,13 +392,13 @@ Partial Public Class frm_Dateneingabe
                                                     Select Case strOperator
                                                         Case ">"
                                                             ' Zeit1 > zeit2 ist schlechter
-                                                            If Wert > DaGr_beste_Disziplinen.Item(4, z0).Value.ToString Then
+                                                            If FuncWerte_vergleichen(Wert, DaGr_beste_Disziplinen.Item(4, z0).Value.ToString) > 0 Then
                                                                 flag_Update = True
                                                             End If
 
                                                         Case "<"
                                                             ' Zeit1 < zeit2 ist besser
-                                                            If Wert < DaGr_beste_Disziplinen.Item(4, z0).Value.ToString Then
+                                                            If FuncWerte_vergleichen(Wert, DaGr_beste_Disziplinen.Item(4, z0).Value.ToString) < 0 Then
                                                                 flag_Update = True
                                                             End If
                                                     End Select
@@ -438,11 +445,11 @@ Partial Public Class frm_Dateneingabe
                                         If Sportwerte(DS_Nr).Disziplin3 = DS_Name And Not flag_Update Then
                                             Select Case strOperator
                                                 Case ">"
-                                                    If Wert > Sportwerte(DS_Nr).Wert3 Then
+                                                    If FuncWerte_vergleichen(Wert, Sportwerte(DS_Nr).Wert3) > 0 Then
                                                         flag_Update = True
                                                     End If
                                                 Case "<"
-                                                    If Wert < Sportwerte(DS_Nr).Wert3 Then
+                                                    If FuncWerte_vergleichen(Wert, Sportwerte(DS_Nr).Wert3) < 0 Then
                                                         flag_Update = True
                                                     End If
                                             End Select
@@ -473,13 +480,13 @@ Partial Public Class frm_Dateneingabe
                                                     Select Case strOperator
                                                         Case ">"
                                                             ' Zeit1 > zeit2 ist schlechter
-                                                            If Wert > DaGr_beste_Disziplinen.Item(4, z0).Value.ToString Then
+                                                            If FuncWerte_vergleichen(Wert, DaGr_beste_Disziplinen.Item(4, z0).Value.ToString) > 0 Then
                                                                 flag_Update = True
                                                             End If
 
                                                         Case "<"
                                                             ' Zeit1 < zeit2 ist besser
-                                                            If Wert < DaGr_beste_Disziplinen.Item(4, z0).Value.ToString Then
+                                                            If FuncWerte_vergleichen(Wert, DaGr_beste_Disziplinen.Item(4, z0).Value.ToString) < 0 Then
                                                                 flag_Update = True
                                                             End If
                                                     End Select
@@ -534,11 +541,11 @@ Partial Public Class frm_Dateneingabe
                                         If Sportwerte(DS_Nr).Disziplin4 = DS_Name And Not flag_Update Then
                                             Select Case strOperator
                                                 Case ">"
-                                                    If Wert > Sportwerte(DS_Nr).Wert4 Then
+                                                    If FuncWerte_vergleichen(Wert, Sportwerte(DS_Nr).Wert4) > 0 Then
                                                         flag_Update = True
                                                     End If
                                                 Case "<"
-                                                    If Wert < Sportwerte(DS_Nr).Wert4 Then
+                                                    If FuncWerte_vergleichen(Wert, Sportwerte(DS_Nr).Wert4) < 0 Then
                                                         flag_Update = True
                                                     End If
                                             End Select
@@ -573,13 +580,13 @@ Partial Public Class frm_Dateneingabe
                                                     Select Case strOperator
                                                         Case ">"
                                                             ' Zeit1 > zeit2 ist schlechter
-                                                            If Wert > DaGr_beste_Disziplinen.Item(4, z0).Value.ToString Then
+                                                            If FuncWerte_vergleichen(Wert, DaGr_beste_Disziplinen.Item(4, z0).Value.ToString) > 0 Then
                                                                 flag_Update = True
                                                             End If
 
                                                         Case "<"
                                                             ' Zeit1 < zeit2 ist besser
-                                                            If Wert < DaGr_beste_Disziplinen.Item(4, z0).Value.ToString Then
+                                                            If FuncWerte_vergleichen(Wert, DaGr_beste_Disziplinen.Item(4, z0).Value.ToString) < 0 Then
                                                                 flag_Update = True
                                                             End If
                                                     End Select
@@ -681,10 +688,10 @@ Partial Public Class frm_Dateneingabe
             Beep()
             MsgBox(txt, MsgBoxStyle.Critical, "Fehler...")
         Finally
-            Dateieinlesen.Close()
-            Abnehmerliste.Close()
-            Protokoll_DS.Close()
-            Protokoll_Neu.Close()
+            If Dateieinlesen IsNot Nothing Then Dateieinlesen.Close()
+            If Abnehmerliste IsNot Nothing Then Abnehmerliste.Close()
+            If Protokoll_DS IsNot Nothing Then Protokoll_DS.Close()
+            If Protokoll_Neu IsNot Nothing Then Protokoll_Neu.Close()
         End Try
 
         ' Each data set is saved and read back straight away. This also runs after an error in
