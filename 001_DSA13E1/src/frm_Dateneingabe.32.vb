@@ -249,6 +249,7 @@ Partial Public Class frm_Dateneingabe
         ' Incremented once per group written, in all four groups.
         zwlngErfolg = 0
 
+        Try
         'schleife 1...
         For zeile = 1 To lngCount
 
@@ -330,7 +331,7 @@ Partial Public Class frm_Dateneingabe
 
                         Dim strJahrvergleich As Integer = CInt(CStr(.dtGeburt).Substring(6, 4))
 
-                        zwstrVergleich = UCase(.Nachname & .Vorname & .dtGeburt & strGeschlecht)
+                        zwstrVergleich = UCase(.Nachname & .Vorname & strJahrvergleich & strGeschlecht)
 
                         '--------------------------------------------------------------------------------------
                         'Abgleich der Kundendaten
@@ -402,6 +403,7 @@ Partial Public Class frm_Dateneingabe
 
                                 '-------------------------------------------------------------------------
                                 zwbyStufe = 0
+                                boySpeicherung = False
                                 ' The four shot-put checks do not test zwbyStufe, so when several
                                 ' weights are filled the last one (6kg before 5kg before 4kg
                                 ' before 3kg) sets the group's discipline and level.
@@ -502,6 +504,7 @@ Partial Public Class frm_Dateneingabe
 
                                 '-------------------------------------------------------------------------
                                 zwbyStufe = 0
+                                boySpeicherung = False
                                 If zw50m <> Nothing And zw50m <> "0" Then
                                     ClassDSA.Daten_Disziplin_setzen("Laufen 50m")
                                     If Len(strBronze) > 3 Then
@@ -550,6 +553,7 @@ Partial Public Class frm_Dateneingabe
 
                                 '-------------------------------------------------------------------------
                                 zwbyStufe = 0
+                                boySpeicherung = False
                                 If zwWeit <> Nothing And zwWeit <> "0" Then
                                     ClassDSA.Daten_Disziplin_setzen("Weitsprung")
                                     If zwbyStufe = 0 And Len(strBronze) > 3 Then
@@ -614,9 +618,11 @@ Partial Public Class frm_Dateneingabe
 
         Next zeile
 
+        Finally
         'Reader und writer streamer schliessen
         StreamR.Close()
         StreamW.Close()
+        End Try
         lbl_Info_Aktion.Visible = False
         ProgBar2.Visible = False
         ' zwlngErfolg counts stored discipline groups, not pupils; one pupil can add up to four.
