@@ -82,7 +82,7 @@ Partial Public Class frm_Dateneingabe
             MsgBox("in dieser Datei sind keine Daten" & lf2 & "Funktion wird abgebrochen.", MsgBoxStyle.Exclamation, strPI)
             Exit Sub
         Else
-            MsgBox(intAnzZeilen - 1 & " Datensätze werden eingelesen", MsgBoxStyle.Exclamation, strPI)
+            MsgBox(intAnzZeilen & " Datensätze werden eingelesen", MsgBoxStyle.Exclamation, strPI)
 
         End If
 
@@ -106,6 +106,7 @@ Partial Public Class frm_Dateneingabe
         Dim intNeuSeit As Integer = 0
         intZeile = 4
 
+        Try
         With objReader
             .ReadLine() ' 1. Kopfzeilen überspringen
             .ReadLine()
@@ -153,7 +154,7 @@ Partial Public Class frm_Dateneingabe
                 Next
                 ' keinen Datensatz im Bestand gefunden, in erster freien Position eintragen
 
-                If Not blnNeu Then
+                If Not blnNeu AndAlso strT.Length > 1 Then
                     ' Erwerb eintragen wenn noch nicht vorhanden
                     For DS = 0 To DSA.maxDimDaten
                         ' Only the first free slot is filled, because Exit For ends the search. If
@@ -165,7 +166,6 @@ Partial Public Class frm_Dateneingabe
                                 intNeuSeit += 1
                                 If strT(0) <> "" Then
                                     .intID_DOSB = CInt(strT(0))
-                                    .intID_DOSB = 0
                                 End If
                                 .Titel = strT(2)
                                 .Nachname = strT(4)
@@ -253,6 +253,9 @@ Partial Public Class frm_Dateneingabe
                 End If
             End While
         End With
+        Finally
+            objReader.Close()
+        End Try
 
         ' Each data set is written and then read back, so memory matches the files before the
         ' restart or the return to the menu.
@@ -262,8 +265,8 @@ Partial Public Class frm_Dateneingabe
         ClassDSA.Sportwerte_einlesen(ProgVariablen.PfadDSA_Jahr)
         ClassDSA.Bestellungen_speichern(ProgVariablen.PfadDSA_Jahr)
         ClassDSA.Bestellungen_einlesen(ProgVariablen.PfadDSA_Jahr)
-        ClassDSA.BemerkungenBestellung_einlesen(ProgVariablen.PfadDSA_Jahr)
         ClassDSA.BemerkungenBestellungen_speichern(ProgVariablen.PfadDSA_Jahr)
+        ClassDSA.BemerkungenBestellung_einlesen(ProgVariablen.PfadDSA_Jahr)
 
         lbl_Info_Aktion.Visible = False
         ProgBar1.Visible = False
@@ -329,7 +332,7 @@ Partial Public Class frm_Dateneingabe
         With OpenFileDialog1
             .CheckPathExists = True
             .FileName = ""
-            .Filter = ".csv|.csv"
+            .Filter = "*.csv|*.csv"
             .Multiselect = False
             .Title = "Wählen Sie die Importdatei"
             .ValidateNames = True
@@ -360,6 +363,7 @@ Partial Public Class frm_Dateneingabe
 
         With objReader
             intAnzZeilen = -1
+            .ReadLine() ' 1. leere Zeile
             While Not .EndOfStream
                 ' Counting stops at the first line shorter than 10 characters. The loop below
                 ' ignores this count and reads to the end of the stream.
