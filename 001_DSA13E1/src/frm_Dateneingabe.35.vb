@@ -49,7 +49,7 @@ und muss dann in MS .xlsx Format gespeichert werden." & Start.lf2 &
             dateiname_bearbeitet = .FileName
             ' Every ".csv" in the chosen path is replaced, so "Export.csv" becomes "Export
             ' Adressenfehler.csv" in the same folder.
-            dateiname_bearbeitet_Fehler = Replace(dateiname_bearbeitet, ".csv", " Adressenfehler.csv")
+            dateiname_bearbeitet_Fehler = Replace(dateiname_bearbeitet, ".csv", " Adressenfehler.csv", 1, -1, CompareMethod.Text)
 
 
             If MessageBox.Show("Daten nach:" & Start.lf2 & .FileName & Start.lf2 & "speichern?", "Datenexport", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then Exit Sub
@@ -65,17 +65,19 @@ und muss dann in MS .xlsx Format gespeichert werden." & Start.lf2 &
         Dim ds As String
         Dim PostLeitzahl As String
         Dim grDatei_Fehler = My.Computer.FileSystem.OpenTextFileWriter(dateiname_bearbeitet_Fehler, False, System.Text.Encoding.UTF8)
+        Dim Gruppendatei As StreamWriter = Nothing
+        Dim zaehl_Adressfehler As Integer
+        Try
 
         grDatei_Fehler.WriteLine("Fehler bei den Adressdaten.")
         grDatei_Fehler.WriteLine("DS Nr.;Name, Vorname;Ort;Land")
 
-        Dim Gruppendatei = My.Computer.FileSystem.OpenTextFileWriter(dateiname_bearbeitet, False, System.Text.Encoding.UTF8)
+        Gruppendatei = My.Computer.FileSystem.OpenTextFileWriter(dateiname_bearbeitet, False, System.Text.Encoding.UTF8)
 
         Gruppendatei.WriteLine("DSA ID;Geburtsdatum;Titel;Nachname;Vorname;Geschlecht;Behinderungsklasse;Strasse und Nr.;Postleitzahl;Ort;Land;E-Mail")
 
         Dim geschlecht As String
         Dim weg As String
-        Dim zaehl_Adressfehler As Integer
 
         zaehler = 0
         'Exportdatei erstellen
@@ -134,20 +136,25 @@ und muss dann in MS .xlsx Format gespeichert werden." & Start.lf2 &
                                 ' 1067 and 99998, e.g. "01067 Dresden" gives "01067" and
                                 ' "Dresden". The postcode is written as the original text, so a
                                 ' leading zero is kept. Only the second word becomes the town, and
-                                ' a number outside the range writes no line.
+                                ' a number outside the range writes no export line.
                                 If Int(split_0(0)) >= 1067 And Int(split_0(0)) <= 99998 Then
-                                    PostLeitzahl = split_0(0)
                                     ds = split_0(1)
+                                    PostLeitzahl = split_0(0)
                                     weg = Start.Erwerber(aa).Weg
                                     zs = zs + 1
 
                                     ' Country is always "DE". The trailing ";" gives each data row
                                     ' one field more than the header.
                                     Gruppendatei.WriteLine(Start.Erwerber(aa).strID_DOSB & ";" & .dtGeburt & ";" & .Titel & ";" & .Nachname & ";" & .Vorname & ";" & geschlecht & ";" & Start.strBehKl & ";" & weg & ";" & PostLeitzahl & ";" & ds & ";" & "DE" & ";" & .EMail & ";")
+                                Else
+                                    zaehl_Adressfehler = zaehl_Adressfehler + 1
+                                    grDatei_Fehler.WriteLine(aa & ";" & "  " & .Nachname & "," & .Vorname & ";" & .Ort & ";" & .Land)
                                 End If
                             Catch ex As Exception
                                 zs = zs + 1
                                 Gruppendatei.WriteLine(Start.Erwerber(aa).strID_DOSB & ";" & .dtGeburt & ";" & .Titel & ";" & .Nachname & ";" & .Vorname & ";" & geschlecht & ";" & Start.strBehKl & ";" & weg & ";" & PostLeitzahl & ";" & ds & ";" & "DE" & ";" & .EMail & ";")
+                                zaehl_Adressfehler = zaehl_Adressfehler + 1
+                                grDatei_Fehler.WriteLine(aa & ";" & "  " & .Nachname & "," & .Vorname & ";" & .Ort & ";" & .Land)
                             End Try
 
                         Else
@@ -161,8 +168,10 @@ und muss dann in MS .xlsx Format gespeichert werden." & Start.lf2 &
 
         Next
 
-        Gruppendatei.Close()
+        Finally
+        If Gruppendatei IsNot Nothing Then Gruppendatei.Close()
         grDatei_Fehler.Close()
+        End Try
 
         ProgBar1.Visible = False
 
