@@ -25,7 +25,7 @@ Partial Public Class frm_Dateneingabe
         ' data check or the main menu.
         Dim bestdeAnzeige As Boolean
         ' wertekennung means a better grid row was found for the current slot. It is reset before
-        ' slots 2, 3 and 4.
+        ' slots 2, 3 and 4 and before each all-grid scan.
         Dim wertekennung As Boolean
         Dim i As Integer
         Dim z As Integer
@@ -330,6 +330,7 @@ Partial Public Class frm_Dateneingabe
                 protokoll.WriteLine()
             End If
             anzeigen = False
+            speicherdat = CStr(DaGr_beste_Disziplinen.Item("xxxxBemerkung", z).Value)
             If speicherdat <> "wird gelöscht" Then
                 ' For Laufen and Schwimmen 25m the grid check looks for "min", while the
                 ' Sportwerte check at 92 looks for "m". The Seil/Kugel/Stein/sprung/BALL test is
@@ -365,6 +366,7 @@ Partial Public Class frm_Dateneingabe
             If Erwerber(DS).Nachname = "|" Then
                 Continue For
             End If
+            speicherdat = CStr(DaGr_beste_Disziplinen.Item("xxxxBemerkung", z).Value)
             If speicherdat = "wird gelöscht" Then
                 Continue For
             End If
@@ -416,6 +418,7 @@ Partial Public Class frm_Dateneingabe
 
         ' Same level check as above, for the all-disciplines grid and its "y" columns.
         lbl_Info_Aktion.Text = "auf falsche Stufen alle Disziplinen prüfen...."
+        speicherdat = ""
         ProgBar1.Maximum = DaGr_alleDisziplinen.Rows.Count
         For z = 0 To DaGr_alleDisziplinen.Rows.Count - 1
             ' Errors from setting the progress value are swallowed, so the bar cannot stop this
@@ -664,11 +667,11 @@ Partial Public Class frm_Dateneingabe
                         strOperator = ClassDSA.FuncstrOperator_finden(CStr(DaGr_beste_Disziplinen.Item("xxxxDisziplin", i).Value))
                         If CStr(DaGr_beste_Disziplinen.Item("xxxxDisziplin", i).Value) = .Disziplin1 And CInt(DaGr_beste_Disziplinen.Item(0, i).Value) = DS Then
                             If strOperator = ">" Then
-                                If DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString > .Wert1 Then
+                                If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString, .Wert1) > 0 Then
                                     wertekennung = True
                                 End If
                             ElseIf strOperator = "<" Then
-                                If DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString < .Wert1 Then
+                                If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString, .Wert1) < 0 Then
                                     wertekennung = True
                                 End If
                             End If
@@ -717,15 +720,16 @@ Partial Public Class frm_Dateneingabe
                         End If
                     Next i
 
+                    wertekennung = False
                     For i = 0 To DaGr_alleDisziplinen.Rows.Count - 1
                         strOperator = ClassDSA.FuncstrOperator_finden(CStr(DaGr_alleDisziplinen.Item("yDisziplin", i).Value))
                         If CStr(DaGr_alleDisziplinen.Item("yDisziplin", i).Value) = .Disziplin1 And CInt(DaGr_alleDisziplinen.Item(0, i).Value) = DS Then
                             If strOperator = ">" Then
-                                If DaGr_alleDisziplinen.Item("yWert", i).Value.ToString > .Wert1 Then
+                                If FuncWerte_vergleichen(DaGr_alleDisziplinen.Item("yWert", i).Value.ToString, .Wert1) > 0 Then
                                     wertekennung = True
                                 End If
                             ElseIf strOperator = "<" Then
-                                If DaGr_alleDisziplinen.Item("yWert", i).Value.ToString < .Wert1 Then
+                                If FuncWerte_vergleichen(DaGr_alleDisziplinen.Item("yWert", i).Value.ToString, .Wert1) < 0 Then
                                     wertekennung = True
                                 End If
                             End If
@@ -759,11 +763,11 @@ Partial Public Class frm_Dateneingabe
                         strOperator = ClassDSA.FuncstrOperator_finden(CStr(DaGr_beste_Disziplinen.Item("xxxxDisziplin", i).Value))
                         If CStr(DaGr_beste_Disziplinen.Item("xxxxDisziplin", i).Value) = .Disziplin2 And CInt(DaGr_beste_Disziplinen.Item(0, i).Value) = DS Then
                             If strOperator = ">" Then
-                                If DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString > .Wert2 Then
+                                If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString, .Wert2) > 0 Then
                                     wertekennung = True
                                 End If
                             ElseIf strOperator = "<" Then
-                                If DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString < .Wert2 Then
+                                If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString, .Wert2) < 0 Then
                                     wertekennung = True
                                 End If
                             End If
@@ -804,15 +808,16 @@ Partial Public Class frm_Dateneingabe
                         End If
                     Next i
 
+                    wertekennung = False
                     For i = 0 To DaGr_alleDisziplinen.Rows.Count - 1
                         strOperator = ClassDSA.FuncstrOperator_finden(CStr(DaGr_alleDisziplinen.Item("yDisziplin", i).Value))
                         If CStr(DaGr_alleDisziplinen.Item("yDisziplin", i).Value) = .Disziplin2 And CInt(DaGr_alleDisziplinen.Item(0, i).Value) = DS Then
                             If strOperator = ">" Then
-                                If DaGr_alleDisziplinen.Item("yWert", i).Value.ToString > .Wert2 Then
+                                If FuncWerte_vergleichen(DaGr_alleDisziplinen.Item("yWert", i).Value.ToString, .Wert2) > 0 Then
                                     wertekennung = True
                                 End If
                             ElseIf strOperator = "<" Then
-                                If DaGr_alleDisziplinen.Item("yWert", i).Value.ToString < .Wert2 Then
+                                If FuncWerte_vergleichen(DaGr_alleDisziplinen.Item("yWert", i).Value.ToString, .Wert2) < 0 Then
                                     wertekennung = True
                                 End If
                             End If
@@ -849,11 +854,11 @@ Partial Public Class frm_Dateneingabe
                             If CStr(DaGr_beste_Disziplinen.Item("xxxxDisziplin", i).Value) = Sportwerte(DS).Disziplin3 Then
                                 strOperator = ClassDSA.FuncstrOperator_finden(CStr(DaGr_beste_Disziplinen.Item("xxxxDisziplin", i).Value))
                                 If strOperator = ">" Then
-                                    If DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString > .Wert3 Then
+                                    If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString, .Wert3) > 0 Then
                                         wertekennung = True
                                     End If
                                 ElseIf strOperator = "<" Then
-                                    If DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString < .Wert3 Then
+                                    If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString, .Wert3) < 0 Then
                                         wertekennung = True
                                     End If
                                 End If
@@ -895,15 +900,16 @@ Partial Public Class frm_Dateneingabe
                         End If
                     Next i
 
+                    wertekennung = False
                     For i = 0 To DaGr_alleDisziplinen.Rows.Count - 1
                         strOperator = ClassDSA.FuncstrOperator_finden(CStr(DaGr_alleDisziplinen.Item("yDisziplin", i).Value))
                         If CStr(DaGr_alleDisziplinen.Item("yDisziplin", i).Value) = .Disziplin3 And CInt(DaGr_alleDisziplinen.Item(0, i).Value) = DS Then
                             If strOperator = ">" Then
-                                If DaGr_alleDisziplinen.Item("yWert", i).Value.ToString > .Wert3 Then
+                                If FuncWerte_vergleichen(DaGr_alleDisziplinen.Item("yWert", i).Value.ToString, .Wert3) > 0 Then
                                     wertekennung = True
                                 End If
                             ElseIf strOperator = "<" Then
-                                If DaGr_alleDisziplinen.Item("yWert", i).Value.ToString < .Wert3 Then
+                                If FuncWerte_vergleichen(DaGr_alleDisziplinen.Item("yWert", i).Value.ToString, .Wert3) < 0 Then
                                     wertekennung = True
                                 End If
                             End If
@@ -938,11 +944,11 @@ Partial Public Class frm_Dateneingabe
                             If CStr(DaGr_beste_Disziplinen.Item("xxxxDisziplin", i).Value) = Sportwerte(DS).Disziplin4 Then
                                 strOperator = ClassDSA.FuncstrOperator_finden(CStr(DaGr_beste_Disziplinen.Item("xxxxDisziplin", i).Value))
                                 If strOperator = ">" Then
-                                    If DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString > .Wert4 Then
+                                    If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString, .Wert4) > 0 Then
                                         wertekennung = True
                                     End If
                                 ElseIf strOperator = "<" Then
-                                    If DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString < .Wert4 Then
+                                    If FuncWerte_vergleichen(DaGr_beste_Disziplinen.Item("xxxxWert", i).Value.ToString, .Wert4) < 0 Then
                                         wertekennung = True
                                     End If
                                 End If
@@ -988,15 +994,16 @@ Partial Public Class frm_Dateneingabe
                             End If
                         End If
                     Next i
+                    wertekennung = False
                     For i = 0 To DaGr_alleDisziplinen.Rows.Count - 1
                         strOperator = ClassDSA.FuncstrOperator_finden(CStr(DaGr_alleDisziplinen.Item("yDisziplin", i).Value))
                         If CStr(DaGr_alleDisziplinen.Item("yDisziplin", i).Value) = .Disziplin4 And CInt(DaGr_alleDisziplinen.Item(0, i).Value) = DS Then
                             If strOperator = ">" Then
-                                If DaGr_alleDisziplinen.Item("yWert", i).Value.ToString > .Wert4 Then
+                                If FuncWerte_vergleichen(DaGr_alleDisziplinen.Item("yWert", i).Value.ToString, .Wert4) > 0 Then
                                     wertekennung = True
                                 End If
                             ElseIf strOperator = "<" Then
-                                If DaGr_alleDisziplinen.Item("yWert", i).Value.ToString < .Wert4 Then
+                                If FuncWerte_vergleichen(DaGr_alleDisziplinen.Item("yWert", i).Value.ToString, .Wert4) < 0 Then
                                     wertekennung = True
                                 End If
                             End If
