@@ -27,7 +27,7 @@ Partial Public Class frm_Dateneingabe
             If Me.FuncFormular_vorhanden_prüfen(ProgVariablen.PfadFormulare & "Schwimmnachweis_2024.jpg") Then
                 flag_Schwimmnachweis_Orginal = False
             Else
-                rdb_schwimmnachweis.Checked = False
+                rdb_Schwimmnachweis_blanko.Checked = False
                 Exit Sub
             End If
         Else
@@ -378,6 +378,7 @@ Partial Public Class frm_Dateneingabe
         End If
 
         ' neue Funktion zum Suchen eines freien Datensatzes im Erwerberspeicher
+        Dim startDS As Integer = 0
         If frm_Einstellungen.chk_DS_Nr_frei_wählen.Checked = True Then
             Dim Ds_Text As String
             Ds_Text = InputBox("DS eingeben", "DS selber eingeben", myindex.ToString)
@@ -387,11 +388,17 @@ Partial Public Class frm_Dateneingabe
             Catch ex As Exception
 
             End Try
+            ' ab der gewählten Nummer den ersten freien DS suchen; gibt es dort keinen, wie bisher ab 0
+            For startDS = Max(0, myindex) To DSA.maxDimDaten
+                If Erwerber(startDS).Nachname = "|" And Erwerber(startDS).Flag_DS_gelöscht = False Then Exit For
+            Next
+            If startDS > DSA.maxDimDaten Then startDS = 0
         End If
 
-        ' Takes the first slot whose Nachname is "|" and that is not marked deleted, resets it and
-        ' makes it the current record. Only the first match is used, and then the loop stops.
-        For myindex = 0 To DSA.maxDimDaten
+        ' Takes the first slot from startDS on whose Nachname is "|" and that is not marked deleted,
+        ' resets it and makes it the current record. Only the first match is used, and then the
+        ' loop stops.
+        For myindex = startDS To DSA.maxDimDaten
             '...wenn vorhanden, diesen neuen DS bearbeiten
             If Erwerber(myindex).Nachname = "|" And Erwerber(myindex).Flag_DS_gelöscht = False Then
                 ClassDSA.Erwerber_Default_setzen(myindex)
