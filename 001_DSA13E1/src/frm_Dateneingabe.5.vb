@@ -64,7 +64,7 @@ Partial Public Class frm_Dateneingabe
 
         ' Leading empty lines are skipped. The separator flag is set only from this first
         ' non-empty line, which must also carry the "Bundesjugendspiele" header.
-        Do Until Zeile <> ""
+        Do Until Zeile <> "" OrElse ReadFile.EndOfStream
             Zeile = ReadFile.ReadLine()
             If Zeile.Contains(";") Then BeiDataTrennungDurchStrichpunktFlag = True
         Loop
@@ -76,7 +76,7 @@ Partial Public Class frm_Dateneingabe
         End If
         Zeile = ""
         ' The next non-empty line is skipped and not counted as a record.
-        Do Until Zeile <> ""
+        Do Until Zeile <> "" OrElse ReadFile.EndOfStream
             Zeile = ReadFile.ReadLine()
         Loop
         'Anzahl der BJS-Datensätze ermitteln
@@ -189,7 +189,7 @@ Partial Public Class frm_Dateneingabe
                     With Start.Erwerber([dim])
                         ' Records whose Nachname is "|" are never matched.
                         If .Nachname <> "|" Then
-                            Dim vergleichsname As String = .Nachname & .Vorname & Start.Erwerber([dim]).dtGeburt.ToString.Substring(6, 4)
+                            Dim vergleichsname As String = .Nachname & .Vorname & Start.Erwerber([dim]).dtGeburt.Year
                             If strVergleichsname = vergleichsname Then
                                 NameAbweichend = True
                                 Exit For
@@ -233,7 +233,7 @@ Partial Public Class frm_Dateneingabe
                 For [dim] As Integer = 0 To Start.DSA.maxDimDaten
                     With Start.Erwerber([dim])
                         If .Nachname <> "|" Then
-                            Dim vergleichsname As String = .Nachname & .Vorname & Start.Erwerber([dim]).dtGeburt.ToString.Substring(6, 4) & .Sparte
+                            Dim vergleichsname As String = .Nachname & .Vorname & Start.Erwerber([dim]).dtGeburt.Year & .Sparte
                             If VergleichsnameMitKlasse = vergleichsname Then
                                 NameAbweichend = True
                                 Exit For
@@ -260,6 +260,7 @@ Partial Public Class frm_Dateneingabe
             ProtokollStream.WriteLine(element)
         Next
         ProtokollStream.Close()
+        ReadFile.Close()
         Dim ProtokollStream_2 As StreamWriter = Nothing
         Dim ProtokollName_3 As String = ProgVariablen.PfadDaten & "Protokoll BJS Werte verbessert.txt"
         ProtokollStream_2 = My.Computer.FileSystem.OpenTextFileWriter(ProtokollName_3, False, Encoding.Default)
@@ -366,7 +367,7 @@ Partial Public Class frm_Dateneingabe
                 For [dim] As Integer = 0 To Start.DSA.maxDimDaten
                     With Start.Erwerber([dim])
                         If .Nachname <> "|" Then
-                            Dim vergleichsname As String = .Nachname + .Vorname + Start.Erwerber([dim]).dtGeburt.ToString.Substring(6, 4)
+                            Dim vergleichsname As String = .Nachname + .Vorname + Start.Erwerber([dim]).dtGeburt.Year.ToString
                             If strVergleichsname = vergleichsname Then
                                 Dim LeistungVerbessert As Boolean = False
                                 Dim Stufe_verbessert As Boolean = False
@@ -406,13 +407,13 @@ Partial Public Class frm_Dateneingabe
                                                             ' the value.
                                                             Select Case strOperator
                                                                 Case "<"
-                                                                    If .Wert1 > strWert Then
+                                                                    If FuncWerte_vergleichen(.Wert1, strWert) > 0 Then
                                                                         .Wert1 = strWert
                                                                         .Prüfer1 = "BJS"
                                                                         LeistungVerbessert = True
                                                                     End If
                                                                 Case ">"
-                                                                    If .Wert1 < strWert Then
+                                                                    If FuncWerte_vergleichen(.Wert1, strWert) < 0 Then
                                                                         .Wert1 = strWert
                                                                         .Prüfer1 = "BJS"
                                                                         LeistungVerbessert = True
@@ -459,13 +460,13 @@ Partial Public Class frm_Dateneingabe
                                                             Wert_alt = .Wert2
                                                             Select Case strOperator
                                                                 Case "<"
-                                                                    If .Wert2 > strWert Then
+                                                                    If FuncWerte_vergleichen(.Wert2, strWert) > 0 Then
                                                                         .Wert2 = strWert
                                                                         .Prüfer2 = "BJS"
                                                                         LeistungVerbessert = True
                                                                     End If
                                                                 Case ">"
-                                                                    If .Wert2 < strWert Then
+                                                                    If FuncWerte_vergleichen(.Wert2, strWert) < 0 Then
                                                                         .Wert2 = strWert
                                                                         .Prüfer2 = "BJS"
                                                                         LeistungVerbessert = True
@@ -506,13 +507,13 @@ Partial Public Class frm_Dateneingabe
                                                             Wert_alt = .Wert3
                                                             Select Case strOperator
                                                                 Case "<"
-                                                                    If .Wert3 > strWert Then
+                                                                    If FuncWerte_vergleichen(.Wert3, strWert) > 0 Then
                                                                         .Wert3 = strWert
                                                                         .Prüfer3 = "BJS"
                                                                         LeistungVerbessert = True
                                                                     End If
                                                                 Case ">"
-                                                                    If .Wert3 < strWert Then
+                                                                    If FuncWerte_vergleichen(.Wert3, strWert) < 0 Then
                                                                         .Wert3 = strWert
                                                                         .Prüfer3 = "BJS"
                                                                         LeistungVerbessert = True
@@ -553,13 +554,13 @@ Partial Public Class frm_Dateneingabe
                                                             Wert_alt = .Wert4
                                                             Select Case strOperator
                                                                 Case "<"
-                                                                    If .Wert4 > strWert Then
+                                                                    If FuncWerte_vergleichen(.Wert4, strWert) > 0 Then
                                                                         .Wert4 = strWert
                                                                         .Prüfer4 = "BJS"
                                                                         LeistungVerbessert = True
                                                                     End If
                                                                 Case ">"
-                                                                    If .Wert4 < strWert Then
+                                                                    If FuncWerte_vergleichen(.Wert4, strWert) < 0 Then
                                                                         .Wert4 = strWert
                                                                         .Prüfer4 = "BJS"
                                                                         LeistungVerbessert = True
@@ -662,6 +663,7 @@ Partial Public Class frm_Dateneingabe
             End If
         Next
         ProtokollStream_2.Close()
+        ReadFile.Close()
         lbl_Info_Aktion.Visible = False
         ProgBar1.Visible = False
         ' With no improvement the log is deleted, so only logs with entries remain for
