@@ -68,8 +68,8 @@ Partial Public Class frm_Dateneingabe
             ' "Rueckgabe_x.csv", and "Rueckgabe_x.zip" becomes "Rueckgabe_x.csv".
             If UCase(strPfadPlusNameR).Contains(".ZIP") Then
                 strPfadPlusNameR = ProgVariablen.PfadFirma & IO.Path.GetFileName(strPfadPlusNameR)
-                If strPfadPlusNameR.Contains(".csv") Then strPfadPlusNameC = Replace(strPfadPlusNameR, ".zip", "")
-                If strPfadPlusNameR.Contains(".csv") = False Then strPfadPlusNameC = Replace(strPfadPlusNameR, ".zip", ".csv")
+                If UCase(strPfadPlusNameR).Contains(".CSV") Then strPfadPlusNameC = Replace(strPfadPlusNameR, ".zip", "", Compare:=CompareMethod.Text)
+                If UCase(strPfadPlusNameR).Contains(".CSV") = False Then strPfadPlusNameC = Replace(strPfadPlusNameR, ".zip", ".csv", Compare:=CompareMethod.Text)
 
                 ' Any earlier copy is removed first, so the existence check after extraction
                 ' refers only to this extraction.
@@ -91,11 +91,16 @@ Partial Public Class frm_Dateneingabe
             End If
         End With
 
-        ' The file needs at least two lines. ReadLine returns Nothing at end of file, and
-        ' Contains on Nothing throws.
+        ' The file needs at least two lines. ReadLine returns Nothing at end of file, so a
+        ' shorter file ends the function here.
         datX = My.Computer.FileSystem.OpenTextFileReader(strPfadPlusNameC, System.Text.Encoding.UTF8)
         strzeile = datX.ReadLine()
         strzeile = datX.ReadLine()
+        If strzeile Is Nothing Then
+            datX.Close()
+            MsgBox("Die Datei enthält keine Daten." & lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.Critical, strPI)
+            Exit Sub
+        End If
         ' A semicolon in the second line marks the other file layout, which
         ' Rückgabedatei_Hannover_einlesen reads. The rest of this method expects
         ' comma-separated fields.
@@ -106,10 +111,10 @@ Partial Public Class frm_Dateneingabe
         End If
         datX.Close()
 
-        ' The split runs over the whole path, so an underscore in any folder name shifts every
-        ' index. For "C:\D\Rueckgabe_Club_n_Y.csv", index 1 is "Club" and index 3 is "Y.csv".
+        ' The split runs over the file name only. For "Rueckgabe_Club_n_Y.csv", index 1 is
+        ' "Club" and index 3 is "Y.csv".
         ' The extension stays in Jahr, which is used only in the log name and header.
-        teileDat = Split(strPfadPlusNameC, "_")
+        teileDat = Split(Path.GetFileName(strPfadPlusNameC), "_")
         Jahr = teileDat(3)
         VereinDatei = teileDat(1)
         teile = Split(strPfadPlusNameC, "Rueckgabe_")
@@ -160,10 +165,9 @@ Partial Public Class frm_Dateneingabe
         AnderesDatum = False
         nichtVorhanden = False
         frage_SA = True
-        ' Only the current second goes into the log name. Two runs for the same Jahr that are
-        ' exactly a whole number of minutes apart get the same name, and the second overwrites
-        ' the first because append is False.
-        strProtokoll = ProgVariablen.PfadDaten & "Protokoll Rückgabedatei einlesen " & Jahr & " " & Date.Now.Second & " .txt"
+        ' The current date and time, down to the millisecond, go into the log name, so each
+        ' run writes its own log.
+        strProtokoll = ProgVariablen.PfadDaten & "Protokoll Rückgabedatei einlesen " & Jahr & " " & Date.Now.ToString("yyyyMMdd HHmmss fff") & " .txt"
         ' The log is written in the system ANSI code page, the same encoding the history files
         ' are read with below.
         Dim sw_AdressCheck As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(strProtokoll, False, System.Text.Encoding.Default)
@@ -192,6 +196,8 @@ Partial Public Class frm_Dateneingabe
                                        & "überein." & lf2 _
                                        & "Sind Sie sicher, dass dies die richtige Datei?", "Datenimport Rückmeldedatei", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) _
                                        = DialogResult.Cancel Then
+                        .Close()
+                        sw_AdressCheck.Close()
                         Exit Sub
                     End If
                     sw_AdressCheck.WriteLine(" Ihre Organisation: " & Kundendaten.Organisation & " im DOSB. " & teile(5))
@@ -201,7 +207,7 @@ Partial Public Class frm_Dateneingabe
 
                 ' A DOSB ID is taken from the file only when none is stored (0) and the file's
                 ' value is positive. CInt throws if field 3 of the club row is not numeric.
-                If Kundendaten.IDNrDOSB = 0 And CInt(teile(3)) > 0 Then
+                If Kundendaten.IDNrDOSB = 0 AndAlso CInt(teile(3)) > 0 Then
                     Beep()
                     Kundendaten.IDNrDOSB = teile(3)
                     MsgBox("Ihr Verein/Schule hat noch keine DOSB ID Nummer." & lf2 _
@@ -244,9 +250,11 @@ Partial Public Class frm_Dateneingabe
                         lbl_Info_Aktion.Visible = False
                         ProgBar1.Visible = False
                         .Close()
+                        sw_AdressCheck.Close()
                         Exit Sub
                     Else
                         .Close()
+                        sw_AdressCheck.Close()
                         ClassProgs.OpenDocument(strPfadPlusNameC, "")
                         lbl_Info_Aktion.Visible = False
                         ProgBar1.Visible = False
@@ -265,6 +273,7 @@ Partial Public Class frm_Dateneingabe
         ' Aborting here leaves the history files untouched.
         If anzDSAgesamt = 0 Then
             MsgBox("in dieser Rückgabedatei sind keine Daten für: " & DSA.akt_Jahr & lf2 & "Funktion wird abgebrochen.", MsgBoxStyle.Exclamation, strPI)
+            sw_AdressCheck.Close()
             If Fehler = True Then
                 File.Delete(strPfadPlusNameC)
             End If
@@ -276,7 +285,10 @@ Partial Public Class frm_Dateneingabe
                             & "Dies kann länger dauern." & lf2 _
                             & "Funktion fortsetzen?", strPI,
                             MessageBoxButtons.YesNo, MessageBoxIcon.Question,
-                            MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
+                            MessageBoxDefaultButton.Button2) = DialogResult.No Then
+            sw_AdressCheck.Close()
+            Exit Sub
+        End If
 
         ' The backup is taken only after every check and confirmation. Everything after this
         ' changes history files and participant records.
@@ -308,6 +320,7 @@ Partial Public Class frm_Dateneingabe
                        & "Wenden Sie sich an Ihre Zertifizierungsstelle." & lf2 _
                        & "Die Funktion ist unzulässig und wird abgebrochen.", MsgBoxStyle.Critical, strPI)
                 datX.Close()
+                sw_AdressCheck.Close()
                 Exit Sub
             End If
         End With
@@ -322,8 +335,8 @@ Partial Public Class frm_Dateneingabe
             .Visible = True
         End With
 
-        ' Main pass. Unlike the counting pass, rows are not filtered by year here. Every row
-        ' with at least one comma is processed.
+        ' Main pass. As in the counting pass, only rows whose field 8 holds the current year
+        ' are processed.
         anzDSAgesamt = 0
         DateiNummer = 0
         With datX
@@ -333,7 +346,7 @@ Partial Public Class frm_Dateneingabe
             strzeile = .ReadLine
             Do While .EndOfStream = False
                 anzDSAgesamt = anzDSAgesamt + 1
-                ProgBar1.Value = anzDSAgesamt
+                ProgBar1.Value = Math.Min(anzDSAgesamt, ProgBar1.Maximum)
                 ' Lets the label and progress bar repaint during the long loop.
                 System.Windows.Forms.Application.DoEvents()
                 strzeile = .ReadLine
@@ -341,7 +354,7 @@ Partial Public Class frm_Dateneingabe
                 teile = Split(strzeile, ",")
                 DateiNummer = DateiNummer + 1
                 ' An empty line yields a single field and is skipped.
-                If teile.Length > 1 Then
+                If teile.Length > 8 AndAlso Val(teile(8)) = DSA.akt_Jahr Then
                     ' An empty ID field equals Nothing in VB. Such a row is logged and
                     ' skipped.
                     If teile(0) = Nothing Then
@@ -489,12 +502,12 @@ Abbruch_lesen:
                                         byttem = .byDSAsJug
                                     End If
                                     ' The file count in field 7 is compared after subtracting
-                                    ' one, so 5 in the file gives 4. Field 8 is read only when
-                                    ' field 7 cannot be converted into a Byte.
+                                    ' one, so 5 in the file gives 4. When field 7 cannot be
+                                    ' converted into a Byte, the local count is used.
                                     Try
                                         neueAnzahl = teile(7) - 1
                                     Catch ex As Exception
-                                        neueAnzahl = teile(8) - 1
+                                        neueAnzahl = byttem
                                     End Try
                                     ' Equal counts need nothing here. A higher local count is
                                     ' only logged for manual clarification. A lower local
@@ -581,14 +594,14 @@ Abbruch_lesen:
                                                         Loop
                                                         ScHr.Close()
 
-                                                        Dim sswAa As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", False)
+                                                        Dim sswAa As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", False, System.Text.Encoding.Default)
                                                         For Each z As String In ListesaNeu
                                                             sswAa.WriteLine(z)
                                                         Next
                                                         sswAa.Close()
 
                                                         Dim datAlt As StreamReader
-                                                        datAlt = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "alt.txt")
+                                                        datAlt = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "alt.txt", System.Text.Encoding.Default)
                                                         ' In the snapshot an empty block has 4 lines and
                                                         ' ends in "keine Daten". A data block has 19 lines,
                                                         ' 4 plus 15. This test needs an exact match, while
@@ -637,7 +650,7 @@ Abbruch_lesen:
                                                         Loop
                                                         datAlt.Close()
 
-                                                        sswAa = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", True)
+                                                        sswAa = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", True, System.Text.Encoding.Default)
                                                         For Each z As String In ListesaAlt
                                                             sswAa.WriteLine(z)
                                                         Next
@@ -683,14 +696,14 @@ Abbruch_lesen:
                                                         Loop
                                                         ScHr.Close()
 
-                                                        Dim sswAa As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", False)
+                                                        Dim sswAa As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", False, System.Text.Encoding.Default)
                                                         For Each z As String In ListesaNeu
                                                             sswAa.WriteLine(z)
                                                         Next
                                                         sswAa.Close()
 
                                                         Dim datAlt As StreamReader
-                                                        datAlt = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "alt.txt")
+                                                        datAlt = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "alt.txt", System.Text.Encoding.Default)
                                                         Do While datAlt.EndOfStream = False
                                                             ZeileLesen = datAlt.ReadLine
                                                             Dim ALs1Teil As String = datAlt.ReadLine
@@ -734,7 +747,7 @@ Abbruch_lesen:
                                                         Loop
                                                         datAlt.Close()
 
-                                                        sswAa = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", True)
+                                                        sswAa = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", True, System.Text.Encoding.Default)
                                                         For Each z As String In ListesaAlt
                                                             sswAa.WriteLine(z)
                                                         Next
