@@ -43,9 +43,9 @@ Partial Public Class frm_Dateneingabe
 
         Dim strPCSV As String = strPfadCSV
         Dim strJahrgang As String = ""
-        ' The whole path, directories included, is split on "_", so it must contain at least three
-        ' underscores. For "a\b_c_d_e.csv", index 3 gives "e.csv", extension included.
-        Dim StrSplit() As String = Split(strPCSV, "_")
+        ' Only the file name is split on "_", so it must contain at least three underscores.
+        ' For "b_c_d_e.csv", index 3 gives "e.csv", extension included.
+        Dim StrSplit() As String = Split(Path.GetFileName(strPCSV), "_")
         strJahrgang = StrSplit(3)
 
 
@@ -225,13 +225,13 @@ Partial Public Class frm_Dateneingabe
         Dim Kopfdaten1 As String = ""
         Dim Kopfdaten2 As String = ""
         Dim Kopfdaten3 As String = ""
-        ' Now.Second only ranges from 0 to 59. The writer below opens with append False, so a
-        ' protocol with the same name is replaced.
+        ' Date and time down to the millisecond go into the name, so each run writes its own
+        ' protocol.
         Dim strPfadProt As String = ProgVariablen.PfadDaten & "Protokoll Rückmeldung KSB-SSB " & strJahrgang & " " &
-            Now.Second & " .txt"
+            Now.ToString("yyyyMMdd HHmmss fff") & " .txt"
 
         Dim strPfadProtGedruckt As String = ProgVariablen.PfadDaten & "Protokoll Urkunden bereits gedruckt" &
-            strJahrgang & " " & Now.Second & " .txt"
+            strJahrgang & " " & Now.ToString("yyyyMMdd HHmmss fff") & " .txt"
 
 
         If MessageBox.Show(lngAnzahl & " Daten werden überprüft." & lf2 &
@@ -291,7 +291,7 @@ Partial Public Class frm_Dateneingabe
 
             Do Until .EndOfStream
                 lngAnzahl += 1
-                ProgBar1.Value = lngAnzahl
+                ProgBar1.Value = Math.Min(lngAnzahl, ProgBar1.Maximum)
                 ' Lets the progress bar repaint. User input on the form is also processed while
                 ' the loop runs.
                 Application.DoEvents()
@@ -361,7 +361,7 @@ Partial Public Class frm_Dateneingabe
                                                     ' difference alone, regardless of the birthday.
                                                     intK_alt = intK - Erwerber(DS).dtGeburt.Year
 
-                                                    byD = strWert(8) - 1
+                                                    byD = CByte(intK - intAnfang + 1)
                                                     If intK < 2013 Then 'in den alten Programmen gab es nur 3 Abzeichen
                                                         Dim byAltNr As Byte
                                                         If Erwerber(DS).byAK < 7 Then
@@ -404,6 +404,8 @@ Partial Public Class frm_Dateneingabe
                                                 Beep()
                                                 MsgBox("Fehler Historie schnell erstellen")
                                                 DateiLesen.Close()
+                                                If DateiE IsNot Nothing Then DateiE.Close()
+                                                OutputFile.Close()
                                                 If File.Exists(ProgVariablen.PfadHistorie & "DS_" & DS & ".txt") = True Then
                                                     File.Delete(ProgVariablen.PfadHistorie & "DS_" & DS & ".txt")
                                                 End If
