@@ -56,11 +56,12 @@ Partial Public Class frm_Dateneingabe
                 .DaGr_Startlisten.Rows.Clear()
 
 
+                Try
                 For Each fileStartliste In finfo
 
                     ' The path is joined by plain concatenation, so PfadStartlisten must end with
                     ' a separator. Files are read in the system ANSI code page.
-                    Dim fileReader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadStartlisten & fileStartliste.Name, System.Text.Encoding.Default)
+                    Using fileReader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadStartlisten & fileStartliste.Name, System.Text.Encoding.Default)
 
                     Dim SL_VA_Datum As String = fileReader.ReadLine  'lt. Definition Datum
                     Dim SL_Ersteller As String = fileReader.ReadLine 'Veranstaltungsort
@@ -91,13 +92,18 @@ Partial Public Class frm_Dateneingabe
                     SL_Zeile = Array(1)
                     .DaGr_Startlisten.Rows.Add(SL_VA_Datum, CInt(SL_Zeile), SL_Ersteller, strAnzahlTN, strDisziplin)
 
-                    fileReader.Close()
+                    End Using
 
                     ' Set inside the loop, so an empty directory leaves the flag False and the
                     ' grid is read again on the next click.
                     flag_DaGr_Startliste_gefüllt = True
 
                 Next
+                Catch ex As Exception
+                    .Hide()
+                    Me.Enabled = True
+                    Throw
+                End Try
 
                 ' Column 1 holds Integer values from CInt, so 2 sorts before 10.
                 .DaGr_Startlisten.Sort(.DaGr_Startlisten.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
