@@ -86,6 +86,7 @@ Partial Public Class frm_Einstellungen
         Dim zeileAnfang As Integer = 3
         Dim intVorhanden, intNeu As Integer
         Dim i_SchwimmNW, i_GesperrtDigital, i_GesperrtMissbrauch, i_Spielfest, i_Freigabe, i_Datum, i_KilaMK, i_KilaBeh, i_spielfestbesucher As Integer
+        Try
         While Not reader.EndOfStream = True                 'ab dieser Zeile in der Datei weitermachen
             strKopfdaten = reader.ReadLine
             zeileAnfang += 1
@@ -93,6 +94,7 @@ Partial Public Class frm_Einstellungen
             ' counted in Anzahl.
             If strKopfdaten.Contains("Mustermann") Or strKopfdaten = "" Then
                 strKopfdaten = reader.ReadLine
+                If String.IsNullOrEmpty(strKopfdaten) Then Continue While
             Else
                 Anzahl += 1
             End If
@@ -202,11 +204,11 @@ Partial Public Class frm_Einstellungen
                 iAlter = DSA.akt_Jahr - CInt(strKopfdaten.Substring(6))
                 .intAlter = iAlter
                 .byAK = ClassDSA.ByAK_feststellen(iAlter)
-                .AK = ClassDSA.StrAK_feststellen(.byAK, .byGeschlecht)
                 .byGeschlecht = 0
                 ' Any value containing "M" gives male; everything else, including empty, gives
                 ' female (0).
                 If UCase(teiler(4)).Contains("M") Then .byGeschlecht = 1
+                .AK = ClassDSA.StrAK_feststellen(.byAK, .byGeschlecht)
                 .Sparte = Organisation
 
                 ' Any entry in column 5 sets disability class 21.
@@ -427,11 +429,13 @@ Partial Public Class frm_Einstellungen
                 End If
             End With
         End While
+        Finally
         ' All files are closed here, because the departed pass reopens the source file.
         reader.Close()
         writer1.Close()
         writer7.Close()
         writer2.Close()
+        End Try
 
         Dim writer As StreamWriter
         Dim strAbgleich2 As String
