@@ -285,9 +285,10 @@ Partial Public Class frm_Einstellungen
                         f_vergleich = CStr(Erwerber(i).byGeschlecht) + Erwerber(i).Nachname + Erwerber(i).Vorname +
                                       Erwerber(i).dtGeburt.ToString.Substring(0, 10)
                         If dt_vergleich = f_vergleich Then
-                            ' Every match is counted and logged as a class change, even when the
-                            ' class stays the same. Bemerkung, Sparte, Gruppe2 and the address are
-                            ' overwritten.
+                            ' Every match is logged as a class change, even when the class stays
+                            ' the same, but only a different class is counted. Bemerkung, Sparte,
+                            ' Gruppe2 and the address are overwritten.
+                            If Erwerber(i).Gruppe1 <> strGruppe Then z2 += 1
                             Erwerber(i).Bemerkung = "von " + Erwerber(i).Gruppe1 + " nach " + strGruppe + "  " +
                                                     Date.Now.ToShortDateString
                             Erwerber(i).Sparte = tb_PLUS_OrgName.Text
@@ -302,7 +303,6 @@ Partial Public Class frm_Einstellungen
                             neue_Schüler_vorhanden = False
                             objProt2.WriteLine(i & " " & Erwerber(i).Nachname + ", " + Erwerber(i).Vorname + "  " +
                                                Erwerber(i).Bemerkung)
-                            z2 += 1
                             Exit For
                         End If
                     Next
@@ -365,7 +365,7 @@ Partial Public Class frm_Einstellungen
                     objProt.Close()
                     objProt2.Close()
                     objProt3.Close()
-                    ProgBar1.Visible = False
+                    ProgBar.Visible = False
                     ClassDSA.Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
                     ClassDSA.Erwerber_einlesen(ProgVariablen.PfadDSA_Jahr)
 
@@ -382,6 +382,7 @@ Partial Public Class frm_Einstellungen
             stmTemp = My.Computer.FileSystem.OpenTextFileReader(dat_Name, System.Text.Encoding.Default)
 
             snx = stmTemp.ReadLine() 'Textüberschrift überlesen
+            stmTemp.Close()
             anz_alte = 0
             ' Every used record is reset and then set True only when its key is found. The file is
             ' reread from the start for each record, so the time grows with records times rows.
@@ -451,7 +452,7 @@ Partial Public Class frm_Einstellungen
 
 L0:
                     stmTemp.Close()
-                    If Erwerber(i).flag_fürAlles = False Then
+                    If Erwerber(i).flag_fürAlles = False And tb_PLUS_OrgName.Text = Erwerber(i).Sparte Then
                         anz_alte += 1
                         objProt3.WriteLine(i & " " + Erwerber(i).Nachname + ", " + Erwerber(i).Vorname + ", " +
                                            Erwerber(i).dtGeburt.ToString.Substring(0, 10) + "  " + Erwerber(i).Sparte +
@@ -466,13 +467,13 @@ L0:
             objProt3.Close()
 
             ClassDSA.DSAEinstellungen_speichern()
-            ProgBar1.Visible = False
+            ProgBar.Visible = False
 
 
             MsgBox("Funktion beendet." + lf2 + CStr(z1) + " Schüler sind neu im Programm." + lf2 + CStr(z2) +
                    " haben die Klasse gewechselt.", MsgBoxStyle.Information, strPI)
-            ' anz_alte counts every unmatched record, whatever its Sparte. Only records whose
-            ' Sparte equals this school's name are moved to "abgegangen".
+            ' anz_alte counts the unmatched records whose Sparte equals this school's name. Only
+            ' these records are moved to "abgegangen".
             If anz_alte > 0 Then
                 For i = 0 To DSA.maxDimDaten
                     If Erwerber(i).flag_fürAlles = False And Erwerber(i).Nachname <> "|" And
@@ -555,10 +556,12 @@ L0:
     End Sub
 
     Private Sub tb_MK_MaxUrkundenDruck_Leave(sender As Object, e As EventArgs) Handles tb_MK_MaxUrkundenDruck.Leave
-        tb_MK_MaxUrkundenDruck.BackColor = Color.White
-        ' CInt throws on empty or non-numeric text, so the box must hold a whole number when focus
-        ' leaves it.
-        DSA.maxAnzahl_UrkundenDruck = CInt(tb_MK_MaxUrkundenDruck.Text)
+        ' Empty or non-numeric text is not stored, and the box then stays yellow.
+        Dim wert As Integer
+        If Integer.TryParse(tb_MK_MaxUrkundenDruck.Text, wert) Then
+            tb_MK_MaxUrkundenDruck.BackColor = Color.White
+            DSA.maxAnzahl_UrkundenDruck = wert
+        End If
     End Sub
 
 
