@@ -201,8 +201,8 @@ Partial Public Class ClsDSA
                     X1 = X1 + 5.0F
                 Next
                 ' X now becomes the right edge of the value column for all four groups. It is
-                ' reset from 120 mm plus PX_Korrektur whether or not a background was drawn.
-                X = 120.0F + PX_Korrektur
+                ' reset from 120 mm, plus PX_Korrektur only on the printed form (as Y1 to Y4).
+                X = 120.0F + If(flag_PK_auf_Original, PX_Korrektur, 0)
                 For PUF = 1 To 4
                     Select Case PUF
                         Case 1
@@ -247,17 +247,18 @@ Partial Public Class ClsDSA
                                     ' the label field.
                                     gDrucker.DrawString(Sportwerte(DS).Disziplin1.Substring(10), pr.Font8, pr.FColor, X - 80.0F, Y1 + 18)
                                     pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert1), X, Y1 + 17, pr.Font10, e)
-                                    PrüferName = Prüfer(N).Name
-                                    PrüferLiz = Prüfer(N).Lizenz
-                                    Bild2 = Bild1
+                                    If N <= DSA.maxPrüfer Then
+                                        PrüferName = Prüfer(N).Name
+                                        PrüferLiz = Prüfer(N).Lizenz
+                                        Bild2 = Bild1
+                                    End If
                                 ElseIf Sportwerte(DS).Disziplin1.Contains("Radfahren") = True Then
                                     gDrucker.DrawString(Sportwerte(DS).Disziplin1.Substring(10), pr.Font8, pr.FColor, X - 82.0F, Y1 + 22.0)
                                     pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert1), X, Y1 + 22.0, pr.Font10, e)
                                 End If
                                 ' A value starting with a letter is printed in full together with
-                                ' the discipline name in small type. Wert1 must hold at least one
-                                ' character whenever Disziplin1 is set, otherwise Substring fails.
-                                Dim s As String = Sportwerte(DS).Wert1.Substring(0, 1)
+                                ' the discipline name in small type. An empty Wert1 marks nothing.
+                                Dim s As String = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert1, 1)
                                 If UCase(s) >= "A" And UCase(s) <= "Z" Then
                                     gDrucker.DrawString(Sportwerte(DS).Wert1 & "/" & Sportwerte(DS).Disziplin1, pr.Font7, pr.FColor, X - 49, Y1 + 27)
                                 End If
@@ -320,7 +321,7 @@ Partial Public Class ClsDSA
                                     pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert2), X, Y2 + 4, pr.Font10, e)
                                     gDrucker.DrawString(Sportwerte(DS).Disziplin2.Substring(15), pr.Font8, pr.FColor, X - 80.0F, Y2 + 4)
                                 End If
-                                Dim s As String = Sportwerte(DS).Wert2.Substring(0, 1)
+                                Dim s As String = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert2, 1)
                                 If UCase(s) >= "A" And UCase(s) <= "Z" Then
                                     gDrucker.DrawString(Sportwerte(DS).Wert2 & "/" & Sportwerte(DS).Disziplin2, pr.Font7, pr.FColor, X - 50, Y2 + 28)
                                 End If
@@ -350,9 +351,11 @@ Partial Public Class ClsDSA
                                     ' from group 1.
                                     Case "Schwimmen 25m"
                                         pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert3), X, Y3 + 4, pr.Font10, e)
-                                        PrüferName = Prüfer(N).Name
-                                        PrüferLiz = Prüfer(N).Lizenz
-                                        Bild2 = Bild1
+                                        If N <= DSA.maxPrüfer Then
+                                            PrüferName = Prüfer(N).Name
+                                            PrüferLiz = Prüfer(N).Lizenz
+                                            Bild2 = Bild1
+                                        End If
                                 End Select
                                 If InStr(Sportwerte(DS).Disziplin3, "Laufen") <> 0 Then
                                     ' Drops "Laufen " (7 characters) and prints only the remainder
@@ -366,7 +369,7 @@ Partial Public Class ClsDSA
                                     gDrucker.DrawString(Sportwerte(DS).Disziplin3.Substring(11, 1) & "    " & strUrkAbk(Sportwerte(DS).byStufe3), pr.Font8, pr.FColor, X - 58.0F, Y3 + 13.5)
                                     gDrucker.DrawString(strUrkunde(Sportwerte(DS).Wert3), pr.Font10, pr.FColor, X - 46.0F, Y3 + 13.5)
                                 End If
-                                Dim s As String = Sportwerte(DS).Wert3.Substring(0, 1)
+                                Dim s As String = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert3, 1)
                                 If UCase(s) >= "A" And UCase(s) <= "Z" Then
                                     ' Group 3 prints text values in bold with two spaces, unlike
                                     ' the "/" form used by the other groups.
@@ -414,7 +417,7 @@ Partial Public Class ClsDSA
                                     gDrucker.DrawString(Sportwerte(DS).Disziplin4.Substring(11, 1) & "    " & strUrkAbk(Sportwerte(DS).byStufe4), pr.Font8, pr.FColor, X - 60.0F, Y4 + 27)
                                     gDrucker.DrawString(strUrkunde(Sportwerte(DS).Wert4), pr.Font10, pr.FColor, X - 46.0F, Y4 + 27)
                                 End If
-                                Dim s As String = Sportwerte(DS).Wert4.Substring(0, 1)
+                                Dim s As String = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert4, 1)
                                 If UCase(s) >= "A" And UCase(s) <= "Z" Then
                                     gDrucker.DrawString(Sportwerte(DS).Wert4 & "/" & Sportwerte(DS).Disziplin4, pr.Font7, pr.FColor, X - 48, Y4 + 33)
                                 End If
