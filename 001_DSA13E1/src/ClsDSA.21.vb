@@ -265,14 +265,13 @@ Partial Public Class ClsDSA
                             End If
                             ' A value that starts with a letter counts as a relay entry and is
                             ' printed as "value/discipline". Exit Select leaves only the Select
-                            ' Case j, and the loop goes on with the next discipline. Substring(0,
-                            ' 1) needs a non-empty value here.
+                            ' Case j, and the loop goes on with the next discipline.
                             If Sportwerte(DS).Wert1.Contains("Ausgl.") Then
                                 ' private Leistung
                                 pr.Right(Sportwerte(DS).Disziplin1, PX - 1, PosSportart + 28, pr.Font7, e)
                             Else
                                 ' Staffelergebnis
-                                text = Sportwerte(DS).Wert1.Substring(0, 1)
+                                text = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert1, 1)
                                 If UCase(text) >= "A" And UCase(text) <= "Z" Then pr.Right(Sportwerte(DS).Wert1 & "/" & Sportwerte(DS).Disziplin1, PX + 2, PosSportart + 31.5, pr.Font7, e) : Exit Select ' ist Staffel 20220301
                             End If
                         End If
@@ -327,7 +326,7 @@ Partial Public Class ClsDSA
                             ElseIf Sportwerte(DS).Wert2.Contains("Ausgl.") Then
                                 pr.Right(Sportwerte(DS).Disziplin2, PX, PosSportart2 + 26, pr.Font8, e)
                             Else
-                                text = Sportwerte(DS).Wert2.Substring(0, 1)
+                                text = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert2, 1)
                                 If UCase(text) >= "A" And UCase(text) <= "Z" Then pr.Right(Sportwerte(DS).Wert2 & "/" & Sportwerte(DS).Disziplin2, PX + 1, PosSportart2 + 30, pr.Font7, e) : Exit Select ' ist Staffel 20220301
                             End If
                         End If
@@ -380,7 +379,7 @@ Partial Public Class ClsDSA
                             ElseIf Sportwerte(DS).Wert3.Contains("Ausgl.") Then
                                 pr.Right(Sportwerte(DS).Disziplin3, PX, PosSportart3 + 15, pr.Font8, e)
                             Else
-                                text = Sportwerte(DS).Wert3.Substring(0, 1)
+                                text = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert3, 1)
                                 If UCase(text) >= "A" And UCase(text) <= "Z" Then pr.Right(Sportwerte(DS).Wert3 & "/" & Sportwerte(DS).Disziplin3, PX + 2, PosSportart3 + 18, pr.Font7, e) : Exit Select ' ist Staffel 20220301
                             End If
                         End If
@@ -433,7 +432,7 @@ Partial Public Class ClsDSA
                             ' Contains on an empty name is False, so an empty value reaches
                             ' Substring, and the Try makes that print nothing.
                             Try
-                                text = Sportwerte(DS).Wert4.Substring(0, 1)
+                                text = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert4, 1)
                                 If UCase(text) >= "A" And UCase(text) <= "Z" Then pr.Right(Sportwerte(DS).Wert4 & "/" & Sportwerte(DS).Disziplin4, PX + 1, PosSportart4 + 21.5, pr.Font7, e) : Exit Select ' ist Staffel 20220301
                             Catch ex As Exception
 
