@@ -278,7 +278,7 @@ Partial Public Class ClsDSA
                             If Sportwerte(DS).Wert1.Contains("Ausgl.") Then
                                 pr.Right(Sportwerte(DS).Disziplin1, PX - 1, y1_D1 + 28, pr.Font7, e)
                             Else
-                                str = Sportwerte(DS).Wert1.Substring(0, 1) ' Wert in der Form 12/07/13
+                                str = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert1, 1) ' Wert in der Form 12/07/13
                                 If UCase(str) >= "A" And UCase(str) <= "Z" Then
                                     pr.Right(Sportwerte(DS).Wert1 & "/" & Sportwerte(DS).Disziplin1, PX + 2, y1_D1 + 31, pr.Font7, e)
                                 End If
@@ -342,7 +342,7 @@ Partial Public Class ClsDSA
                                 If Sportwerte(DS).Wert2.Contains("Ausgl.") Then
                                     pr.Right(Sportwerte(DS).Disziplin2, PX, y2_D2 + 26, pr.Font8, e)
                                 Else
-                                    str = Sportwerte(DS).Wert2.Substring(0, 1) ' Wert in der Form 12/07/13
+                                    str = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert2, 1) ' Wert in der Form 12/07/13
                                     If UCase(str) >= "A" And UCase(str) <= "Z" Then pr.Right(Sportwerte(DS).Wert2 & "/" & Sportwerte(DS).Disziplin2, PX + 1, y2_D2 + 30, pr.Font7, e)
                                 End If
                             End If
@@ -403,7 +403,7 @@ Partial Public Class ClsDSA
                                 If Sportwerte(DS).Wert3.Contains("Ausgl.") Then
                                     pr.Right(Sportwerte(DS).Disziplin3, PX, y34_D3 + 15, pr.Font8, e)
                                 Else
-                                    str = Sportwerte(DS).Wert3.Substring(0, 1) ' Wert in der Form 12/07/13
+                                    str = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert3, 1) ' Wert in der Form 12/07/13
                                     If UCase(str) >= "A" And UCase(str) <= "Z" Then
                                         pr.Right(Sportwerte(DS).Wert3 & "/" & Sportwerte(DS).Disziplin3, PX + 2, y34_D3 + 18, pr.Font7, e)
                                     End If
@@ -470,7 +470,7 @@ Partial Public Class ClsDSA
                                 ' the whole page. In that case only the value/discipline line is
                                 ' skipped.
                                 Try
-                                    str = Sportwerte(DS).Wert4.Substring(0, 1) ' Wert in der Form 12/07/13
+                                    str = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert4, 1) ' Wert in der Form 12/07/13
                                     If UCase(str) >= "A" And UCase(str) <= "Z" Then
                                         pr.Right(Sportwerte(DS).Wert4 & "/" & Sportwerte(DS).Disziplin4, PX + 1, y3_D4 + 21.5, pr.Font7, e)
                                     End If
