@@ -142,6 +142,17 @@ Public Class BJSMKTests
                 Console.WriteLine("DISZIPLIN: " & Start.strDisziplinMK(1, Start.DS) & "|" & Start.Erwerber(Start.DS).byaktiv)
             End Sub
 
+        ' MK: die Riegen des Mehrkampfs werden aus seiner eigenen Riegendatei wieder gelesen
+        Szenarien("mk_riegen") =
+            Sub(args)
+                Daten_anlegen(1, args(0), "MK")
+                Start.strMK_Bezeichnung_aus_Listfeld = "3-Kampf - 01.06.2026"
+                Start.Erwerber(0).intRiege = 3
+                Start.ClassDSA.Riegen_speichern()
+                Start.ClassDSA.Riegen_einlesen()
+                Console.WriteLine("RIEGE: " & Start.Erwerber(0).intRiege)
+            End Sub
+
         ' Auswertung "abgelegte aktive Disziplinen" ohne gewählte aktive Disziplinen
         Szenarien("auswertung_disziplinen") =
             Sub(args)
@@ -194,6 +205,11 @@ Public Class BJSMKTests
     Public Sub MK_neuer_Teilnehmer_erhält_Disziplinen()
         Dim aus = Starte(Nothing, "mk_neuer_teilnehmer", NeuerOrdner())
         Assert.Contains("DISZIPLIN: Laufen 100m|1", aus)
+    End Sub
+
+    <Fact>
+    Public Sub MK_Riegen_werden_aus_der_Riegendatei_des_Mehrkampfs_gelesen()
+        Assert.Contains("RIEGE: 3", Starte(Nothing, "mk_riegen", NeuerOrdner()))
     End Sub
 
     <Fact>
