@@ -148,6 +148,27 @@ Public Class BestellungenTests
                 Start.ClassDSA.Erstbefüllung_DSA_digital("TV Musterstadt", "4711", 1)
                 Console.WriteLine("DS0: " & Start.Erwerber(0).Nachname)
             End Sub
+
+        ' Erwerber-Datei vom KSB (DSA digital), die mit einer Leerzeile endet
+        Szenarien("dsa_digital_leerzeile") =
+            Sub(args)
+                Start.DSA.akt_Jahr = 2024
+                Start.DSA.maxDimDaten = 1
+                ReDim Start.Erwerber(1) : ReDim Start.Sportwerte(1) : ReDim Start.Bestellungen(1)
+                For i As Integer = 0 To 1
+                    Start.ClassDSA.Erwerber_Default_setzen(i)
+                    Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
+                Next
+                Start.Kundendaten.Vereinsnummer = "4711"
+                Start.Kundendaten.Organisation = "TV Musterstadt"
+                Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024\"
+                Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
+                Dim strDatei As String = Path.Combine(NeuerOrdner(), "Erwerber-4711.csv")
+                File.WriteAllLines(strDatei, {"1;", "Verein", "1234;4711;TV Musterstadt", "Kopf",
+                                              "55;4711;A55;;;M;Weg 1;Max;Muster;0;01.01.1980;;;;;;;;;01.06.2023", ""})
+                Datei_wählen(strDatei)
+                Start.ClassDSA.Erstbefüllung_DSA_digital("TV Musterstadt", "4711", 1)
+            End Sub
     End Sub
 
     <Fact>
@@ -174,6 +195,12 @@ Public Class BestellungenTests
         Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "dsa_digital_ohne_kopf")
         Assert.Contains("Datenfehler", aus)
         Assert.Contains("DS0: |", aus)
+    End Sub
+
+    <Fact>
+    Public Sub DSA_digital_Import_liest_Datei_mit_Leerzeile_am_Ende()
+        Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "dsa_digital_leerzeile")
+        Assert.Contains("1 neue Daten können aus:", aus)
     End Sub
 
     <Fact>
