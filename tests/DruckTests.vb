@@ -188,6 +188,18 @@ Public Class DruckTests
     End Sub
 
     <Fact>
+    Public Sub Prüfkarten_drucken_Disziplin_ohne_Leistung()
+        Zwei_Erwerber_anlegen()
+        Start.DS = 0
+        Start.Erwerber(0).strID_DOSB = ""
+        Start.Sportwerte(0).Wert2 = ""   ' Disziplin gewählt, Leistung noch nicht eingetragen
+        Start.flag_PK_auf_Original = True
+
+        Assert.Equal(1, Seiten_drucken(AddressOf Start.ClassDSA.Prüfkarte_2016_drucken))
+        Assert.Equal(1, Seiten_drucken(AddressOf Start.ClassDSA.Prüfkarte_2024_drucken))
+    End Sub
+
+    <Fact>
     Public Sub Prüfkarte_Behinderte_setzt_flag_PK_gedruckt()
         Zwei_Erwerber_anlegen()
         Start.DS = 0
