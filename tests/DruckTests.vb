@@ -325,6 +325,59 @@ Public Class DruckTests
     End Sub
 
     <Fact>
+    Public Sub Namensfilter_männlich_führt_DSA_Teilnehmer_mit_Urkunde_4_und_BJS_Sieger_ohne_Schwimmnachweis()
+        Zwei_Erwerber_anlegen()
+        Start.Erwerber(0).byUrkunde = 4
+        Dim f As New frm_Ausdrucke()
+        Dim Feld = Sub(name As String, wert As Object) GetType(frm_Ausdrucke).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, wert)
+        Feld("GS", 1)
+        Start.byFilterModus_Gruppe = 0
+        f.byAKgewählt(10) = 1
+        Grid(f, "DaGr_Anzeige").Rows.Add("", 0, "Leichtathletik")
+        Try
+            ' DSA, Teilnehmerurkunden, eine gewählte Sparte
+            Feld("byFilterModus_Urkunden", CByte(0))
+            Start.strFilterSparten = "Leichtathletik"
+            Grid(f, "DaGr_Anzeige").Rows(0).Selected = True
+            Aufrufen(f, "Filter_setzen")
+            Assert.Equal(1, Grid(f, "DaGr_Namen").RowCount)
+
+            ' BJS, Siegerurkunden, nicht Behinderte, alle Sparten
+            Start.DSA.flag_DSA_Modus = False : Start.DSA.flag_BJS_Modus = True
+            Start.Erwerber(0).byBJS_Urkunde = 1
+            Feld("byFilterModus_Urkunden", CByte(1))
+            Start.flag_Intialisierung = True
+            Ctl(Of RadioButton)(f, "rdb_nicht_behinderteDS").Checked = True
+            Start.flag_Intialisierung = False
+            Start.strFilterSparten = "alle"
+            Aufrufen(f, "Filter_setzen")
+            Assert.Equal(1, Grid(f, "DaGr_Namen").RowCount)
+        Finally
+            Start.DSA.flag_BJS_Modus = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Abschlussbericht_biColor_setzt_lange_Gruppe_fort_und_führt_die_Zahl_80()
+        ' 59 Erwachsene mit dem 5. Abzeichen (mehr als eine Seite), einer mit dem 80.
+        Zwei_Erwerber_anlegen()
+        Start.DSA.maxDimDaten = 59
+        ReDim Start.Erwerber(59)
+        For i As Integer = 0 To 59
+            With Start.Erwerber(i)
+                .Nachname = "N" & i.ToString("00") : .Vorname = "V" : .intAlter = 40
+                .byUrkunde = 2 : .bySchwimmnachweisOK = 1 : .byDSAsErw = If(i = 59, 79, 4)
+            End With
+        Next
+        Dim f As New frm_Ausdrucke()
+
+        If Not Drucker_installiert() Then Return
+        Assert.Equal(2, Seiten_drucken(Handler(f, "Druck_Abschlussbericht_biColor")))
+        ' die zuletzt gedruckte Gruppe ist die mit Zahl 80
+        Assert.Equal(59, CInt(Grid(f, "DaGr_Namen")(0, 0).Value))
+    End Sub
+
+    <Fact>
     Public Sub Kinder_Wertungskarte_druckt_eine_Seite()
         Zwei_Erwerber_anlegen()
         Start.DS = 0
