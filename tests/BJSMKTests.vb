@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 Imports DSA13_E1
 
 ''' <summary>
@@ -153,6 +153,26 @@ Public Class BJSMKTests
                 Console.WriteLine("RIEGE: " & Start.Erwerber(0).intRiege)
             End Sub
 
+        ' Auswertung "Urkunden nach Altersklassen", gruppiert nach Gruppe 1 (Sparten verschieden)
+        Szenarien("auswertung_aks_gruppe1") =
+            Sub(args)
+                Daten_anlegen(2, args(0), "DSA")
+                For i As Integer = 0 To 1
+                    Start.Erwerber(i).byGeschlecht = 1
+                    Erwerber_setzen(i, "N" & i, 30)
+                    With Start.Erwerber(i)
+                        .Gruppe1 = "Abend" : .Sparte = "S" & i : .byUrkunde = 2 : .bySchwimmnachweisOK = 1
+                    End With
+                Next
+                Dim f As New frm_Auswertungen()
+                Ctl(Of RadioButton)(f, "rdb_Gruppe1").Checked = True
+                Aufrufen(f, "btn_Aks_mitUrkunden_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                Dim grid = Ctl(Of DataGridView)(f, "DaGr_AKs")
+                For z As Integer = 3 To grid.RowCount - 1
+                    Console.WriteLine("ZEILE: " & CStr(grid.Item(0, z).Value) & "|" & CStr(grid.Item(1, z).Value))
+                Next
+            End Sub
+
         ' Auswertung "abgelegte aktive Disziplinen" ohne gewählte aktive Disziplinen
         Szenarien("auswertung_disziplinen") =
             Sub(args)
@@ -210,6 +230,13 @@ Public Class BJSMKTests
     <Fact>
     Public Sub MK_Riegen_werden_aus_der_Riegendatei_des_Mehrkampfs_gelesen()
         Assert.Contains("RIEGE: 3", Starte(Nothing, "mk_riegen", NeuerOrdner()))
+    End Sub
+
+    <Fact>
+    Public Sub Urkunden_nach_Altersklassen_zählen_die_Geschlechter_in_Gruppe_1()
+        Dim aus = Starte(Nothing, "auswertung_aks_gruppe1", NeuerOrdner())
+        Assert.Contains("ZEILE: Abend|2", aus)
+        Assert.Contains("ZEILE: männlich|2", aus)
     End Sub
 
     <Fact>

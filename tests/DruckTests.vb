@@ -101,6 +101,18 @@ Public Class DruckTests
                 Console.WriteLine("NAMEN: " & Grid(f, "DaGr_Namen").RowCount)
             End Sub
 
+        ' Startnummern drucken: ein gesperrter Erwerber mit ungedruckter Nummer im Bereich
+        Szenarien("startnummern_serie") =
+            Sub(args)
+                Zwei_Erwerber_anlegen()
+                Start.Erwerber(1).byGesperrt = 1
+                Dim f As New frm_Ausdrucke()
+                Ctl(Of TextBox)(f, "tb_Startnummer_bis").Text = "99"
+                Start.bySeriendruckDokumente = 16
+                Aufrufen(f, "DaGr_Serie_füllen")
+                Console.WriteLine("SERIE: " & Grid(f, "DaGr_Serie").RowCount)
+            End Sub
+
         ' Startliste: der Druck schreibt SL_<nächste freie Nr>.txt, die Startlisten-Eingabe liest sie ein
         Szenarien("startliste_drucken_einlesen") =
             Sub(args)
@@ -167,6 +179,11 @@ Public Class DruckTests
     <Fact>
     Public Sub Ausdrucke_vom_Start_listen_alle_Erwerber()
         Assert.Contains("NAMEN: 2", Starte(Nothing, "ausdrucke_vom_start"))
+    End Sub
+
+    <Fact>
+    Public Sub Startnummern_ohne_gesperrte_Erwerber()
+        Assert.Contains("SERIE: 1" & vbLf, Starte(Nothing, "startnummern_serie"))
     End Sub
 
     <Fact>
