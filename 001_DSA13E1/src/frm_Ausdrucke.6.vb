@@ -93,6 +93,7 @@ Partial Public Class frm_Ausdrucke
 
         PD = Nothing
 
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New System.Windows.Forms.PrintPreviewDialog
 
         With PrintPreviewDialog1
