@@ -482,6 +482,7 @@ Partial Public Class frm_Bestellungen
             .Document = PD
             .ShowDialog()
         End With
+        PrintPreviewDialog1.Dispose()
     End Sub
 
     Private Sub btn_Drucken_Kostennote_MouseUp(sender As Object, e As MouseEventArgs) Handles btn_Drucken_Kostennote.MouseUp
