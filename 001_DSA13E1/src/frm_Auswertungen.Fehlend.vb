@@ -409,6 +409,7 @@ Partial Public Class frm_Auswertungen
             .PrinterSettings.PrinterName = frm_Hauptmenü.cbo_Drucker.Text
             .DefaultPageSettings.Landscape = True
         End With
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog
         With PrintPreviewDialog1
             .Size = New Size(PrintviewWidth, printviewHeight)
