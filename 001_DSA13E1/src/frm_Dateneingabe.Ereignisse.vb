@@ -1073,6 +1073,7 @@ Partial Public Class frm_Dateneingabe
         Else
             PD.DocumentName = strDruckart & " " & Erwerber(DS).Nachname & ", " & Erwerber(DS).Vorname
         End If
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog
         With PrintPreviewDialog1
             .Text = PD.DocumentName
