@@ -387,6 +387,7 @@ Partial Public Class frm_Einstellungen
             .DefaultPageSettings.Landscape = True
 
         End With
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog()
         With PrintPreviewDialog1
             .Size = New System.Drawing.Size(PrintviewWidth, printviewHeight)
