@@ -398,6 +398,7 @@ Partial Public Class frm_Riegen
 
         End With
 
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog
 
         With PrintPreviewDialog1
