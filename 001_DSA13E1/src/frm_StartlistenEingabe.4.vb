@@ -260,6 +260,7 @@ Partial Public Class frm_StartlistenEingabe
         End With
 
         ' Vorschau ---------------------------------------------------------------
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog
         With PrintPreviewDialog1
             .WindowState = System.Windows.Forms.FormWindowState.Maximized 'Fenster maximieren
