@@ -109,6 +109,7 @@ Partial Public Class frm_Status
         PD.DefaultPageSettings.Landscape = True
 
         ' Create an instance of the PrintPreviewDialog component.
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog()
 
         ' to customize your dialog box
