@@ -161,6 +161,7 @@ Partial Public Class frm_Status
             ' landscape.
             .PrinterSettings.PrinterName = frm_Hauptmenü.cbo_Drucker.Text
             .DefaultPageSettings.Landscape = True
+            If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
             Me.PrintPreviewDialog1 = New PrintPreviewDialog With {
                 .Size = New System.Drawing.Size(PrintviewWidth, printviewHeight),
                 .Text = PD.DocumentName,
