@@ -905,6 +905,7 @@ Partial Public Class frm_Status
             .PrinterSettings.PrinterName = frm_Hauptmenü.cbo_Drucker.Text
             .DefaultPageSettings.Landscape = True
         End With
+        If PrintPreviewDialog1 IsNot Nothing Then PrintPreviewDialog1.Dispose()
         PrintPreviewDialog1 = New PrintPreviewDialog With {
             .Size = New System.Drawing.Size(PrintviewWidth, printviewHeight),
             .Text = PD.DocumentName,
