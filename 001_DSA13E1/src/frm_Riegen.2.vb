@@ -271,7 +271,7 @@ Partial Public Class frm_Riegen
 
                                         Name = strSportDisziplin(Erwerber(DS).byGeschlecht, index)
                                         If strSportDisziplin(Erwerber(DS).byGeschlecht, index).Contains("Seil") Then Name = Split(Name, ":")(1)
-                                        If strSportDisziplin(Erwerber(DS).byGeschlecht, index).Contains("Turnen") Then Name = strSportDisziplin(Erwerber(DS).byGeschlecht, index).Substring(0, 14)
+                                        If strSportDisziplin(Erwerber(DS).byGeschlecht, index).Contains("Turnen") Then Name = strSportDisziplin(Erwerber(DS).byGeschlecht, index).Substring(0, Math.Min(14, strSportDisziplin(Erwerber(DS).byGeschlecht, index).Length))
                                         If strSportDisziplin(Erwerber(DS).byGeschlecht, index).Contains("Zielwurf") Then
                                             If Erwerber(DS).byBehindert > 0 Then
                                                 Name = strSportDisziplin(Erwerber(DS).byGeschlecht, index)
