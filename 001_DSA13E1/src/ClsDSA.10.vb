@@ -574,7 +574,7 @@ Partial Public Class ClsDSA
                             If strSportDisziplin(Erwerber(DS).byGeschlecht, N).Contains("Stand") Then gDrucker.DrawString("X", pr.Font10B, pr.FColor, X + 72, Y2 + 19)
                             ' Drops "Turnen " (7 characters) and prints the rest as the apparatus
                             ' text.
-                            If strSportDisziplin(Erwerber(DS).byGeschlecht, N).Contains("Turnen") Then gDrucker.DrawString(strSportDisziplin(Erwerber(DS).byGeschlecht, N).Substring(7), pr.Font8B, pr.FColor, X + 67, Y2 + 24)
+                            If strSportDisziplin(Erwerber(DS).byGeschlecht, N).Contains("Turnen") Then gDrucker.DrawString(Mid(strSportDisziplin(Erwerber(DS).byGeschlecht, N), 8), pr.Font8B, pr.FColor, X + 67, Y2 + 24)
                         End If
                         If byGruppe(Erwerber(DS).byGeschlecht, N) = 3 Then
                             If strSportDisziplin(Erwerber(DS).byGeschlecht, N).Contains("Lauf") Then
@@ -589,7 +589,7 @@ Partial Public Class ClsDSA
                                 pr.Right(strSportDisziplin(Erwerber(DS).byGeschlecht, N), X + 65, Y3 + 10, pr.Font8B, e)
                                 gDrucker.DrawString("X", pr.Font10B, pr.FColor, X + 66, Y3 + 10)
                             End If
-                            If strSportDisziplin(Erwerber(DS).byGeschlecht, N).Contains("Turnen") Then gDrucker.DrawString(strSportDisziplin(Erwerber(DS).byGeschlecht, N).Substring(7), pr.Font8B, pr.FColor, X + 67, Y3 + 15)
+                            If strSportDisziplin(Erwerber(DS).byGeschlecht, N).Contains("Turnen") Then gDrucker.DrawString(Mid(strSportDisziplin(Erwerber(DS).byGeschlecht, N), 8), pr.Font8B, pr.FColor, X + 67, Y3 + 15)
                         End If
                         If byGruppe(Erwerber(DS).byGeschlecht, N) = 4 Then
                             If strSportDisziplin(Erwerber(DS).byGeschlecht, N).Contains("Hoch") Then gDrucker.DrawString("X", pr.Font10B, pr.FColor, X + 69, Y4)
@@ -598,7 +598,7 @@ Partial Public Class ClsDSA
                             If strSportDisziplin(Erwerber(DS).byGeschlecht, N).Contains("Drehwurf") Then gDrucker.DrawString("X", pr.Font10B, pr.FColor, X + 69, Y4 + 16)
                             If strSportDisziplin(Erwerber(DS).byGeschlecht, N).Contains("Schleuder") Then gDrucker.DrawString("X", pr.Font10B, pr.FColor, X + 69, Y4 + 18)
                             If strSportDisziplin(Erwerber(DS).byGeschlecht, N).Contains("Seil") Then gDrucker.DrawString(strSportDisziplin(Erwerber(DS).byGeschlecht, N).Substring(6), pr.Font8B, pr.FColor, X + 48, Y4 + 23.5)
-                            If strSportDisziplin(Erwerber(DS).byGeschlecht, N).Contains("Turnen") Then gDrucker.DrawString(strSportDisziplin(Erwerber(DS).byGeschlecht, N).Substring(7), pr.Font8B, pr.FColor, X + 67, Y4 + 27.5)
+                            If strSportDisziplin(Erwerber(DS).byGeschlecht, N).Contains("Turnen") Then gDrucker.DrawString(Mid(strSportDisziplin(Erwerber(DS).byGeschlecht, N), 8), pr.Font8B, pr.FColor, X + 67, Y4 + 27.5)
                         End If
                     End If
                 Next
