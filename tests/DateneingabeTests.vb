@@ -235,6 +235,31 @@ Public Class DateneingabeTests
                 End With
                 Console.WriteLine("ADLER: [" & Start.Sportwerte(0).Disziplin3 & "]")
             End Sub
+
+        ' Schülerimport (Schule): Bauer ist im Bestand, Adler ist neu, Klein ist unter sechs Jahre alt
+        Szenarien("de_schülerimport") =
+            Sub(args)
+                Daten_anlegen(5, args(0))
+                Erwerber_setzen(0, "Bauer")
+                Start.Erwerber(0).Sparte = "5a" : Start.Erwerber(0).Gruppe1 = "Kurs A"
+                Start.Kundendaten.byOrgForm = 1
+                Dim datei = args(0) & "/Schüler.csv"
+                File.WriteAllLines(datei, {"Nachname;Vorname;Geburtsdatum;Klasse;Geschlecht;Namenszusatz;",
+                                           "Bauer;VBauer;15.05." & (Now.Year - 30) & ";6a;weiblich;;",
+                                           "Adler;Anna;15.05." & (Now.Year - 12) & ";6a;weiblich;;",
+                                           "Klein;Kim;01.02." & (Now.Year - 3) & ";1a;männlich;;"})
+                Dim f As New frm_Dateneingabe()
+                Try
+                    Aufrufen(f, "Schülerdaten_gemeinsame_ImportRoutine", datei, 3)
+                Catch ex As Exception
+                    Console.WriteLine("FEHLER: " & ex.GetBaseException().Message)
+                End Try
+                For i As Integer = 0 To Start.DSA.maxDimDaten
+                    With Start.Erwerber(i)
+                        If .Nachname <> "|" Then Console.WriteLine("DS: " & .Nachname & "|" & .dtGeburt.ToString("dd.MM.yyyy") & "|" & .Sparte & "|" & .Gruppe1)
+                    End With
+                Next
+            End Sub
     End Sub
 
     <Fact>
@@ -286,6 +311,15 @@ Public Class DateneingabeTests
     Public Sub Getippte_Null_bleibt_im_Wert()
         Dim aus = Starte(Nothing, "de_getippt", NeuerOrdner())
         Assert.Contains("G3: 30|3", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Schülerimport_nimmt_neue_Schüler_auf_und_lässt_Gruppe1()
+        Dim aus = Starte(Nothing, "de_schülerimport", NeuerOrdner())
+        Assert.Contains("DS: Bauer|15.05." & (Now.Year - 30) & "|6a|Kurs A", aus)
+        Assert.Contains("DS: Adler|15.05." & (Now.Year - 12) & "|6a|", aus)
+        ' unter sechs Jahren: Geburtsjahr 1900 zum Berichtigen
+        Assert.Contains("DS: Klein|01.02.1900|1a|", aus)
     End Sub
 
     <Fact>
