@@ -236,6 +236,20 @@ Public Class DateneingabeTests
                 Console.WriteLine("ADLER: [" & Start.Sportwerte(0).Disziplin3 & "]")
             End Sub
 
+        ' Ergebnisliste drucken, eine Disziplin heißt nur "Turnen"
+        Szenarien("de_ergebnisliste") =
+            Sub(args)
+                Daten_anlegen(2, args(0))
+                Erwerber_setzen(0, "Adler")
+                Start.Sportwerte(0).Disziplin1 = "Turnen"
+                Dim f As New frm_Dateneingabe()
+                f.GridErwerber_füllen()
+                Using bmp As New Bitmap(827, 1169), g As Graphics = Graphics.FromImage(bmp)
+                    Aufrufen(f, "Druck_Ergebnisliste", Nothing, New Printing.PrintPageEventArgs(g, New Rectangle(0, 0, 780, 1100), New Rectangle(0, 0, 827, 1169), New Printing.PageSettings()))
+                End Using
+                Console.WriteLine("GEDRUCKT")
+            End Sub
+
         ' Schülerimport (Schule): Bauer ist im Bestand, Adler ist neu, Klein ist unter sechs Jahre alt
         Szenarien("de_schülerimport") =
             Sub(args)
@@ -311,6 +325,12 @@ Public Class DateneingabeTests
     Public Sub Getippte_Null_bleibt_im_Wert()
         Dim aus = Starte(Nothing, "de_getippt", NeuerOrdner())
         Assert.Contains("G3: 30|3", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Ergebnisliste_druckt_kurzen_Turnen_Namen()
+        Dim aus = Starte(Nothing, "de_ergebnisliste", NeuerOrdner())
+        Assert.Contains("GEDRUCKT", aus)
     End Sub
 
     <Fact>
