@@ -74,6 +74,33 @@ Public Class Dateneingabe2Tests
                 Console.WriteLine("ANGEZEIGT: " & Start.DS & "|" & Ctl(Of TextBox)(f, "tb_Nachname").Text & "|" & Ctl(Of ComboBox)(f, "cbo_Sparte").Text)
             End Sub
 
+        ' Punkte: 60m Hürden eines Mannes (8,50 s) und Hochsprung in einer BJS-Klasse ohne Wertung (Faktor 9999)
+        Szenarien("de2_punkte") =
+            Sub(args)
+                DateneingabeTests.Daten_anlegen(1, args(0))
+                DateneingabeTests.Erwerber_setzen(0, "Adler")
+                Start.DS = 0
+                Start.Erwerber(0).byGeschlecht = 1 : Start.Erwerber(0).byBJS_BehKl = 3 : Start.strMK_Bezeichnung_aus_Listfeld = "10-Kampf"
+                Console.WriteLine("HÜRDEN: " & frm_Dateneingabe.Func_Punkte_prüfen_International("60m Lauf Hürden", "8,50sec", 1))
+                Console.WriteLine("BJS: " & frm_Dateneingabe.Func_Punkte_BJS_Beh_mtr(1.2, "Hochsprung"))
+            End Sub
+
+        ' Bestwert: Seilspringen 12 gegen gespeicherte 9 (Format "##", größer ist besser)
+        Szenarien("de2_bestwert") =
+            Sub(args)
+                DateneingabeTests.Daten_anlegen(1, args(0))
+                DateneingabeTests.Erwerber_setzen(0, "Adler")
+                With Start.Sportwerte(0)
+                    .Disziplin3 = "Seilspringen" : .Wert3 = "12" : .byStufe3 = 1 : .Abnahmedatum3 = "12.05."
+                End With
+                Start.strOperator = ">" : Start.textformat = "##"
+                Dim f As New frm_Dateneingabe()
+                Dim beste = Ctl(Of DataGridView)(f, "DaGr_beste_Disziplinen")
+                beste.Rows.Add(0, 3, "keine", "Seilspringen", "9", "01.05.", "AB", "Halle")
+                f.abgelegte_Disziplinen_speichern(3, 0)
+                Console.WriteLine("BESTWERT: " & CStr(beste.Item(4, 0).Value) & "|" & Start.Sportwerte(0).Wert3)
+            End Sub
+
         ' Erstinstallation (Programmvorbereitung mit leerem Datenstamm): Registriernummer, weiter DEMO
         Szenarien("de2_regnr") =
             Sub(args)
@@ -107,6 +134,19 @@ Public Class Dateneingabe2Tests
     Public Sub Umorganisieren_lässt_den_angezeigten_Datensatz_aktuell()
         Dim aus = Starte(Nothing, "de2_umorganisieren", NeuerOrdner())
         Assert.Contains("ANGEZEIGT: 0|Adler|Gerätturnen" & vbLf, aus)
+    End Sub
+
+    <Fact>
+    Public Sub Punkte_für_60m_Hürden_und_BJS_Klasse_ohne_Wertung()
+        Dim aus = Starte(Nothing, "de2_punkte", NeuerOrdner())
+        Assert.Contains("HÜRDEN: 860" & vbLf, aus)
+        Assert.Contains("BJS: 0" & vbLf, aus)
+    End Sub
+
+    <Fact>
+    Public Sub Zweistelliger_Wert_schlägt_einstelligen_Bestwert()
+        Dim aus = Starte(Nothing, "de2_bestwert", NeuerOrdner())
+        Assert.Contains("BESTWERT: 12|12" & vbLf, aus)
     End Sub
 
     <Fact>
