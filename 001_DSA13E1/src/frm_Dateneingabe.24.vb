@@ -749,12 +749,12 @@ Partial Public Class frm_Dateneingabe
                                         strOperator = ClassDSA.FuncstrOperator_finden(.Disziplin1)
                                         Select Case strOperator
                                             Case "<"
-                                                If .Wert1 > Wert1_4_1 Then
+                                                If FuncWerte_vergleichen(.Wert1, Wert1_4_1) > 0 Then
                                                     .Wert1 = Wert1_4_1
                                                     flag_verbesserung = True
                                                 End If
                                             Case ">"
-                                                If .Wert1 < Wert1_4_1 Then
+                                                If FuncWerte_vergleichen(.Wert1, Wert1_4_1) < 0 Then
                                                     .Wert1 = Wert1_4_1
                                                     flag_verbesserung = True
                                                 End If
@@ -775,12 +775,12 @@ Partial Public Class frm_Dateneingabe
                                         strOperator = ClassDSA.FuncstrOperator_finden(.Disziplin2)
                                         Select Case strOperator
                                             Case "<"
-                                                If .Wert2 > Wert1_4_2 Then
+                                                If FuncWerte_vergleichen(.Wert2, Wert1_4_2) > 0 Then
                                                     .Wert2 = Wert1_4_2
                                                     flag_verbesserung = True
                                                 End If
                                             Case ">"
-                                                If .Wert2 < Wert1_4_2 Then
+                                                If FuncWerte_vergleichen(.Wert2, Wert1_4_2) < 0 Then
                                                     .Wert2 = Wert1_4_2
                                                     flag_verbesserung = True
                                                 End If
@@ -802,12 +802,12 @@ Partial Public Class frm_Dateneingabe
                                         strOperator = ClassDSA.FuncstrOperator_finden(.Disziplin3)
                                         Select Case strOperator
                                             Case "<"
-                                                If .Wert3 > Wert1_4_3 Then
+                                                If FuncWerte_vergleichen(.Wert3, Wert1_4_3) > 0 Then
                                                     .Wert3 = Wert1_4_3
                                                     flag_verbesserung = True
                                                 End If
                                             Case ">"
-                                                If .Wert3 < Wert1_4_3 Then
+                                                If FuncWerte_vergleichen(.Wert3, Wert1_4_3) < 0 Then
                                                     .Wert3 = Wert1_4_3
                                                     flag_verbesserung = True
                                                 End If
@@ -829,12 +829,12 @@ Partial Public Class frm_Dateneingabe
                                         strOperator = ClassDSA.FuncstrOperator_finden(.Disziplin4)
                                         Select Case strOperator
                                             Case "<"
-                                                If .Wert4 > Wert1_4_4 Then
+                                                If FuncWerte_vergleichen(.Wert4, Wert1_4_4) > 0 Then
                                                     .Wert4 = Wert1_4_4
                                                     flag_verbesserung = True
                                                 End If
                                             Case ">"
-                                                If .Wert4 < Wert1_4_4 Then
+                                                If FuncWerte_vergleichen(.Wert4, Wert1_4_4) < 0 Then
                                                     .Wert4 = Wert1_4_4
                                                     flag_verbesserung = True
                                                 End If
@@ -1175,30 +1175,30 @@ Partial Public Class frm_Dateneingabe
                                 Case 1
                                     Select Case strOperator
                                         Case ">"
-                                            If Wert > Wert1 Then flag_Disziplinen_geändert = True
+                                            If FuncWerte_vergleichen(Wert, Wert1) > 0 Then flag_Disziplinen_geändert = True
                                         Case "<"
-                                            If Wert < Wert1 Then flag_Disziplinen_geändert = True
+                                            If FuncWerte_vergleichen(Wert, Wert1) < 0 Then flag_Disziplinen_geändert = True
                                     End Select
                                 Case 2
                                     Select Case strOperator
                                         Case ">"
-                                            If Wert > Wert1 Then flag_Disziplinen_geändert = True
+                                            If FuncWerte_vergleichen(Wert, Wert1) > 0 Then flag_Disziplinen_geändert = True
                                         Case "<"
-                                            If Wert < Wert1 Then flag_Disziplinen_geändert = True
+                                            If FuncWerte_vergleichen(Wert, Wert1) < 0 Then flag_Disziplinen_geändert = True
                                     End Select
                                 Case 3
                                     Select Case strOperator
                                         Case ">"
-                                            If Wert > Wert1 Then flag_Disziplinen_geändert = True
+                                            If FuncWerte_vergleichen(Wert, Wert1) > 0 Then flag_Disziplinen_geändert = True
                                         Case "<"
-                                            If Wert < Wert1 Then flag_Disziplinen_geändert = True
+                                            If FuncWerte_vergleichen(Wert, Wert1) < 0 Then flag_Disziplinen_geändert = True
                                     End Select
                                 Case 4
                                     Select Case strOperator
                                         Case ">"
-                                            If Wert > Wert1 Then flag_Disziplinen_geändert = True
+                                            If FuncWerte_vergleichen(Wert, Wert1) > 0 Then flag_Disziplinen_geändert = True
                                         Case "<"
-                                            If Wert < Wert1 Then flag_Disziplinen_geändert = True
+                                            If FuncWerte_vergleichen(Wert, Wert1) < 0 Then flag_Disziplinen_geändert = True
                                     End Select
                             End Select
                             If flag_Disziplinen_geändert Then
