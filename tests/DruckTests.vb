@@ -231,6 +231,34 @@ Public Class DruckTests
     End Sub
 
     <Fact>
+    Public Sub Prüfkarte_Behinderte_2018_mit_leerem_Wert_druckt_eine_Seite()
+        ' Laufzettel-Karte: Disziplin eingetragen, Wert noch leer
+        Zwei_Erwerber_anlegen()
+        Start.DSA.akt_Jahr = 2018
+        Start.flag_PK_auf_Original = True
+        Start.DS = 0
+        Start.Sportwerte(0).Wert1 = "" : Start.Sportwerte(0).Disziplin4 = "" : Start.Sportwerte(0).Wert4 = ""
+
+        Assert.Equal(1, Seiten_drucken(AddressOf Start.ClassDSA.PrüfkarteBehinderte_2018_drucken))
+    End Sub
+
+    <Fact>
+    Public Sub Laufzettel_quer_blanko_für_nächstes_Jahr_lässt_das_Jahr()
+        Zwei_Erwerber_anlegen()
+        Start.DS = 0
+        Start.flag_blanko_Laufzettel = True
+        Start.flag_nächstes_Jahr_drucken = True
+        Try
+            If Not Drucker_installiert() Then Return
+            Assert.Equal(1, Seiten_drucken(AddressOf Start.ClassDSA.Drucken_Laufzettel_quer, True))
+            Assert.Equal(2017, Start.DSA.akt_Jahr)
+        Finally
+            Start.flag_blanko_Laufzettel = False
+            Start.flag_nächstes_Jahr_drucken = False
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Seriendruck_Prüfkarte_hängt_Handler_an_und_stempelt_Datum()
         Zwei_Erwerber_anlegen()
         Dim f As New frm_Ausdrucke()
