@@ -336,6 +336,22 @@ Public Class BestellungenTests
     End Sub
 
     <Fact>
+    Public Sub KSB_Liste_mit_Leerzeile_am_Ende_behält_den_letzten_Eintrag()
+        Dim alteDaten = Start.ProgVariablen.PfadDaten
+        Try
+            Start.ProgVariablen.PfadDaten = NeuerOrdner() & "/"
+            Directory.CreateDirectory(Start.ProgVariablen.PfadDaten & "KSBs")
+            File.WriteAllText(Start.ProgVariablen.PfadDaten & "KSBs/3.txt", "01 KSB Ammerland" & vbLf & "20 SSB Hannover" & vbLf & vbLf)
+            Start.flag_Internet_ok = False
+            Start.LSBNr = 3
+            Start.ClassDSA.KSBSSB_einlesen()
+            Assert.Equal("20 SSB Hannover", Start.strKSBSSB(1))
+        Finally
+            Start.ProgVariablen.PfadDaten = alteDaten
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub KSB_Liste_wird_vom_lokalen_Web_Server_geladen_und_gelesen()
         Dim Port As Integer = 18000 + New Random().Next(1000)
         Dim Server As New HttpListener
