@@ -402,7 +402,7 @@ Partial Public Class frm_Ausdrucke
 											' Names containing "Turnen" are cut to 12 characters,
 											' so they must be at least 12 long or Substring
 											' throws.
-											If s.Contains("Turnen") Then s = s.Substring(0, 12)
+											If s.Contains("Turnen") Then s = s.Substring(0, Math.Min(12, s.Length))
 											If Len(s) > byString_umbruchlänge Then
 												.DrawString(s, Start.pr.Font6, Start.pr.FColor, Start.PX, y_auto + 2)
 											Else
@@ -415,7 +415,7 @@ Partial Public Class frm_Ausdrucke
 										If Sportwerte(i).byStufe2 > 0 And Sportwerte(i).byStufe2 < 4 Then
 											.DrawString(strUrkAbk(Sportwerte(i).byStufe2), Start.pr.Font8, Start.pr.FColor, Start.PX - 5, y_auto + 2)
 											s = Sportwerte(i).Disziplin2
-											If s.Contains("Turnen") Then s = s.Substring(0, 12)
+											If s.Contains("Turnen") Then s = s.Substring(0, Math.Min(12, s.Length))
 											If Len(s) > byString_umbruchlänge Then
 												.DrawString(s, Start.pr.Font6, Start.pr.FColor, Start.PX, y_auto + 2)
 											Else
@@ -428,7 +428,7 @@ Partial Public Class frm_Ausdrucke
 										If Sportwerte(i).byStufe3 > 0 And Sportwerte(i).byStufe3 < 4 Then
 											.DrawString(strUrkAbk(Sportwerte(i).byStufe3), Start.pr.Font8, Start.pr.FColor, Start.PX - 5, y_auto + 2)
 											s = Sportwerte(i).Disziplin3
-											If s.Contains("Turnen") Then s = s.Substring(0, 12)
+											If s.Contains("Turnen") Then s = s.Substring(0, Math.Min(12, s.Length))
 											If Len(s) > byString_umbruchlänge Then
 												.DrawString(s, Start.pr.Font6, Start.pr.FColor, Start.PX, y_auto + 2)
 											Else
@@ -441,7 +441,7 @@ Partial Public Class frm_Ausdrucke
 										If Sportwerte(i).byStufe4 > 0 And Sportwerte(i).byStufe4 < 4 Then
 											.DrawString(strUrkAbk(Sportwerte(i).byStufe4), Start.pr.Font8, Start.pr.FColor, Start.PX - 5, y_auto + 2)
 											s = Sportwerte(i).Disziplin4
-											If s.Contains("Turnen") Then s = s.Substring(0, 12)
+											If s.Contains("Turnen") Then s = s.Substring(0, Math.Min(12, s.Length))
 											If Len(s) > byString_umbruchlänge Then
 												.DrawString(s, Start.pr.Font6, Start.pr.FColor, Start.PX, y_auto + 2)
 											Else
@@ -458,7 +458,7 @@ Partial Public Class frm_Ausdrucke
 										If Sportwerte(i).byStufe1 = 3 Then
 											.DrawString(strUrkAbk(Sportwerte(i).byStufe1), Start.pr.Font8, Start.pr.FColor, Start.PX - 5, y_auto + 2)
 											s = Sportwerte(i).Disziplin1
-											If s.Contains("Turnen") Then s = s.Substring(0, 12)
+											If s.Contains("Turnen") Then s = s.Substring(0, Math.Min(12, s.Length))
 											If Len(s) > byString_umbruchlänge Then
 												.DrawString(s, Start.pr.Font6, Start.pr.FColor, Start.PX, y_auto + 2)
 											Else
@@ -471,7 +471,7 @@ Partial Public Class frm_Ausdrucke
 										If Sportwerte(i).byStufe2 = 3 Then
 											.DrawString(strUrkAbk(Sportwerte(i).byStufe2), Start.pr.Font8, Start.pr.FColor, Start.PX - 5, y_auto + 2)
 											s = Sportwerte(i).Disziplin2
-											If s.Contains("Turnen") Then s = s.Substring(0, 12)
+											If s.Contains("Turnen") Then s = s.Substring(0, Math.Min(12, s.Length))
 											If Len(s) > byString_umbruchlänge Then
 												.DrawString(s, Start.pr.Font6, Start.pr.FColor, Start.PX, y_auto + 2)
 											Else
@@ -484,7 +484,7 @@ Partial Public Class frm_Ausdrucke
 										If Sportwerte(i).byStufe3 = 3 Then
 											.DrawString(strUrkAbk(Sportwerte(i).byStufe3), Start.pr.Font8, Start.pr.FColor, Start.PX - 5, y_auto + 2)
 											s = Sportwerte(i).Disziplin3
-											If s.Contains("Turnen") Then s = s.Substring(0, 12)
+											If s.Contains("Turnen") Then s = s.Substring(0, Math.Min(12, s.Length))
 											If Len(s) > byString_umbruchlänge Then
 												.DrawString(s, Start.pr.Font6, Start.pr.FColor, Start.PX, y_auto + 2)
 											Else
@@ -497,7 +497,7 @@ Partial Public Class frm_Ausdrucke
 										If Sportwerte(i).byStufe4 = 3 Then
 											.DrawString(strUrkAbk(Sportwerte(i).byStufe4), Start.pr.Font8, Start.pr.FColor, Start.PX - 5, y_auto + 2)
 											s = Sportwerte(i).Disziplin4
-											If s.Contains("Turnen") Then s = s.Substring(0, 12)
+											If s.Contains("Turnen") Then s = s.Substring(0, Math.Min(12, s.Length))
 											If Len(s) > byString_umbruchlänge Then
 												.DrawString(s, Start.pr.Font6, Start.pr.FColor, Start.PX, y_auto + 2)
 											Else
@@ -526,9 +526,8 @@ Partial Public Class frm_Ausdrucke
 
 									If strSportDisziplin(Erwerber(i).byGeschlecht, byZaehler).Contains("Turnen") Then
 										' Drops the first 14 characters of a "Turnen" name;
-										' Substring(14) needs the name to be at least 14
-										' characters long.
-										Start.pr.Right(strSportDisziplin(Erwerber(i).byGeschlecht, byZaehler).Substring(14), Start.PX, y_auto, Start.pr.Font6, e)  ' alle diese Zeilen bis jetzt rausgefunden, wo "Im Kompetenzzentrum Mainz" drin steht
+										' a shorter name leaves an empty string.
+										Start.pr.Right(Mid(strSportDisziplin(Erwerber(i).byGeschlecht, byZaehler), 15), Start.PX, y_auto, Start.pr.Font6, e)  ' alle diese Zeilen bis jetzt rausgefunden, wo "Im Kompetenzzentrum Mainz" drin steht
 										.DrawString(s, Start.pr.Font6, Start.pr.FColor, Start.PX + 2, y_auto)
 									Else
 										Start.pr.Right(strSportDisziplin(Erwerber(i).byGeschlecht, byZaehler), Start.PX, y_auto, Start.pr.Font6, e)

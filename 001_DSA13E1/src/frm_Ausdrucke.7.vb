@@ -184,7 +184,7 @@ Partial Public Class frm_Ausdrucke
                 strDisziplin = Sportwerte(intDatensatz).Disziplin1
                 ' Gymnastics disciplines are cut to their first 12 characters. Such a name must be
                 ' at least 12 characters long, or Substring throws.
-                If strDisziplin.Contains("Turnen") Then strDisziplin = strDisziplin.Substring(0, 12)
+                If strDisziplin.Contains("Turnen") Then strDisziplin = strDisziplin.Substring(0, Math.Min(12, strDisziplin.Length))
                 If Len(strDisziplin) > byMaxFont Then
                     .DrawString(strDisziplin, pr.Font6, pr.FColor, PX + 130, PY + 2)
                 Else
@@ -193,7 +193,7 @@ Partial Public Class frm_Ausdrucke
                 .DrawString(Sportwerte(intDatensatz).Wert1, pr.Font8, pr.FColor, PX + 130, PY + sngZeilenabstand)
 
                 strDisziplin = Sportwerte(intDatensatz).Disziplin2
-                If strDisziplin.Contains("Turnen") Then strDisziplin = strDisziplin.Substring(0, 12)
+                If strDisziplin.Contains("Turnen") Then strDisziplin = strDisziplin.Substring(0, Math.Min(12, strDisziplin.Length))
                 .DrawString(strUrkAbk(Sportwerte(intDatensatz).byStufe2), pr.Font8, pr.FColor, PX + 161, PY + 4)
                 If Len(strDisziplin) > byMaxFont Then
                     .DrawString(strDisziplin, pr.Font6, pr.FColor, PX + 166, PY + 2)
@@ -203,7 +203,7 @@ Partial Public Class frm_Ausdrucke
                 .DrawString(Sportwerte(intDatensatz).Wert2, pr.Font8, pr.FColor, PX + 166, PY + sngZeilenabstand)
 
                 strDisziplin = Sportwerte(intDatensatz).Disziplin3
-                If strDisziplin.Contains("Turnen") Then strDisziplin = strDisziplin.Substring(0, 12)
+                If strDisziplin.Contains("Turnen") Then strDisziplin = strDisziplin.Substring(0, Math.Min(12, strDisziplin.Length))
                 .DrawString(strUrkAbk(Sportwerte(intDatensatz).byStufe3), pr.Font8, pr.FColor, PX + 197, PY + 4)
                 If Len(strDisziplin) > byMaxFont Then
                     .DrawString(strDisziplin, pr.Font6, pr.FColor, PX + 202, PY + 2)
@@ -213,7 +213,7 @@ Partial Public Class frm_Ausdrucke
                 .DrawString(Sportwerte(intDatensatz).Wert3, pr.Font8, pr.FColor, PX + 202, PY + sngZeilenabstand)
 
                 strDisziplin = Sportwerte(intDatensatz).Disziplin4
-                If strDisziplin.Contains("Turnen") Then strDisziplin = strDisziplin.Substring(0, 12)
+                If strDisziplin.Contains("Turnen") Then strDisziplin = strDisziplin.Substring(0, Math.Min(12, strDisziplin.Length))
                 .DrawString(strUrkAbk(Sportwerte(intDatensatz).byStufe4), pr.Font8, pr.FColor, PX + 233, PY + 4)
                 If Len(strDisziplin) > byMaxFont Then
                     .DrawString(strDisziplin, pr.Font6, pr.FColor, PX + 238, PY + 2)
