@@ -280,7 +280,7 @@ Partial Public Class frm_Einstellungen
                     If Jahre > 17 Then
                         .intSchwimmnachweis_bis = DSA.akt_Jahr + 4
                     Else
-                        .intSchwimmnachweis_bis = .dtGeburt.ToString.Substring(6, 4) + 17
+                        .intSchwimmnachweis_bis = .dtGeburt.Year + 17
                     End If
                     If .intSchwimmnachweis_bis >= DSA.akt_Jahr Then
                         .bySchwimmnachweisOK = 1
