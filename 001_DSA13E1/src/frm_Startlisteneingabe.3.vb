@@ -400,7 +400,7 @@ Partial Public Class frm_StartlistenEingabe
                 Else
                     ' For participants of 17 or younger by calendar year, the proof lasts until
                     ' birth year + 17. For example, born 2010 gives valid until 2027.
-                    .intSchwimmnachweis_bis = .dtGeburt.ToString.Substring(6, 4) + 17
+                    .intSchwimmnachweis_bis = .dtGeburt.Year + 17
                 End If
 
                 If .intSchwimmnachweis_bis >= DSA.akt_Jahr Then
