@@ -54,7 +54,7 @@ Partial Class frm_Dateneingabe
                 Else
                     ' Participants up to 17 stay valid until the year they turn 17. Example: born
                     ' 2012 gives 2029.
-                    Erwerber(DS).intSchwimmnachweis_bis = CDbl(Erwerber(DS).dtGeburt.ToString.Substring(6, 4)) + 17
+                    Erwerber(DS).intSchwimmnachweis_bis = Erwerber(DS).dtGeburt.Year + 17
                 End If
                 ' The label shows the year in both cases. Only the OK flag tells whether the proof
                 ' is still valid this year.
