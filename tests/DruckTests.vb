@@ -154,6 +154,41 @@ Public Class DruckTests
                     Console.WriteLine("ZEILE: " & CStr(er(0, z).Value) & "|" & CStr(er(6, z).Value))
                 Next
             End Sub
+
+        ' Gruppenprüfkarte 2024 mit Anhang: elf Erwerber, also zwei Seiten; jeder steht einmal in der Prüfliste
+        Szenarien("gruppenprüfkarte_anhang") =
+            Sub(args)
+                Zwei_Erwerber_anlegen()
+                Start.DSA.akt_Jahr = 2024
+                Start.DSA.maxDimDaten = 10
+                ReDim Start.Erwerber(10) : ReDim Start.Sportwerte(10) : ReDim Start.Bestellungen(10)
+                Start.ProgVariablen.Pfade_setzen(args(0))
+                Formulare_anlegen("Gruppenprüfkarte2024.jpg", "Gruppenprüfkarte2024_S2.jpg")
+                Dim forms = GetType(Start).Assembly.GetType("DSA13_E1.My.MyProject").GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+                Dim f = CType(forms.GetType().GetProperty("frm_Ausdrucke").GetValue(forms), frm_Ausdrucke)
+                For ds As Integer = 0 To 10
+                    Start.ClassDSA.Erwerber_Default_setzen(ds)
+                    Start.ClassDSA.Sportwerte_Default_setzen(ds, 9)
+                    With Start.Erwerber(ds)
+                        .Nachname = "Name" & ds : .byUrkunde = 2 : .bySchwimmnachweisOK = 1 : .flag_verbessern = False : .intAlter = 31
+                    End With
+                    Zeile_Namen(f, ds)
+                Next
+                Start.DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken = True
+                Start.ClassDSA.mylistDS_Gruppenprüfliste = New List(Of Integer)
+                Console.WriteLine("SEITEN: " & Seiten_drucken(AddressOf Start.ClassDSA.Prüfkarte_Gruppe_2024_drucken))
+                Console.WriteLine("ANHANG: " & String.Join(",", Start.ClassDSA.mylistDS_Gruppenprüfliste) & ".")
+            End Sub
+    End Sub
+
+    ''' <summary>Leere Formularbilder im Formularordner (wie der Download).</summary>
+    Private Shared Sub Formulare_anlegen(ParamArray namen As String())
+        Directory.CreateDirectory(Start.ProgVariablen.PfadFormulare)
+        For Each name In namen
+            Using bild As New Bitmap(20, 28)
+                bild.Save(Start.ProgVariablen.PfadFormulare & name, Imaging.ImageFormat.Jpeg)
+            End Using
+        Next
     End Sub
 
     ''' <summary>Druckt auf eine Bitmap statt über den Spooler (PD.Print im Test).</summary>
@@ -209,11 +244,22 @@ Public Class DruckTests
         Zwei_Erwerber_anlegen()
         Start.DS = 0
         Start.Erwerber(0).strID_DOSB = ""
-        Start.Sportwerte(0).Wert2 = ""   ' Disziplin gewählt, Leistung noch nicht eingetragen
+        ' Disziplin gewählt, Leistung noch nicht eingetragen
+        Start.Sportwerte(0).Wert1 = "" : Start.Sportwerte(0).Wert2 = ""
         Start.flag_PK_auf_Original = True
-
         Assert.Equal(1, Seiten_drucken(AddressOf Start.ClassDSA.Prüfkarte_2016_drucken))
         Assert.Equal(1, Seiten_drucken(AddressOf Start.ClassDSA.Prüfkarte_2024_drucken))
+
+        Start.ProgVariablen.Pfade_setzen(NeuerOrdner())
+        Formulare_anlegen("Prüfkarte2017.jpg")
+        Assert.Equal(1, Seiten_drucken(AddressOf Start.ClassDSA.Prüfkarte_2017_drucken))
+    End Sub
+
+    <Fact>
+    Public Sub Gruppenprüfkarte_führt_jeden_Erwerber_einmal_im_Anhang()
+        Dim aus = Starte(Nothing, "gruppenprüfkarte_anhang", NeuerOrdner())
+        Assert.Contains("SEITEN: 2", aus)
+        Assert.Contains("ANHANG: 0,1,2,3,4,5,6,7,8,9,10.", aus)
     End Sub
 
     <Fact>
