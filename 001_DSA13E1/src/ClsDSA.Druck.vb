@@ -224,7 +224,6 @@ Partial Public Class ClsDSA
 
             If FuncGruppenprüfkarte_Zeile_prüfen(DS) Then
                 intDS_Anzahl_pro_Seite += 1
-                If DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken Then mylistDS_Gruppenprüfliste.Add(DS)
 
                 ' Prüfer einmal pro Seite
                 If intDS_Anzahl_pro_Seite = 1 Then
@@ -241,6 +240,7 @@ Partial Public Class ClsDSA
 
                 ' 10 Zeilen auf jeder Seite
                 If intDS_Anzahl_pro_Seite = 11 Then Exit For
+                If DSA.flag_Anhang_Prüfer_Gruppenprüfliste_drucken Then mylistDS_Gruppenprüfliste.Add(DS)
 
                 Dim strgeschlecht As String = "M"
                 If Erwerber(DS).byGeschlecht = 0 Then strgeschlecht = "W"
