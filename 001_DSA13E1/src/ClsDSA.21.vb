@@ -39,6 +39,7 @@ Partial Public Class ClsDSA
                 rect = New Rectangle(-5, -4, 210, 297)
                 BildAnzeigen = Image.FromFile(ProgVariablen.PfadFormulare & "PK_Behinderung_2021.jpg")
                 e.Graphics.DrawImage(BildAnzeigen, rect)
+                BildAnzeigen.Dispose()
 
                 ' Bild des DBS einsetzen
                 strx = New StringFormat
@@ -56,6 +57,7 @@ Partial Public Class ClsDSA
                 e.Graphics.FillRectangle(Brushes.White, New Rectangle(162, 5, 40, 20))
                 BildAnzeigen = Image.FromFile(ProgVariablen.PfadFormulare & "DBS_Logo.png")
                 e.Graphics.DrawImage(BildAnzeigen, rect)
+                BildAnzeigen.Dispose()
 
             End If
         Else
