@@ -35,6 +35,7 @@ Partial Public Class ClsDSA
             Dim ziel As New Rectangle(-5, -4, 210, 297)
             imgangepasst = System.Drawing.Image.FromFile(ProgVariablen.PfadFormulare & "PK_Behinderung_2024.jpg")
             e.Graphics.DrawImage(imgangepasst, ziel)
+            imgangepasst.Dispose()
         Else
             ' On a preprinted form no background is drawn, and every position is moved by the
             ' correction values. A positive PY_Korrektur moves the print upwards, because it is
