@@ -53,7 +53,7 @@ Public Class BestellungenTests
     End Function
 
     ''' <summary>Wählt im nächsten Datei-öffnen-Dialog (Mono) die Datei wie ein Nutzer.</summary>
-    Private Shared Sub Datei_wählen(strDatei As String)
+    Friend Shared Sub Datei_wählen(strDatei As String)
         Dim Wähler As New Timer With {.Interval = 200}
         AddHandler Wähler.Tick,
             Sub()
@@ -117,7 +117,7 @@ Public Class BestellungenTests
                     "Nr;Name;Vorname;Geburtsdatum;Geschlecht;Beh;Klasse;Sperre;Schwimmen;DSA;MK;KiLa;Spielfest",
                     "1;Mustermann;Max;01.01.2014;M;;1a;;;X;;;",
                     "2;Beispiel;Berta;12.05.2015;W;;2b;;;;;;X",
-                    "3;Klein;Karl;03.03.2016;M;;1a;;;X;;;"})
+                    "3;Klein;Karl;03.03.2016;M;;1a;;;X;;;"}.Concat(args))
                 ' wie beim Programmstart (MODUS_setzen) entsteht das Formular während der Initialisierung
                 Start.flag_Intialisierung = True
                 Dim fe = Standardform("frm_Einstellungen")
@@ -188,6 +188,12 @@ Public Class BestellungenTests
         Assert.Contains("/Spielfest GS Musterort", aus)
         Assert.Contains("DS1: Klein, Karl 03.03.2016 GS 1A DSA/ohne Zuordnung GS Musterort", aus)
         Assert.DoesNotContain("Mustermann", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Sportfest_Meldedatei_mit_Leerzeile_am_Ende_wird_ganz_gelesen()
+        Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "sportfest_import", "")
+        Assert.Contains("DS1: Klein, Karl 03.03.2016 GS 1A", aus)
     End Sub
 
     <Fact>
