@@ -205,7 +205,7 @@ Partial Public Class frm_Ausdrucke
                 Dim lJahr As Integer = 0
                 Dim by As Byte = 0
 
-                lJahr = DSA.akt_Jahr - CInt(CStr(Erwerber(ID).dtGeburt).Substring(6, 4))
+                lJahr = DSA.akt_Jahr - Erwerber(ID).dtGeburt.Year
 
                 by = ClassDSA.ByAK_feststellen(lJahr)
 
@@ -370,7 +370,7 @@ Partial Public Class frm_Ausdrucke
                     Exit For
                 End If
                 alter = 0
-                alter = DSA.akt_Jahr - CInt(CStr(Erwerber(s).dtGeburt).Substring(6, 4))
+                alter = DSA.akt_Jahr - Erwerber(s).dtGeburt.Year
                 Dim ak As Byte = ClassDSA.ByAK_feststellen(alter)
 
                 Dim altersklasse As String = "U 8"
