@@ -104,8 +104,8 @@ Partial Public Class frm_StartlistenEingabe
         End With
         flag_Leistung_verbessert = alteDisziplin = "" Or neueStufe > alteStufe
         If alteDisziplin = strDisziplin And neueStufe = alteStufe Then
-            If strOperator = ">" And Wert > alterWert Then flag_Leistung_verbessert = True
-            If strOperator = "<" And Wert < alterWert Then flag_Leistung_verbessert = True
+            If strOperator = ">" And frm_Dateneingabe.FuncWerte_vergleichen(Wert, alterWert) > 0 Then flag_Leistung_verbessert = True
+            If strOperator = "<" And frm_Dateneingabe.FuncWerte_vergleichen(Wert, alterWert) < 0 Then flag_Leistung_verbessert = True
         End If
 
         If flag_Leistung_verbessert Then
