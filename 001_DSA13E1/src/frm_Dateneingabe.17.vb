@@ -567,11 +567,11 @@ Partial Public Class frm_Dateneingabe
                         If Len(.Titel) < 2 Then .Titel = "" 'fehlerhafter Eintrag wird gelöscht
 
                         'Schwimmnachweis löschen
-                        If CInt(DSA.akt_Jahr - CInt(.dtGeburt.ToString.Substring(6, 4))) = 18 And .dtSchwimmnachweis_am.Year <> 1 Then
+                        If DSA.akt_Jahr - .dtGeburt.Year = 18 And .dtSchwimmnachweis_am.Year <> 1 Then
                             ' Reached only when a proof date is set; year 1 is the empty default
                             ' date. At age 18 a swim proof dated before the current year is
                             ' revoked.
-                            If CInt(DSA.akt_Jahr - CInt(.dtGeburt.ToString.Substring(6, 4))) = 18 And .dtSchwimmnachweis_am.Year < DSA.akt_Jahr Then
+                            If DSA.akt_Jahr - .dtGeburt.Year = 18 And .dtSchwimmnachweis_am.Year < DSA.akt_Jahr Then
                                 .bySchwimmnachweisOK = 0
                                 .intSchwimmnachweis_bis = 0
                                 .Schwimmnachweis_Art = ""
