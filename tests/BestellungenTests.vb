@@ -133,42 +133,35 @@ Public Class BestellungenTests
         ' Erwerber-Datei vom KSB (DSA digital) ohne die Kopfzeile mit der Anzahl der Datensätze
         Szenarien("dsa_digital_ohne_kopf") =
             Sub(args)
-                Start.DSA.akt_Jahr = 2024
-                Start.DSA.maxDimDaten = 1
-                ReDim Start.Erwerber(1) : ReDim Start.Sportwerte(1) : ReDim Start.Bestellungen(1)
-                For i As Integer = 0 To 1
-                    Start.ClassDSA.Erwerber_Default_setzen(i)
-                    Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
-                Next
-                Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024\"
-                Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
-                Dim strDatei As String = Path.Combine(NeuerOrdner(), "Erwerber-4711.csv")
-                File.WriteAllLines(strDatei, {"Name;Vorname;Geburtsdatum", "Muster;Max;01.01.1980"})
-                Datei_wählen(strDatei)
-                Start.ClassDSA.Erstbefüllung_DSA_digital("TV Musterstadt", "4711", 1)
+                DSA_digital_einlesen("Name;Vorname;Geburtsdatum", "Muster;Max;01.01.1980")
                 Console.WriteLine("DS0: " & Start.Erwerber(0).Nachname)
             End Sub
 
         ' Erwerber-Datei vom KSB (DSA digital), die mit einer Leerzeile endet
         Szenarien("dsa_digital_leerzeile") =
             Sub(args)
-                Start.DSA.akt_Jahr = 2024
-                Start.DSA.maxDimDaten = 1
-                ReDim Start.Erwerber(1) : ReDim Start.Sportwerte(1) : ReDim Start.Bestellungen(1)
-                For i As Integer = 0 To 1
-                    Start.ClassDSA.Erwerber_Default_setzen(i)
-                    Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
-                Next
                 Start.Kundendaten.Vereinsnummer = "4711"
                 Start.Kundendaten.Organisation = "TV Musterstadt"
-                Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024\"
-                Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
-                Dim strDatei As String = Path.Combine(NeuerOrdner(), "Erwerber-4711.csv")
-                File.WriteAllLines(strDatei, {"1;", "Verein", "1234;4711;TV Musterstadt", "Kopf",
-                                              "55;4711;A55;;;M;Weg 1;Max;Muster;0;01.01.1980;;;;;;;;;01.06.2023", ""})
-                Datei_wählen(strDatei)
-                Start.ClassDSA.Erstbefüllung_DSA_digital("TV Musterstadt", "4711", 1)
+                DSA_digital_einlesen("1;", "Verein", "1234;4711;TV Musterstadt", "Kopf",
+                                     "55;4711;A55;;;M;Weg 1;Max;Muster;0;01.01.1980;;;;;;;;;01.06.2023", "")
             End Sub
+    End Sub
+
+    ' Zwei leere Datensätze im Jahr 2024, dann die Datei mit den Zeilen über den Dateidialog einlesen
+    Private Shared Sub DSA_digital_einlesen(ParamArray zeilen As String())
+        Start.DSA.akt_Jahr = 2024
+        Start.DSA.maxDimDaten = 1
+        ReDim Start.Erwerber(1) : ReDim Start.Sportwerte(1) : ReDim Start.Bestellungen(1)
+        For i As Integer = 0 To 1
+            Start.ClassDSA.Erwerber_Default_setzen(i)
+            Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
+        Next
+        Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024\"
+        Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
+        Dim strDatei As String = Path.Combine(NeuerOrdner(), "Erwerber-4711.csv")
+        File.WriteAllLines(strDatei, zeilen)
+        Datei_wählen(strDatei)
+        Start.ClassDSA.Erstbefüllung_DSA_digital("TV Musterstadt", "4711", 1)
     End Sub
 
     <Fact>
