@@ -97,7 +97,7 @@ Partial Public Class frm_Einstellungen
             maxmögliche_Disziplinen_DSA += 1
         Next
 
-        lbl_info_Disziplinen.Text = maxAktiveDSA_Disziplinen & " aktive Disziplinen von " & maxmögliche_Disziplinen_DSA - 1 & " möglichen gewählt."
+        lbl_info_Disziplinen.Text = maxAktiveDSA_Disziplinen + 1 & " aktive Disziplinen von " & maxmögliche_Disziplinen_DSA & " möglichen gewählt."
 
     End Sub
 
@@ -323,12 +323,17 @@ Partial Public Class frm_Einstellungen
         ' The default button is No. Only an explicit Yes goes on, after which a backup is made
         ' before anything changes.
         If MsgBox("Altersbegrenzungen ändern?" & lf2 & "Bereits eingegebene Werte werden nicht gelöscht." & lf2 & "Das Programm legt eine Datensicherung an.", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, strPA) <> vbNo Then
+            ' Empty text, text that is not a number, or a value outside 0 to 255 stops here,
+            ' before the backup is made and before any participant is changed.
+            Dim byMin As Byte
+            Dim byMax As Byte
+            If Not Byte.TryParse(Me.tb_BJS_minAlter.Text, byMin) OrElse Not Byte.TryParse(Me.tb_BJS_maxAlter.Text, byMax) Then
+                MsgBox("Bitte gültige Altersangaben eingeben.", MsgBoxStyle.Exclamation, strPA)
+                Exit Sub
+            End If
             ClassDSA.Datensicherung_anlegen("Altersgrenzen ändern BJS", 1)
-            ' CByte throws on empty text, text that is not a number, or a value outside 0 to 255.
-            ' The backup has already been made at that point, but no participant has been changed
-            ' yet.
-            Einstellungen.byBJS_minAlter = CByte(Me.tb_BJS_minAlter.Text)
-            Einstellungen.byBJS_maxAlter = CByte(Me.tb_BJS_maxAlter.Text)
+            Einstellungen.byBJS_minAlter = byMin
+            Einstellungen.byBJS_maxAlter = byMax
 
             flag_Intialisierung = False
 
