@@ -153,6 +153,7 @@ Partial Public Class frm_Einstellungen
         With tb_Kostenpauschale_Mitglieder_jug
             Dim zw As Double
             If .Text = "" Then .Text = "0"
+            If Not IsNumeric(.Text) Then .Text = CStr(zwVereinsPauschale_jug)
             .BackColor = Color.White
             .Text = Format(CDbl(.Text), "0.00 €")
             Application.DoEvents()
@@ -174,6 +175,7 @@ Partial Public Class frm_Einstellungen
         With tb_Kostenpauschale_Mitglieder_erw
             Dim zw As Double
             If .Text = "" Then .Text = "0"
+            If Not IsNumeric(.Text) Then .Text = CStr(zwVereinspauschale_erw)
             .BackColor = Color.White
             .Text = Format(CDbl(.Text), "0.00 €")
             Application.DoEvents()
@@ -196,6 +198,7 @@ Partial Public Class frm_Einstellungen
         With tb_KostenPauschale_Gäste_erw
             Dim zw As Double
             If .Text = "" Then .Text = "0"
+            If Not IsNumeric(.Text) Then .Text = CStr(zwPauschale_Gäste_erw)
             .BackColor = Color.White
             .Text = Format(CDbl(.Text), "0.00 €")
             Application.DoEvents()
@@ -217,6 +220,7 @@ Partial Public Class frm_Einstellungen
         With tb_KostenPauschale_Gäste_jug
             Dim zw As Double
             If .Text = "" Then .Text = "0"
+            If Not IsNumeric(.Text) Then .Text = CStr(zwPauschale_Gäste_jug)
             .BackColor = Color.White
             .Text = Format(CDbl(.Text), "0.00 €")
             Application.DoEvents()
@@ -249,8 +253,9 @@ Partial Public Class frm_Einstellungen
         For i = 0 To lst_Abnahmeorte_Einstellungen.Items.Count - 1
             If lst_Abnahmeorte_Einstellungen.Items(i).ToString = tb_Abnahmeort.Text Then Exit Sub
         Next
-        maxAbnahmeorte = lst_Abnahmeorte_Einstellungen.Items.Count - 1
         lst_Abnahmeorte_Einstellungen.Items.Add(tb_Abnahmeort.Text)
+        maxAbnahmeorte = lst_Abnahmeorte_Einstellungen.Items.Count - 1
+        lst_Abnahmeorte_Einstellungen.Items.CopyTo(Abnahmeorte, 0)
         tb_Abnahmeort.Text = ""
         btn_Abnahmeort_speichern.Enabled = False
         With frm_Dateneingabe
@@ -334,6 +339,8 @@ Partial Public Class frm_Einstellungen
             End If
             Try
                 Process.Start(ProgVariablen.PfadFernwartung).WaitForInputIdle()
+            Catch ex As System.ComponentModel.Win32Exception
+                MsgBox("Die Fernwartung konnte nicht gestartet werden." & lf2 & ex.Message, vbCritical, strPI)
             Catch ex As Exception
             End Try
 
