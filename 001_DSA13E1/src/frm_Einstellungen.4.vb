@@ -363,9 +363,9 @@ Partial Public Class frm_Einstellungen
                     intDSNr += 1
                 End If
             Next OrgNeu
-            ' Undoes the last increment of the loop, so maxSparten is the highest index in use.
-            intDSNr -= 1
         End If
+        ' Undoes the last increment, so maxSparten is the highest index in use.
+        intDSNr -= 1
         DSA.maxSparten = intDSNr
         ' Saving and then reloading makes the in-memory arrays match what was written, before the
         ' settings are stored and the grid is rebuilt.
@@ -441,7 +441,7 @@ Partial Public Class frm_Einstellungen
                 If .ft = .DaGr_PLUS_Vereine.RowCount Then
                     e.HasMorePages = False
 
-                    e.Graphics.DrawString(strWerbung, pr.Font8, Brushes.Black, PX, 285)
+                    e.Graphics.DrawString(strWerbung, pr.Font8, Brushes.Black, PX, PY)
                     .ft = 0
                     Exit Sub
                 End If
@@ -609,7 +609,7 @@ Partial Public Class frm_Einstellungen
         With tb_PLUS_OrgAbkz
             For i = 0 To DSA.maxSparten
                 ' The entry's own current abbreviation is not counted as a duplicate.
-                If .Text = PLUS_Sparten(i).OrgAbkz And i <> DSPlus Then
+                If .Text <> "" And .Text = PLUS_Sparten(i).OrgAbkz And i <> DSPlus Then
                     MsgBox("Es gibt Angaben, die bereits vorhanden sind," & vbLf _
                            & "aber eindeutig sein müssen." & lf2 _
                            & "Abkürzung bereits bei: " & lf2 _
