@@ -5,8 +5,8 @@ Partial Public Class frm_Einstellungen
         With tb_PLUS_OrgNummer
             For DS As Integer = 0 To DSA.maxSparten
                 ' Skips the record being edited. Val of 0 or empty text never counts as a
-                ' duplicate.
-                If .Text = PLUS_Sparten(DS).OrgNummer And DS <> DSPlus And Val(.Text) > 0 Then
+                ' duplicate; Val also lets empty text be compared with the number.
+                If Val(.Text) = PLUS_Sparten(DS).OrgNummer And DS <> DSPlus And Val(.Text) > 0 Then
                     MsgBox("Es gibt Angaben, die bereits vorhanden sind," & vbLf &
                     "aber eindeutig sein müssen." & lf2 &
                     "Vereinsnummer ist bereits bei: " & lf2 & strSparten(DS) & " vorhanden." & lf2 &
@@ -22,8 +22,8 @@ Partial Public Class frm_Einstellungen
             ' When editing an existing record, each field is written back on Leave. A new record
             ' is taken over only by btn_Speichern.
             If flag_neu = False Then
-                ' CInt needs numeric text; an empty field raises an exception.
-                PLUS_Sparten(DSPlus).OrgNummer = CInt(.Text)
+                ' Val turns an empty field into 0 before CInt converts it.
+                PLUS_Sparten(DSPlus).OrgNummer = CInt(Val(.Text))
                 Grid_Organisationen_füllen()
             End If
         End With
@@ -32,7 +32,7 @@ Partial Public Class frm_Einstellungen
     Private Sub tb_PLUS_DOSB_ID_Leave(sender As Object, e As EventArgs) Handles tb_PLUS_DOSB_ID.Leave
         With tb_PLUS_DOSB_ID
             For DS As Integer = 0 To DSA.maxSparten
-                If .Text = PLUS_Sparten(DS).OrgDOSB_ID And DS <> DSPlus And Val(.Text) > 0 Then
+                If Val(.Text) = PLUS_Sparten(DS).OrgDOSB_ID And DS <> DSPlus And Val(.Text) > 0 Then
                     MsgBox("Es gibt Angaben, die bereits vorhanden sind," & vbLf &
                     "aber eindeutig sein müssen." & lf2 &
                     "DOSAB ID ist bereits bei: " & lf2 & strSparten(DS) & " vorhanden." & lf2 &
@@ -44,7 +44,7 @@ Partial Public Class frm_Einstellungen
             .BackColor = Color.White
 
             If flag_neu = False Then
-                PLUS_Sparten(DSPlus).OrgDOSB_ID = CInt(.Text)
+                PLUS_Sparten(DSPlus).OrgDOSB_ID = CInt(Val(.Text))
                 Grid_Organisationen_füllen()
             End If
         End With
@@ -479,9 +479,9 @@ Partial Public Class frm_Einstellungen
     Private Sub tb_MK_Addition_Leave(sender As Object, e As EventArgs) Handles tb_MK_Addition.Leave
         Dim intPunkteDifferenz As Integer
         With tb_MK_Addition
-            ' Passes on old plus new, negated when old exceeds new. Old 0 and new 3 gives +3; old
-            ' 3 and new 0 gives -3.
-            intPunkteDifferenz = Einstellungen.intMK_PkteAddition + CType(.Text, Integer)
+            ' Passes on the gap between old and new, negated when old exceeds new. Old 0 and new 3
+            ' gives +3; old 3 and new 0 gives -3.
+            intPunkteDifferenz = Math.Abs(CType(.Text, Integer) - Einstellungen.intMK_PkteAddition)
             If Einstellungen.intMK_PkteAddition > CType(.Text, Integer) Then intPunkteDifferenz *= -1
             ' Stored before recalculating, so the saves below write the new value.
             Einstellungen.intMK_PkteAddition = CType(.Text, Integer)
