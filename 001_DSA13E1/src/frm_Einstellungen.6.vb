@@ -278,9 +278,9 @@ Partial Public Class frm_Einstellungen
     Private Sub tb_Alter_Kind_Leave(sender As Object, e As EventArgs) Handles tb_Alter_Kind.Leave
         With tb_Alter_Kind
             .BackColor = Color.White
-            ' The text must hold a whole number for CInt. Values under 18 are refused and the box
-            ' is reset to the stored limit.
-            If CInt(tb_Alter_Kind.Text) < 18 Then
+            ' Text that is not a number and values under 18 are refused, and the box is reset to
+            ' the stored limit.
+            If Not IsNumeric(tb_Alter_Kind.Text) OrElse CInt(tb_Alter_Kind.Text) < 18 Then
                 MsgBox("Unter 18 ist immer ""KIND""",
                        MsgBoxStyle.Information,
                        strPI)
@@ -471,11 +471,13 @@ Partial Public Class frm_Einstellungen
                 ' the array size check, and is passed on to the import routine along with the
                 ' path.
                 Dim intZaehler As Int32 = 0
+                Dim strAdressZeile() As String = Nothing
+                Try
                 With datei
                     ' The first line is only used to check that the separator is a semicolon.
                     strZeile = .ReadLine ' Die 1. Zeile mit den Überschriften
 
-                    If Not strZeile.Contains(";") Then
+                    If strZeile Is Nothing OrElse Not strZeile.Contains(";") Then
                         Beep()
                         MsgBox("Die Datei scheint nicht richtig formatiert zu sein." & lf2 _
                                & "der Separator ist nich das SEMIKOLON" & lf2 _
@@ -488,42 +490,18 @@ Partial Public Class frm_Einstellungen
                         Exit Sub
                     End If
 
-                    PLUS_Sparten(DSPlus).flag_DSA = False
-                    PLUS_Sparten(DSPlus).flag_KiLa = False
-                    PLUS_Sparten(DSPlus).flag_MK = False
-                    PLUS_Sparten(DSPlus).flag_Spielfest = False
-                    PLUS_Sparten(DSPlus).flag_Sportwerte = False
-
-
                     strZeile = .ReadLine ' Die 2. Zeile mit der Vereinsadresse
 
                     Dim strZeilenArray() As String = Split(strZeile, ";")
-
-                    Adresse_DS = strZeilenArray(2) & " " & strZeilenArray(3)
-                    If strZeilenArray(7) = "" Then
-                        MsgBox("Die Schulnummer fehlt." & lf2 _
-                               & "Der Import wird fortgesetzt." & lf2 _
-                               & "Die Schulnummer muss manuell im Feld ""Verein. Nr"" eingegeben werden.",
-                               MsgBoxStyle.Information,
+                    If strZeilenArray.Length < 8 Then
+                        Beep()
+                        MsgBox("Die Datei scheint nicht richtig formatiert zu sein." & lf2 _
+                               & "Die Funktion wird abgebrochen.",
+                               MsgBoxStyle.Critical,
                                strPI)
-                        SchulNr = 0
-                    Else
-                        ' A non-empty school number must be a whole number for CInt; an empty one
-                        ' is stored as 0 and has to be entered by hand.
-                        SchulNr = CInt(strZeilenArray(7))
+                        Exit Sub
                     End If
-
-                    ' A remark that already contains "@" is kept. Otherwise column 6 replaces it
-                    ' in both the entry and the text box.
-                    If Not PLUS_Sparten(DSPlus).Bemerkung.Contains("@") Then
-                        PLUS_Sparten(DSPlus).Bemerkung = strZeilenArray(6)
-                        tb_PLUS_Bemerkung.Text = strZeilenArray(6)
-                    End If
-
-                    PLUS_Sparten(DSPlus).OrgAdresse = Adresse_DS
-                    PLUS_Sparten(DSPlus).OrgNummer = SchulNr
-
-                    tb_PLUS_Adresse.Text = PLUS_Sparten(DSPlus).OrgAdresse
+                    strAdressZeile = strZeilenArray
 
                     Application.DoEvents()
 
@@ -546,6 +524,9 @@ Partial Public Class frm_Einstellungen
                     End While
                     .Close()
                 End With
+                Finally
+                    datei.Close()
+                End Try
 
                 If MessageBox.Show(intZaehler & " Daten können aus:" & lf2 & strImportfile & lf2 _
                                    & "eingelesen werden." & lf2 _
@@ -565,6 +546,38 @@ Partial Public Class frm_Einstellungen
                 ' The backup is made before the arrays are resized and before any record is
                 ' imported, so declining the prompt above leaves no backup and no imported data.
                 ClassDSA.Datensicherung_anlegen("Import Meldedatei für " & Organisation, 0)
+
+                PLUS_Sparten(DSPlus).flag_DSA = False
+                PLUS_Sparten(DSPlus).flag_KiLa = False
+                PLUS_Sparten(DSPlus).flag_MK = False
+                PLUS_Sparten(DSPlus).flag_Spielfest = False
+                PLUS_Sparten(DSPlus).flag_Sportwerte = False
+
+                Adresse_DS = strAdressZeile(2) & " " & strAdressZeile(3)
+                If Not IsNumeric(strAdressZeile(7)) Then
+                    MsgBox("Die Schulnummer fehlt." & lf2 _
+                           & "Der Import wird fortgesetzt." & lf2 _
+                           & "Die Schulnummer muss manuell im Feld ""Verein. Nr"" eingegeben werden.",
+                           MsgBoxStyle.Information,
+                           strPI)
+                    SchulNr = 0
+                Else
+                    ' A numeric school number is taken with CInt; an empty or non-numeric one
+                    ' is stored as 0 and has to be entered by hand.
+                    SchulNr = CInt(strAdressZeile(7))
+                End If
+
+                ' A remark that already contains "@" is kept. Otherwise column 6 replaces it
+                ' in both the entry and the text box.
+                If Not PLUS_Sparten(DSPlus).Bemerkung.Contains("@") Then
+                    PLUS_Sparten(DSPlus).Bemerkung = strAdressZeile(6)
+                    tb_PLUS_Bemerkung.Text = strAdressZeile(6)
+                End If
+
+                PLUS_Sparten(DSPlus).OrgAdresse = Adresse_DS
+                PLUS_Sparten(DSPlus).OrgNummer = SchulNr
+
+                tb_PLUS_Adresse.Text = PLUS_Sparten(DSPlus).OrgAdresse
 
                 ' Dimensionen prüfen und bei Bedarf erhöhen
                 ClassProgs.Dimensionierung_prüfen_bei_Import(intZaehler)
