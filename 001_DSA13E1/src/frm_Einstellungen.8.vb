@@ -111,13 +111,13 @@ Partial Public Class frm_Einstellungen
 
             ' One row without a last name is skipped. A second such row right after it ends the
             ' import.
-            If LeseZeile(1) = "" Then
+            If LeseZeile.Length < 2 OrElse LeseZeile(1) = "" Then
                 Zeile = reader.ReadLine
                 Zeilennr += 1
                 LeseZeile = Split(Zeile, ";")
             End If
 
-            If LeseZeile(1) = "" Then
+            If LeseZeile.Length < 2 OrElse LeseZeile(1) = "" Then
                 Exit While
             End If
 
@@ -132,7 +132,7 @@ Partial Public Class frm_Einstellungen
                 Zeilennr += 1
                 Zeile = reader.ReadLine
                 LeseZeile = Split(Zeile, ";")
-                If LeseZeile(1) = "" Then
+                If LeseZeile.Length < 2 OrElse LeseZeile(1) = "" Then
                     Exit While
                 End If
 
@@ -149,6 +149,7 @@ Partial Public Class frm_Einstellungen
                 reader.Close()
                 Protokollfile_vorhand.Close()
                 neu_add.Close()
+                Fehlfile.Close()
                 ProgBar.Visible = False
                 ClassDSA.Erwerber_speichern(Start.ProgVariablen.PfadDSA_Jahr)
                 ClassDSA.Erwerber_einlesen(Start.ProgVariablen.PfadDSA_Jahr)
@@ -244,12 +245,12 @@ Partial Public Class frm_Einstellungen
                 .intAlter = iH_Alter
 
                 .byAK = ClassDSA.ByAK_feststellen(iH_Alter)
-                .AK = ClassDSA.StrAK_feststellen(.byAK, .byGeschlecht)
 
                 .byGeschlecht = 0
                 If UCase(LeseZeile(4)).Contains("M") Then
                     .byGeschlecht = 1
                 End If
+                .AK = ClassDSA.StrAK_feststellen(.byAK, .byGeschlecht)
                 .Sparte = Organisation
 
                 ' When column 6 has a class, the trimmed class replaces this further down. When it
@@ -384,7 +385,9 @@ Partial Public Class frm_Einstellungen
                     End If
                 End If
 
-                neu_add.WriteLine("neu: " & DS_nr & "  " & .Nachname & ", " & .Vorname & " " & .dtGeburt)
+                If Not bDatensatzgefunden Then
+                    neu_add.WriteLine("neu: " & DS_nr & "  " & .Nachname & ", " & .Vorname & " " & .dtGeburt)
+                End If
                 .Bemerkung = "* Datenimport " & Date.Now.ToShortDateString
 
                 Dim Wert1 As String = ""
