@@ -119,13 +119,15 @@ Partial Public Class frm_Einstellungen
 #End Region
         strBehKl = ""
         Zeile = 3
+        Try
         Do Until o.EndOfStream = True
             strZeile = o.ReadLine    'erste Zeile mit Daten lesen
-            ' Only one skipped line is consumed here: the next line is used without being checked
-            ' again, and Anzahl is not raised for it.
+            ' Only one skipped line is consumed here: the next line is checked only for being
+            ' empty, and Anzahl is not raised for it.
             If strZeile.Contains("Mustermann") Or strZeile = "" Then
                 strZeile = o.ReadLine    'nächste Zeile lesen
                 Zeile = Zeile + 1
+                If String.IsNullOrEmpty(strZeile) Then Continue Do
             Else
                 Anzahl = Anzahl + 1
                 Zeile = Zeile + 1
@@ -168,10 +170,10 @@ Partial Public Class frm_Einstellungen
                                     strSp(1) & ", " & strSp(2))
                 intDSA_Geburtstag = intDSA_Geburtstag + 1
             End If
-            ' The match key is last name, first name, birthday text, gender letter and
+            ' The match key is last name, first name, birthday as date, gender letter and
             ' Organisation. A stored record yields "M" or "W", so only a gender column reading M
             ' or W in any case can ever match.
-            strD1 = Trim(strSp(1)) & Trim(strSp(2)) & strSp(3) & UCase(strSp(4)) & Organisation
+            strD1 = Trim(strSp(1)) & Trim(strSp(2)) & CDate(Trim(strSp(3))) & UCase(strSp(4)) & Organisation
 
             If strSp(4) = "" Then
                 sw_fehler.WriteLine("Fehler: Geschlecht fehlt in Zeile: " & Zeile & vbLf & "  fehlt  " &
@@ -217,6 +219,12 @@ Partial Public Class frm_Einstellungen
                         Exit For
                     End If
                 Next
+                If DSnr > DSA.maxDimDaten Then
+                    sw_fehler.WriteLine("Kein freier Datensatz für Zeile: " & Zeile & vbLf & "  " &
+                                        strSp(1) & ", " & strSp(2))
+                    intDSA_Geburtstag = intDSA_Geburtstag + 1
+                    Continue Do
+                End If
             End If
 
             ' DSnr points at either the matched record or the new slot, so both are rewritten from
@@ -348,7 +356,7 @@ Partial Public Class frm_Einstellungen
                     .Gruppe2 = "???"
                 End If
 
-                sw_neu.WriteLine("neu: " & DSnr & "  " & .Nachname & ", " & .Vorname & " " & .dtGeburt)
+                If ReSu_erf = False Then sw_neu.WriteLine("neu: " & DSnr & "  " & .Nachname & ", " & .Vorname & " " & .dtGeburt)
                 .Bemerkung = "* Datenimport " & Date.Now.ToShortDateString()
 
                 Dim strReCa As String = ""
@@ -477,10 +485,12 @@ Partial Public Class frm_Einstellungen
             End With
 
         Loop
+        Finally
         o.Close()
         sw_vorhanden.Close()
         sw_neu.Close()
         sw_fehler.Close()
+        End Try
 
 
         '<--- Teilnehmer erfassen, die nicht in der Teilnehmerliste der Schule sind
@@ -563,10 +573,10 @@ weiter_zeile:
                             Exit Do
                         End If
                         If Not IsDate(strSp(3)) Then
-                            strSp(3) = "01.01." & DSA.akt_Jahr - 99
+                            strSp(3) = "31.12." & DSA.akt_Jahr - 99
                         End If
                         Dim at_Date As Date = CDate(Trim(strSp(3)))
-                        strD2 = Trim(strSp(1)) & Trim(strSp(2)) & at_Date & UCase(strSp(4)) & Organisation
+                        strD2 = Trim(strSp(1)) & Trim(strSp(2)) & at_Date & If(UCase(strSp(4)).Contains("M"), "M", "W") & Organisation
                         ReSu_erf = False
                         If UCase(strD1) = UCase(strD2) Then
                             ReSu_erf = True    'Wenn vorhanden, dann ReSu_erf = True, Datensatz gefunden
