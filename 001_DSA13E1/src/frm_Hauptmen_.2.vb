@@ -47,9 +47,6 @@ Partial Public Class frm_Hauptmenü
                             ' with 3 age classes that is 15 fields, each ending in ";".
                             .Write(byGruppe(intTest, Disziplin) & ";" & byStartlistenvordruck(intTest, Disziplin) & ";" & intDisziplinNr(intTest, Disziplin) & ";" & strSportDisziplin(intTest, Disziplin) & ";" & strVergleich(intTest, Disziplin) & ";" & strFormat(intTest, Disziplin) & ";")
                             For Klasse As Integer = 1 To maxAltersklassen
-                                strBedingungBronze(intTest, maxDisziplinen(intTest), Klasse) = strBedingungBronze(intTest, Disziplin, Klasse)
-                                strBedingungSilber(intTest, maxDisziplinen(intTest), Klasse) = strBedingungSilber(intTest, Disziplin, Klasse)
-                                strBedingungGold(intTest, maxDisziplinen(intTest), Klasse) = strBedingungGold(intTest, Disziplin, Klasse)
                                 .Write(strBedingungBronze(intTest, Disziplin, Klasse) & ";" & strBedingungSilber(intTest, Disziplin, Klasse) & ";" & strBedingungGold(intTest, Disziplin, Klasse) & ";")
                             Next
                             .WriteLine(" ")
@@ -58,6 +55,8 @@ Partial Public Class frm_Hauptmenü
                     End With
                 Catch ex As Exception
                     ' After an error the loop goes on with the next category.
+                    Schreiber.Close()
+                    System.IO.File.Delete(strDatName)
                     Dim strFehler As String = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
                     Beep()
                     MsgBox(strFehler, MsgBoxStyle.Critical, "Fehler in analyse Dateien speichern...")
