@@ -168,7 +168,7 @@ Partial Public Class frm_Hauptmenü
             Select Case e.KeyCode
                 Case Keys.F
                     Beep()
-                    Throw New FileNotFoundException
+                    If flag_Programmierfunktion_eingeschaltet Then Throw New FileNotFoundException
                 ' Deletes the license without any prompt or login check.
                 Case Keys.L                 'Spezialfunktion. Lizenz löschen ohne anmeldung
                     ClassProgs.Lizenzlöschen()
