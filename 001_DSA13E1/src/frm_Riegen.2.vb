@@ -93,6 +93,7 @@ Partial Public Class frm_Riegen
                             Dim ItemImage As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Fotoverbot.png")
                             Dim RechteckPos As New Rectangle(PX - 5, PY + 1, 6, 6)
                             .DrawImage(ItemImage, RechteckPos)
+                            ItemImage.Dispose()
                         End If
                     End If
 
@@ -203,6 +204,7 @@ Partial Public Class frm_Riegen
                         Dim ItemImage As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Fotoverbot.png")
                         Dim RechteckPos As New Rectangle(PX - 7, PY + 4, 6, 6)
                         .DrawImage(ItemImage, RechteckPos)
+                        ItemImage.Dispose()
                     End If
 
                     ' Start numbers of 0 are not printed.
@@ -371,10 +373,10 @@ Partial Public Class frm_Riegen
             Seite = 1
             ' Columns 0 and 1 hold the row label and the sum, so discipline columns start at 2.
             ' Each block of columns is a separate preview and print job. With 40 columns the
-            ' blocks run 2-19, 19-36 and 36-39, because the end is capped at the last column.
+            ' blocks run 2-18, 19-35 and 36-39, because the end is capped at the last column.
             For index = 2 To DaGr_DSA_Matrix.ColumnCount - 1 Step 17
                 Spalte_Beginn = index
-                Spalte_Ende = index + 17
+                Spalte_Ende = index + 16
                 If Spalte_Ende > DaGr_DSA_Matrix.ColumnCount - 1 Then Spalte_Ende = DaGr_DSA_Matrix.ColumnCount - 1
 
 
@@ -408,7 +410,12 @@ Partial Public Class frm_Riegen
             .Document = PD
 
             ' Pages go to the printer only if the preview is closed with OK.
+            ' Jeder Druckauftrag (Vorschau, Drucken aus der Vorschau) beginnt mit derselben Seite
+            Dim SeiteStart As Integer = Seite
+            Dim Seite_zurücksetzen As Printing.PrintEventHandler = Sub(s, ev) Seite = SeiteStart
+            AddHandler PD.BeginPrint, Seite_zurücksetzen
             If .ShowDialog() = DialogResult.OK Then PD.Print()
+            RemoveHandler PD.BeginPrint, Seite_zurücksetzen
         End With
     End Sub
 
@@ -494,7 +501,7 @@ Partial Public Class frm_Riegen
                     pr.Right(DaGr_DSA_Matrix.Item(1, zeile).Value.ToString, PX + 16, PY + 1, pr.Font9B, e)
                     verschiebung = 27
                     For Spalte As Integer = Spalte_Beginn To Spalte_Ende
-                        If Len(DaGr_DSA_Matrix.Columns(Spalte).HeaderText) > 3 Then
+                        If Len(strAktiveDSA_Disziplinen(Spalte - 2)) > 3 Then
                             Dim strAK As String = DaGr_DSA_Matrix.Columns(Spalte).HeaderText
                             If DaGr_DSA_Matrix.Item(Spalte, zeile).Value <> Nothing Then
                                 ' Sum rows are printed in bold.
@@ -504,8 +511,8 @@ Partial Public Class frm_Riegen
                                     pr.Right(DaGr_DSA_Matrix.Item(Spalte, zeile).Value.ToString, PX + verschiebung - 2, PY + 0.5, pr.Font9, e)
                                 End If
                             End If
+                            verschiebung = verschiebung + 15
                         End If
-                        verschiebung = verschiebung + 15
                     Next Spalte
 
                     pr.LineH(PX + 1, PY, 280, e)
