@@ -285,9 +285,9 @@ Partial Public Class frm_Riegen
                 For I = 2 To DaGr_MK_Matrix.Columns.Count - 1
                     Try
                         pr.Right(DaGr_MK_Matrix(I, gm).Value.ToString, PX + PX_DSA, PY + 1, pr.Font9B, e)
-                        PX_DSA += 22
                     Catch ex As Exception
                     End Try
+                    PX_DSA += 22
                 Next
                 pr.LineH(PX + 1, PY, 280, e)
                 PY += 5
@@ -417,8 +417,8 @@ Partial Public Class frm_Riegen
                     PX_MK = 0
                     For R = 1 To .RowCount - 1
                         Anzahl_Teilnehmer_gesamt = 0 ' Anzahl der Kinder
-                        ' This is reset for every squad and counts children. Only the
-                        ' sportivation-day branch below increments it.
+                        ' This is reset for every squad and counts children. Both branches
+                        ' below increment it.
                         Anzahl_Disziplinen = 0
                         For K = 0 To DSA.maxDimDaten
                             flag = False ' default Wert setzen
@@ -429,6 +429,7 @@ Partial Public Class frm_Riegen
                                 ' not checked.
                                 If Erwerber(K).intRiege = R And Erwerber(K).byGesperrt = 0 And Erwerber(K).byBehindert = 0 And Erwerber(K).Nachname <> "|" Then
                                     flag = True
+                                    Anzahl_Disziplinen += 1 ' Summe der Kinder
                                 End If
                             Else
                                 If Erwerber(K).intRiege = R And Erwerber(K).byGesperrt = 0 And Erwerber(K).Nachname <> "|" And Erwerber(K).Gruppe1 = "MK" Then
