@@ -31,6 +31,7 @@ Partial Public Class frm_StartlistenEingabe
                 Try
                     frm_Dateneingabe.DaGr_Disziplinen_speichern()
                 Catch ex As Exception
+                    MsgBox("Fehler beim Speichern der Disziplinen:" & lf2 & ex.Message, MsgBoxStyle.Critical, strPI)
 
                 End Try
 
@@ -358,6 +359,7 @@ Partial Public Class frm_StartlistenEingabe
                                     MsgBox("Fehler beim Füllen der Tabelle DISZIPLINEN", MsgBoxStyle.Critical, strPI)
                                     objErwerber.Close()
                                     objErwerber.Dispose()
+                                    objReader.Close()
                                     Exit Sub
                                 End Try
                             End If
