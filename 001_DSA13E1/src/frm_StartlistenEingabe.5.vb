@@ -73,10 +73,11 @@ Partial Public Class frm_StartlistenEingabe
                     Exit For
 
                 ElseIf Start.DSA.flag_MK_Modus Then 'MK
+                    Start.byMKUrkunde(Start.DS) = 0
                     'Bronze
                     If Start.int_BJS_GesamtPunkte(Start.DS) >= Start.int_BJS_PkteBronze(Start.DS) Then
                         ' These checks do not exclude each other, so the highest limit reached
-                        ' wins; below bronze, byMKUrkunde keeps its previous value.
+                        ' wins; below bronze, byMKUrkunde stays 0.
                         Start.byMKUrkunde(Start.DS) = 1
                         'Silber
                     End If
