@@ -33,10 +33,11 @@ Partial Public Class frm_StartlistenEingabe
                 '########################################################################################################
                 Disz_Art1 = sr.ReadLine ' OK unabhängig BJS oder MK
                 Disz_Art2 = sr.ReadLine
-                ' The counter starts from the count in the header's third line. The empty check
-                ' after reading therefore only fires when that count is 0 and no row matched, or
-                ' when the file is missing.
-                intZähler = sr.ReadLine
+                ' The header's third line holds a count that is skipped here. The counter starts at 0,
+                ' so the empty check after reading fires when no row matched, or when the file is
+                ' missing.
+                sr.ReadLine()
+                intZähler = 0
                 str_DisziplinName = sr.ReadLine
                 strDisziplin = str_DisziplinName
 
