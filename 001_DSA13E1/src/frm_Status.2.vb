@@ -244,19 +244,19 @@ Partial Public Class frm_Status
             ClassDSA.Riegen_speichern()
             If DSA.flag_DSA_Modus Then
                 DaGr_Erwerber.Sort(DaGr_Erwerber.Columns("dsaRiege"), System.ComponentModel.ListSortDirection.Descending)
-                Einstellungen.maxRiegen = DaGr_Erwerber.Item("dsaRiege", 2).Value
+                Einstellungen.maxRiegen = DaGr_Erwerber.Item("dsaRiege", 0).Value
             ElseIf DSA.flag_MK_Modus Then
                 ' Any error from sorting or reading the squad cell in MK mode is swallowed, and
                 ' Einstellungen.maxRiegen then keeps its previous value.
                 Try
                     DaGr_MK.Sort(DaGr_MK.Columns("xxRiege"), System.ComponentModel.ListSortDirection.Descending)
-                    Einstellungen.maxRiegen = DaGr_MK.Item("xxRiege", 2).Value
+                    Einstellungen.maxRiegen = DaGr_MK.Item("xxRiege", 0).Value
                 Catch ex As Exception
 
                 End Try
             ElseIf DSA.flag_BJS_Modus Then
                 DaGr_BJS.Sort(DaGr_BJS.Columns("xRiege"), System.ComponentModel.ListSortDirection.Descending)
-                Einstellungen.maxRiegen = DaGr_BJS.Item("xRiege", 2).Value
+                Einstellungen.maxRiegen = DaGr_BJS.Item("xRiege", 0).Value
             End If
 
         End If
