@@ -72,7 +72,7 @@ Partial Public Class frm_Status
         ElseIf DSA.flag_MK_Modus Then
             With DaGr_MK
                 For i = 0 To .RowCount - 1 Step 1
-                    If .Rows(i).Visible = True Then
+                    If .Rows(i).Visible = True AndAlso BJS_Laufzettel_gedruckt(CInt(DaGr_MK.Item(1, i).Value)) = "" Then
                         DS = CInt(DaGr_MK.Item(1, i).Value)
                         frm_Dateneingabe.DruckHandler_löschen()
                         ' The page handler depends on flag_externer_MK_Werfer. Only one of the two
@@ -144,8 +144,9 @@ Partial Public Class frm_Status
             ' The form image is stretched to 299 x 210 mm, starting 6 mm left of and 4 mm above
             ' the page origin.
             Dim recHintergrund As New Rectangle(-6, -4, 299, 210)
-            Dim imgLogo As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Bericht_BJS_2023.jpg")
-            .DrawImage(imgLogo, recHintergrund)
+            Using imgLogo As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Bericht_BJS_2023.jpg")
+                .DrawImage(imgLogo, recHintergrund)
+            End Using
 
             ' Blanks a 45 x 10 mm area of the form so the year drawn next sits on white.
             .FillRectangle(Brushes.White, New Rectangle(CInt(PX + 161), CInt(PY + 15), 45, 10))
