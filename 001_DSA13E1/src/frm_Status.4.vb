@@ -27,7 +27,7 @@ Partial Public Class frm_Status
                 strFilterSpartenfürDruck = strFilterSpartenfürDruck & strSortierung & " " & strSuchbegriff & " / "
                 ' Column 10 is the age column; its value is kept for building squads.
                 If intSpalteNr = 10 Then strSparte_für_Riegen_erstellung = strSuchbegriff 'Spalte Alter
-                strSpalte_Grid_Status = DaGr_Erwerber.Columns(e.ColumnIndex).HeaderText
+                strSpalte_Grid_Status = DaGr_MK.Columns(e.ColumnIndex).HeaderText
 
                 If .RowCount > 0 Then
                     If strSuchbegriff <> "" Then
@@ -532,6 +532,13 @@ Partial Public Class frm_Status
                 End With
             End If
         Else
+            If DSA.flag_DSA_Modus Then
+                strDatei = ProgVariablen.PfadDSA_Jahr + "DSA_Riege.txt"
+            ElseIf DSA.flag_BJS_Modus Then
+                strDatei = ProgVariablen.PfadDSA_Jahr + "BJS_Riege.txt"
+            ElseIf DSA.flag_MK_Modus Then
+                strDatei = ProgVariablen.PfadDSA_Jahr + strMK_Bezeichnung_aus_Listfeld + "_Riege.txt"
+            End If
             If File.Exists(strDatei) Then
                 Try
                     File.Delete(strDatei)
