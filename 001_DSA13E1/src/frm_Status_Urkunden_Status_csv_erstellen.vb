@@ -131,7 +131,7 @@ MessageBoxButtons.OKCancel, MessageBoxIcon.Warning, MessageBoxDefaultButton.Butt
                             ' Substring(6) leaves "Berlin". Without a leading number, PLZ, Ort and
                             ' Weg all stay empty.
                             If CInt(Val(Start.Erwerber(I).Ort)) > 0 Then
-                                strCsvText = Val(Start.Erwerber(I).Ort)
+                                strCsvText = System.Text.RegularExpressions.Regex.Match(Start.Erwerber(I).Ort, "\d+").Value
 
                                 If Len(Start.Erwerber(I).Ort) > 5 Then
                                     ' The +1 skips the separator after the number.
