@@ -24,11 +24,12 @@ Public Class frm_Urkundenkonfig
         ' BinaryFormatter as well.
         Dim formatter As New BinaryFormatter
         Try
-            ' A serialization failure only sounds a beep. The form still closes, and the in-memory
-            ' settings stay as set.
+            ' A serialization failure sounds a beep and shows the error. The form still closes (it
+            ' has no other way out), and the in-memory settings stay as set.
             formatter.Serialize(writer, Start.Urkundeneinstellung)
         Catch e1 As Exception
             Beep()
+            MsgBox("Die Einstellungen konnten nicht gespeichert werden." & vbLf & e1.Message, MsgBoxStyle.Critical, "Fehler")
         Finally
             writer.Close()
         End Try
@@ -134,7 +135,7 @@ Public Class frm_Urkundenkonfig
         If chk_Datum.Checked = True And tb_X_Datum.Text = "0" And tb_Y_Datum.Text = "0" Then
             MsgBox("Sie müssen Korrekturwerte eingeben für das DATUM angeben," & vbLf &
                        "da sonst das DATUM nicht richtig auf der Urkunde gedruckt werden.", MsgBoxStyle.Critical, "Information")
-            rdb_Sportwerte_unten.Checked = False
+            chk_Datum.Checked = False : Start.Urkundeneinstellung.Datum = False
         End If
     End Sub
     Private Sub btn_Deaktivieren_Click(sender As Object, e As EventArgs) Handles btn_Deaktivieren.Click
@@ -217,8 +218,8 @@ Public Class frm_Urkundenkonfig
     Private Sub tb_X_Datum_Leave(sender As Object, e As EventArgs) Handles tb_X_Datum.Leave
         tb_X_Datum.BackColor = Color.White
         ' CSng uses the current culture, so under German settings "12,5" becomes 12.5. Empty or
-        ' non-numeric text makes CSng throw.
-        Start.Urkundeneinstellung.PX_Korrektur_Datum = CSng(tb_X_Datum.Text)
+        ' non-numeric text is not taken over, and the box shows the stored value again.
+        If IsNumeric(tb_X_Datum.Text) Then Start.Urkundeneinstellung.PX_Korrektur_Datum = CSng(tb_X_Datum.Text) Else tb_X_Datum.Text = Start.Urkundeneinstellung.PX_Korrektur_Datum
     End Sub
     Private Sub tb_Y_Datum_Enter(sender As Object, e As EventArgs) Handles tb_Y_Datum.Enter
         tb_Y_Datum.BackColor = Color.Yellow
@@ -226,7 +227,7 @@ Public Class frm_Urkundenkonfig
     End Sub
     Private Sub tb_Y_Datum_Leave(sender As Object, e As EventArgs) Handles tb_Y_Datum.Leave
         tb_Y_Datum.BackColor = Color.White
-        Start.Urkundeneinstellung.PY_Korrektur_Datum = CSng(tb_Y_Datum.Text)
+        If IsNumeric(tb_Y_Datum.Text) Then Start.Urkundeneinstellung.PY_Korrektur_Datum = CSng(tb_Y_Datum.Text) Else tb_Y_Datum.Text = Start.Urkundeneinstellung.PY_Korrektur_Datum
     End Sub
     Private Sub tb_X_Prüfer_Enter(sender As Object, e As EventArgs) Handles tb_X_Prüfer.Enter
         tb_X_Prüfer.BackColor = Color.Yellow
@@ -234,14 +235,14 @@ Public Class frm_Urkundenkonfig
     End Sub
     Private Sub tb_X_Prüfer_Leave(sender As Object, e As EventArgs) Handles tb_X_Prüfer.Leave
         tb_X_Prüfer.BackColor = Color.White
-        Start.Urkundeneinstellung.PX_Korrektur_Prüfer = CSng(tb_X_Prüfer.Text)
+        If IsNumeric(tb_X_Prüfer.Text) Then Start.Urkundeneinstellung.PX_Korrektur_Prüfer = CSng(tb_X_Prüfer.Text) Else tb_X_Prüfer.Text = Start.Urkundeneinstellung.PX_Korrektur_Prüfer
     End Sub
     Private Sub tb_Y_Prüfer_Enter(sender As Object, e As EventArgs) Handles tb_Y_Prüfer.Enter
-        tb_Y_Prüfer.BackColor = Color.White
+        tb_Y_Prüfer.BackColor = Color.Yellow
         tb_Y_Prüfer.SelectAll()
     End Sub
     Private Sub tb_Y_Prüfer_Leave(sender As Object, e As EventArgs) Handles tb_Y_Prüfer.Leave
         tb_Y_Prüfer.BackColor = Color.White
-        Start.Urkundeneinstellung.PY_Korrektur_Prüfer = CSng(tb_Y_Prüfer.Text)
+        If IsNumeric(tb_Y_Prüfer.Text) Then Start.Urkundeneinstellung.PY_Korrektur_Prüfer = CSng(tb_Y_Prüfer.Text) Else tb_Y_Prüfer.Text = Start.Urkundeneinstellung.PY_Korrektur_Prüfer
     End Sub
 End Class
