@@ -83,15 +83,18 @@ Public Class Form1
         ' The first line of Datenpfad_DSA13.txt replaces the data root. Read errors are ignored.
         If File.Exists(strPfadUpdateDaten & "Datenpfad_DSA13.txt") Then
             ' Datenpfad_DSA13.txt lesen
+            Dim LeseStream As StreamReader = Nothing
             Try
-                Dim LeseStream As StreamReader = My.Computer.FileSystem.OpenTextFileReader(strPfadUpdateDaten & "Datenpfad_DSA13.txt")
-                strPfadUpdateDaten = LeseStream.ReadLine
+                LeseStream = My.Computer.FileSystem.OpenTextFileReader(strPfadUpdateDaten & "Datenpfad_DSA13.txt")
+                Dim strZeile As String = LeseStream.ReadLine
                 ' A trailing backslash is needed because the paths below append folder names
                 ' directly. For example, "D:\DSA" becomes "D:\DSA\" and then
                 ' "D:\DSA\DSA13_E1\Daten\".
-                If Not strPfadUpdateDaten.EndsWith("\") Then strPfadUpdateDaten = strPfadUpdateDaten & "\"
-                LeseStream.Close()
+                If Not strZeile.EndsWith("\") Then strZeile = strZeile & "\"
+                strPfadUpdateDaten = strZeile
             Catch
+            Finally
+                If LeseStream IsNot Nothing Then LeseStream.Close()
             End Try
         End If
 
@@ -122,6 +125,7 @@ Public Class Form1
             ' Zielprogrammversion kleiner als aktuelle Programmversion --> kein Update möglich!
             Dim flagOK As Boolean = True
             For Zaehler = 0 To 3
+                If Val(AktuellVersion(Zaehler)) > Val(ZielVersion(Zaehler)) Then Exit For
                 If Val(AktuellVersion(Zaehler)) < Val(ZielVersion(Zaehler)) Then
                     flagOK = False
                     Exit For
