@@ -12,11 +12,14 @@ Module Module1
 
     Public Function IsAppRunning(ByVal sFilename As String) As Boolean
         Dim p() As Process = Process.GetProcesses
+        Try
         For Each Me_Process As Process In p
             Dim sFound As String
             ' MainModule throws for processes this one cannot inspect, so those are skipped.
             Try
-                sFound = Me_Process.MainModule.FileName.ToLower
+                Using oModule As ProcessModule = Me_Process.MainModule
+                    sFound = oModule.FileName.ToLower
+                End Using
                 ' Case-insensitive match; the leading backslash stops "app.exe" matching
                 ' "myapp.exe".
                 If sFound.IndexOf("\" & sFilename.ToLower) > 0 Then
@@ -25,6 +28,11 @@ Module Module1
             Catch ex As Exception
             End Try
         Next
+        Finally
+            For Each oProcess As Process In p
+                oProcess.Dispose()
+            Next
+        End Try
         Return False
     End Function
 
