@@ -222,6 +222,19 @@ Public Class BestellungenTests
     End Sub
 
     <Fact>
+    Public Sub Vereinspauschale_mit_Text_statt_Betrag_behält_die_alte_Pauschale()
+        Zwei_Erwerber_anlegen()
+        Using f As New frm_Einstellungen
+            Dim tb = Ctl(Of TextBox)(f, "tb_Kostenpauschale_Mitglieder_erw")
+            Aufrufen(f, "tb_Vereinspauschale_Enter", tb, EventArgs.Empty)
+            tb.Text = "zwei"
+            Aufrufen(f, "tb_Vereinspauschale_Leave", tb, EventArgs.Empty)
+            Assert.Equal("2,00 €", tb.Text)
+            Assert.Equal(2.0, Start.DSA.Vereinspauschale_erw, 2)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Mitglieder_und_Jugend_kostenfrei_nur_Bandschnalle_und_bicolor_kosten()
         Zwei_Erwerber_anlegen()
         Start.DSA.flag_Mitglieder_Urkunde_kostenfrei = True
