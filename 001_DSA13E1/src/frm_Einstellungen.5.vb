@@ -204,9 +204,8 @@ Partial Public Class frm_Einstellungen
         End If
 
         PLUS_Sparten(DSPlus).OrgNummer = SchulNr
-        ' CInt needs numeric text. Eingabe_Reset sets this field to "0", so an untouched field
-        ' converts.
-        PLUS_Sparten(DSPlus).OrgDOSB_ID = CInt(tb_PLUS_DOSB_ID.Text)
+        ' Eingabe_Reset sets this field to "0"; Val turns a cleared field into 0 as well.
+        PLUS_Sparten(DSPlus).OrgDOSB_ID = CInt(Val(tb_PLUS_DOSB_ID.Text))
         PLUS_Sparten(DSPlus).strOrgForm = lbl_PLUS_byOrgForm.Text
         PLUS_Sparten(DSPlus).Bemerkung = tb_PLUS_Bemerkung.Text
         PLUS_Sparten(DSPlus).OrgAbkz = tb_PLUS_OrgAbkz.Text
