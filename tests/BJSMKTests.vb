@@ -153,6 +153,20 @@ Public Class BJSMKTests
                 Console.WriteLine("RIEGE: " & Start.Erwerber(0).intRiege)
             End Sub
 
+        ' MK: Punkte-Addition in den Einstellungen von 2 auf 3, die Punkte der Kinder steigen um 1
+        Szenarien("mk_addition") =
+            Sub(args)
+                Daten_anlegen(1, args(0), "MK")
+                Erwerber_setzen(0, "Adler", 6)
+                Start.intPunkteMK(1, 0) = 10 : Start.intPunkteMK(2, 0) = 12 : Start.intPunkteMK(3, 0) = 8
+                Start.int_BJS_GesamtPunkte(0) = 30
+                Start.Einstellungen.intMK_PkteAddition = 2
+                Dim f As New frm_Einstellungen()
+                Ctl(Of TextBox)(f, "tb_MK_Addition").Text = "3"
+                Aufrufen(f, "tb_MK_Addition_Leave", Nothing, EventArgs.Empty)
+                Console.WriteLine("PUNKTE: " & Start.intPunkteMK(1, 0) & "|" & Start.intPunkteMK(2, 0) & "|" & Start.intPunkteMK(3, 0) & "|" & Start.int_BJS_GesamtPunkte(0))
+            End Sub
+
         ' Auswertung "Urkunden nach Altersklassen", gruppiert nach Gruppe 1 (Sparten verschieden)
         Szenarien("auswertung_aks_gruppe1") =
             Sub(args)
@@ -230,6 +244,12 @@ Public Class BJSMKTests
     <Fact>
     Public Sub MK_Riegen_werden_aus_der_Riegendatei_des_Mehrkampfs_gelesen()
         Assert.Contains("RIEGE: 3", Starte(Nothing, "mk_riegen", NeuerOrdner()))
+    End Sub
+
+    <Fact>
+    Public Sub MK_Punkte_Addition_ändert_die_Punkte_um_den_Unterschied()
+        Dim aus = Starte(Nothing, "mk_addition", NeuerOrdner())
+        Assert.Contains("PUNKTE: 11|13|9|33", aus)
     End Sub
 
     <Fact>

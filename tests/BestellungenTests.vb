@@ -4,7 +4,8 @@ Imports DSA13_E1
 ''' <summary>
 ''' Bestellungen: Summe aus Artikeln und Preisen mit den Kostenfrei-Regeln, Abzeichen zur Urkunde,
 ''' Bestellliste aus dem Hauptmenü, Kostennote (Druck und PDF), Preisliste, Download vom (lokalen)
-''' Web-Server, Import einer Sportfest-Meldedatei und Abweisung einer Erwerber-Datei ohne Kopf.
+''' Web-Server, Import einer Sportfest-Meldedatei (auch mit Text statt Schulnummer), geleerte
+''' Vereinsnummer einer Organisation und Abweisung einer Erwerber-Datei ohne Kopf.
 ''' </summary>
 <Collection("Start-Daten")>
 Public Class BestellungenTests
@@ -130,6 +131,51 @@ Public Class BestellungenTests
                 Next
             End Sub
 
+        ' Meldedatei über "Datenintegration" wählen; in der Adresszeile steht statt der Schulnummer ein Text
+        Szenarien("sportfest_schulnr_text") =
+            Sub(args)
+                Start.DSA.akt_Jahr = 2024
+                Start.DSA.flag_DSA_Modus = True
+                Start.DSA.maxDimDaten = 1
+                ReDim Start.Erwerber(1) : ReDim Start.Sportwerte(1) : ReDim Start.Bestellungen(1)
+                For i As Integer = 0 To 1
+                    Start.ClassDSA.Erwerber_Default_setzen(i)
+                    Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
+                Next
+                Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024\"
+                Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
+                Directory.CreateDirectory(Start.ProgVariablen.PfadHistorie)
+                Start.DSA.maxSparten = 0 : Start.strSparten(0) = "GS Musterort"
+                Start.PLUS_Sparten(0).OrgNummer = 4711 : Start.PLUS_Sparten(0).Bemerkung = ""
+                Dim strDatei As String = Path.Combine(NeuerOrdner(), "Meldung.csv")
+                File.WriteAllLines(strDatei, {
+                    "Meldedatei;Sportfest",
+                    "Sportfest;GS Musterort;Schulweg 1;Musterort;;;;folgt;;;;min,sec",
+                    "Nr;Name;Vorname;Geburtsdatum;Geschlecht;Beh;Klasse;Sperre;Schwimmen;DSA;MK;KiLa;Spielfest",
+                    "1;Klein;Karl;03.03.2016;M;;1a;;;X;;;"})
+                Start.flag_Intialisierung = True
+                Dim fe = Standardform("frm_Einstellungen")
+                Start.flag_Intialisierung = False
+                Datei_wählen(strDatei)
+                Aufrufen(fe, "Sportfest_Meldedatei_einlesen", "GS Musterort", "GS")
+                Console.WriteLine("ORG: " & Start.PLUS_Sparten(0).OrgNummer & "|" & Start.PLUS_Sparten(0).OrgAdresse)
+                Console.WriteLine("DS0: " & Start.Erwerber(0).Nachname)
+            End Sub
+
+        ' Organisation bearbeiten: die Vereinsnummer einer vorhandenen Organisation leeren und das Feld verlassen
+        Szenarien("org_nummer_leer") =
+            Sub(args)
+                Start.DSA.maxSparten = 1 : Start.strSparten(0) = "GS Nord" : Start.strSparten(1) = "GS Süd"
+                Start.PLUS_Sparten(0).OrgNummer = 4711 : Start.PLUS_Sparten(1).OrgNummer = 4712
+                Start.PLUS_Sparten(0).Bemerkung = "" : Start.PLUS_Sparten(1).Bemerkung = ""
+                Start.flag_Intialisierung = True
+                Dim fe = Standardform("frm_Einstellungen")
+                Start.flag_Intialisierung = False
+                Ctl(Of TextBox)(fe, "tb_PLUS_OrgNummer").Text = ""
+                Aufrufen(fe, "tb_PLUS_OrgNummer_Leave", Nothing, EventArgs.Empty)
+                Console.WriteLine("NR: " & Start.PLUS_Sparten(0).OrgNummer & "|" & Start.PLUS_Sparten(1).OrgNummer)
+            End Sub
+
         ' Erwerber-Datei vom KSB (DSA digital) ohne die Kopfzeile mit der Anzahl der Datensätze
         Szenarien("dsa_digital_ohne_kopf") =
             Sub(args)
@@ -187,6 +233,20 @@ Public Class BestellungenTests
     Public Sub Sportfest_Meldedatei_mit_Leerzeile_am_Ende_wird_ganz_gelesen()
         Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "sportfest_import", "")
         Assert.Contains("DS1: Klein, Karl 03.03.2016 GS 1A", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Sportfest_Meldedatei_mit_Text_statt_Schulnummer_wird_eingelesen()
+        Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "sportfest_schulnr_text")
+        Assert.Contains("Die Schulnummer fehlt.", aus)
+        Assert.Contains("ORG: 0|Schulweg 1 Musterort", aus)
+        Assert.Contains("DS0: Klein", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Organisation_mit_geleerter_Vereinsnummer_speichert_0()
+        Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "org_nummer_leer")
+        Assert.Contains("NR: 0|4712", aus)
     End Sub
 
     <Fact>
