@@ -171,9 +171,9 @@ Partial Public Class frm_Einstellungen
                 intDSA_Geburtstag = intDSA_Geburtstag + 1
             End If
             ' The match key is last name, first name, birthday as date, gender letter and
-            ' Organisation. A stored record yields "M" or "W", so only a gender column reading M
-            ' or W in any case can ever match.
-            strD1 = Trim(strSp(1)) & Trim(strSp(2)) & CDate(Trim(strSp(3))) & UCase(strSp(4)) & Organisation
+            ' Organisation. The gender letter is M or W as it is stored below, so a row with an
+            ' empty gender matches the record it was stored as before.
+            strD1 = Trim(strSp(1)) & Trim(strSp(2)) & CDate(Trim(strSp(3))) & If(UCase(strSp(4)).Contains("M"), "M", "W") & Organisation
 
             If strSp(4) = "" Then
                 sw_fehler.WriteLine("Fehler: Geschlecht fehlt in Zeile: " & Zeile & vbLf & "  fehlt  " &
