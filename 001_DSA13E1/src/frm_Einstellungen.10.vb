@@ -143,7 +143,7 @@ Partial Public Class frm_Einstellungen
             ' The match key is surname + first name + birth date + gender + Organisation. It must
             ' be built like strAbgleich below: gender "M" or "W" in upper case, and the birth date
             ' written as dtGeburt converts to text.
-            strkompl = Trim(teiler(1)) & Trim(teiler(2)) & teiler(3) & UCase(teiler(4)) & Organisation  'temporären Abgleichstring zusammenstellen
+            strkompl = Trim(teiler(1)) & Trim(teiler(2)) & CDate(teiler(3)) & If(UCase(teiler(4)).Contains("M"), "M", "W") & Organisation  'temporären Abgleichstring zusammenstellen
 
 
             If teiler(4) = "" Then
@@ -473,7 +473,7 @@ Partial Public Class frm_Einstellungen
                         ' The date replacement must be the same as in the first pass, or records
                         ' imported with a faulty date would be marked departed.
                         If IsDate(teiler(3)) = False Then teiler(3) = "31.12." & CStr(DSA.akt_Jahr - 100)
-                        strkompl = Trim(teiler(1)) & Trim(teiler(2)) & Trim(teiler(3)) & UCase(teiler(4)) & Organisation  'temporären Abgleichstring zusammenstellen
+                        strkompl = Trim(teiler(1)) & Trim(teiler(2)) & CDate(Trim(teiler(3))) & If(UCase(teiler(4)).Contains("M"), "M", "W") & Organisation  'temporären Abgleichstring zusammenstellen
                         bFlag = False
                         If UCase(strAbgleich) = UCase(strkompl) Then
                             bFlag = True
