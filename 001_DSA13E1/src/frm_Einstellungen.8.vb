@@ -173,9 +173,9 @@ Partial Public Class frm_Einstellungen
             End If
 
             ' This key must match the stored record as joined in the comparison below: last name,
-            ' first name, birth date text, gender letter and organisation. There, byGeschlecht 0
+            ' first name, birth date as date, gender letter and organisation. There, byGeschlecht 0
             ' stands for W and anything else for M.
-            strVergleich = Trim(LeseZeile(1)) & Trim(LeseZeile(2)) & LeseZeile(3) & UCase(LeseZeile(4)) & Organisation
+            strVergleich = Trim(LeseZeile(1)) & Trim(LeseZeile(2)) & CDate(LeseZeile(3)) & UCase(LeseZeile(4)) & Organisation
 
             bDatensatzgefunden = False
             bEndeDateiDSA_erreicht = False
