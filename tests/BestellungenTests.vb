@@ -99,37 +99,11 @@ Public Class BestellungenTests
 
         ' Meldedatei eines Sportfests (CSV aus der Excel-Vorlage): Zeile 2 Veranstaltung, Zeile 3 Überschriften
         Szenarien("sportfest_import") =
-            Sub(args)
-                Start.DSA.akt_Jahr = 2024
-                Start.DSA.flag_DSA_Modus = True
-                Start.DSA.maxDimDaten = 2
-                ReDim Start.Erwerber(2) : ReDim Start.Sportwerte(2) : ReDim Start.Bestellungen(2)
-                For i As Integer = 0 To 2
-                    Start.ClassDSA.Erwerber_Default_setzen(i)
-                    Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
-                Next
-                Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024\"
-                Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
-                Directory.CreateDirectory(Start.ProgVariablen.PfadHistorie)
-                Dim strDatei As String = Path.Combine(NeuerOrdner(), "Meldung.csv")
-                File.WriteAllLines(strDatei, {
-                    "Meldedatei;Sportfest",
-                    "Sportfest;GS Musterort;Schulweg 1;Musterort;;;;4711;;;;min,sec",
-                    "Nr;Name;Vorname;Geburtsdatum;Geschlecht;Beh;Klasse;Sperre;Schwimmen;DSA;MK;KiLa;Spielfest",
-                    "1;Mustermann;Max;01.01.2014;M;;1a;;;X;;;",
-                    "2;Beispiel;Berta;12.05.2015;W;;2b;;;;;;X",
-                    "3;Klein;Karl;03.03.2016;M;;1a;;;X;;;"}.Concat(args))
-                ' wie beim Programmstart (MODUS_setzen) entsteht das Formular während der Initialisierung
-                Start.flag_Intialisierung = True
-                Dim fe = Standardform("frm_Einstellungen")
-                Start.flag_Intialisierung = False
-                Aufrufen(fe, "Sportfest_Meldedatei_neu_einlesen", "GS Musterort", "GS", strDatei, 2)
-                For i As Integer = 0 To 2
-                    With Start.Erwerber(i)
-                        Console.WriteLine("DS" & i & ": " & .Nachname & ", " & .Vorname & " " & .dtGeburt.ToShortDateString & " " & .Klasse & " " & .Gruppe1 & "/" & .Gruppe2 & " " & .Sparte)
-                    End With
-                Next
-            End Sub
+            Sub(args) Sportfest_importieren("Sportfest_Meldedatei_neu_einlesen", "Sportfest;GS Musterort;Schulweg 1;Musterort;;;;4711;;;;min,sec", args)
+
+        ' dieselbe Meldedatei über die Import-Routine des SSB Hannover (Zeile 2 mit allen Pflichtangaben)
+        Szenarien("sportfest_import_hannover") =
+            Sub(args) Sportfest_importieren("Sportfest_Meldedatei_Hannover_einlesen", "Sportfest;GS Musterort;Schulweg 1;Musterort;2024;;GS;;4711;;;;min,sec", args)
 
         ' Meldedatei über "Datenintegration" wählen; in der Adresszeile steht statt der Schulnummer ein Text
         Szenarien("sportfest_schulnr_text") =
@@ -193,6 +167,39 @@ Public Class BestellungenTests
             End Sub
     End Sub
 
+    ' Meldedatei mit Musterzeile und zwei Schülern (und den Zeilen args) in drei leere Datensätze einlesen
+    Private Shared Sub Sportfest_importieren(routine As String, zeile2 As String, args As String())
+        Start.DSA.akt_Jahr = 2024
+        Start.DSA.flag_DSA_Modus = True
+        Start.DSA.maxDimDaten = 2
+        ReDim Start.Erwerber(2) : ReDim Start.Sportwerte(2) : ReDim Start.Bestellungen(2)
+        For i As Integer = 0 To 2
+            Start.ClassDSA.Erwerber_Default_setzen(i)
+            Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
+        Next
+        Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024\"
+        Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
+        Directory.CreateDirectory(Start.ProgVariablen.PfadHistorie)
+        Dim strDatei As String = Path.Combine(NeuerOrdner(), "Meldung.csv")
+        File.WriteAllLines(strDatei, {
+            "Meldedatei;Sportfest",
+            zeile2,
+            "Nr;Name;Vorname;Geburtsdatum;Geschlecht;Beh;Klasse;Sperre;Schwimmen;DSA;MK;KiLa;Spielfest",
+            "1;Mustermann;Max;01.01.2014;M;;1a;;;X;;;",
+            "2;Beispiel;Berta;12.05.2015;W;;2b;;;;;;X",
+            "3;Klein;Karl;03.03.2016;M;;1a;;;X;;;"}.Concat(args))
+        ' wie beim Programmstart (MODUS_setzen) entsteht das Formular während der Initialisierung
+        Start.flag_Intialisierung = True
+        Dim fe = Standardform("frm_Einstellungen")
+        Start.flag_Intialisierung = False
+        Aufrufen(fe, routine, "GS Musterort", "GS", strDatei, 2)
+        For i As Integer = 0 To 2
+            With Start.Erwerber(i)
+                Console.WriteLine("DS" & i & ": " & .Nachname & ", " & .Vorname & " " & .dtGeburt.ToShortDateString & " " & .Klasse & " " & .Gruppe1 & "/" & .Gruppe2 & " " & .Sparte)
+            End With
+        Next
+    End Sub
+
     ' Zwei leere Datensätze im Jahr 2024, dann die Datei mit den Zeilen über den Dateidialog einlesen
     Private Shared Sub DSA_digital_einlesen(ParamArray zeilen As String())
         Start.DSA.akt_Jahr = 2024
@@ -247,6 +254,19 @@ Public Class BestellungenTests
     Public Sub Organisation_mit_geleerter_Vereinsnummer_speichert_0()
         Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "org_nummer_leer")
         Assert.Contains("NR: 0|4712", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Sportfest_Meldedatei_Geburtsdatum_ohne_führende_Null_bleibt_nach_dem_Abgleich_erhalten()
+        Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "sportfest_import", "4;Neu;Nina;4.4.2016;W;;3c;;;X;;;")
+        Assert.Contains("DS2: Neu, Nina 04.04.2016 GS 3C DSA/ohne Zuordnung", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Sportfest_Meldedatei_Hannover_mit_Leerzeile_am_Ende_und_ohne_Geschlecht_bleibt_nach_dem_Abgleich_erhalten()
+        Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "sportfest_import_hannover", "4;Neu;Nina;04.04.2016;;;3c;;;X;;;", "")
+        Assert.Contains("DS1: Klein, Karl 03.03.2016 GS 1A DSA/ohne Zuordnung", aus)
+        Assert.Contains("DS2: Neu, Nina 04.04.2016 GS 3C DSA/ohne Zuordnung", aus)
     End Sub
 
     <Fact>
