@@ -103,6 +103,24 @@ Public Class HauptmenueTests
                 Console.WriteLine("DATEI: " & File.Exists(Start.ProgVariablen.PfadDaten & "Kundendaten.txt"))
             End Sub
 
+        ' Analyse-Tabellen (W_/M_/X_Werte_Gesunde.csv) mit zwei Disziplinen in den Ordner args(0) schreiben
+        Szenarien("hm_analyse_dateien") =
+            Sub(args)
+                Start.ProgVariablen.PfadDSA_Jahr = args(0) & "/"
+                Start.maxAltersklassen = 1
+                For gs = 0 To 2
+                    Start.maxDisziplinen(gs) = 1
+                    For d = 0 To 1
+                        Start.strBedingungBronze(gs, d, 1) = "B" & d
+                        Start.strBedingungSilber(gs, d, 1) = "S" & d
+                        Start.strBedingungGold(gs, d, 1) = "G" & d
+                    Next
+                Next
+                CType(Hauptmenü(), frm_Hauptmenü).WerteDateien_erstellen_für_Analyse("Gesunde")
+                Console.WriteLine("SPEICHER: " & Start.strBedingungBronze(1, 1, 1) & Start.strBedingungSilber(1, 1, 1) & Start.strBedingungGold(1, 1, 1))
+                Console.WriteLine("DATEI: " & File.ReadAllLines(Path.Combine(args(0), "M_Werte_Gesunde.csv")).Last())
+            End Sub
+
         Szenarien("hm_kunden_lesen") =
             Sub(args)
                 Start.ClassProgs.Kundendaten_einlesen()
@@ -165,6 +183,14 @@ Public Class HauptmenueTests
         Dim ausgabe = Starte(Umgebung_mit_Datenpfad(), "hm_kunden_speichern", "erika.tsv-beispiel.de")
         Assert.Contains("E-Mail-Adresse", ausgabe)
         Assert.Contains("DATEI: False", ausgabe)
+    End Sub
+
+    <Fact>
+    Public Sub Analyse_Tabelle_behält_die_Bedingungen_der_letzten_Disziplin()
+        Dim ordner = NeuerOrdner()
+        Dim ausgabe = Starte(Nothing, "hm_analyse_dateien", ordner)
+        Assert.Contains("SPEICHER: B1S1G1", ausgabe)
+        Assert.Contains("DATEI: 0;0;0;;;;B1;S1;G1;", ausgabe)
     End Sub
 
     <Fact>
