@@ -33,6 +33,13 @@ Public Class UpdaterTests
     End Sub
 
     <Fact>
+    Public Sub Neuere_Hauptversion_mit_kleinerer_Nebenversion_wird_angenommen()
+        Dim ausgabe = Starte(Umgebung("2.0.0.0", NeuerOrdner()), "updater", "start")
+        Assert.Contains("FORM1", ausgabe)
+        Assert.DoesNotContain("ist kein Update möglich", ausgabe)
+    End Sub
+
+    <Fact>
     Public Sub Update_kopiert_Programm_und_nennt_fehlende_Dateien()
         Dim programm = NeuerOrdner()
         ' Das Updatepaket liegt neben der Exe, die das Update ausführt: hier eine Kopie der Test-Exe
