@@ -157,6 +157,29 @@ Public Class StatusTests
                 Console.WriteLine("RIEGEN: " & grid.Visible & "|" & CStr(grid.Item(1, 0).Value) & "|" & CStr(grid.Item(2, 0).Value))
             End Sub
 
+        ' Wettkampfmatrix MK nach Riegen an einem gewöhnlichen Tag (kein Sportivationstag)
+        Szenarien("mk_matrix_riegen") =
+            Sub(args)
+                Datensätze_anlegen(3, args(0))
+                Erwerber_setzen(0, "Adler", 0, 5, 0, 1, "Turnen")
+                Erwerber_setzen(1, "Bauer", 1, 5, 0, 1, "Turnen")
+                Start.Erwerber(0).intRiege = 1 : Start.Erwerber(1).intRiege = 1
+                Start.DSA.flag_DSA_Modus = False
+                Start.DSA.flag_MK_Modus = True
+                Start.byAnzahl_MK = 2
+                Start.strDisziplinMK(2, 1) = ""     ' freie Disziplin, wie das Programm sie führt
+                Start.strDisziplinMK(1, 0) = "Laufen 50m" : Start.strDisziplinMK(2, 0) = "Weitsprung"
+                Start.strDisziplinMK(1, 1) = "Laufen 50m"
+                Start.Einstellungen.maxRiegen = 1
+                Dim f As New frm_Riegen()
+                f.Wettkampfmatrix_anzeigen()
+                Aufrufen(f, "btn_BJS_Matrix_nach_Riegen_Click", Nothing, EventArgs.Empty)
+                Dim grid = Ctl(Of DataGridView)(f, "DaGr_MK_Matrix")
+                For z As Integer = 0 To grid.RowCount - 1
+                    Console.WriteLine("MK: " & grid.Rows(z).Visible & "|" & String.Join("|", Enumerable.Range(0, grid.ColumnCount).Select(Function(c) CStr(grid.Item(c, z).Value))))
+                Next
+            End Sub
+
         ' Auswertung: Urkunden je Altersklasse
         Szenarien("auswertung_aks") =
             Sub(args)
@@ -278,6 +301,13 @@ Public Class StatusTests
     Public Sub Riegen_des_Sportfests_werden_nach_Neustart_gezeigt()
         Dim aus = Starte(Nothing, "riegen_sportfest", NeuerOrdner())
         Assert.Contains("RIEGEN: True|Adler*0|Bauer*1", aus)
+    End Sub
+
+    <Fact>
+    Public Sub MK_Matrix_nach_Riegen_zählt_Kinder_an_gewöhnlichem_Tag()
+        Dim aus = Starte(Nothing, "mk_matrix_riegen", NeuerOrdner())
+        ' Riege | Summe | Laufen 50m | Weitsprung: die Riege bleibt sichtbar und zählt ihre Kinder
+        Assert.Contains("MK: True|1|2|2|1", aus)
     End Sub
 
     <Fact>
