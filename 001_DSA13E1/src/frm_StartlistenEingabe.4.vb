@@ -207,8 +207,8 @@ Partial Public Class frm_StartlistenEingabe
                     ' the column order of DaGr_alleDisziplinen still matters for the first column.
                     If CStr(.Item("yDisziplin", i2).Value) = strDisziplin And CInt(.Item(0, i2).Value) = DS Then
                         ' Datensatz vorhanden
-                        If .Item("yStufe", i2).Value = strUrkunde(neuestufe) And .Item("yDatum", i2).Value = strDatum And .Item("yPrüfer", i2).Value = PrüferKürzel And .Item("yAbnahmeort", i2).Value = strAbnahmeort Then
-                            frm_Dateneingabe.DaGr_alleDisziplinen.Rows.Add(DS, Gruppe, strUrkunde(neuestufe), strDisziplin, Mtb_Eingabe.Text, strDatum, PrüferKürzel, strAbnahmeort)
+                        ' Gleicher Versuch (auch gleicher Wert, wie in frm_Dateneingabe): keine zweite Zeile
+                        If .Item("yStufe", i2).Value = strUrkunde(neuestufe) And CStr(.Item("yWert", i2).Value) = Mtb_Eingabe.Text And .Item("yDatum", i2).Value = strDatum And .Item("yPrüfer", i2).Value = PrüferKürzel And .Item("yAbnahmeort", i2).Value = strAbnahmeort Then
                             flag_Disziplin_gefunden = True
                             Exit For
                         End If
