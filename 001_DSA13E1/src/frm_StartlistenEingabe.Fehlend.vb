@@ -173,6 +173,7 @@ Partial Public Class frm_StartlistenEingabe
             For j = 1 To byAnzahl_MK
                 int_BJS_GesamtPunkte(DS) += intPunkteMK(j, DS)
             Next
+            byMKUrkunde(DS) = 0
             If int_BJS_GesamtPunkte(DS) >= int_BJS_PkteBronze(DS) Then byMKUrkunde(DS) = 1
             If int_BJS_GesamtPunkte(DS) >= int_BJS_PkteSilber(DS) Then byMKUrkunde(DS) = 2
             If int_BJS_GesamtPunkte(DS) >= int_BJS_PkteGold(DS) Then byMKUrkunde(DS) = 3
