@@ -202,6 +202,38 @@ Public Class BJSMKTests
                     If CInt(grid.Item(1, z).Value) > 0 Then Console.WriteLine("ABGELEGT: " & CStr(grid.Item(0, z).Value) & "|" & CStr(grid.Item(1, z).Value))
                 Next
             End Sub
+
+        ' MK: Startliste (Zahl 1 im Kopf) öffnen. "löschen": Adler hat 500 Punkte (Bronze ab 400) in der
+        ' Disziplin der Liste, sein Wert wird gelöscht. "leer": Adler hat die Disziplin nicht.
+        Szenarien("mk_startliste") =
+            Sub(args)
+                Daten_anlegen(1, args(0), "MK")
+                Start.ProgVariablen.PfadStartlisten = args(0) & "/Startlisten/"
+                Erwerber_setzen(0, "Adler", 30)
+                Dim d = Enumerable.Range(0, Start.maxDisziplinen(2) + 1).First(Function(x) Start.byGruppe(2, x) > 0)
+                Dim disziplin = Start.strSportDisziplin(2, d)
+                Start.byAnzahl_MK = 3
+                If args(1) = "löschen" Then
+                    Start.strDisziplinMK(1, 0) = disziplin : Start.strWerteMK(1, 0) = "1" : Start.intPunkteMK(1, 0) = 500
+                End If
+                Start.int_BJS_GesamtPunkte(0) = 500 : Start.byMKUrkunde(0) = 1
+                Start.int_BJS_PkteBronze(0) = 400 : Start.int_BJS_PkteSilber(0) = 600 : Start.int_BJS_PkteGold(0) = 800
+                Directory.CreateDirectory(Start.ProgVariablen.PfadStartlisten)
+                File.WriteAllLines(Start.ProgVariablen.PfadStartlisten & "SL_1.txt", {"01.06.", "Test", "1", disziplin, "0", "*"}, System.Text.Encoding.Default)
+                Start.DefaultPrüfer_Startliste = "Prüfer Test"
+                Dim f As New frm_StartlistenEingabe()
+                f.Show()
+                Application.DoEvents()
+                Dim sl = Ctl(Of DataGridView)(f, "DaGr_Startlisten")
+                sl.Rows.Add("01.06.", 1, "Test", "1", disziplin)
+                sl.CurrentCell = sl.Item(1, 0)
+                Aufrufen(f, "DaGr_Startlisten_CellClick", sl, New DataGridViewCellEventArgs(1, 0))
+                Console.WriteLine("ZEILEN: " & Ctl(Of DataGridView)(f, "DaGr_BJS").RowCount)
+                If args(1) = "löschen" Then
+                    Aufrufen(f, "btn_Wert_löschen_Click", Nothing, EventArgs.Empty)
+                    Console.WriteLine("URKUNDE: " & Start.byMKUrkunde(0) & "|" & CStr(Ctl(Of DataGridView)(f, "DaGr_BJS").Item("xBJSUrkunde", 0).Value))
+                End If
+            End Sub
     End Sub
 
     <Fact>
@@ -264,6 +296,21 @@ Public Class BJSMKTests
         Dim aus = Starte(Nothing, "auswertung_disziplinen", NeuerOrdner())
         Assert.Contains("ABGELEGT: 800m Lauf|1", aus)
         Assert.DoesNotContain("ZEILEN: 0", aus)
+    End Sub
+
+    <Fact>
+    Public Sub MK_Startliste_Wert_löschen_senkt_die_Urkunde_unter_Bronze()
+        Dim aus = Starte(Nothing, "mk_startliste", NeuerOrdner(), "löschen")
+        Assert.Contains("ZEILEN: 1", aus)
+        Assert.Contains("URKUNDE: 0|keine", aus)
+    End Sub
+
+    <Fact>
+    Public Sub MK_Startliste_ohne_Teilnehmer_der_Disziplin_meldet_leere_Liste()
+        Dim aus = Starte(Nothing, "mk_startliste", NeuerOrdner(), "leer")
+        Assert.Contains("enthält keine Erwerber", aus)
+        Assert.Contains("ZEILEN: 0", aus)
+        Assert.Contains("SZENARIO-ENDE", aus)
     End Sub
 
 End Class
