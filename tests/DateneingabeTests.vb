@@ -236,6 +236,32 @@ Public Class DateneingabeTests
                 Console.WriteLine("ADLER: [" & Start.Sportwerte(0).Disziplin3 & "]")
             End Sub
 
+        ' Startliste: derselbe Wert zweimal für denselben Teilnehmer, dann "Startliste bearbeitet"
+        Szenarien("sl_gleicher_wert") =
+            Sub(args)
+                Daten_anlegen(1, args(0))
+                Erwerber_setzen(0, "Adler")
+                Directory.CreateDirectory(Start.ProgVariablen.PfadStartlisten)
+                File.WriteAllLines(Start.ProgVariablen.PfadStartlisten & "SL_1.txt",
+                                   {"01.06.", "Test", "1", "Seilspringen", "0", "*"}, System.Text.Encoding.Default)
+                Start.DefaultPrüfer_Startliste = "Prüfer Test"
+                Dim f As New frm_StartlistenEingabe()
+                f.PrüferKürzel = "PT"
+                f.Show()
+                Application.DoEvents()
+                Ctl(Of Label)(f, "lbl_Abnahmeort").Text = "Testort"
+                Dim sl = Ctl(Of DataGridView)(f, "DaGr_Startlisten")
+                sl.Rows.Add("01.06.", 1, "Test", "1", "Seilspringen")
+                sl.CurrentCell = sl.Item(1, 0)
+                Aufrufen(f, "DaGr_Startlisten_CellClick", sl, New DataGridViewCellEventArgs(1, 0))
+                For n As Integer = 1 To 2
+                    Ctl(Of MaskedTextBox)(f, "Mtb_Eingabe").Text = "25"
+                    Aufrufen(f, "Mtb_Eingabe_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
+                Next
+                Aufrufen(f, "btn_Fertig_Click", Nothing, EventArgs.Empty)
+                Console.WriteLine("ALLE: " & File.ReadAllLines(Start.ProgVariablen.PfadDaten_alleDisziplinen).Length)
+            End Sub
+
         ' Ergebnisliste drucken, eine Disziplin heißt nur "Turnen"
         Szenarien("de_ergebnisliste") =
             Sub(args)
@@ -349,6 +375,12 @@ Public Class DateneingabeTests
         Assert.Contains("BAUER: Seilspringen|25|2|PT|Testort", aus)
         Assert.Contains("ZEILE_DANACH: 0", aus)
         Assert.Contains("ADLER: []", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Startliste_trägt_gleichen_Versuch_nur_einmal_in_alle_Disziplinen_ein()
+        Dim aus = Starte(Nothing, "sl_gleicher_wert", NeuerOrdner())
+        Assert.Contains("ALLE: 1", aus)
     End Sub
 
 End Class
