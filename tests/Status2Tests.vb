@@ -56,6 +56,21 @@ Public Class Status2Tests
                 f.GridErwerber_füllen()
                 Aufrufen(f, "btn_Schließen_Click", Nothing, EventArgs.Empty)
                 Console.WriteLine("GESCHLOSSEN: " & File.Exists(Path.Combine(args(0), "DSA_Riege.txt")))
+                Console.WriteLine("MAXRIEGEN: " & Start.Einstellungen.maxRiegen)
+            End Sub
+
+        ' Riegen gespeichert, kein Filter gesetzt: "Riegen löschen" bestätigen
+        Szenarien("riegen_löschen_ohne_filter") =
+            Sub(args)
+                Erwerber_anlegen(2, args(0))
+                Start.Erwerber(0).intRiege = 1 : Start.Erwerber(1).intRiege = 2
+                Start.ClassDSA.Riegen_speichern()
+                Start.strSuchbegriff_Filter = ""
+                Dim f As New frm_Status()
+                f.GridErwerber_füllen()
+                Aufrufen(f, "btn_Riegen_löschen_Click", Nothing, EventArgs.Empty)
+                Console.WriteLine("GELÖSCHT: " & File.Exists(Path.Combine(args(0), "DSA_Riege.txt")) & "|" &
+                                  Start.Erwerber(0).intRiege & "|" & Start.Erwerber(1).intRiege)
             End Sub
 
         ' Start ohne Urkundeneinstellungen.txt, dann die DSA-Urkunde drucken: mehr als das DEMO-Zeichen?
@@ -99,6 +114,18 @@ Public Class Status2Tests
     Public Sub Status_schließt_mit_weniger_als_drei_Riegen()
         Dim aus = Starte(Nothing, "status_schließen_riegen", NeuerOrdner())
         Assert.Contains("GESCHLOSSEN: True", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Status_schließen_merkt_die_höchste_Riege()
+        Dim aus = Starte(Nothing, "status_schließen_riegen", NeuerOrdner())
+        Assert.Contains("MAXRIEGEN: 2", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Riegen_löschen_ohne_Filter_löscht_Datei_und_Riegen()
+        Dim aus = Starte(Nothing, "riegen_löschen_ohne_filter", NeuerOrdner())
+        Assert.Contains("GELÖSCHT: False|0|0", aus)
     End Sub
 
     <Fact>
