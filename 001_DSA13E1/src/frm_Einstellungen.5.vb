@@ -392,6 +392,7 @@ Partial Public Class frm_Einstellungen
         With tb_MK_minAlter
             .BackColor = Color.White
             ' CByte needs numeric text from 0 to 255; anything else raises an exception.
+            If Not IsNumeric(.Text) Then .Text = CStr(Einstellungen.byMK_minAlter)
             Einstellungen.byMK_minAlter = CByte(tb_MK_minAlter.Text)
             With tb_MK_minAlter
                 .BackColor = Color.White
