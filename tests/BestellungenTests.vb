@@ -108,16 +108,8 @@ Public Class BestellungenTests
         ' Meldedatei über "Datenintegration" wählen; in der Adresszeile steht statt der Schulnummer ein Text
         Szenarien("sportfest_schulnr_text") =
             Sub(args)
-                Start.DSA.akt_Jahr = 2024
                 Start.DSA.flag_DSA_Modus = True
-                Start.DSA.maxDimDaten = 1
-                ReDim Start.Erwerber(1) : ReDim Start.Sportwerte(1) : ReDim Start.Bestellungen(1)
-                For i As Integer = 0 To 1
-                    Start.ClassDSA.Erwerber_Default_setzen(i)
-                    Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
-                Next
-                Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024\"
-                Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
+                Leere_Datensätze_2024(1)
                 Directory.CreateDirectory(Start.ProgVariablen.PfadHistorie)
                 Start.DSA.maxSparten = 0 : Start.strSparten(0) = "GS Musterort"
                 Start.PLUS_Sparten(0).OrgNummer = 4711 : Start.PLUS_Sparten(0).Bemerkung = ""
@@ -169,16 +161,8 @@ Public Class BestellungenTests
 
     ' Meldedatei mit Musterzeile und zwei Schülern (und den Zeilen args) in drei leere Datensätze einlesen
     Private Shared Sub Sportfest_importieren(routine As String, zeile2 As String, args As String())
-        Start.DSA.akt_Jahr = 2024
         Start.DSA.flag_DSA_Modus = True
-        Start.DSA.maxDimDaten = 2
-        ReDim Start.Erwerber(2) : ReDim Start.Sportwerte(2) : ReDim Start.Bestellungen(2)
-        For i As Integer = 0 To 2
-            Start.ClassDSA.Erwerber_Default_setzen(i)
-            Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
-        Next
-        Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024\"
-        Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
+        Leere_Datensätze_2024(2)
         Directory.CreateDirectory(Start.ProgVariablen.PfadHistorie)
         Dim strDatei As String = Path.Combine(NeuerOrdner(), "Meldung.csv")
         File.WriteAllLines(strDatei, {
@@ -200,17 +184,22 @@ Public Class BestellungenTests
         Next
     End Sub
 
-    ' Zwei leere Datensätze im Jahr 2024, dann die Datei mit den Zeilen über den Dateidialog einlesen
-    Private Shared Sub DSA_digital_einlesen(ParamArray zeilen As String())
+    ' leere Datensätze 0 bis maxDS im Jahr 2024 und der Ordner des Jahres
+    Private Shared Sub Leere_Datensätze_2024(maxDS As Integer)
         Start.DSA.akt_Jahr = 2024
-        Start.DSA.maxDimDaten = 1
-        ReDim Start.Erwerber(1) : ReDim Start.Sportwerte(1) : ReDim Start.Bestellungen(1)
-        For i As Integer = 0 To 1
+        Start.DSA.maxDimDaten = maxDS
+        ReDim Start.Erwerber(maxDS) : ReDim Start.Sportwerte(maxDS) : ReDim Start.Bestellungen(maxDS)
+        For i As Integer = 0 To maxDS
             Start.ClassDSA.Erwerber_Default_setzen(i)
             Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
         Next
         Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024\"
         Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
+    End Sub
+
+    ' Zwei leere Datensätze im Jahr 2024, dann die Datei mit den Zeilen über den Dateidialog einlesen
+    Private Shared Sub DSA_digital_einlesen(ParamArray zeilen As String())
+        Leere_Datensätze_2024(1)
         Dim strDatei As String = Path.Combine(NeuerOrdner(), "Erwerber-4711.csv")
         File.WriteAllLines(strDatei, zeilen)
         Datei_wählen(strDatei)
