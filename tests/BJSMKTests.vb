@@ -218,16 +218,7 @@ Public Class BJSMKTests
                 End If
                 Start.int_BJS_GesamtPunkte(0) = 500 : Start.byMKUrkunde(0) = 1
                 Start.int_BJS_PkteBronze(0) = 400 : Start.int_BJS_PkteSilber(0) = 600 : Start.int_BJS_PkteGold(0) = 800
-                Directory.CreateDirectory(Start.ProgVariablen.PfadStartlisten)
-                File.WriteAllLines(Start.ProgVariablen.PfadStartlisten & "SL_1.txt", {"01.06.", "Test", "1", disziplin, "0", "*"}, System.Text.Encoding.Default)
-                Start.DefaultPrüfer_Startliste = "Prüfer Test"
-                Dim f As New frm_StartlistenEingabe()
-                f.Show()
-                Application.DoEvents()
-                Dim sl = Ctl(Of DataGridView)(f, "DaGr_Startlisten")
-                sl.Rows.Add("01.06.", 1, "Test", "1", disziplin)
-                sl.CurrentCell = sl.Item(1, 0)
-                Aufrufen(f, "DaGr_Startlisten_CellClick", sl, New DataGridViewCellEventArgs(1, 0))
+                Dim f = DateneingabeTests.Startliste_öffnen(disziplin, "1", "0", "*")
                 Console.WriteLine("ZEILEN: " & Ctl(Of DataGridView)(f, "DaGr_BJS").RowCount)
                 If args(1) = "löschen" Then
                     Aufrufen(f, "btn_Wert_löschen_Click", Nothing, EventArgs.Empty)

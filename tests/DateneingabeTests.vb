@@ -105,11 +105,11 @@ Public Class DateneingabeTests
         Return CBool(Aufrufen(f, "FuncWert_übernehmen", gruppe, wert))
     End Function
 
-    ''' <summary>Startliste SL_1 (Seilspringen, Teilnehmer wie in der Datei) anlegen, öffnen und wie mit einem Klick wählen.</summary>
-    Private Shared Function Startliste_öffnen(anzahl As String, ParamArray zeilen As String()) As frm_StartlistenEingabe
+    ''' <summary>Startliste SL_1 (Disziplin, Teilnehmer wie in der Datei) anlegen, öffnen und wie mit einem Klick wählen.</summary>
+    Friend Shared Function Startliste_öffnen(disziplin As String, anzahl As String, ParamArray zeilen As String()) As frm_StartlistenEingabe
         Directory.CreateDirectory(Start.ProgVariablen.PfadStartlisten)
         File.WriteAllLines(Start.ProgVariablen.PfadStartlisten & "SL_1.txt",
-                           {"01.06.", "Test", anzahl, "Seilspringen"}.Concat(zeilen), System.Text.Encoding.Default)
+                           {"01.06.", "Test", anzahl, disziplin}.Concat(zeilen), System.Text.Encoding.Default)
         Start.DefaultPrüfer_Startliste = "Prüfer Test"
         Dim f As New frm_StartlistenEingabe()
         f.PrüferKürzel = "PT"
@@ -117,7 +117,7 @@ Public Class DateneingabeTests
         Application.DoEvents()
         Ctl(Of Label)(f, "lbl_Abnahmeort").Text = "Testort"
         Dim sl = Ctl(Of DataGridView)(f, "DaGr_Startlisten")
-        sl.Rows.Add("01.06.", 1, "Test", anzahl, "Seilspringen")
+        sl.Rows.Add("01.06.", 1, "Test", anzahl, disziplin)
         sl.CurrentCell = sl.Item(1, 0)
         Aufrufen(f, "DaGr_Startlisten_CellClick", sl, New DataGridViewCellEventArgs(1, 0))
         Return f
@@ -227,7 +227,7 @@ Public Class DateneingabeTests
                 Daten_anlegen(3, args(0))
                 Erwerber_setzen(0, "Adler")
                 Erwerber_setzen(1, "Bauer")
-                Dim f = Startliste_öffnen("2", "0", "1", "*")
+                Dim f = Startliste_öffnen("Seilspringen", "2", "0", "1", "*")
                 Console.WriteLine("ZEILEN: " & Ctl(Of DataGridView)(f, "DaGr_Erwerber").RowCount)
                 ' zweite Zeile (Bauer) wählen und Wert eingeben
                 f.GetType().GetField("ZeileErwerber", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, 1)
@@ -247,7 +247,7 @@ Public Class DateneingabeTests
             Sub(args)
                 Daten_anlegen(1, args(0))
                 Erwerber_setzen(0, "Adler")
-                Dim f = Startliste_öffnen("1", "0", "*")
+                Dim f = Startliste_öffnen("Seilspringen", "1", "0", "*")
                 For n As Integer = 1 To 2
                     Ctl(Of MaskedTextBox)(f, "Mtb_Eingabe").Text = "25"
                     Aufrufen(f, "Mtb_Eingabe_KeyDown", Nothing, New KeyEventArgs(Keys.Enter))
