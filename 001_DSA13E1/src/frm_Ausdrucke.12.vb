@@ -399,9 +399,8 @@ Partial Public Class frm_Ausdrucke
 										If Sportwerte(i).byStufe1 > 0 And Sportwerte(i).byStufe1 < 4 Then
 											.DrawString(strUrkAbk(Sportwerte(i).byStufe1), Start.pr.Font8, Start.pr.FColor, Start.PX - 5, y_auto + 2)
 											s = Sportwerte(i).Disziplin1
-											' Names containing "Turnen" are cut to 12 characters,
-											' so they must be at least 12 long or Substring
-											' throws.
+											' Names containing "Turnen" are cut to 12 characters;
+											' a shorter name stays as it is.
 											If s.Contains("Turnen") Then s = s.Substring(0, Math.Min(12, s.Length))
 											If Len(s) > byString_umbruchlänge Then
 												.DrawString(s, Start.pr.Font6, Start.pr.FColor, Start.PX, y_auto + 2)
