@@ -60,7 +60,7 @@ Partial Public Class ClsDSA
                 ' Group labels print only when at least one discipline is filled in.
                 If Not (Sportwerte(DS).Disziplin1 = "" And Sportwerte(DS).Disziplin2 = "" And Sportwerte(DS).Disziplin3 = "" And Sportwerte(DS).Disziplin4 = "") Then
 
-                    pr.Right("Ausdauer", CSng(PX + X_Verschiebung_Gruppe_In), PY + 110, font_sehr_klein, e)
+                    pr.Right("Ausdauer", PX + X_Verschiebung_Gruppe_In, PY + 110, font_sehr_klein, e)
                     pr.Right("Kraft", CSng(PX + X_Verschiebung_Gruppe_In - 2.0), PY + 122, font_sehr_klein, e)
                     pr.Right("Schnelligkeit", CSng(PX + X_Verschiebung_Gruppe_In - 2.0), PY + 133, font_sehr_klein, e)
                     pr.Right("Koordination", CSng(PX + X_Verschiebung_Gruppe_In - 2.0), PY + 144, font_sehr_klein, e)
@@ -68,47 +68,47 @@ Partial Public Class ClsDSA
                 End If
                 If Sportwerte(DS).Disziplin1 <> "" Then
 
-                    graph_Settings.DrawString(strUrkunde(Sportwerte(DS).byStufe1), font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 110)
-                    graph_Settings.DrawString(Sportwerte(DS).Wert1, font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 113)
-                    graph_Settings.DrawString(Sportwerte(DS).Disziplin1, font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 116)
+                    graph_Settings.DrawString(strUrkunde(Sportwerte(DS).byStufe1), font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 110)
+                    graph_Settings.DrawString(Sportwerte(DS).Wert1, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 113)
+                    graph_Settings.DrawString(Sportwerte(DS).Disziplin1, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 116)
                 End If
                 If Sportwerte(DS).Disziplin2 <> "" Then
 
-                    graph_Settings.DrawString(strUrkunde(Sportwerte(DS).byStufe2), font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 122)
+                    graph_Settings.DrawString(strUrkunde(Sportwerte(DS).byStufe2), font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 122)
                     ' Gymnastics has no value line, so its name moves up onto the value row and
                     ' the block uses two rows instead of three.
                     If Sportwerte(DS).Disziplin2.Contains("Turnen") Then
 
-                        graph_Settings.DrawString(Sportwerte(DS).Disziplin2, font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 125)
+                        graph_Settings.DrawString(Sportwerte(DS).Disziplin2, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 125)
                     Else
 
-                        graph_Settings.DrawString(Sportwerte(DS).Wert2, font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 125)
-                        graph_Settings.DrawString(Sportwerte(DS).Disziplin2, font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 128)
+                        graph_Settings.DrawString(Sportwerte(DS).Wert2, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 125)
+                        graph_Settings.DrawString(Sportwerte(DS).Disziplin2, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 128)
                     End If
                 End If
                 If Sportwerte(DS).Disziplin3 <> "" Then
 
-                    graph_Settings.DrawString(strUrkunde(Sportwerte(DS).byStufe3), font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 133)
+                    graph_Settings.DrawString(strUrkunde(Sportwerte(DS).byStufe3), font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 133)
 
                     If Sportwerte(DS).Disziplin3.Contains("Turnen") Then
 
-                        graph_Settings.DrawString(Sportwerte(DS).Disziplin3, font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 136)
+                        graph_Settings.DrawString(Sportwerte(DS).Disziplin3, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 136)
                     Else
 
-                        graph_Settings.DrawString(Sportwerte(DS).Wert3, font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 136)
-                        graph_Settings.DrawString(Sportwerte(DS).Disziplin3, font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 139)
+                        graph_Settings.DrawString(Sportwerte(DS).Wert3, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 136)
+                        graph_Settings.DrawString(Sportwerte(DS).Disziplin3, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 139)
                     End If
                 End If
                 If Sportwerte(DS).Disziplin4 <> "" Then
 
-                    graph_Settings.DrawString(strUrkunde(Sportwerte(DS).byStufe4), font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 144)
+                    graph_Settings.DrawString(strUrkunde(Sportwerte(DS).byStufe4), font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 144)
                     If Sportwerte(DS).Disziplin4.Contains("Turnen") Then
 
-                        graph_Settings.DrawString(Sportwerte(DS).Disziplin4, font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 147)
+                        graph_Settings.DrawString(Sportwerte(DS).Disziplin4, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 147)
                     Else
 
-                        graph_Settings.DrawString(Sportwerte(DS).Wert4, font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 147)
-                        graph_Settings.DrawString(Sportwerte(DS).Disziplin4, font_sehr_klein, pr.FColor, CSng(PX + X_Verschiebung_Gruppe_In), PY + 150)
+                        graph_Settings.DrawString(Sportwerte(DS).Wert4, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 147)
+                        graph_Settings.DrawString(Sportwerte(DS).Disziplin4, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 150)
                     End If
                 End If
             End If
