@@ -441,7 +441,7 @@ Partial Public Class ClsDSA
                             ' first letter of gender, upper-cased. The stored side builds the same
                             ' key below from CStr of the birth date, with gender 0 as "W" and
                             ' anything else as "M", so both sides must format dates the same way.
-                            strUrkNr = UCase(Trim(strTeile(8)) & Trim(strTeile(7)) & CDate(strTeile(10)) & CStr(strTeile(5)))
+                            strUrkNr = UCase(Trim(strTeile(8)) & Trim(strTeile(7)) & CDate(strTeile(10)) & strTeile(5))
                             If flag_Überschreiben = False Then
                                 ' In merge mode only, every occupied slot is checked until the
                                 ' first match by ID or by key.
