@@ -668,11 +668,11 @@ Partial Public Class ClsDSA
                                                 .Schwimmnachweis_Art = "DSA " & .intLetzteUrkundeJahr
                                             End If
                                             'Schwimmnachweis wann gesetzt, Jahr, Alter bei Schwimmnachweis 18 gewesen oder jünger
-                                            Dim i1 As Integer = .intLetzteUrkundeJahr - .dtGeburt.Year
+                                            Dim intAlter_letzteUrkunde As Integer = .intLetzteUrkundeJahr - .dtGeburt.Year
                                             ' A proof whose last certificate year fell before age
                                             ' 18 is cleared: born 2004 with last certificate 2021
                                             ' gives 17.
-                                            If i1 < 18 Then
+                                            If intAlter_letzteUrkunde < 18 Then
                                                 .bySchwimmnachweisOK = 0
                                                 .intSchwimmnachweis_bis = 0
                                                 intSchwimmnachweisGeändert += 1
