@@ -26,13 +26,13 @@ Partial Public Class ClsDSA
         End If
 
         If IO.File.Exists(Source) = True Then
-            Dim objWriter As System.IO.StreamReader
+            Dim objReader As System.IO.StreamReader
             frm_Dateneingabe.Cursor = Cursors.WaitCursor
-            objWriter = Nothing
+            objReader = Nothing
             Try
-                objWriter = My.Computer.FileSystem.OpenTextFileReader(Source)
+                objReader = My.Computer.FileSystem.OpenTextFileReader(Source)
 
-                eString = objWriter.ReadLine
+                eString = objReader.ReadLine
 
                 ' The older layout has no header; its first line is already the examiner, so one
                 ' line serves as format check and as data.
@@ -40,7 +40,7 @@ Partial Public Class ClsDSA
                     ' The file is closed before the V1 reader reopens it. Exit Sub still runs
                     ' Finally and skips the save and group read below, because the V1 reader does
                     ' its own group read.
-                    objWriter.Close()
+                    objReader.Close()
                     Sportwerte_MK_V1_einlesen(Source)
                     Exit Sub
                 End If
@@ -50,10 +50,10 @@ Partial Public Class ClsDSA
                 ' Records run from slot 0 to maxDimDaten inclusive, in the exact line order
                 ' written by Sportwerte_MK_speichern. One missing line shifts every later field.
                 For teilnehmer = 0 To DSA.maxDimDaten
-                    eString = objWriter.ReadLine
-                    BJS_Laufzettel_gedruckt(teilnehmer) = objWriter.ReadLine
-                    BJS_Urkunde_gedruckt(teilnehmer) = objWriter.ReadLine
-                    int_BJS_PkteBronze(teilnehmer) = Val(objWriter.ReadLine)
+                    eString = objReader.ReadLine
+                    BJS_Laufzettel_gedruckt(teilnehmer) = objReader.ReadLine
+                    BJS_Urkunde_gedruckt(teilnehmer) = objReader.ReadLine
+                    int_BJS_PkteBronze(teilnehmer) = Val(objReader.ReadLine)
                     With Erwerber(teilnehmer)
                         If int_BJS_PkteBronze(teilnehmer) > 0 And .Nachname <> "|" And .byGesperrt = 0 Then
                             .byaktiv = 1
@@ -61,10 +61,10 @@ Partial Public Class ClsDSA
                             .byaktiv = 0
                         End If
                     End With
-                    int_BJS_PkteSilber(teilnehmer) = Val(objWriter.ReadLine)
-                    int_BJS_PkteGold(teilnehmer) = Val(objWriter.ReadLine)
-                    int_BJS_GesamtPunkte(teilnehmer) = Val(objWriter.ReadLine)
-                    byMKUrkunde(teilnehmer) = objWriter.ReadLine
+                    int_BJS_PkteSilber(teilnehmer) = Val(objReader.ReadLine)
+                    int_BJS_PkteGold(teilnehmer) = Val(objReader.ReadLine)
+                    int_BJS_GesamtPunkte(teilnehmer) = Val(objReader.ReadLine)
+                    byMKUrkunde(teilnehmer) = objReader.ReadLine
                     Erwerber(teilnehmer).byBJS_Urkunde = 0
                     Erwerber(teilnehmer).byBJS_Urkunde = byMKUrkunde(teilnehmer)
 
@@ -75,20 +75,20 @@ Partial Public Class ClsDSA
 
 
                     For i = 1 To byAnzahl_MK
-                        strDisziplinMK(i, teilnehmer) = objWriter.ReadLine
+                        strDisziplinMK(i, teilnehmer) = objReader.ReadLine
                         ' Implicit conversion throws on a non-numeric line, whereas the threshold
                         ' lines above use Val and turn such text into 0.
-                        intDisziplinMK(i, teilnehmer) = objWriter.ReadLine
-                        strWerteMK(i, teilnehmer) = objWriter.ReadLine
-                        intPunkteMK(i, teilnehmer) = objWriter.ReadLine
+                        intDisziplinMK(i, teilnehmer) = objReader.ReadLine
+                        strWerteMK(i, teilnehmer) = objReader.ReadLine
+                        intPunkteMK(i, teilnehmer) = objReader.ReadLine
                         ' The group line exists only in files written with akt_Jahr above 2017.
                         ' The writer uses the same test, so a file read under the other side of
                         ' that limit is read out of step.
-                        If DSA.akt_Jahr > 2017 Then byGruppeMK(i, teilnehmer) = objWriter.ReadLine
+                        If DSA.akt_Jahr > 2017 Then byGruppeMK(i, teilnehmer) = objReader.ReadLine
 
                     Next i
                 Next teilnehmer
-                objWriter.Close()
+                objReader.Close()
             Catch ex As Exception
                 Dim errorText As String
                 errorText = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
@@ -98,7 +98,7 @@ Partial Public Class ClsDSA
                 Riegen_einlesen()
                 Exit Sub
             Finally
-                If objWriter IsNot Nothing Then objWriter.Close()
+                If objReader IsNot Nothing Then objReader.Close()
                 frm_Dateneingabe.Cursor = Cursors.Default
             End Try
         End If
@@ -118,25 +118,25 @@ Partial Public Class ClsDSA
         End If
 
         If IO.File.Exists(Source) = True Then
-            Dim objWriter As System.IO.StreamReader
+            Dim objReader As System.IO.StreamReader
             frm_Dateneingabe.Cursor = Cursors.WaitCursor
-            objWriter = Nothing
+            objReader = Nothing
             Try
-                objWriter = My.Computer.FileSystem.OpenTextFileReader(Source)
+                objReader = My.Computer.FileSystem.OpenTextFileReader(Source)
 
-                With objWriter
+                With objReader
 
-                    eString = objWriter.ReadLine
+                    eString = objReader.ReadLine
 
-                    Einstellungen.flag_DK_mit_AK_Faktoren = objWriter.ReadLine
+                    Einstellungen.flag_DK_mit_AK_Faktoren = objReader.ReadLine
 
-                    DSA.Prüfer_MK = objWriter.ReadLine
+                    DSA.Prüfer_MK = objReader.ReadLine
 
                     For teilnehmer = 0 To DSA.maxDimDaten
-                        eString = objWriter.ReadLine
-                        BJS_Laufzettel_gedruckt(teilnehmer) = objWriter.ReadLine
-                        BJS_Urkunde_gedruckt(teilnehmer) = objWriter.ReadLine
-                        int_BJS_PkteBronze(teilnehmer) = Val(objWriter.ReadLine)
+                        eString = objReader.ReadLine
+                        BJS_Laufzettel_gedruckt(teilnehmer) = objReader.ReadLine
+                        BJS_Urkunde_gedruckt(teilnehmer) = objReader.ReadLine
+                        int_BJS_PkteBronze(teilnehmer) = Val(objReader.ReadLine)
                         With Erwerber(teilnehmer)
                             ' The flag is reset first so a slot failing any condition below stays
                             ' inactive.
@@ -152,18 +152,18 @@ Partial Public Class ClsDSA
                                 End If
                             End If
                         End With
-                        int_BJS_PkteSilber(teilnehmer) = Val(objWriter.ReadLine)
-                        int_BJS_PkteGold(teilnehmer) = Val(objWriter.ReadLine)
-                        int_BJS_GesamtPunkte(teilnehmer) = Val(objWriter.ReadLine)
-                        byMKUrkunde(teilnehmer) = objWriter.ReadLine
+                        int_BJS_PkteSilber(teilnehmer) = Val(objReader.ReadLine)
+                        int_BJS_PkteGold(teilnehmer) = Val(objReader.ReadLine)
+                        int_BJS_GesamtPunkte(teilnehmer) = Val(objReader.ReadLine)
+                        byMKUrkunde(teilnehmer) = objReader.ReadLine
                         Erwerber(teilnehmer).byBJS_Urkunde = 0
                         Erwerber(teilnehmer).byBJS_Urkunde = byMKUrkunde(teilnehmer)
 
                         If strMK_Bezeichnung_aus_Listfeld.Contains("3-Kampf") And DSA.akt_Jahr >= 2018 Then byAnzahl_MK = 7
 
                         For i = 1 To byAnzahl_MK
-                            strDisziplinMK(i, teilnehmer) = objWriter.ReadLine
-                            intDisziplinMK(i, teilnehmer) = objWriter.ReadLine
+                            strDisziplinMK(i, teilnehmer) = objReader.ReadLine
+                            intDisziplinMK(i, teilnehmer) = objReader.ReadLine
                             ' For an external MK file the numbers of these seven disciplines are
                             ' taken from the name, overriding the stored number. Other disciplines
                             ' keep the number from the file.
@@ -193,9 +193,9 @@ Partial Public Class ClsDSA
                                     intDisziplinMK(i, teilnehmer) = 205
                                 End If
                             End If
-                            strWerteMK(i, teilnehmer) = objWriter.ReadLine
-                            intPunkteMK(i, teilnehmer) = objWriter.ReadLine
-                            If DSA.akt_Jahr > 2017 Then byGruppeMK(i, teilnehmer) = objWriter.ReadLine
+                            strWerteMK(i, teilnehmer) = objReader.ReadLine
+                            intPunkteMK(i, teilnehmer) = objReader.ReadLine
+                            If DSA.akt_Jahr > 2017 Then byGruppeMK(i, teilnehmer) = objReader.ReadLine
                         Next i
                     Next teilnehmer
                     .Close()
@@ -206,7 +206,7 @@ Partial Public Class ClsDSA
                 Beep()
                 MsgBox(errorText, MsgBoxStyle.Critical, "Fehler...")
             Finally
-                If objWriter IsNot Nothing Then objWriter.Close()
+                If objReader IsNot Nothing Then objReader.Close()
                 frm_Dateneingabe.Cursor = Cursors.Default
             End Try
         End If
@@ -229,25 +229,25 @@ Partial Public Class ClsDSA
         Source = ProgVariablen.PfadDSA_Jahr & "3-Kampf - 05.12.2021_extern.txt"
 
         If IO.File.Exists(Source) = True Then
-            Dim objWriter As System.IO.StreamReader
+            Dim objReader As System.IO.StreamReader
             frm_Dateneingabe.Cursor = Cursors.WaitCursor
-            objWriter = Nothing
+            objReader = Nothing
             Try
-                objWriter = My.Computer.FileSystem.OpenTextFileReader(Source)
+                objReader = My.Computer.FileSystem.OpenTextFileReader(Source)
 
-                With objWriter
+                With objReader
 
-                    eString = objWriter.ReadLine
+                    eString = objReader.ReadLine
 
-                    Einstellungen.flag_DK_mit_AK_Faktoren = objWriter.ReadLine
+                    Einstellungen.flag_DK_mit_AK_Faktoren = objReader.ReadLine
 
-                    DSA.Prüfer_MK = objWriter.ReadLine
+                    DSA.Prüfer_MK = objReader.ReadLine
 
                     For teilnehmer = 0 To DSA.maxDimDaten
-                        eString = objWriter.ReadLine
-                        eString = objWriter.ReadLine
-                        eString = objWriter.ReadLine
-                        int_BJS_PkteBronze(teilnehmer) = Val(objWriter.ReadLine)
+                        eString = objReader.ReadLine
+                        eString = objReader.ReadLine
+                        eString = objReader.ReadLine
+                        int_BJS_PkteBronze(teilnehmer) = Val(objReader.ReadLine)
                         With Erwerber(teilnehmer)
                             If int_BJS_PkteBronze(teilnehmer) > 0 And .Nachname <> "|" And .byGesperrt = 0 Then
                                 .byaktiv = 1
@@ -255,9 +255,9 @@ Partial Public Class ClsDSA
                                 .byaktiv = 0
                             End If
                         End With
-                        int_BJS_PkteSilber(teilnehmer) = Val(objWriter.ReadLine)
-                        int_BJS_PkteGold(teilnehmer) = Val(objWriter.ReadLine)
-                        int_BJS_GesamtPunkte(teilnehmer) = Val(objWriter.ReadLine)
+                        int_BJS_PkteSilber(teilnehmer) = Val(objReader.ReadLine)
+                        int_BJS_PkteGold(teilnehmer) = Val(objReader.ReadLine)
+                        int_BJS_GesamtPunkte(teilnehmer) = Val(objReader.ReadLine)
                         ' The levels are checked from lowest to highest so the highest level
                         ' reached wins. With thresholds 700/1000/1300 and a total of 1100 the
                         ' level is 2. A total below bronze leaves byMKUrkunde as it was.
@@ -269,7 +269,7 @@ Partial Public Class ClsDSA
 
                         ' The stored level is read and discarded in favour of the one just
                         ' derived.
-                        byWert = objWriter.ReadLine
+                        byWert = objReader.ReadLine
                         Erwerber(teilnehmer).byBJS_Urkunde = 0
                         Erwerber(teilnehmer).byBJS_Urkunde = byMKUrkunde(teilnehmer)
 
@@ -277,13 +277,13 @@ Partial Public Class ClsDSA
 
 
                         For i = 1 To byAnzahl_MK
-                            eString = objWriter.ReadLine
+                            eString = objReader.ReadLine
                             ' CInt makes this line fail on non-numeric text even though the value
                             ' is discarded.
-                            eString = CInt(objWriter.ReadLine)
-                            eString = objWriter.ReadLine
-                            intWert = objWriter.ReadLine
-                            If DSA.akt_Jahr > 2017 Then byWert = objWriter.ReadLine
+                            eString = CInt(objReader.ReadLine)
+                            eString = objReader.ReadLine
+                            intWert = objReader.ReadLine
+                            If DSA.akt_Jahr > 2017 Then byWert = objReader.ReadLine
                         Next i
                     Next teilnehmer
                     .Close()
@@ -295,7 +295,7 @@ Partial Public Class ClsDSA
                 MsgBox(errorText, MsgBoxStyle.Critical, "Fehler...")
                 Exit Sub
             Finally
-                If objWriter IsNot Nothing Then objWriter.Close()
+                If objReader IsNot Nothing Then objReader.Close()
                 frm_Dateneingabe.Cursor = Cursors.Default
             End Try
         Else
@@ -425,7 +425,7 @@ Partial Public Class ClsDSA
 
     Public Sub Riegen_einlesen()
         Dim teilnehmer As Integer
-        Dim objWriter As System.IO.StreamReader
+        Dim objReader As System.IO.StreamReader
 
 
 
@@ -452,8 +452,8 @@ Partial Public Class ClsDSA
 
         If IO.File.Exists(Pfad) Then
             Try
-                objWriter = My.Computer.FileSystem.OpenTextFileReader(Pfad)
-                With objWriter
+                objReader = My.Computer.FileSystem.OpenTextFileReader(Pfad)
+                With objReader
                     ' Limits outside 0–255 fail at the CByte conversion below and end in the
                     ' Catch, with the groups read so far left set.
                     byAltermin = CInt(.ReadLine)          'Minimum an die Riege anpassen
@@ -464,7 +464,7 @@ Partial Public Class ClsDSA
                     Next teilnehmer
                 End With
 
-                objWriter.Close()
+                objReader.Close()
 
                 ' The limits from the file replace the stored settings of the active mode.
                 If DSA.flag_BJS_Modus Then
@@ -484,7 +484,7 @@ Partial Public Class ClsDSA
                 Beep()
                 MsgBox(errorText, MsgBoxStyle.Critical, "Fehler bei MK Riegen lesen...")
             Finally
-                If objWriter IsNot Nothing Then objWriter.Close()
+                If objReader IsNot Nothing Then objReader.Close()
             End Try
 
         End If
