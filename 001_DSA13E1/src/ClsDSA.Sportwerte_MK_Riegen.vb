@@ -513,8 +513,6 @@ Partial Public Class ClsDSA
             End If
             If ok Then
                 For i As Byte = 0 To maxDisziplinen(CInt(Erwerber(xDS).byGeschlecht))
-                    Dim strDisziplin As String = strSportDisziplin(CInt(.byGeschlecht), CInt(i))
-                    Dim temp As String = strBedingungBronze(CInt(Erwerber(xDS).byGeschlecht), CInt(i), CInt(Erwerber(xDS).byAK))
                     If strBedingungBronze(CInt(.byGeschlecht), CInt(i), CInt(.byAK)) <> "x" And strBedingungBronze(CInt(.byGeschlecht), CInt(i), CInt(.byAK)) <> "" Then
                         akt_Gruppe += 1
                         .byaktiv = 1
