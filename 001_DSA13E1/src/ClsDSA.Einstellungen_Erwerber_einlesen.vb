@@ -127,7 +127,7 @@ Partial Public Class ClsDSA
             'Nothing in Ram if no sourcefile
             MsgBox("Die Erwerberdaten können nicht gefunden werden." & lf2 &
                    "Dies ist ein schwerer Fehler und weist auf einen Datenverlust hin." & lf2 &
-                   "Das Programm schaltet später in die Datenwiederherstellung", 16, strPI)
+                   "Das Programm schaltet später in die Datenwiederherstellung", MsgBoxStyle.Critical, strPI)
             flag_schwerer_Datenfehler = True
             frm_Hauptmenü.Show()
             frm_Hauptmenü.Grp_Restaurieren.Visible = True
