@@ -88,11 +88,11 @@ Partial Public Class ClsDSA
         maxAbnahmeorte = -1
 
         If File.Exists(ProgVariablen.PfadDaten & "Abnahmeorte.txt") Then
-            Dim sw As StreamReader = Nothing
+            Dim sr As StreamReader = Nothing
 
             Try
-                sw = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadDaten & "Abnahmeorte.txt", System.Text.Encoding.Default)
-                With sw
+                sr = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadDaten & "Abnahmeorte.txt", System.Text.Encoding.Default)
+                With sr
                     Do Until .EndOfStream()
 
                         maxAbnahmeorte += 1
@@ -111,7 +111,7 @@ Partial Public Class ClsDSA
 
 
             Finally
-                If sw IsNot Nothing Then sw.Close()
+                If sr IsNot Nothing Then sr.Close()
             End Try
         End If
 
