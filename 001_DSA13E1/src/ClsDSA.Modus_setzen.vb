@@ -1219,11 +1219,9 @@ Partial Public Class ClsDSA
                 ' not listed while "Kampf_A.txt" is. Files with "Riege" in the name are left out.
                 If datei.Name.Contains("Kampf") And
                     Not datei.Name.Contains("Riege") Then
-                    Dim str0 As String
                     ' Replace removes every ".txt" in the name, not only the ending. "Kampf_A.txt"
                     ' is listed as "Kampf_A".
-                    str0 = datei.Name.Replace(".txt", "")
-                    frm_Hauptmenü.lst_Mehrkampf.Items.Add(str0)
+                    frm_Hauptmenü.lst_Mehrkampf.Items.Add(datei.Name.Replace(".txt", ""))
 
                 End If
             Next
