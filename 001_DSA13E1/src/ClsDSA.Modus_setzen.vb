@@ -1209,8 +1209,7 @@ Partial Public Class ClsDSA
             ' GetFiles throws DirectoryNotFoundException if the folder for PfadDaten plus the year
             ' does not exist. PfadDaten must end with a path separator, as the year is appended
             ' directly.
-            Dim fiO As New System.IO.DirectoryInfo(ProgVariablen.PfadDaten + CStr(DSA.akt_Jahr))
-            Dim fi0() As System.IO.FileInfo = fiO.GetFiles()
+            Dim fi0() As System.IO.FileInfo = New System.IO.DirectoryInfo(ProgVariablen.PfadDaten + CStr(DSA.akt_Jahr)).GetFiles()
             frm_Hauptmenü.lst_Mehrkampf.Items.Clear()
 
             For Each datei As System.IO.FileInfo In fi0
