@@ -1209,10 +1209,10 @@ Partial Public Class ClsDSA
             ' GetFiles throws DirectoryNotFoundException if the folder for PfadDaten plus the year
             ' does not exist. PfadDaten must end with a path separator, as the year is appended
             ' directly.
-            Dim fi0() As System.IO.FileInfo = New System.IO.DirectoryInfo(ProgVariablen.PfadDaten + CStr(DSA.akt_Jahr)).GetFiles()
+            Dim fiDateien() As System.IO.FileInfo = New System.IO.DirectoryInfo(ProgVariablen.PfadDaten + CStr(DSA.akt_Jahr)).GetFiles()
             frm_Hauptmenü.lst_Mehrkampf.Items.Clear()
 
-            For Each datei As System.IO.FileInfo In fi0
+            For Each datei As System.IO.FileInfo In fiDateien
 
                 ' String.Contains compares case-sensitively, so a file named "Mehrkampf.txt" is
                 ' not listed while "Kampf_A.txt" is. Files with "Riege" in the name are left out.
