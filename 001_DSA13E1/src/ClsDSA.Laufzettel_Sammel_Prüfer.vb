@@ -393,8 +393,8 @@ Partial Public Class ClsDSA
             ClassProgs.Einstellungen_speichern()
 
         Catch ex As Exception
-            Dim strerror = ex.Message.ToString & vbNewLine & vbNewLine &
-            "Source: " & ex.StackTrace.ToString
+            Dim strerror = ex.Message & vbNewLine & vbNewLine &
+            "Source: " & ex.StackTrace
             Beep()
             MsgBox(strerror, vbCritical, "Fehler bei Prüfer speichern...")
         End Try

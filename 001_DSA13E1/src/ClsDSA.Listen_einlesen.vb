@@ -51,7 +51,7 @@ Partial Public Class ClsDSA
                 End With
 
             Catch Ex As Exception
-                Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+                Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
                 Beep()
                 MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in PLUS-Sparten einlesen...")
             Finally
@@ -106,7 +106,7 @@ Partial Public Class ClsDSA
                 End With
 
             Catch Ex As Exception
-                Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+                Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
                 Beep()
                 MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in PLUS-Sparten einlesen...")
             Finally
@@ -170,7 +170,7 @@ Partial Public Class ClsDSA
                 End With
 
             Catch Ex As Exception
-                Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+                Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
                 Beep()
                 MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Bemerkungen Bestellung einlesen...")
             Finally
@@ -194,7 +194,7 @@ Partial Public Class ClsDSA
 
             objWriter.Close()
         Catch Ex As Exception
-            Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+            Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
             Beep()
             MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in BemerkungenBestellung speichern...")
 
@@ -226,7 +226,7 @@ Partial Public Class ClsDSA
                 End With
 
             Catch Ex As Exception
-                Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+                Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
                 Beep()
                 MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Länder einlesen...")
             Finally
@@ -255,7 +255,7 @@ Partial Public Class ClsDSA
             End With
 
         Catch Ex As Exception
-            Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+            Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
             Beep()
             MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Länder speichern...")
         Finally
@@ -302,7 +302,7 @@ Partial Public Class ClsDSA
                 End With
 
             Catch Ex As Exception
-                Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+                Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
                 Beep()
                 MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Gruppe1 einlesen...")
             Finally
@@ -327,7 +327,7 @@ Partial Public Class ClsDSA
             End With
 
         Catch Ex As Exception
-            Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+            Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
             Beep()
             MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Gruppe1 speichern...")
         Finally
@@ -357,7 +357,7 @@ Partial Public Class ClsDSA
                 End With
 
             Catch Ex As Exception
-                Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+                Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
                 Beep()
                 MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Gruppe2 einlesen...")
             Finally
@@ -387,7 +387,7 @@ Partial Public Class ClsDSA
             End With
 
         Catch Ex As Exception
-            Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+            Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
             Beep()
             MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Gruppe2 speichern...")
         Finally
@@ -488,7 +488,7 @@ Partial Public Class ClsDSA
                     .Close()
                 End With
             Catch Ex As Exception
-                Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+                Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
                 Beep()
                 MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Preise einlesen...")
             Finally

@@ -95,7 +95,7 @@ Partial Public Class ClsDSA
             posY_db = 0
             ' Ages outside these bands keep offset 0, the first age row: 14 and 15, under 12, and
             ' over 100. For age 25 the age is printed at y = 37 + 23.5 + 17 = 77.5 mm.
-            Select Case CInt(Erwerber(DS).intAlter)
+            Select Case Erwerber(DS).intAlter
                 Case 12 To 13 : posY_db = 6
                 Case 16 To 19 : posY_db = 12
                 Case 20 To 29 : posY_db = 17

@@ -135,7 +135,7 @@ Partial Public Class ClsDSA
             If Schwimm_text <> "" Then
                 Dim I0 As Integer
 
-                For I0 = 0 To CInt(DSA.maxPrüfer)
+                For I0 = 0 To DSA.maxPrüfer
 
                     If Schwimm_text = Prüfer(I0).Kürzel Then
                         Graf.DrawString(Prüfer(I0).Name, pr.Font10B, pr.FColor, PX + 111, PY + 158)

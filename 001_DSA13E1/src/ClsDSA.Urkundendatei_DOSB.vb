@@ -716,7 +716,7 @@ Partial Public Class ClsDSA
             '-------------------------------------------------------------------------------------
             For i As Integer = 0 To My.Forms.frm_Bestellungen.DaGr_Bestellungen.Rows.Count - 1
                 My.Forms.frm_Bestellungen.DaGr_Bestellungen.Rows(i).Visible = False
-                If My.Forms.frm_Bestellungen.DaGr_Bestellungen("bestelltUrkundendatei", i).Value = System.DateTime.Now.ToShortDateString.ToString Then
+                If My.Forms.frm_Bestellungen.DaGr_Bestellungen("bestelltUrkundendatei", i).Value = System.DateTime.Now.ToShortDateString Then
                     Die_ID = CInt(My.Forms.frm_Bestellungen.DaGr_Bestellungen("intDSNr", i).Value)
                     My.Forms.frm_Bestellungen.DaGr_Bestellungen.Rows(i).Visible = True
                 End If
