@@ -164,10 +164,9 @@ Partial Public Class ClsDSA
             Next
 
             PX7 = 0
-            Dim b As Byte = Erwerber(DS).byBehinderungProzent
             ' Digits are right-aligned in three 6 mm boxes: 100 starts at +24, 10–99 at +30, 0–9
             ' in the last box at +37. A value of 0 prints "0"; values above 100 print nothing.
-            Select Case b
+            Select Case Erwerber(DS).byBehinderungProzent
                 Case 100
                     For k = 1 To 3
                         If Erwerber(DS).byBehinderungProzent > 0 Then .DrawString(Erwerber(DS).byBehinderungProzent.ToString.Substring(k - 1, 1), pr.Font14, pr.FColor, PX + PX7 + 24, PY + 44)
