@@ -428,7 +428,7 @@ Partial Public Class ClsDSA
 
             With objReader
                 Select Case LSBNr
-                    Case 5
+                    Case LSB.NRW
                         With frm_Hauptmenü
                             While Not objReader.EndOfStream
                                 ' Chr(4) characters are removed before the empty-line test.

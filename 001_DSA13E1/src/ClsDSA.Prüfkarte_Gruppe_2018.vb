@@ -459,7 +459,7 @@ Partial Public Class ClsDSA
                     End If
 
                     Select Case Start.LSBNr
-                        Case 9
+                        Case Start.LSB.BLSV
                             ' Only for LSBNr 9, and only the third dash-separated part is printed.
                             ' With fewer than three parts the index fails, the catch beeps, and
                             ' the row continues.
