@@ -19,8 +19,8 @@ Partial Public Class ClsDSA
         ' 101 mm before any correction.
         Dim y1_D1 As Single = 111 - 10
         Dim y2_D2 As Single = 172 - 33
-        Dim y34_D3 As Single = 232 - 60
-        Dim y3_D4 As Single = 301 - 107.5
+        Dim y3_D3 As Single = 232 - 60
+        Dim y4_D4 As Single = 301 - 107.5
 
         ' All coordinates in this method are millimetres on the page.
         e.Graphics.PageUnit = GraphicsUnit.Millimeter
@@ -46,8 +46,8 @@ Partial Public Class ClsDSA
             ' needs the same correction applied separately.
             y1_D1 = y1_D1 + (PY_Korrektur * -1)
             y2_D2 = y2_D2 + (PY_Korrektur * -1)
-            y34_D3 = y34_D3 + (PY_Korrektur * -1)
-            y3_D4 = y3_D4 + (PY_Korrektur * -1)
+            y3_D3 = y3_D3 + (PY_Korrektur * -1)
+            y4_D4 = y4_D4 + (PY_Korrektur * -1)
         End If
 
         With e.Graphics
@@ -175,8 +175,8 @@ Partial Public Class ClsDSA
                 ' apart, starting at PX+1, and level 0 marks none.
                 If Sportwerte(DS).byStufe1 = i Then .DrawString("X", pr.Font12B, pr.FColor, PX + G, y1_D1 + 16)
                 If Sportwerte(DS).byStufe2 = i Then .DrawString("X", pr.Font12B, pr.FColor, PX + G, y2_D2 + 14)
-                If Sportwerte(DS).byStufe3 = i Then .DrawString("X", pr.Font12B, pr.FColor, PX + G, y34_D3 + 3)
-                If Sportwerte(DS).byStufe4 = i Then .DrawString("X", pr.Font12B, pr.FColor, PX + G, y3_D4 + 6)
+                If Sportwerte(DS).byStufe3 = i Then .DrawString("X", pr.Font12B, pr.FColor, PX + G, y3_D3 + 3)
+                If Sportwerte(DS).byStufe4 = i Then .DrawString("X", pr.Font12B, pr.FColor, PX + G, y4_D4 + 6)
                 G = G + 5
             Next i
 
@@ -358,12 +358,12 @@ Partial Public Class ClsDSA
                                 If Sportwerte(DS).Prüfer3 = Prüfer(i).Kürzel Then
                                     If File.Exists(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(i).Kürzel & ".tif") = True And DSA.flag_Prüferunterschrift_nutzen = True Then
                                         Bild_Unterschrift = System.Drawing.Image.FromFile(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(i).Kürzel & ".tif")
-                                        .DrawImage(Bild_Unterschrift, PX + 24, y34_D3, 35, 8)
+                                        .DrawImage(Bild_Unterschrift, PX + 24, y3_D3, 35, 8)
                                     End If
-                                    pr.Center(Prüfer(i).Name, PX + 24 + 22, y34_D3 + 6 + 0, pr.Font8, e)
-                                    .DrawString(Prüfer(i).Lizenz, pr.Font9, pr.FColor, PX + 19 + 1, y34_D3 + 11)
-                                    .DrawString(Sportwerte(DS).AbnahmeOrt3, pr.Font9, pr.FColor, PX + 19 + 1, y34_D3 + 14)
-                                    .DrawString(Sportwerte(DS).Abnahmedatum3 & DSA.akt_Jahr, pr.Font9, pr.FColor, PX + 19 + 1, y34_D3 + 18)
+                                    pr.Center(Prüfer(i).Name, PX + 24 + 22, y3_D3 + 6 + 0, pr.Font8, e)
+                                    .DrawString(Prüfer(i).Lizenz, pr.Font9, pr.FColor, PX + 19 + 1, y3_D3 + 11)
+                                    .DrawString(Sportwerte(DS).AbnahmeOrt3, pr.Font9, pr.FColor, PX + 19 + 1, y3_D3 + 14)
+                                    .DrawString(Sportwerte(DS).Abnahmedatum3 & DSA.akt_Jahr, pr.Font9, pr.FColor, PX + 19 + 1, y3_D3 + 18)
                                     Exit For
                                 End If
                             Next
@@ -374,9 +374,9 @@ Partial Public Class ClsDSA
                                     ' before printing. Any other value goes through the usual card
                                     ' conversion.
                                     If Sportwerte(DS).Wert3.Contains("min") Then
-                                        pr.Right(FuncWerte_Min_nach_Sec_wandeln(Sportwerte(DS).Wert3), PX, y34_D3 + 3, pr.Font9, e)
+                                        pr.Right(FuncWerte_Min_nach_Sec_wandeln(Sportwerte(DS).Wert3), PX, y3_D3 + 3, pr.Font9, e)
                                     Else
-                                        pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert3), PX, y34_D3 + 3, pr.Font9, e)
+                                        pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert3), PX, y3_D3 + 3, pr.Font9, e)
                                     End If
                                     ' The same rule as in group 1 applies here. i must still hold
                                     ' the examiner found by the loop above, and the signature
@@ -387,26 +387,26 @@ Partial Public Class ClsDSA
                             End Select
 
                             If Sportwerte(DS).Disziplin3.Contains("Laufen") Or Sportwerte(DS).Disziplin3.Contains("Rollstuhl") Then
-                                pr.Right(Sportwerte(DS).Disziplin3, PX - 39, y34_D3, pr.Font8, e)
-                                pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert3), PX, y34_D3, pr.Font9, e)
+                                pr.Right(Sportwerte(DS).Disziplin3, PX - 39, y3_D3, pr.Font8, e)
+                                pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert3), PX, y3_D3, pr.Font9, e)
                             ElseIf Sportwerte(DS).Disziplin3.Contains("Radfahren") Then
-                                pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert3), PX, y34_D3 + 7, pr.Font9, e)
-                                .DrawString("xxxxxxxxxxxxxxxxxxxxxxxxxxxx", pr.Font9, pr.FColor, PX - 92, y34_D3 + 7)
+                                pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert3), PX, y3_D3 + 7, pr.Font9, e)
+                                .DrawString("xxxxxxxxxxxxxxxxxxxxxxxxxxxx", pr.Font9, pr.FColor, PX - 92, y3_D3 + 7)
 
                             ElseIf Sportwerte(DS).Disziplin3.Contains("Handbike") Then
-                                pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert3), PX, y34_D3 + 7, pr.Font9, e)
-                                .DrawString("xxxxxxxxxxxxxx                xxxxxxxxxxxxx", pr.Font9, pr.FColor, PX - 102, y34_D3 + 7)
+                                pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert3), PX, y3_D3 + 7, pr.Font9, e)
+                                .DrawString("xxxxxxxxxxxxxx                xxxxxxxxxxxxx", pr.Font9, pr.FColor, PX - 102, y3_D3 + 7)
 
                             ElseIf Sportwerte(DS).Disziplin3.Contains("Gehen") Then
-                                pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert3), PX, y34_D3 + 11, pr.Font9, e)
-                                pr.Right(Sportwerte(DS).Disziplin3, PX - 38, y34_D3 + 11, pr.Font8, e)
+                                pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert3), PX, y3_D3 + 11, pr.Font9, e)
+                                pr.Right(Sportwerte(DS).Disziplin3, PX - 38, y3_D3 + 11, pr.Font8, e)
                             Else
                                 If Sportwerte(DS).Wert3.Contains("Ausgl.") Then
-                                    pr.Right(Sportwerte(DS).Disziplin3, PX, y34_D3 + 15, pr.Font8, e)
+                                    pr.Right(Sportwerte(DS).Disziplin3, PX, y3_D3 + 15, pr.Font8, e)
                                 Else
                                     str = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert3, 1) ' Wert in der Form 12/07/13
                                     If UCase(str) >= "A" And UCase(str) <= "Z" Then
-                                        pr.Right(Sportwerte(DS).Wert3 & "/" & Sportwerte(DS).Disziplin3, PX + 2, y34_D3 + 18, pr.Font7, e)
+                                        pr.Right(Sportwerte(DS).Wert3 & "/" & Sportwerte(DS).Disziplin3, PX + 2, y3_D3 + 18, pr.Font7, e)
                                     End If
                                 End If
                             End If
@@ -421,13 +421,13 @@ Partial Public Class ClsDSA
                                 If Sportwerte(DS).Prüfer4 = Prüfer(i).Kürzel Then
                                     If File.Exists(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(i).Kürzel & ".tif") = True And DSA.flag_Prüferunterschrift_nutzen = True Then
                                         Bild_Unterschrift = System.Drawing.Image.FromFile(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(i).Kürzel & ".tif")
-                                        .DrawImage(Bild_Unterschrift, PX + 22, y3_D4 + 1, 35, 8)
+                                        .DrawImage(Bild_Unterschrift, PX + 22, y4_D4 + 1, 35, 8)
                                     End If
 
-                                    pr.Center(Prüfer(i).Name, PX + 22 + 22, y3_D4 + 8, pr.Font8, e)
-                                    .DrawString(Prüfer(i).Lizenz, pr.Font9, pr.FColor, PX + 19 + 1, y3_D4 + 14)
-                                    .DrawString(Sportwerte(DS).AbnahmeOrt4, pr.Font9, pr.FColor, PX + 19 + 1, y3_D4 + 18)
-                                    .DrawString(Sportwerte(DS).Abnahmedatum4 & DSA.akt_Jahr, pr.Font9, pr.FColor, PX + 19 + 1, y3_D4 + 22)
+                                    pr.Center(Prüfer(i).Name, PX + 22 + 22, y4_D4 + 8, pr.Font8, e)
+                                    .DrawString(Prüfer(i).Lizenz, pr.Font9, pr.FColor, PX + 19 + 1, y4_D4 + 14)
+                                    .DrawString(Sportwerte(DS).AbnahmeOrt4, pr.Font9, pr.FColor, PX + 19 + 1, y4_D4 + 18)
+                                    .DrawString(Sportwerte(DS).Abnahmedatum4 & DSA.akt_Jahr, pr.Font9, pr.FColor, PX + 19 + 1, y4_D4 + 22)
                                     Exit For
                                 End If
                             Next
@@ -437,35 +437,35 @@ Partial Public Class ClsDSA
                         ' empty. Such a name matches none of the Contains checks and falls through
                         ' to the Else branch.
                         If Sportwerte(DS).Disziplin4.Contains("Hochsprung") Then
-                            pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert4), PX, y3_D4, pr.Font9, e)
+                            pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert4), PX, y4_D4, pr.Font9, e)
                         ElseIf Sportwerte(DS).Disziplin4.Contains("Weitsprung") Then
-                            pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert4), PX, y3_D4 + 3, pr.Font9, e)
+                            pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert4), PX, y4_D4 + 3, pr.Font9, e)
                         ElseIf Sportwerte(DS).Disziplin4.Contains("Zielwurf") Then
-                            pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert4), PX, y3_D4 + 7, pr.Font9, e)
+                            pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert4), PX, y4_D4 + 7, pr.Font9, e)
                             ' This drops the first 9 characters, the length of "Zielwurf " when
                             ' the name begins with it.
-                            .DrawString(Sportwerte(DS).Disziplin4.Substring(9), pr.Font9, pr.FColor, PX - 80, y3_D4 + 7)
+                            .DrawString(Sportwerte(DS).Disziplin4.Substring(9), pr.Font9, pr.FColor, PX - 80, y4_D4 + 7)
 
                         ElseIf Sportwerte(DS).Disziplin4.Contains("gehen") Then
-                            pr.Right(Sportwerte(DS).Wert4, PX, y3_D4 + 11, pr.Font9, e)
-                            .DrawString("xxxxxxxxxxxxx", pr.Font9B, pr.FColor, PX - 70, y3_D4 + 11)
+                            pr.Right(Sportwerte(DS).Wert4, PX, y4_D4 + 11, pr.Font9, e)
+                            .DrawString("xxxxxxxxxxxxx", pr.Font9B, pr.FColor, PX - 70, y4_D4 + 11)
                         ElseIf Sportwerte(DS).Disziplin4.Contains("Rollstuhl") Then
-                            pr.Right(Sportwerte(DS).Wert4, PX, y3_D4 + 11, pr.Font9, e)
-                            .DrawString("xxxxxxxxxxxxxxxxx", pr.Font9B, pr.FColor, PX - 103, y3_D4 + 11)
+                            pr.Right(Sportwerte(DS).Wert4, PX, y4_D4 + 11, pr.Font9, e)
+                            .DrawString("xxxxxxxxxxxxxxxxx", pr.Font9B, pr.FColor, PX - 103, y4_D4 + 11)
 
                         ElseIf Sportwerte(DS).Disziplin4.Contains("Schleuderball") Then
-                            pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert4), PX, y3_D4 + 15, pr.Font9, e)
+                            pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert4), PX, y4_D4 + 15, pr.Font9, e)
                             ' This drops the first 13 characters, the length of "Schleuderball".
-                            .DrawString(Sportwerte(DS).Disziplin4.Substring(13), pr.Font9, pr.FColor, PX - 70, y3_D4 + 15)
-                            .DrawString("xxxxxxxx", pr.Font9B, pr.FColor, PX - 103, y3_D4 + 15)
+                            .DrawString(Sportwerte(DS).Disziplin4.Substring(13), pr.Font9, pr.FColor, PX - 70, y4_D4 + 15)
+                            .DrawString("xxxxxxxx", pr.Font9B, pr.FColor, PX - 103, y4_D4 + 15)
 
                         ElseIf Sportwerte(DS).Disziplin4.Contains("Drehwurf") Then
-                            pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert4), PX, y3_D4 + 15, pr.Font9, e)
-                            .DrawString("xxxxxxxx", pr.Font9B, pr.FColor, PX - 86, y3_D4 + 15)
+                            pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert4), PX, y4_D4 + 15, pr.Font9, e)
+                            .DrawString("xxxxxxxx", pr.Font9B, pr.FColor, PX - 86, y4_D4 + 15)
 
                         Else
                             If Sportwerte(DS).Wert4.Contains("Ausgl.") Then
-                                pr.Right(Sportwerte(DS).Disziplin4, PX, y3_D4 + 18, pr.Font8, e)
+                                pr.Right(Sportwerte(DS).Disziplin4, PX, y4_D4 + 18, pr.Font8, e)
                             Else
                                 ' The Try keeps a value without a first character from stopping
                                 ' the whole page. In that case only the value/discipline line is
@@ -473,7 +473,7 @@ Partial Public Class ClsDSA
                                 Try
                                     str = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert4, 1) ' Wert in der Form 12/07/13
                                     If UCase(str) >= "A" And UCase(str) <= "Z" Then
-                                        pr.Right(Sportwerte(DS).Wert4 & "/" & Sportwerte(DS).Disziplin4, PX + 1, y3_D4 + 21.5, pr.Font7, e)
+                                        pr.Right(Sportwerte(DS).Wert4 & "/" & Sportwerte(DS).Disziplin4, PX + 1, y4_D4 + 21.5, pr.Font7, e)
                                     End If
                                 Catch ex As Exception
                                 End Try
