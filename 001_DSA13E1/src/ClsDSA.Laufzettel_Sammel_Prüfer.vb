@@ -360,33 +360,33 @@ Partial Public Class ClsDSA
             Dim I As Integer
             ' Ziel is joined directly to the file name, so it must end with a path separator.
             ' False overwrites the whole file.
-            Dim tt As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Ziel & "Prüfer_1.txt", False, System.Text.Encoding.UTF8)
+            Dim objWriter As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Ziel & "Prüfer_1.txt", False, System.Text.Encoding.UTF8)
             ' Writes 16 lines per examiner in UTF-8. This order and count must match
             ' Prüfer_einlesen_4 line for line, or every later record shifts.
             For I = 0 To DSA.maxPrüfer
                 ' An examiner named "löschen" is dropped here, so deleting only needs this name
                 ' set before saving.
                 If Prüfer(I).Name <> "löschen" Then
-                    tt.WriteLine(Prüfer(I).Name)               'Name
-                    tt.WriteLine(Prüfer(I).Lizenz)             'Lizenz
-                    tt.WriteLine(Prüfer(I).Kürzel)             'Kürzel
-                    tt.WriteLine(Prüfer(I).gültig_bis)         'gültig bis
-                    tt.WriteLine(Prüfer(I).Prüfer_seit)        'Prüfer seit
-                    tt.WriteLine(Prüfer(I).Telefon)            'Telefonnummer
-                    tt.WriteLine(Prüfer(I).EMail)              'E-Mail Prüfer
-                    tt.WriteLine(Prüfer(I).Verein)             'Verein
-                    tt.WriteLine(Prüfer(I).Bemerkung)          'Bemerkung
-                    tt.WriteLine(Prüfer(I).flag_LA)            'Lizenz Leichtathletik
-                    tt.WriteLine(Prüfer(I).flag_TU)            'Lizenz Turnen
-                    tt.WriteLine(Prüfer(I).flag_SW)            'Lizenz Schwimmen
-                    tt.WriteLine(Prüfer(I).flag_RAD)           'Lizenz Radfahren
-                    tt.WriteLine(Prüfer(I).flag_BEH)           'Lizenz Behinderten
-                    tt.WriteLine(Prüfer(I).flag_BJS)           'Lizenz Bundesjugendspiele
-                    tt.WriteLine(Prüfer(I).flag_BLSV)          'Lizenz BLSV
+                    objWriter.WriteLine(Prüfer(I).Name)               'Name
+                    objWriter.WriteLine(Prüfer(I).Lizenz)             'Lizenz
+                    objWriter.WriteLine(Prüfer(I).Kürzel)             'Kürzel
+                    objWriter.WriteLine(Prüfer(I).gültig_bis)         'gültig bis
+                    objWriter.WriteLine(Prüfer(I).Prüfer_seit)        'Prüfer seit
+                    objWriter.WriteLine(Prüfer(I).Telefon)            'Telefonnummer
+                    objWriter.WriteLine(Prüfer(I).EMail)              'E-Mail Prüfer
+                    objWriter.WriteLine(Prüfer(I).Verein)             'Verein
+                    objWriter.WriteLine(Prüfer(I).Bemerkung)          'Bemerkung
+                    objWriter.WriteLine(Prüfer(I).flag_LA)            'Lizenz Leichtathletik
+                    objWriter.WriteLine(Prüfer(I).flag_TU)            'Lizenz Turnen
+                    objWriter.WriteLine(Prüfer(I).flag_SW)            'Lizenz Schwimmen
+                    objWriter.WriteLine(Prüfer(I).flag_RAD)           'Lizenz Radfahren
+                    objWriter.WriteLine(Prüfer(I).flag_BEH)           'Lizenz Behinderten
+                    objWriter.WriteLine(Prüfer(I).flag_BJS)           'Lizenz Bundesjugendspiele
+                    objWriter.WriteLine(Prüfer(I).flag_BLSV)          'Lizenz BLSV
                 End If
             Next I
-            tt.Close()
-            tt = Nothing
+            objWriter.Close()
+            objWriter = Nothing
             ' The version is set to 3 only after the file has been written. If writing throws, the
             ' Catch skips this and the stored version stays unchanged.
             Einstellungen.intVersionPrüfer = 3
@@ -436,13 +436,13 @@ Partial Public Class ClsDSA
     Sub Prüfer_einlesen_2(ByVal Ziel As String)
         Dim I As Integer
         If System.IO.File.Exists(Ziel & "Prüfer_1.txt") Then
-            Dim Periodentabelle As System.IO.StreamReader =
+            Dim objReader As System.IO.StreamReader =
             My.Computer.FileSystem.OpenTextFileReader(Ziel &
                                         "Prüfer_1.txt",
                                 System.Text.Encoding.Default)
-            With Periodentabelle
+            With objReader
                 I = 0
-                While Not Periodentabelle.EndOfStream
+                While Not objReader.EndOfStream
                     Prüfer(I).Name = .ReadLine
                     Prüfer(I).Lizenz = .ReadLine
                     ' The abbreviation is upper-cased on reading, and the signature file names
@@ -492,13 +492,13 @@ Partial Public Class ClsDSA
     Sub Prüfer_einlesen_3(ByVal Ziel As String)
         Dim I As Integer
         If System.IO.File.Exists(Ziel & "Prüfer_1.txt") Then
-            Dim Periodentabelle As System.IO.StreamReader =
+            Dim objReader As System.IO.StreamReader =
             My.Computer.FileSystem.OpenTextFileReader(Ziel &
                                         "Prüfer_1.txt",
                                 System.Text.Encoding.Default)
-            With Periodentabelle
+            With objReader
                 I = 0
-                While Not Periodentabelle.EndOfStream
+                While Not objReader.EndOfStream
                     Prüfer(I).Name = .ReadLine
                     Prüfer(I).Lizenz = .ReadLine
                     Prüfer(I).Kürzel = UCase(.ReadLine)
@@ -543,13 +543,13 @@ Partial Public Class ClsDSA
     Sub Prüfer_einlesen_4(ByVal Ziel As String)
         Dim I As Integer
         If System.IO.File.Exists(Ziel & "Prüfer_1.txt") Then
-            Dim periodentabelle As StreamReader =
+            Dim objReader As StreamReader =
             My.Computer.FileSystem.OpenTextFileReader(Ziel &
                                         "Prüfer_1.txt",
                                 System.Text.Encoding.UTF8)
-            With periodentabelle
+            With objReader
                 I = 0
-                While Not periodentabelle.EndOfStream
+                While Not objReader.EndOfStream
                     Prüfer(I).Name = .ReadLine
                     Prüfer(I).Lizenz = .ReadLine
                     Prüfer(I).Kürzel = UCase(.ReadLine)
