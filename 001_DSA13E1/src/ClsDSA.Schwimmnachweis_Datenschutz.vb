@@ -50,11 +50,11 @@ Partial Public Class ClsDSA
             Dim intJahr As Integer
             intJahr = Erwerber(DS).dtSchwimmnachweis_am.Year
 
-            Dim ChaineGezeichnet As Boolean
+            Dim flag_Kreuz_gezeichnet As Boolean
             ' Schwimmnachweis_Art is split on "*": field 1 is the discipline, field 2 the result
-            ' and field 3 an examiner code. Once one of these marks is drawn, ChaineGezeichnet
+            ' and field 3 an examiner code. Once one of these marks is drawn, flag_Kreuz_gezeichnet
             ' blocks the other marks in this method.
-            If Erwerber(DS).Schwimmnachweis_Art.Contains("DSA*") And ChaineGezeichnet = False Then
+            If Erwerber(DS).Schwimmnachweis_Art.Contains("DSA*") And flag_Kreuz_gezeichnet = False Then
 
                 separator = Split(Erwerber(DS).Schwimmnachweis_Art, "*")
 
@@ -66,7 +66,7 @@ Partial Public Class ClsDSA
                 End Try
 
                 If separator(1).Contains("25m") Then
-                    ChaineGezeichnet = True
+                    flag_Kreuz_gezeichnet = True
                     Graf.DrawString("X", pr.Font14B, pr.FColor, PX, PY + 71)
 
                     Graf.DrawString((separator(2)).Substring(0, 2), pr.Font12B, pr.FColor, PX + 115, PY + 88)
@@ -79,8 +79,8 @@ Partial Public Class ClsDSA
 
                 ' "Schwimmen 25m" contains both keys, so the flag set in the 25m branch keeps this
                 ' branch from marking the same proof twice.
-                If separator(1).Contains("Schwimmen") And ChaineGezeichnet = False Then
-                    ChaineGezeichnet = True
+                If separator(1).Contains("Schwimmen") And flag_Kreuz_gezeichnet = False Then
+                    flag_Kreuz_gezeichnet = True
                     Graf.DrawString("X", pr.Font14B, pr.FColor, PX, PY + 56)
                     ' This skips the nine characters of "Schwimmen", so "Schwimmen 200m" prints "
                     ' 200m".
@@ -92,26 +92,26 @@ Partial Public Class ClsDSA
                 End If
             End If
 
-            If ChaineGezeichnet = False Then
+            If flag_Kreuz_gezeichnet = False Then
                 If Erwerber(DS).intAlter < 13 AndAlso (Erwerber(DS).Schwimmnachweis_Art.Contains("50m") Or Erwerber(DS).Schwimmnachweis_Art.Contains("Schwimmabzeichen")) Then
-                    ChaineGezeichnet = True
+                    flag_Kreuz_gezeichnet = True
                     Graf.DrawString("X", pr.Font14B, pr.FColor, PX + 1, PY + 95)
                 End If
 
                 ' "zeichen" also matches "Schwimmabzeichen". Candidates under 13 get the upper box
                 ' and older ones this box.
                 If Erwerber(DS).intAlter > 12 AndAlso (Erwerber(DS).Schwimmnachweis_Art.Contains("200m") Or Erwerber(DS).Schwimmnachweis_Art.Contains("zeichen")) Then
-                    ChaineGezeichnet = True
+                    flag_Kreuz_gezeichnet = True
                     Graf.DrawString("X", pr.Font14B, pr.FColor, PX + 1, PY + 106)
                 End If
 
                 If Erwerber(DS).Schwimmnachweis_Art.Contains("15min") Then
-                    ChaineGezeichnet = True
+                    flag_Kreuz_gezeichnet = True
                     Graf.DrawString("X", pr.Font14B, pr.FColor, PX, PY + 125)
                 End If
 
                 If Erwerber(DS).Schwimmnachweis_Art.Contains("Kleiderschwimmen") Then
-                    ChaineGezeichnet = True
+                    flag_Kreuz_gezeichnet = True
                     Graf.DrawString("X", pr.Font14B, pr.FColor, PX, PY + 135)
                 End If
             End If
