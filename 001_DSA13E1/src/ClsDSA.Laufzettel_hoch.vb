@@ -195,10 +195,10 @@ Partial Public Class ClsDSA
                     .DrawString("GAST", pr.Font14B, pr.FColor, 180, PY + 30)
                 End If
 
-                Dim byUrk_Stufe, byDSAsErw As Byte
+                Dim byDSAsJug, byDSAsErw As Byte
                 Dim intLetzteUrkundeJahr As Integer
                 Dim letzteUrkunde As String
-                byUrk_Stufe = Erwerber(DS).byDSAsJug
+                byDSAsJug = Erwerber(DS).byDSAsJug
                 byDSAsErw = Erwerber(DS).byDSAsErw
                 intLetzteUrkundeJahr = Erwerber(DS).intLetzteUrkundeJahr
                 letzteUrkunde = Erwerber(DS).letzteUrkunde
@@ -213,7 +213,7 @@ Partial Public Class ClsDSA
                 If flag_nächstes_Jahr_drucken = True Then
                     If Erwerber(DS).byUrkunde > 0 And Erwerber(DS).byUrkunde < 4 Then
                         byDSAsErw = byDSAsErw + 1
-                        byUrk_Stufe = byUrk_Stufe + 1
+                        byDSAsJug = byDSAsJug + 1
                         If intLetzteUrkundeJahr = 0 Then
                             intLetzteUrkundeJahr = DSA.akt_Jahr
                         Else
@@ -253,7 +253,7 @@ Partial Public Class ClsDSA
                     .DrawString(byDSAsErw, pr.Font10B, pr.FColor, 29, PY + 32)
                 Else
                     .DrawString("Jug.", pr.Font8B, pr.FColor, 11, PY + 33)
-                    .DrawString(byUrk_Stufe, pr.Font10B, pr.FColor, 29, PY + 32)
+                    .DrawString(byDSAsJug, pr.Font10B, pr.FColor, 29, PY + 32)
                 End If
 
                 If intLetzteUrkundeJahr > 0 Then

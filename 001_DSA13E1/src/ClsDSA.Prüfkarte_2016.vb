@@ -158,17 +158,17 @@ Partial Public Class ClsDSA
 
         '34. DSA-Abzeichen
         'DSA-Abzeichen im PrKarten-Formular eintragen
-        Dim lzart As Byte = Start.Erwerber(DS).byDSAsJug
+        Dim byAbz As Byte = Start.Erwerber(DS).byDSAsJug
         If Start.Erwerber(DS).intAlter > 17 Then
-            lzart = Start.Erwerber(DS).byDSAsErw
+            byAbz = Start.Erwerber(DS).byDSAsErw
         End If
 
         ' A two-digit count is spread over two boxes, e.g. 12 gives "1  2"; a single digit is
         ' moved right into the second box.
-        If lzart > 9 Then
-            g.DrawString(CStr(lzart).Substring(0, 1) & "  " & CStr(lzart).Substring(1, 1), Start.pr.Font14B, Start.pr.FColor, ZeilenOffset + 175.5, SpaltenOffset + 42.5)
+        If byAbz > 9 Then
+            g.DrawString(CStr(byAbz).Substring(0, 1) & "  " & CStr(byAbz).Substring(1, 1), Start.pr.Font14B, Start.pr.FColor, ZeilenOffset + 175.5, SpaltenOffset + 42.5)
         Else
-            g.DrawString(CStr(lzart), Start.pr.Font14B, Start.pr.FColor, ZeilenOffset + 181, SpaltenOffset + 42.5)
+            g.DrawString(CStr(byAbz), Start.pr.Font14B, Start.pr.FColor, ZeilenOffset + 181, SpaltenOffset + 42.5)
         End If
 
         '34a DSA-Abzeichen-Bestellung

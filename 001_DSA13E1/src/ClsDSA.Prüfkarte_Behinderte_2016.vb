@@ -25,7 +25,7 @@ Partial Public Class ClsDSA
         bmpPresseunterschrift = Nothing
 
         Dim Druckbuchstabe As String
-        Dim s As Integer, Dosage, t As Byte
+        Dim s As Integer, byAbz, t As Byte
         Dim PrüferKürzel As String = ""
         Dim PrüferName As String = ""
         Dim Zeilenabstand, PY_Stufe, PY_Stufe0, PY_Stufe1, PY_Stufe2, PY_Stufe3, PY_Stufe4, PY_Stufe_akt As Single
@@ -178,16 +178,16 @@ Partial Public Class ClsDSA
             End If
 
             ' DSA als JUG / ERW. fallabhängig Alter
-            Dosage = Start.Erwerber(Start.DS).byDSAsJug
+            byAbz = Start.Erwerber(Start.DS).byDSAsJug
             ' Up to 17 the youth count is printed, from 18 on the adult count. The split into two
             ' windows works like the age above.
             If Start.Erwerber(Start.DS).intAlter > 17 Then
-                Dosage = Start.Erwerber(Start.DS).byDSAsErw ' DSA 
+                byAbz = Start.Erwerber(Start.DS).byDSAsErw ' DSA 
             End If
-            If Dosage > 9 Then
-                .DrawString(CStr(Dosage).Substring(0, 1) + "  " + CStr(Dosage).Substring(1, 1), Start.pr.Font14B, Start.pr.FColor, (Start.PX + 174), (Start.PY + 55))
+            If byAbz > 9 Then
+                .DrawString(CStr(byAbz).Substring(0, 1) + "  " + CStr(byAbz).Substring(1, 1), Start.pr.Font14B, Start.pr.FColor, (Start.PX + 174), (Start.PY + 55))
             Else
-                .DrawString(CStr(Dosage), Start.pr.Font14B, Start.pr.FColor, (Start.PX + 180), (Start.PY + 55))
+                .DrawString(CStr(byAbz), Start.pr.Font14B, Start.pr.FColor, (Start.PX + 180), (Start.PY + 55))
             End If
         End With
 
