@@ -532,7 +532,7 @@ Partial Public Class ClsDSA
 
                         Else
                             ' An empty Wert4 makes Substring throw here; the empty Catch lets the
-                            ' card still print. Groups 1 to 3 have no such guard.
+                            ' card still print.
                             Try
                                 strDatum = Sportwerte(DS).Wert4.Substring(0, 1)
                                 If UCase(strDatum) >= "A" And UCase(strDatum) <= "Z" Then

@@ -432,7 +432,7 @@ Partial Public Class ClsDSA
                         Else
                             ' Discipline 4 runs these checks even when Disziplin4 is empty.
                             ' Contains on an empty name is False, so an empty value reaches
-                            ' Substring, and the Try makes that print nothing.
+                            ' Left, whose empty result prints nothing.
                             Try
                                 text = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert4, 1)
                                 If UCase(text) >= "A" And UCase(text) <= "Z" Then pr.Right(Sportwerte(DS).Wert4 & "/" & Sportwerte(DS).Disziplin4, PX + 1, PosSportart4 + 21.5, pr.Font7, e) : Exit Select ' ist Staffel 20220301

@@ -467,9 +467,8 @@ Partial Public Class ClsDSA
                             If Sportwerte(DS).Wert4.Contains("Ausgl.") Then
                                 pr.Right(Sportwerte(DS).Disziplin4, PX, y4_D4 + 18, pr.Font8, e)
                             Else
-                                ' The Try keeps a value without a first character from stopping
-                                ' the whole page. In that case only the value/discipline line is
-                                ' skipped.
+                                ' A value without a first character skips only the
+                                ' value/discipline line.
                                 Try
                                     str = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert4, 1) ' Wert in der Form 12/07/13
                                     If UCase(str) >= "A" And UCase(str) <= "Z" Then

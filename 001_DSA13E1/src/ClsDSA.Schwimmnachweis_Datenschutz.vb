@@ -120,9 +120,8 @@ Partial Public Class ClsDSA
             If DSA.Schwimmort <> "" Then Graf.DrawString(DSA.Schwimmort, pr.Font10B, pr.FColor, PX + 30, PY + 135)
             ' The first ten characters are the date part under a dd.MM.yyyy culture.
             Graf.DrawString(Erwerber(DS).dtSchwimmnachweis_am.ToString.Substring(0, 10), pr.Font10B, pr.FColor, PX + 32, PY + 141)
-            ' This subtracts only the four year digits at positions 6 to 9, which assumes
-            ' dd.MM.yyyy. For example, 15.03.2024 against 20.11.2010 gives 14, even though that
-            ' birthday had not yet come.
+            ' This subtracts only the years. For example, 15.03.2024 against 20.11.2010 gives 14,
+            ' even though that birthday had not yet come.
             Dim intAlter = Erwerber(DS).dtSchwimmnachweis_am.Year - Erwerber(DS).dtGeburt.Year
             Graf.DrawString("Alter bei Ablegen des Schwimmnachweises: " & intAlter, pr.Font8, pr.FColor, PX, PY + 173)
 
