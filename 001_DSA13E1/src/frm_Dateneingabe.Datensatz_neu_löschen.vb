@@ -177,7 +177,7 @@ Partial Public Class frm_Dateneingabe
                     ' files, since the analysis call receives it.
                     strBehKl = "I"
                     WerteDateienDSA_undAKs_einlesen()
-                    CType(frm_Hauptmenü, frm_Hauptmenü).WerteDateien_erstellen_für_Analyse(strBehKl)
+                    frm_Hauptmenü.WerteDateien_erstellen_für_Analyse(strBehKl)
                     TabControl1.SelectedIndex = 0
                     ClassDSA.Sportwerte_Default_setzen(DS, 9)
                     Gruppen_Reset()
@@ -343,8 +343,8 @@ Partial Public Class frm_Dateneingabe
     Private Sub btn_NeuerDatensatz_Click(sender As Object, e As EventArgs) Handles btn_NeuerDatensatz.Click
         ' The year check is skipped when flag_Programmierfunktion_eingeschaltet is set.
         If flag_Programmierfunktion_eingeschaltet = False Then
-            If DSA.akt_Jahr <> CStr(CType(frm_Hauptmenü, frm_Hauptmenü).Lst_Jahre.Items(0)) Then
-                MsgBox("Sie können einen neuen Datensatz nur im aktuellen DSA-Jahr " & CType(frm_Hauptmenü, frm_Hauptmenü).Lst_Jahre.Items(0) & " anlegen.", MsgBoxStyle.Exclamation, strPI)
+            If DSA.akt_Jahr <> CStr(frm_Hauptmenü.Lst_Jahre.Items(0)) Then
+                MsgBox("Sie können einen neuen Datensatz nur im aktuellen DSA-Jahr " & frm_Hauptmenü.Lst_Jahre.Items(0) & " anlegen.", MsgBoxStyle.Exclamation, strPI)
                 Exit Sub
             End If
         End If

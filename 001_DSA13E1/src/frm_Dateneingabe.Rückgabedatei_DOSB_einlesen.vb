@@ -308,7 +308,7 @@ Partial Public Class frm_Dateneingabe
                 strzeile = strzeile.Replace(Chr(34), "")
                 teile = Split(strzeile, ",")
                 If IsDate(teile(9)) = False Then Exit Do
-                checkDatum = CStr(teile(9))
+                checkDatum = teile(9)
                 Exit Do
             Loop
             ' checkDatum stays Nothing unless the first data row held a valid date.

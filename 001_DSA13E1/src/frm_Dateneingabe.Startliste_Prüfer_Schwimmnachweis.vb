@@ -408,7 +408,7 @@ Partial Public Class frm_Dateneingabe
             ' the box.
             If mTB_SchwimmnachweisDatum.Text.Contains("#") Then
                 If Erwerber(DS).bySchwimmnachweisOK = 1 Then
-                    mTB_SchwimmnachweisDatum.Text = CDate(Erwerber(DS).dtSchwimmnachweis_am)
+                    mTB_SchwimmnachweisDatum.Text = Erwerber(DS).dtSchwimmnachweis_am
                     e.Cancel = False
                 Else
 
@@ -421,7 +421,7 @@ Partial Public Class frm_Dateneingabe
             If Not IsDate(mTB_SchwimmnachweisDatum.Text) Then
 
                 If Erwerber(DS).bySchwimmnachweisOK = 1 Then
-                    mTB_SchwimmnachweisDatum.Text = CDate(Erwerber(DS).dtSchwimmnachweis_am)
+                    mTB_SchwimmnachweisDatum.Text = Erwerber(DS).dtSchwimmnachweis_am
                     e.Cancel = False
                 Else
                     Datum_SN_Reset("Kein gültiges Datum")
