@@ -142,12 +142,11 @@ Partial Public Class frm_Dateneingabe
 
 		' Gruppe 0 means no group is chosen, so there is nothing to clear.
 		If Gruppe = 0 Then Exit Sub
-		Const cons As String = "Gruppe löschen"
 
 		' DefaultButton2 makes No the default answer, so pressing Enter keeps the data.
 		If MsgBox("Soll die aktuellen Daten der Gruppe " & Gruppe & " gelöscht werden?",
 				  MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2,
-				  cons) = MsgBoxResult.No Then
+				  "Gruppe löschen") = MsgBoxResult.No Then
 			Exit Sub
 		End If
 

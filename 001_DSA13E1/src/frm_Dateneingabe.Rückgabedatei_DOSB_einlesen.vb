@@ -531,14 +531,12 @@ Abbruch_lesen:
                                         ' answer applies to every later record with a higher
                                         ' DOSB count. aendern_SA starts False.
                                         If frage_SA = True Then
-                                            Dim wurTeile As DialogResult
-                                            wurTeile = MessageBox.Show("Es gibt Datensätze, bei denen die Anzahl von Sportabzeichen" & vbLf _
+                                            If MessageBox.Show("Es gibt Datensätze, bei denen die Anzahl von Sportabzeichen" & vbLf _
                                                                              & "beim DOSB höher ist, als im Programm." & lf2 _
                                                                              & "Soll dann die Historie angepasst werden und" & vbLf _
                                                                              & "die höhere Anzahl an DSAs automatisch übernommen werden?.", strPA,
                                                                              MessageBoxButtons.YesNo, MessageBoxIcon.Question,
-                                                                             MessageBoxDefaultButton.Button1, 0)
-                                            If wurTeile = DialogResult.Yes Then
+                                                                             MessageBoxDefaultButton.Button1, 0) = DialogResult.Yes Then
                                                 aendern_SA = True
                                                 AnderesDatum = True
                                             End If

@@ -391,8 +391,7 @@ Partial Public Class frm_Dateneingabe
                                                         DateiE.WriteLine(strAlterklasse_alt(byAltNr))
                                                     Else
 
-                                                        Dim BYAK_V14 As Byte = ClassDSA.ByAK_feststellen(intK_alt)
-                                                        DateiE.WriteLine(strAK(BYAK_V14))
+                                                        DateiE.WriteLine(strAK(ClassDSA.ByAK_feststellen(intK_alt)))
                                                         TextZ = "Gold"
                                                     End If
                                                     ' Each year takes four lines: year, age class, badge

@@ -107,10 +107,9 @@ Partial Public Class frm_Dateneingabe
         ByPos_Geschlecht = 99
         ByPos_Kurs = 99
 
-        Dim st1 As Integer = DSA.maxDimDaten
         Dim Anz_belegt, anANmeld, neuePosND, AnzahlneueDS_NochNichtImGrid, AnzNeueDS_Kndereignung_Ak As Integer
 
-        For iNr = 0 To st1 Step 1
+        For iNr = 0 To DSA.maxDimDaten Step 1
             ' Slots whose Nachname is "|" and are not deleted are treated as free slots.
             If Erwerber(iNr).Nachname = "|" And Not Erwerber(iNr).flag_DS_gelöscht Then AnzahlneueDS_NochNichtImGrid += 1
         Next
