@@ -503,7 +503,7 @@ Partial Public Class frm_Dateneingabe
         mTB_SchwimmnachweisDatum.SelectAll()
     End Sub
 
-    Private Sub cbo_Schwimmnachweis_Enter(sender As Object, e As System.EventArgs) Handles lst_SN.Enter
+    Private Sub lst_SN_Enter(sender As Object, e As System.EventArgs) Handles lst_SN.Enter
         Dim Maske As String
 
 
