@@ -419,7 +419,7 @@ Partial Public Class frm_Dateneingabe
                             Dim ListesaNeu As New List(Of String)
                             Dim ListesaAlt As New List(Of String)
                             Dim ZeileLesen As String
-                            Dim byttem As Byte
+                            Dim byDSAs_Programm As Byte
 
                             FileClose()
 
@@ -440,18 +440,18 @@ Partial Public Class frm_Dateneingabe
                                     ' snapshot.
                                     File.Copy(ProgVariablen.PfadHistorie & "" & "DS_" & DS & ".txt", ProgVariablen.PfadHistorie & "" & "DS_" & DS & "alt.txt", True)
 
-                                    Dim sschreiber_Lesernr As StreamReader
+                                    Dim Leser_AnzahlDSA As StreamReader
 
-                                    sschreiber_Lesernr = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "alt.txt")
+                                    Leser_AnzahlDSA = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "alt.txt")
 
 
                                     ' The first line of a history file must be a whole number.
                                     ' It is converted outside the Try below, so other text
                                     ' throws.
-                                    anzDSAalt = sschreiber_Lesernr.ReadLine
+                                    anzDSAalt = Leser_AnzahlDSA.ReadLine
 
-                                    sschreiber_Lesernr.Close()
-                                    sschreiber_Lesernr.Dispose()
+                                    Leser_AnzahlDSA.Close()
+                                    Leser_AnzahlDSA.Dispose()
                                     Dim ScHr As StreamReader = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "alt.txt", System.Text.Encoding.Default)
                                     Try
                                         Do
@@ -497,9 +497,9 @@ Abbruch_lesen:
                                     ' An age over 17 selects the adult count and anything else
                                     ' the youth count. Age 17 compares against byDSAsJug.
                                     If .intAlter > 17 Then
-                                        byttem = .byDSAsErw
+                                        byDSAs_Programm = .byDSAsErw
                                     Else
-                                        byttem = .byDSAsJug
+                                        byDSAs_Programm = .byDSAsJug
                                     End If
                                     ' The file count in field 7 is compared after subtracting
                                     ' one, so 5 in the file gives 4. When field 7 cannot be
@@ -507,25 +507,25 @@ Abbruch_lesen:
                                     Try
                                         neueAnzahl = teile(7) - 1
                                     Catch ex As Exception
-                                        neueAnzahl = byttem
+                                        neueAnzahl = byDSAs_Programm
                                     End Try
                                     ' Equal counts need nothing here. A higher local count is
                                     ' only logged for manual clarification. A lower local
                                     ' count is handled in the block below.
-                                    Select Case byttem
+                                    Select Case byDSAs_Programm
                                         Case neueAnzahl
 
                                         Case Is < neueAnzahl
 
                                         Case Is > neueAnzahl
                                             sw_AdressCheck.WriteLine(Format(DS, "DS 0000 ") & .Nachname & ", " & .Vorname & " im Programm:  " _
-                                                                     & byttem & " im DOSB: " & neueAnzahl & " DSAs")
+                                                                     & byDSAs_Programm & " im DOSB: " & neueAnzahl & " DSAs")
                                             sw_AdressCheck.WriteLine("  Klärung erforderlich! Historie event. berichtigen")
                                             sw_AdressCheck.WriteLine()
                                             AnderesDatum = True
                                     End Select
 
-                                    If neueAnzahl > byttem Then
+                                    If neueAnzahl > byDSAs_Programm Then
                                         Dim byTart As Byte
                                         ' The user is asked only once per import, and the
                                         ' answer applies to every later record with a higher
@@ -558,7 +558,7 @@ Abbruch_lesen:
                                             ' branches, over 17 or under 18, runs for a record.
                                             If Erwerber(DS).intAlter > 17 Then
                                                 'Bei Erwachsenen sind nur die Abzeichen für das akt. Jahr enthalten
-                                                If byttem < neueAnzahl Then
+                                                If byDSAs_Programm < neueAnzahl Then
                                                     ' With no usable count in the history, the last
                                                     ' certificate year is set to the year before the
                                                     ' current one, and an initial history is built from
@@ -663,15 +663,15 @@ Abbruch_lesen:
                                                     End If
                                                     ' Bemerkung_intern is replaced, not extended. Any
                                                     ' earlier internal note is lost.
-                                                    Erwerber(DS).Bemerkung_intern = "DSAs über Rückgabedatei angepasst von " & byttem & " auf " & neueAnzahl
-                                                    sw_AdressCheck.WriteLine(Format(DS, "DS 0000 ") & .Nachname & ", " & .Vorname & " im Programm: " & byttem & " im DOSB: " & neueAnzahl)
+                                                    Erwerber(DS).Bemerkung_intern = "DSAs über Rückgabedatei angepasst von " & byDSAs_Programm & " auf " & neueAnzahl
+                                                    sw_AdressCheck.WriteLine(Format(DS, "DS 0000 ") & .Nachname & ", " & .Vorname & " im Programm: " & byDSAs_Programm & " im DOSB: " & neueAnzahl)
                                                     sw_AdressCheck.WriteLine("        DSAs  berichtigt")
                                                     sw_AdressCheck.WriteLine()
                                                 End If
                                             End If
                                             ' Same rebuild as for adults.
                                             If Erwerber(DS).intAlter < 18 Then
-                                                If byttem < neueAnzahl Then
+                                                If byDSAs_Programm < neueAnzahl Then
                                                     If anzDSAalt = 0 Then
                                                         Erwerber(DS).intLetzteUrkundeJahr = DSA.akt_Jahr - 1
                                                         ClassDSA.Erstbefüllung_Historie_erstellen(DS, neueAnzahl, byTart, aendern_SA)
@@ -755,18 +755,18 @@ Abbruch_lesen:
 
                                                         File.Copy(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", ProgVariablen.PfadHistorie & "" & "DS_" & DS & ".txt", True)
                                                     End If
-                                                    sw_AdressCheck.WriteLine(Format(DS, "DS 0000 ") & .Nachname & ", " & .Vorname & " im Programm: " & byttem & " im DOSB: " & neueAnzahl)
+                                                    sw_AdressCheck.WriteLine(Format(DS, "DS 0000 ") & .Nachname & ", " & .Vorname & " im Programm: " & byDSAs_Programm & " im DOSB: " & neueAnzahl)
                                                     sw_AdressCheck.WriteLine("        DSAs  berichtigt")
                                                     sw_AdressCheck.WriteLine()
-                                                    Erwerber(DS).Bemerkung_intern = "DSAs über Rückgabedatei angepasst von " & byttem & " auf " & neueAnzahl
+                                                    Erwerber(DS).Bemerkung_intern = "DSAs über Rückgabedatei angepasst von " & byDSAs_Programm & " auf " & neueAnzahl
 
                                                 End If
                                             End If
                                         Else
                                             ' When the user declined the automatic change, the
                                             ' higher DOSB count is only written to the log.
-                                            If byttem < neueAnzahl Then
-                                                sw_AdressCheck.WriteLine(Format(DS, "DS 0000 ") & .Nachname & ", " & .Vorname & " im Programm: " & byttem & " im DOSB: " & neueAnzahl)
+                                            If byDSAs_Programm < neueAnzahl Then
+                                                sw_AdressCheck.WriteLine(Format(DS, "DS 0000 ") & .Nachname & ", " & .Vorname & " im Programm: " & byDSAs_Programm & " im DOSB: " & neueAnzahl)
                                                 sw_AdressCheck.WriteLine("            Bitte prüfen und eventuell berichtigen")
                                                 sw_AdressCheck.WriteLine()
                                             End If
