@@ -92,7 +92,7 @@ Partial Public Class frm_Dateneingabe
             'Punkte, Urkundentyp (farblich unterschiedlich)
             PY = 70
 
-            .DrawString("Punkte:   " & CStr(int_BJS_GesamtPunkte(DS).ToString()), pr.Font14B, pr.FColor, PX + 70, PY)
+            .DrawString("Punkte:   " & int_BJS_GesamtPunkte(DS).ToString(), pr.Font14B, pr.FColor, PX + 70, PY)
 
             ' Only the values 1 to 3 print a certificate type; any other value leaves this line
             ' without a type next to the points.
@@ -279,7 +279,7 @@ Partial Public Class frm_Dateneingabe
             pr.LineH(PX - 47, PY + 6, 27, e)
             ' "N0" adds the current culture's group separator, so 1234 prints as "1.234" under
             ' German settings.
-            pr.Center(CStr(int_BJS_GesamtPunkte(DS).ToString("N0")), lf - 19, PY + 34, font12, e)
+            pr.Center(int_BJS_GesamtPunkte(DS).ToString("N0"), lf - 19, PY + 34, font12, e)
 
             'Name Athlet
             pr.Center(Erwerber(DS).Vorname & " " & Erwerber(DS).Nachname, lf, PY + 51, font14, e)
@@ -436,7 +436,7 @@ Partial Public Class frm_Dateneingabe
 
             'Punkte
             pr.LineV(PX - 10, PY - 44, 27, e)
-            .DrawString(CStr(int_BJS_GesamtPunkte(DS).ToString("N0")), font12, pr.FColor, PX - 45, PY - 38, myFormat_VerZentriert)
+            .DrawString(int_BJS_GesamtPunkte(DS).ToString("N0"), font12, pr.FColor, PX - 45, PY - 38, myFormat_VerZentriert)
 
             'Name Athlet
             .DrawString(Erwerber(DS).Vorname & " " & Erwerber(DS).Nachname, font14, pr.FColor, PX - 62, PY - 24, myFormat_VerZentriert)
