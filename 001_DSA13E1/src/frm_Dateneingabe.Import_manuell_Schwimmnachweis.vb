@@ -315,7 +315,7 @@ Partial Public Class frm_Dateneingabe
                                 If Len(spc_14(10)) < 7 Then
                                     .intLetzteUrkundeJahr = Val(spc_14(10))
                                 Else
-                                    .intLetzteUrkundeJahr = spc_14(10).ToString.Substring(6)
+                                    .intLetzteUrkundeJahr = spc_14(10).Substring(6)
                                 End If
 
                                 'Schreiben der letzten Urkunden ===========================================
@@ -509,7 +509,7 @@ Partial Public Class frm_Dateneingabe
                             If .Schwimmnachweis_Art.Contains("DSA") And strPW_Übergabe <> "" Then
                                 .intSchwimmnachweis_bis = DSA.akt_Jahr + 4
                             Else
-                                .intSchwimmnachweis_bis = CInt(mTB_SchwimmnachweisDatum.Text.ToString.Substring(6, 4)) + 4
+                                .intSchwimmnachweis_bis = CInt(mTB_SchwimmnachweisDatum.Text.Substring(6, 4)) + 4
                             End If
                         Else
                             ' Under 18, the proof holds until birth year plus 17. Someone born in

@@ -49,7 +49,7 @@ Partial Class frm_Dateneingabe
                     Else
                         ' Participants over 17 get the proof year plus 4. Example: proof in 2023
                         ' gives 2027.
-                        Erwerber(DS).intSchwimmnachweis_bis = CInt(mTB_SchwimmnachweisDatum.Text.ToString.Substring(6, 4)) + 4
+                        Erwerber(DS).intSchwimmnachweis_bis = CInt(mTB_SchwimmnachweisDatum.Text.Substring(6, 4)) + 4
                     End If
                 Else
                     ' Participants up to 17 stay valid until the year they turn 17. Example: born
