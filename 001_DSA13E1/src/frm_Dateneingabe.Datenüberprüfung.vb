@@ -607,7 +607,7 @@ Partial Public Class frm_Dateneingabe
                         ' dtGeburt.ToString, so this relies on a "dd.MM.yyyy" date format. The
                         ' birthday within the year is ignored: for a birth year 40 below akt_Jahr
                         ' the age is always 40.
-                        .intAlter = CInt(DSA.akt_Jahr - CInt(.dtGeburt.ToString.Substring(6, 4)))
+                        .intAlter = DSA.akt_Jahr - CInt(.dtGeburt.ToString.Substring(6, 4))
 
                         .byAK = ClassDSA.ByAK_feststellen(.intAlter)
                         .AK = ClassDSA.StrAK_feststellen(.byAK, .byGeschlecht)
