@@ -61,8 +61,7 @@ Partial Public Class frm_Dateneingabe
 
             'Sperre Fotonutzung
             If Erwerber(DS).flag_Fotosperre Then
-                Dim cpfad As String = ProgVariablen.PfadFormulare & "Fotoverbot.png"
-                Dim oImage As Image = Image.FromFile(cpfad)
+                Dim oImage As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Fotoverbot.png")
                 Dim oRect As New Rectangle(CInt(PX + 90), CInt(PY - 12), 10, 10)
                 e.Graphics.DrawImage(oImage, oRect)
                 oImage.Dispose()
