@@ -3,7 +3,7 @@ Partial Public Class frm_Dateneingabe
 
     ''' <summary>
     ''' Returns the points for one result, never below 0. Any parse or math error inside the Try
-    ''' leaves 0. GS selects index 0 (Gehrie) or 1 (Frau) of the coefficient arrays, so only 0 and 1
+    ''' leaves 0. GS selects index 0 (Weiblich) or 1 (Männlich) of the coefficient arrays, so only 0 and 1
     ''' are valid. Age and mode come from Erwerber(DS), not from the parameters.
     ''' </summary>
     Public Shared Function Func_Punkte_prüfen_International(ByVal Wettbewerb As String, ByVal Ergebnis As String, ByVal GS As Byte) As Integer
@@ -17,8 +17,8 @@ Partial Public Class frm_Dateneingabe
         Dim dPunkte As Double = 0.0
         Dim intPunkte As Integer = 0
 
-        Const Gehrie = 0
-        Const Frau = 1
+        Const Weiblich = 0
+        Const Männlich = 1
 
         ' With no competition name, Exit Function returns the Integer default 0 and skips the
         ' label update below.
@@ -52,12 +52,12 @@ Partial Public Class frm_Dateneingabe
 
             'Kugelstoß
             If Wettbewerb.Contains("Kugelsto") Then
-                Faktor(Gehrie) = 56.0211
-                Zielwert(Gehrie) = 1.5
-                Exponent(Gehrie) = 1.05
-                Faktor(Frau) = 51.39
-                Zielwert(Frau) = 1.5
-                Exponent(Frau) = 1.05
+                Faktor(Weiblich) = 56.0211
+                Zielwert(Weiblich) = 1.5
+                Exponent(Weiblich) = 1.05
+                Faktor(Männlich) = 51.39
+                Zielwert(Männlich) = 1.5
+                Exponent(Männlich) = 1.05
 
                 ' y picks the age-factor column in sngMK_AKFaktoren for the shot weight.
                 If flag_K_andere_Gewichtsklassen = True Then
@@ -80,12 +80,12 @@ Partial Public Class frm_Dateneingabe
 
             'Speerwurf (AK14u-15+16u-17) (AK18-19) / (AK20+21) / (AK22-23) (AK24+)
             If Wettbewerb.Contains("Speer") Then
-                Faktor(Gehrie) = 15.9803
-                Zielwert(Gehrie) = 3.8
-                Exponent(Gehrie) = 1.04
-                Faktor(Frau) = 10.14
-                Zielwert(Frau) = 7
-                Exponent(Frau) = 1.08
+                Faktor(Weiblich) = 15.9803
+                Zielwert(Weiblich) = 3.8
+                Exponent(Weiblich) = 1.04
+                Faktor(Männlich) = 10.14
+                Zielwert(Männlich) = 7
+                Exponent(Männlich) = 1.08
 
                 Select Case AK
                     Case 15, 16, 17
@@ -104,12 +104,12 @@ Partial Public Class frm_Dateneingabe
 
             ' Diskus
             If Wettbewerb.Contains("Diskus") Then
-                Faktor(Gehrie) = 12.3311
-                Zielwert(Gehrie) = 3.0
-                Exponent(Gehrie) = 1.1
-                Faktor(Frau) = 12.91
-                Zielwert(Frau) = 4
-                Exponent(Frau) = 1.1
+                Faktor(Weiblich) = 12.3311
+                Zielwert(Weiblich) = 3.0
+                Exponent(Weiblich) = 1.1
+                Faktor(Männlich) = 12.91
+                Zielwert(Männlich) = 4
+                Exponent(Männlich) = 1.1
 
                 Select Case AK
                     Case 15, 16, 17
@@ -123,12 +123,12 @@ Partial Public Class frm_Dateneingabe
 
             ' Steinstoß
             If Wettbewerb.Contains("Stein") Then
-                Faktor(Gehrie) = 52.1403
-                Zielwert(Gehrie) = 1.5
-                Exponent(Gehrie) = 1.05
-                Faktor(Frau) = 47.8338
-                Zielwert(Frau) = 1.5
-                Exponent(Frau) = 1.05
+                Faktor(Weiblich) = 52.1403
+                Zielwert(Weiblich) = 1.5
+                Exponent(Weiblich) = 1.05
+                Faktor(Männlich) = 47.8338
+                Zielwert(Männlich) = 1.5
+                Exponent(Männlich) = 1.05
 
                 Select Case AK
                     Case 15, 16, 17, 18, 19
@@ -145,24 +145,24 @@ Partial Public Class frm_Dateneingabe
                 Case "60m Lauf Hürden"
                     dMeter = 60.0
                     dWert = Replace(Ergebnis, "sec", "", 1, -1, CompareMethod.Binary)
-                    Faktor(Gehrie) = 20.0479
-                    Zielwert(Gehrie) = 17
-                    Exponent(Gehrie) = 1.835
-                    Faktor(Frau) = 20.5173
-                    Zielwert(Frau) = 15.5
-                    Exponent(Frau) = 1.92
+                    Faktor(Weiblich) = 20.0479
+                    Zielwert(Weiblich) = 17
+                    Exponent(Weiblich) = 1.835
+                    Faktor(Männlich) = 20.5173
+                    Zielwert(Männlich) = 15.5
+                    Exponent(Männlich) = 1.92
                 Case "100m Lauf Hürden"
                     dMeter = 100.0
                     dWert = Replace(Ergebnis, "sec", "", 1, -1, CompareMethod.Binary)
-                    Faktor(Gehrie) = 9.23076
-                    Zielwert(Gehrie) = 26.7
-                    Exponent(Gehrie) = 1.835
+                    Faktor(Weiblich) = 9.23076
+                    Zielwert(Weiblich) = 26.7
+                    Exponent(Weiblich) = 1.835
                 Case "110m Lauf Hürden"
                     dMeter = 110.0
                     dWert = Replace(Ergebnis, "sec", "", 1, -1, CompareMethod.Binary)
-                    Faktor(Frau) = 5.74352
-                    Zielwert(Frau) = 28.5
-                    Exponent(Frau) = 1.92
+                    Faktor(Männlich) = 5.74352
+                    Zielwert(Männlich) = 28.5
+                    Exponent(Männlich) = 1.92
                 Case "Laufen 50m"
                     ' From age 35 the 50m coefficients are kept, but the 60m age-factor column and
                     ' distance are used. dMeter only affects the hand-timing offset.
@@ -173,22 +173,22 @@ Partial Public Class frm_Dateneingabe
                         dMeter = 50.0
                     End If
                     dWert = Replace(Ergebnis, "sec", "", 1, -1, CompareMethod.Binary)
-                    Faktor(Gehrie) = 66.6476
-                    Zielwert(Gehrie) = 11.0
-                    Exponent(Gehrie) = 1.81
-                    Faktor(Frau) = 72.7291
-                    Zielwert(Frau) = 10.0
-                    Exponent(Frau) = 1.81
+                    Faktor(Weiblich) = 66.6476
+                    Zielwert(Weiblich) = 11.0
+                    Exponent(Weiblich) = 1.81
+                    Faktor(Männlich) = 72.7291
+                    Zielwert(Männlich) = 10.0
+                    Exponent(Männlich) = 1.81
                 Case "Laufen 60m"
                     y = 1
                     dMeter = 60.0
                     dWert = Replace(Ergebnis, "sec", "", 1, -1, CompareMethod.Binary)
-                    Faktor(Gehrie) = 46.0849
-                    Zielwert(Gehrie) = 13
-                    Exponent(Gehrie) = 1.81
-                    Faktor(Frau) = 58.015
-                    Zielwert(Frau) = 11.5
-                    Exponent(Frau) = 1.81
+                    Faktor(Weiblich) = 46.0849
+                    Zielwert(Weiblich) = 13
+                    Exponent(Weiblich) = 1.81
+                    Faktor(Männlich) = 58.015
+                    Zielwert(Männlich) = 11.5
+                    Exponent(Männlich) = 1.81
                 Case "Laufen 75m"
                     If Erwerber(DS).intAlter >= 35 Then
                         y = 2
@@ -198,32 +198,32 @@ Partial Public Class frm_Dateneingabe
                     End If
 
                     dWert = Replace(Ergebnis, "sec", "", 1, -1, CompareMethod.Binary)
-                    Faktor(Gehrie) = 33.4188
-                    Zielwert(Gehrie) = 15.7
-                    Exponent(Gehrie) = 1.81
-                    Faktor(Frau) = 42.71
-                    Zielwert(Frau) = 13.8
-                    Exponent(Frau) = 1.81
+                    Faktor(Weiblich) = 33.4188
+                    Zielwert(Weiblich) = 15.7
+                    Exponent(Weiblich) = 1.81
+                    Faktor(Männlich) = 42.71
+                    Zielwert(Männlich) = 13.8
+                    Exponent(Männlich) = 1.81
                 Case "Laufen 100m"
                     y = 2
                     dMeter = 100.0
                     dWert = Replace(Ergebnis, "sec", "", 1, -1, CompareMethod.Binary)
-                    Faktor(Gehrie) = 17.857
-                    Zielwert(Gehrie) = 21
-                    Exponent(Gehrie) = 1.81
-                    Faktor(Frau) = 25.4347
-                    Zielwert(Frau) = 18
-                    Exponent(Frau) = 1.81
+                    Faktor(Weiblich) = 17.857
+                    Zielwert(Weiblich) = 21
+                    Exponent(Weiblich) = 1.81
+                    Faktor(Männlich) = 25.4347
+                    Zielwert(Männlich) = 18
+                    Exponent(Männlich) = 1.81
                 Case "Laufen 200m"
                     y = 3
                     dMeter = 200.0
                     dWert = Replace(Ergebnis, "sec", "", 1, -1, CompareMethod.Binary)
-                    Faktor(Gehrie) = 4.99087
-                    Zielwert(Gehrie) = 42.5
-                    Exponent(Gehrie) = 1.81
-                    Faktor(Frau) = 5.8425
-                    Zielwert(Frau) = 38
-                    Exponent(Frau) = 1.81
+                    Faktor(Weiblich) = 4.99087
+                    Zielwert(Weiblich) = 42.5
+                    Exponent(Weiblich) = 1.81
+                    Faktor(Männlich) = 5.8425
+                    Zielwert(Männlich) = 38
+                    Exponent(Männlich) = 1.81
                 Case "400m Lauf"
                     y = 4
                     dMeter = 400.0
@@ -231,53 +231,53 @@ Partial Public Class frm_Dateneingabe
                     ' 2. Characters in between are ignored. For example, "2" and "35" give 2 * 60
                     ' + 35 = 155 s. A shorter string throws and scores 0.
                     dWert = (CDbl(Ergebnis.Substring(0, 1)) * 60) + CDbl(Ergebnis.Substring(5, 2))
-                    Faktor(Frau) = 1.53775
-                    Zielwert(Frau) = 82
-                    Exponent(Frau) = 1.81
+                    Faktor(Männlich) = 1.53775
+                    Zielwert(Männlich) = 82
+                    Exponent(Männlich) = 1.81
                 Case "800m Lauf"
                     y = 5
                     dMeter = 800.0
                     dWert = (CDbl(Ergebnis.Substring(0, 1)) * 60) + CDbl(Ergebnis.Substring(5, 2))
-                    Faktor(Gehrie) = 0.11193
-                    Zielwert(Gehrie) = 254
-                    Exponent(Gehrie) = 1.88
+                    Faktor(Weiblich) = 0.11193
+                    Zielwert(Weiblich) = 254
+                    Exponent(Weiblich) = 1.88
                 Case "1000m Lauf"
                     dMeter = 1000.0
                     dWert = (CDbl(Ergebnis.Substring(0, 1)) * 60) + CDbl(Ergebnis.Substring(5, 2))
-                    Faktor(Frau) = 0.08713
-                    Zielwert(Frau) = 305.5
-                    Exponent(Frau) = 1.85
+                    Faktor(Männlich) = 0.08713
+                    Zielwert(Männlich) = 305.5
+                    Exponent(Männlich) = 1.85
                 Case "1500m Lauf"
                     y = 6
                     dMeter = 1500.0
                     dWert = (CDbl(Ergebnis.Substring(0, 1)) * 60) + CDbl(Ergebnis.Substring(5, 2))
-                    Faktor(Frau) = 0.03768
-                    Zielwert(Frau) = 480
-                    Exponent(Frau) = 1.85
+                    Faktor(Männlich) = 0.03768
+                    Zielwert(Männlich) = 480
+                    Exponent(Männlich) = 1.85
 
                     ' Sprung
 
                 Case "Weitsprung", "Standweitsprung"
                     y = 12
-                    Faktor(Gehrie) = 0.188807
-                    Zielwert(Gehrie) = 210.0
-                    Exponent(Gehrie) = 1.41
-                    Faktor(Frau) = 0.14354
-                    Zielwert(Frau) = 220.0
-                    Exponent(Frau) = 1.4
+                    Faktor(Weiblich) = 0.188807
+                    Zielwert(Weiblich) = 210.0
+                    Exponent(Weiblich) = 1.41
+                    Faktor(Männlich) = 0.14354
+                    Zielwert(Männlich) = 220.0
+                    Exponent(Männlich) = 1.4
                 Case "Stabhochsprung"
                     y = 11
-                    Faktor(Frau) = 0.2797
-                    Zielwert(Frau) = 100
-                    Exponent(Frau) = 1.35
+                    Faktor(Männlich) = 0.2797
+                    Zielwert(Männlich) = 100
+                    Exponent(Männlich) = 1.35
                 Case "Hochsprung"
                     y = 10
-                    Faktor(Gehrie) = 1.84523
-                    Zielwert(Gehrie) = 75
-                    Exponent(Gehrie) = 1.348
-                    Faktor(Frau) = 0.8465
-                    Zielwert(Frau) = 75
-                    Exponent(Frau) = 1.42
+                    Faktor(Weiblich) = 1.84523
+                    Zielwert(Weiblich) = 75
+                    Exponent(Weiblich) = 1.348
+                    Faktor(Männlich) = 0.8465
+                    Zielwert(Männlich) = 75
+                    Exponent(Männlich) = 1.42
 
             End Select
 
