@@ -284,16 +284,16 @@ Partial Public Class frm_Dateneingabe
 
             ' Handmessung bis 400m
             If dWert > 0 Then ' Lauf-Disziplin wurde gewertet
-                Dim ONCidx As Single = 0.0
+                Dim Verzögerung_Sekunden As Single = 0.0
                 If DSA.flag_Handmessung_MK = True Then
                     ' Order matters: the 400 m check runs first and the 300 m check overrides it.
                     ' This gives 0.24 s up to 300 m and 0.14 s for 301 to 400 m. Longer races and
                     ' non-hand timing get no offset.
                     If dMeter <= 400 Then
-                        ONCidx = 0.14
+                        Verzögerung_Sekunden = 0.14
                     End If
                     If dMeter <= 300 Then
-                        ONCidx = 0.24
+                        Verzögerung_Sekunden = 0.24
                     End If
                 End If
                 ' AK Faktoren einrechnen. Früher nur 3-Kampf
@@ -307,7 +307,7 @@ Partial Public Class frm_Dateneingabe
                 ' 14.0) ^ 1.81 = 25.4347 * 12.295 ≈ 312.7, floored to 312. A time at or above
                 ' Zielwert gives a zero or negative base. A negative base with this fractional
                 ' exponent yields NaN, the CInt below throws, and the Catch leaves 0 points.
-                dPunkte = Faktor(GS) * ((dZiel - (dWert + ONCidx)) ^ Exponent(GS))
+                dPunkte = Faktor(GS) * ((dZiel - (dWert + Verzögerung_Sekunden)) ^ Exponent(GS))
             Else
                 ' v3.01 Bug: Wurfweiten Ergebnis (Weitsprung) wird nicht erkannt, m hinter Zahl steht, z.B. 1,30m.
                 Dim meters As Long = InStr(Ergebnis, "m")
