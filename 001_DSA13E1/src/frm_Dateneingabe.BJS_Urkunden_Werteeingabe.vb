@@ -656,7 +656,7 @@ Partial Public Class frm_Dateneingabe
     ''' Reacts to MouseUp of all three buttons, not to CheckedChanged. Changing a button by keyboard
     ''' or in code does not run this.
     ''' </summary>
-    Private Sub rdb_Familienwertung_Großeltern_CheckedChanged(sender As Object, e As EventArgs) Handles rdb_Familienwertung_Eltern.MouseUp, rdb_Familienwertung_Großeltern.MouseUp, rdb_Familienwertung_Kind.MouseUp
+    Private Sub rdb_Familienwertung_MouseUp(sender As Object, e As EventArgs) Handles rdb_Familienwertung_Eltern.MouseUp, rdb_Familienwertung_Großeltern.MouseUp, rdb_Familienwertung_Kind.MouseUp
 
         With Erwerber(DS)
 
