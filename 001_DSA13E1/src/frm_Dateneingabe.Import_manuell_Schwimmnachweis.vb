@@ -329,8 +329,7 @@ Partial Public Class frm_Dateneingabe
                                 Dim cnt As Integer
                                 Dim byy As Byte
                                 Dim Jahr_akt_Urkunde As Integer
-                                ' Characters 7–10 of the birth date string are read as the year,
-                                ' so the string must be dd.mm.yyyy.
+                                ' The birth year is taken from the stored birth date.
                                 Dim geb_year As Integer = .dtGeburt.Year
                                 cnt = 0
                                 ' The start value reduces to the badge count, so y runs from the
