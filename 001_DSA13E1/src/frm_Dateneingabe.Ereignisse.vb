@@ -1049,7 +1049,7 @@ Partial Public Class frm_Dateneingabe
         btn_Druckvorschau.Enabled = False
         grp_Ausdrucke.Visible = True
         grp_Ausdrucke.BringToFront()
-        btn_Drucke.BackColor = Color.Green ' frm_Dateneingabe.24/.26 schließen die Auswahl bei Grün
+        btn_Drucke.BackColor = Color.Green ' Datenintegration und Tablet_Import schließen die Auswahl bei Grün
     End Sub
 
     Private Sub frm_Dateneingabe_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
@@ -1458,7 +1458,7 @@ Partial Public Class frm_Dateneingabe
     End Sub
 #End Region
 
-#Region "Runde 2: weitere Menüpunkte und Schalter"
+#Region "weitere Menüpunkte und Schalter"
     ''' <summary>
     ''' Prüfer für den Ausdruck des Schwimmnachweises wählen: DaGr_Prüfer öffnet sich wie bei
     ''' lbl_Prüfer1..4, die Auswahl (Gruppe_für_Prüfer = 5) geht nach Prüfer_für_Unterschrift.
@@ -1613,7 +1613,7 @@ Partial Public Class frm_Dateneingabe
     End Sub
 #End Region
 
-#Region "Runde 2: Brief / Serienbrief"
+#Region "Brief / Serienbrief"
     ''' <summary>
     ''' Unterzeichner des Briefes aus der Prüferverwaltung (Kürzel) wählen.
     ''' </summary>
