@@ -125,7 +125,7 @@ Partial Public Class frm_Dateneingabe
                     ' birth date, sex letter. Both sides turn the date into text the same way. An
                     ' empty ID column gives 0. So a row with ID 12, first name A and last name B
                     ' builds "12AB" followed by the date text and "M" or "W".
-                    strDecoder = CInt(intD) & strT(3) & strT(4) & CDate(strT(5)) & strT(16)
+                    strDecoder = intD & strT(3) & strT(4) & CDate(strT(5)) & strT(16)
                 End If
 
                 Dim blnNeu As Boolean = False

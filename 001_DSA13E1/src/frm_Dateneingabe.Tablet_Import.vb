@@ -685,7 +685,7 @@ Partial Public Class frm_Dateneingabe
 
     Private Function Disziplinname_suchen(ByVal Nr As Integer) As String
         For x As Integer = 0 To 80
-            If intDisziplinNr(2, x) = Nr Then Return CStr(strSportDisziplin(2, x))
+            If intDisziplinNr(2, x) = Nr Then Return strSportDisziplin(2, x)
         Next
         Return ""
     End Function
