@@ -669,8 +669,7 @@ Partial Public Class frm_Dateneingabe
         lst_Disziplinen.Visible = False
         lbl_aktuelle_Disziplin.Text = Disziplin & ":  Br. " & strOperator & "= " & strBronze & "   Si. " & strOperator & "= " & strSilber & "   Go. " & strOperator & "= " & strGold
         lbl_aktuelle_Disziplin.Visible = True
-        Dim lbl As Label = Werte_Label(Gruppe)
-        lbl.Text = Disziplin
+        Werte_Label(Gruppe).Text = Disziplin
         flag_Wert_offen = True
         With Werte_Feld(Gruppe)
             .PromptChar = "0"c
