@@ -399,7 +399,7 @@ Partial Public Class frm_Dateneingabe
         lbl_Info_Aktion.Visible = True
         lbl_Info_Aktion.Text = "Datenintegration ................"
         Me.Cursor = Cursors.WaitCursor
-        Dim DS_bearbeitet_Prüfer(10000) As Byte
+        Dim DS_bearbeitet_Prüfer(maxDimDS) As Byte
         For i = 0 To DSA.maxDimDaten
             DS_bearbeitet_Prüfer(i) = 0
         Next i

@@ -203,7 +203,7 @@ Partial Public Class frm_Dateneingabe
 
 
         Dim iErg As Integer
-        Dim kontrolle_DatenArr(10000) As Byte
+        Dim kontrolle_DatenArr(Start.maxDimDS) As Byte
         For iErg = 0 To Start.DSA.maxDimDaten
             kontrolle_DatenArr(iErg) = 0
         Next
