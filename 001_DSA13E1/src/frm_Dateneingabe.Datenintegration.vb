@@ -432,7 +432,7 @@ Partial Public Class frm_Dateneingabe
             flag_neuer_DS = False
             ProgBar1.Value = i
             Application.DoEvents()
-            Dim onPers1 As Integer = CInt(lesen10.ReadLine())
+            Dim intDSNr1 As Integer = CInt(lesen10.ReadLine())
             Dim Nachnamen1 As String = lesen10.ReadLine()
             Dim Vorname1 As String = lesen10.ReadLine()
             Dim Sparte1 As String = lesen10.ReadLine()
@@ -442,7 +442,7 @@ Partial Public Class frm_Dateneingabe
             Dim Tel1 As String = lesen10.ReadLine()
             Dim L1 As String = lesen10.ReadLine()
             Dim Zusatz1 As String = lesen10.ReadLine()
-            Dim mänl1 As String = lesen10.ReadLine()
+            Dim Titel1 As String = lesen10.ReadLine()
             lesen10.ReadLine()
             Dim UrkNr1 As String = lesen10.ReadLine()
             Dim letzteUrkNr1 As String = lesen10.ReadLine()
@@ -650,7 +650,7 @@ Partial Public Class frm_Dateneingabe
                                 .byBJS_BehKl = byBJS_BehKl1
                                 .Bemerkung = Zusatz1
                                 .Bemerkung_intern = Bemerkung_int1
-                                .Titel = mänl1
+                                .Titel = Titel1
                                 .byDSAsErw = byDSAsErw1
                                 .byDSAsJug = byDSAsJug1
                                 If IsNothing(.dtLaufzettelgedruckt) And dtLaufzettelgedruckt1 <> Nothing Then
@@ -974,8 +974,8 @@ Partial Public Class frm_Dateneingabe
                     With Erwerber(j)
                         If .Nachname = "|" And Erwerber(j).Flag_DS_gelöscht = False Then ' neuen DS anlegen, weil kein Rücksatz gefunden
                             wstreamNeu.WriteLine("Neu: DS Nr.: " & j & " " & Nachnamen1 & ", " & Vorname1 & " " & CStr(dtGeburt1) & " " & Sparte1 & " " & Gruppe11)
-                            If File.Exists(strBackupPfadAlles & "/Historie/DS_" & CStr(onPers1) & ".txt") Then
-                                System.IO.File.Copy(strBackupPfadAlles & "/Historie/DS_" & CStr(onPers1) & ".txt", ProgVariablen.PfadHistorie & "DS_" & CStr(j) & ".txt", True)
+                            If File.Exists(strBackupPfadAlles & "/Historie/DS_" & CStr(intDSNr1) & ".txt") Then
+                                System.IO.File.Copy(strBackupPfadAlles & "/Historie/DS_" & CStr(intDSNr1) & ".txt", ProgVariablen.PfadHistorie & "DS_" & CStr(j) & ".txt", True)
                             End If
                             .Nachname = Nachnamen1
                             .Vorname = Vorname1
@@ -989,7 +989,7 @@ Partial Public Class frm_Dateneingabe
                             .Land = L1
                             .Bemerkung = Zusatz1
                             .Bemerkung_intern = Bemerkung_int1
-                            .Titel = mänl1
+                            .Titel = Titel1
                             .UrkNr = UrkNr1
                             .letzteUrkNr = letzteUrkNr1
                             .letzteUrkunde = letzteUrkunde1
@@ -1317,9 +1317,9 @@ Partial Public Class frm_Dateneingabe
         ClassDSA.Bestellungen_speichern(ProgVariablen.PfadDSA_Jahr)
         ClassDSA.Bestellungen_einlesen(ProgVariablen.PfadDSA_Jahr)
         MsgBox("" & nr & " Datensätze wurden zur Integration geprüft. Funktion DSA-Integration beendet", vbOKOnly, "Datenintegration")
-        Dim datei25 As String
-        datei25 = strBackupPfad_Jahr & "BJS.txt"
-        If File.Exists(datei25) Then
+        Dim datei_BJS As String
+        datei_BJS = strBackupPfad_Jahr & "BJS.txt"
+        If File.Exists(datei_BJS) Then
             If MessageBox.Show("Es wurden Daten Bundesjugendspiele gefunden" & lf2 & "Daten aus BJS übernehmen?", strPA, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
                 lbl_Info_Aktion.Visible = True
                 lbl_Info_Aktion.Text = " Übernahme Bundesjugendspiele-Daten"
