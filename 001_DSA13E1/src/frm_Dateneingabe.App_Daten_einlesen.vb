@@ -70,7 +70,7 @@ Partial Public Class frm_Dateneingabe
 
         ' für neue Erwerber
         Dim Protokoll_Neu As StreamWriter = Nothing
-        Dim Protokoll_uss As String = ProgVariablen.PfadDaten & "Protokoll DSA_App iPhone neue DS.txt"
+        Dim Protokoll_neueDS As String = ProgVariablen.PfadDaten & "Protokoll DSA_App iPhone neue DS.txt"
 
 
         ' Reset here so the summary at the end reports the counts of this import only.
@@ -86,7 +86,7 @@ Partial Public Class frm_Dateneingabe
             Protokoll_DS = My.Computer.FileSystem.OpenTextFileWriter(Protokoll_Disc, False, System.Text.Encoding.Default)
 
             ' Protokoll neue DS öffnen
-            Protokoll_Neu = My.Computer.FileSystem.OpenTextFileWriter(Protokoll_uss, False, System.Text.Encoding.Default)
+            Protokoll_Neu = My.Computer.FileSystem.OpenTextFileWriter(Protokoll_neueDS, False, System.Text.Encoding.Default)
             Protokoll_Neu.WriteLine(" neue DS Datenintegration DSA-App am " & Date.Now)
             Protokoll_Neu.WriteLine("")
 
@@ -132,7 +132,7 @@ Partial Public Class frm_Dateneingabe
                         Dauer = ""
 
 
-                        Dim juhu As Boolean = False
+                        Dim flag_Disziplin_erkannt As Boolean = False
                         ' The "m Laufen" test must come before "m Lauf" because the shorter
                         ' text is also part of the longer one. Swapping them would turn "75 m
                         ' Laufen" into "75m Lauf" instead of "Laufen 75m".
@@ -142,13 +142,13 @@ Partial Public Class frm_Dateneingabe
                             ' "75 m Laufen" splits into "75", "m", "Laufen" and becomes
                             ' "Laufen 75m".
                             DS_Name = "Laufen " & c(0) & "m"
-                            juhu = True
+                            flag_Disziplin_erkannt = True
                         ElseIf DS_Name.Contains("m Lauf") Then
                             Beep()
                             c = DS_Name.Split(" ")
                             ' "800 m Lauf" becomes "800m Lauf".
                             DS_Name = c(0) & "m Lauf"
-                            juhu = True
+                            flag_Disziplin_erkannt = True
 
                         ElseIf DS_Name.Contains("Kugel") Then
                             ' Needs at least three space-separated words, and the last two are
@@ -157,18 +157,18 @@ Partial Public Class frm_Dateneingabe
                             Beep()
                             c = DS_Name.Split(" ")
                             DS_Name = "Kugelstoss " & c(1) & c(2)
-                            juhu = True
+                            flag_Disziplin_erkannt = True
                         ElseIf DS_Name.Contains("m Schwimmen") Then
                             Beep()
                             c = DS_Name.Split(" ")
                             ' "50 m Schwimmen" becomes "Schwimmen 50m".
                             DS_Name = "Schwimmen " & c(0) & "m"
-                            juhu = True
+                            flag_Disziplin_erkannt = True
                         End If
 
                         ' Rows whose name matches none of the patterns above are left out
                         ' entirely. They change no values and are not counted.
-                        If juhu = True Then
+                        If flag_Disziplin_erkannt = True Then
                             ' DS-Nummer feststellen
                             Dim disziplinGefunden As Boolean = False
                             For x = 0 To 80
@@ -708,10 +708,10 @@ Partial Public Class frm_Dateneingabe
         If lgerwerb > 0 Then
             If MessageBox.Show("Es sind " & lgerwerb & " neue Erwerber/innen übernommen worden" & lf2 & "Diese müssen noch bearbeitet werden." & lf2 & "Protokoll anzeigen?", kopf, MessageBoxButtons.YesNo,
                                 MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
-                ClassProgs.OpenDocument(Protokoll_uss, "C:\Windows\Notepad.exe")
+                ClassProgs.OpenDocument(Protokoll_neueDS, "C:\Windows\Notepad.exe")
             End If
         Else
-            If File.Exists(Protokoll_uss) Then File.Delete(Protokoll_uss)
+            If File.Exists(Protokoll_neueDS) Then File.Delete(Protokoll_neueDS)
         End If
 
 
