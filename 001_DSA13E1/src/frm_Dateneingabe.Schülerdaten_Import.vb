@@ -54,7 +54,7 @@ Partial Public Class frm_Dateneingabe
         Dim strZeile As String
         Dim intAnzZeilen As Integer
         Dim intZeile As Integer = 4
-        Dim strDecoder As String = ""
+        Dim strImportID As String = ""
 
         With objReader
             intAnzZeilen = 0
@@ -125,7 +125,7 @@ Partial Public Class frm_Dateneingabe
                     ' birth date, sex letter. Both sides turn the date into text the same way. An
                     ' empty ID column gives 0. So a row with ID 12, first name A and last name B
                     ' builds "12AB" followed by the date text and "M" or "W".
-                    strDecoder = intD & strT(3) & strT(4) & CDate(strT(5)) & strT(16)
+                    strImportID = intD & strT(3) & strT(4) & CDate(strT(5)) & strT(16)
                 End If
 
                 Dim blnNeu As Boolean = False
@@ -142,7 +142,7 @@ Partial Public Class frm_Dateneingabe
                             ' sex value in column 16 never matches and is added again.
                             Dim tempID As String = Erwerber(DS).intID_DOSB & Erwerber(DS).Vorname & Erwerber(DS).Nachname &
                                 Erwerber(DS).dtGeburt & stg
-                            If strDecoder = tempID Then
+                            If strImportID = tempID Then
                                 ' True here means the record already exists. The next loop adds
                                 ' the row only when this stays False.
                                 blnNeu = True ' wenn DS vorhanden, wird nix neu eingetragen.
