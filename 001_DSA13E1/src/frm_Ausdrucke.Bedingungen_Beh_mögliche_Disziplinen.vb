@@ -619,7 +619,7 @@ Partial Public Class frm_Ausdrucke
 	Private Sub tb_BJS_Riege_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tb_Riege.KeyPress
 		' FuncCheckEingabeKey decides with "alleZahlen" which keys pass; the character it returns
 		' replaces the typed one.
-		e.KeyChar = CChar(Start.ClassProgs.FuncCheckEingabeKey(e.KeyChar, "alleZahlen"))
+		e.KeyChar = Start.ClassProgs.FuncCheckEingabeKey(e.KeyChar, "alleZahlen")
 	End Sub
 
 #End Region
