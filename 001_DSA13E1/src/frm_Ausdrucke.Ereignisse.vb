@@ -526,8 +526,7 @@ Partial Public Class frm_Ausdrucke
             rdb_W_HII.CheckedChanged, rdb_M_HII.CheckedChanged, rdb_W_HIII.CheckedChanged, rdb_M_HIII.CheckedChanged,
             rdb_W_HIV.CheckedChanged, rdb_M_HIV.CheckedChanged, rdb_W_I.CheckedChanged, rdb_M_I.CheckedChanged,
             rdb_W_J.CheckedChanged, rdb_M_J.CheckedChanged, rdb_W_K.CheckedChanged, rdb_M_K.CheckedChanged
-        Dim rdb As RadioButton = CType(sender, RadioButton)
-        If rdb.Checked = False Then Exit Sub
+        If CType(sender, RadioButton).Checked = False Then Exit Sub
         btn_Beh_Erw_drucken.Enabled = True
         btn_Beh_Jugend_drucken.Enabled = True
     End Sub
@@ -696,8 +695,7 @@ Partial Public Class frm_Ausdrucke
         End If
         For Each r As DataGridViewRow In DaGr_Namen.Rows
             If DaGr_Namen.SelectedRows.Count > 0 And Not r.Selected Then Continue For
-            Dim xDS As Integer = CInt(r.Cells(0).Value)
-            Erwerber(xDS).intRiege = intRiege
+            Erwerber(CInt(r.Cells(0).Value)).intRiege = intRiege
             r.Cells("xxRiege").Value = intRiege
         Next
         ClassDSA.Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)

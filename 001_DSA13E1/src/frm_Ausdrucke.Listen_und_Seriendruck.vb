@@ -832,7 +832,6 @@ Partial Public Class frm_Ausdrucke
     ''' Riegenliste (Kopf Liste 20, A4 quer) aus DaGr_Namen
     ''' </summary>
     Private Sub Druck_Riegenliste(sender As Object, e As PrintPageEventArgs)
-        Dim xDS As Integer
         ClassDSA.Drucken_Kopf(e, 20, intDruckSeite, strFilterGS & "  " & strFilterAK & "  " & strFilterSpartenfürDruck, "Riegenliste")
         ClassDSA.DemoDruck(e, True, False)
         e.Graphics.PageUnit = GraphicsUnit.Millimeter
@@ -847,8 +846,7 @@ Partial Public Class frm_Ausdrucke
                 Exit Sub
             End If
             If PY > 195 Then Exit For
-            xDS = CInt(DaGr_Namen(0, intDruckZeile).Value)
-            With Erwerber(xDS)
+            With Erwerber(CInt(DaGr_Namen(0, intDruckZeile).Value))
                 e.Graphics.DrawString(.intStNr.ToString & "  R" & .intRiege.ToString, pr.Font8, pr.FColor, PX, PY + 1)
                 e.Graphics.DrawString(.Nachname & ", " & .Vorname, pr.Font9B, pr.FColor, PX + 18, PY + 1)
                 e.Graphics.DrawString(If(.byGeschlecht = 0, "W ", "M ") & .intAlter & "  " & .AK, pr.Font7, pr.FColor, PX + 18, PY + 5)
@@ -863,7 +861,6 @@ Partial Public Class frm_Ausdrucke
     ''' Startnummernliste (Kopf Liste 24), zweispaltig
     ''' </summary>
     Private Sub Druck_Startnummernliste(sender As Object, e As PrintPageEventArgs)
-        Dim xDS As Integer
         Dim PY0 As Single
         Dim Spalte As Integer = 0
 
@@ -888,8 +885,7 @@ Partial Public Class frm_Ausdrucke
                 PX += 140
                 PY = PY0
             End If
-            xDS = CInt(DaGr_Namen(0, intDruckZeile).Value)
-            With Erwerber(xDS)
+            With Erwerber(CInt(DaGr_Namen(0, intDruckZeile).Value))
                 pr.Right(.intStNr.ToString, PX + 12, PY, pr.Font9, e)
                 pr.Right(.intRiege.ToString, PX + 24, PY, pr.Font9, e)
                 e.Graphics.DrawString(.Nachname & ", " & .Vorname, pr.Font9, pr.FColor, PX + 27, PY)

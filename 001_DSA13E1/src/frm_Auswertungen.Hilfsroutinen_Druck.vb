@@ -214,8 +214,7 @@ Partial Public Class frm_Auswertungen
                     If Erwerber(n).byAK <= 25 Then AnzahlAK(Erwerber(n).byAK) += 1
                     zaehler += 1
                 Next
-                Dim strBez As String = If(gs = -1, If(strGruppe, "Gesamt"), If(gs = 0, "männlich", "weiblich"))
-                Zahlen_setzen_DSA(strBez, zaehler)
+                Zahlen_setzen_DSA(If(gs = -1, If(strGruppe, "Gesamt"), If(gs = 0, "männlich", "weiblich")), zaehler)
                 DaGr_AKs.Item(0, DaGr_AKs.RowCount - 1).Style.Alignment =
                     If(gs = -1, DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleRight)
             Next
