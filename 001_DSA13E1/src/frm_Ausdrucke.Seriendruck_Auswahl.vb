@@ -492,7 +492,7 @@ Partial Public Class frm_Ausdrucke
                                                              Start.Erwerber(Start.DS).byUrkunde > 0 And
                                                              Start.Erwerber(Start.DS).byUrkunde < 4 Then
                                         ' 2017-03-15
-                                        If Start.LSBNr = 5 Then
+                                        If Start.LSBNr = Start.LSB.NRW Then
                                             If Start.ClassDSA.FuncUrkundennummer_prüfen(Start.Erwerber(Start.DS).UrkNr) = True Then
                                                 DaGr_Serie.Rows.Add(Start.DS, Start.Erwerber(Start.DS).Nachname & ", " &
                                                                      Start.Erwerber(Start.DS).Vorname)
