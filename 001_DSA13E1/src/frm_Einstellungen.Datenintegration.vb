@@ -339,7 +339,7 @@ Partial Public Class frm_Einstellungen
                             Dim AlterStr As String = CStr(dtGeb)
                             ' Age is counted by year only: current year minus birth year, with the
                             ' birth day ignored.
-                            Dim intAlter As Integer = CInt(DSA.akt_Jahr) - CInt(AlterStr.Substring(6))
+                            Dim intAlter As Integer = DSA.akt_Jahr - CInt(AlterStr.Substring(6))
                             .intAlter = intAlter
                             btAK = ClassDSA.ByAK_feststellen(intAlter)
                             .byAK = btAK

@@ -354,7 +354,7 @@ Partial Public Class frm_Einstellungen
                 If OrgNeu <> Kundendaten.Organisation Then
                     PLUS_Sparten(intDSNr).OrgAbkz = ""
                     PLUS_Sparten(intDSNr).OrgDOSB_ID = 0
-                    PLUS_Sparten(intDSNr).OrgNummer = CInt("0")
+                    PLUS_Sparten(intDSNr).OrgNummer = 0
                     PLUS_Sparten(intDSNr).strOrgForm = ""
                     PLUS_Sparten(intDSNr).Bemerkung = ""
                     PLUS_Sparten(intDSNr).OrgAdresse = ""

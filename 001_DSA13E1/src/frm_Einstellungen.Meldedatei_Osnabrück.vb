@@ -271,7 +271,7 @@ Partial Public Class frm_Einstellungen
                     .dtSchwimmnachweis_am = CDate("01.01." & LeseZeile(7))
                     .Schwimmnachweis_Art = "Deut. Schwimmabzeichen"
                     If iH_Alter > 17 Then
-                        .intSchwimmnachweis_bis = CInt(DSA.akt_Jahr + 4)
+                        .intSchwimmnachweis_bis = DSA.akt_Jahr + 4
                     Else
                         ' Up to age 17 the swimming badge counts until the year of the 17th
                         ' birthday, so birth year 2010 gives 2027. A string plus a number is added
@@ -433,7 +433,7 @@ Partial Public Class frm_Einstellungen
                                     DS = DS_nr
                                     strBronze = ""
 
-                                    For x As Integer = 0 To CInt(Start.maxDisziplinen(Erwerber(DS).byGeschlecht))
+                                    For x As Integer = 0 To Start.maxDisziplinen(Erwerber(DS).byGeschlecht)
                                         If strSportDisziplin(Erwerber(DS).byGeschlecht, x) = strDis Then
 
                                             ' "x" in the bronze condition for this gender and age

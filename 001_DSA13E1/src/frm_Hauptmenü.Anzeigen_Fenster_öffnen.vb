@@ -71,7 +71,7 @@ Partial Public Class frm_Hauptmenü
                         For Each Datensicherung In DirSicherungen.GetFiles
                             If Datensicherung.Name.Contains("Datensicherung-DSA") _
                                And Datensicherung.Name.Contains(".zip") Then
-                                .Rows.Add({CDate(Datensicherung.LastWriteTime),
+                                .Rows.Add({Datensicherung.LastWriteTime,
                                            DI.Name & "(" & DI.VolumeLabel & ")" & " - " & Datensicherung.Name})
                             End If
                         Next
@@ -89,7 +89,7 @@ Partial Public Class frm_Hauptmenü
                             VerzeichnisSicherung = di_Verzeichnisse(k)
 
                             If VerzeichnisSicherung.Name.Contains("Datensicherung-DSA_V3") Then
-                                .Rows.Add({CDate(VerzeichnisSicherung.LastWriteTime),
+                                .Rows.Add({VerzeichnisSicherung.LastWriteTime,
                                            DI.Name & "(" & DI.VolumeLabel & ")" & " - " & VerzeichnisSicherung.Name})
                             End If
                         Next
@@ -482,7 +482,7 @@ Partial Public Class frm_Hauptmenü
         For Each FileInfo In DirInfo.GetFiles
             If FileInfo.Name.Contains("Datensicherung-DSA") _
                And FileInfo.Name.Contains(".zip") Then
-                DaGr_Backup.Rows.Add({CDate(FileInfo.LastWriteTime), FileInfo.Name})
+                DaGr_Backup.Rows.Add({FileInfo.LastWriteTime, FileInfo.Name})
             End If
         Next
         With DaGr_Backup  'Tabelle nach Datum sortieren, neuestes Datum oben
@@ -505,7 +505,7 @@ Partial Public Class frm_Hauptmenü
                         For Each Datensicherung In DirSicherungen.GetFiles
                             If Datensicherung.Name.Contains("Datensicherung-DSA") _
                                And Datensicherung.Name.Contains(".zip") Then
-                                DaGr_Backup_PC.Rows.Add({CDate(Datensicherung.LastWriteTime),
+                                DaGr_Backup_PC.Rows.Add({Datensicherung.LastWriteTime,
                                                          DI.Name & "(" & DI.VolumeLabel & ")" & " - " & Datensicherung.Name})
                             End If
                         Next
