@@ -211,7 +211,7 @@ Partial Public Class frm_Einstellungen
                                     Exit Select
                                 End If
                                 .flag_PLUS_ok = True
-                            Case 9
+                            Case LSB.BLSV
                                 .flag_PLUS_ok = True
 
                             Case Else

@@ -128,7 +128,7 @@ Partial Public Class frm_Einstellungen
         Dim Nachricht As String
         ' For any other LSBNr, Nachricht stays Nothing, and & treats that as an empty string.
         Select Case LSBNr
-            Case 9
+            Case LSB.BLSV
                 Nachricht = "Geben Sie soweit wie möglich die Vereins-/Schulnummer ein," & vbLf &
                 "da diese auch auf die Gruppenprüfkarte gedruckt wird." & vbLf & vbLf
         End Select

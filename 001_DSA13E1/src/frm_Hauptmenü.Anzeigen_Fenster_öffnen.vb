@@ -168,7 +168,7 @@ Partial Public Class frm_Hauptmenü
             lbl_KSB.Text = "KSB/SSB"
             LSBNr = Val(Kundendaten.LSB)
             Select Case LSBNr
-                Case 9              '(Bayern)
+                Case LSB.BLSV       '(Bayern)
                     lbl_KSB.Text = "BLSV Bezirk"
             End Select
 
