@@ -404,9 +404,8 @@ Partial Public Class frm_Einstellungen
 		' Adresse bei allen Wettkämpfern übernehmen
 
 		Dim byAnz As Integer
-		Dim x As DialogResult = MessageBox.Show("Soll die Adresse gesetzt werden für" + lf2 + strSparten(DSPlus), strPI, MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
 		' Cancelling also disables the button, so it has to be enabled again before another try.
-		If x = DialogResult.Cancel Then
+		If MessageBox.Show("Soll die Adresse gesetzt werden für" + lf2 + strSparten(DSPlus), strPI, MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Cancel Then
 			Me.btn_Adresse_setzen.Enabled = False
 			DaGr_PLUS_Vereine.ClearSelection()
 			Application.DoEvents()

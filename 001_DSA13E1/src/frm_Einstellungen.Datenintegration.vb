@@ -336,10 +336,9 @@ Partial Public Class frm_Einstellungen
 
                             .Bemerkung = "neu aufgenommen " + Date.Now.ToShortDateString
                             ClassDSA.Sportwerte_Default_setzen(i, 9)
-                            Dim AlterStr As String = CStr(dtGeb)
                             ' Age is counted by year only: current year minus birth year, with the
                             ' birth day ignored.
-                            Dim intAlter As Integer = DSA.akt_Jahr - CInt(AlterStr.Substring(6))
+                            Dim intAlter As Integer = DSA.akt_Jahr - CInt(CStr(dtGeb).Substring(6))
                             .intAlter = intAlter
                             btAK = ClassDSA.ByAK_feststellen(intAlter)
                             .byAK = btAK

@@ -240,10 +240,9 @@ Partial Public Class frm_Einstellungen
                 .Vorname = Trim(strSp(2))
                 .dtGeburt = strSp(3)
                 .Ort = Adresse_DS
-                Dim strGJ As String = CStr(.dtGeburt)
                 ' Age is the current year minus the birth year taken from the text after "dd.MM.",
                 ' e.g. 15.03.2012 in 2024 gives 12. Implausible ages are logged but still stored.
-                Jahre = DSA.akt_Jahr - CInt(strGJ.Substring(6))
+                Jahre = DSA.akt_Jahr - CInt(CStr(.dtGeburt).Substring(6))
                 If Jahre <= 5 Or Jahre >= 90 Then
                     sw_fehler.WriteLine("Fehler beim Alter in Zeile: " & Zeile & vbLf & .Nachname & ", " & .Vorname &
                                         " " & .dtGeburt & " / " & Jahre)

@@ -499,8 +499,7 @@ Partial Public Class frm_Hauptmenü
         For Each DI As DriveInfo In DriveInfo.GetDrives()
             Try
                 If DI.IsReady Then
-                    Dim sPfad As String = DI.Name
-                    Dim DirSicherungen As New DirectoryInfo(sPfad)
+                    Dim DirSicherungen As New DirectoryInfo(DI.Name)
                     If InStrRev(DirSicherungen.FullName, ProgVariablen.PfadSicherung) = 0 Then
                         For Each Datensicherung In DirSicherungen.GetFiles
                             If Datensicherung.Name.Contains("Datensicherung-DSA") _
