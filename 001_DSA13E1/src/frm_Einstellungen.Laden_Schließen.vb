@@ -257,7 +257,7 @@ Partial Public Class frm_Einstellungen
         flag_frm_load = False
     End Sub
 
-    Private Sub TrackBar1_Scroll(sender As Object, e As EventArgs) Handles TrackBarAnzahlSicherungen.Scroll
+    Private Sub TrackBarAnzahlSicherungen_Scroll(sender As Object, e As EventArgs) Handles TrackBarAnzahlSicherungen.Scroll
         lbl_AnzahlSicherungen.Text = "Anzahl Sicherungen: " & TrackBarAnzahlSicherungen.Value
         ' Marks the backup count as changed, so that closing the dialog stores it and removes
         ' surplus backups.

@@ -71,7 +71,7 @@ Partial Public Class frm_Einstellungen
         Bestellungen_neu_berechnen()
     End Sub
 
-    Private Sub chk_Mitglieder_Urkunden_kostenfrei_CheckedChanged(sender As Object, e As EventArgs) Handles chk_Mitglieder_Abzeichen_kostenfrei.CheckedChanged
+    Private Sub chk_Mitglieder_Abzeichen_kostenfrei_CheckedChanged(sender As Object, e As EventArgs) Handles chk_Mitglieder_Abzeichen_kostenfrei.CheckedChanged
         If flag_frm_load = True Then Exit Sub
         DSA.flag_Mitglieder_Abzeichen_kostenfrei = chk_Mitglieder_Abzeichen_kostenfrei.Checked
         Bestellungen_neu_berechnen()
