@@ -29,7 +29,7 @@ Partial Public Class frm_StartlistenEingabe
                 Start.intPunkteMK(i, Start.DS) = 0 'Erreichte Punkte löschen
                 Start.strWerteMK(i, Start.DS) = ""
                 DaGr_BJS.Item("xBJSGesamtPkte", ZeileErwerber).Value = Start.int_BJS_GesamtPunkte(Start.DS)
-                DaGr_BJS.Item("xBJSWert", ZeileErwerber).Value = CStr("") 'Eintragen des errungenen Wertes
+                DaGr_BJS.Item("xBJSWert", ZeileErwerber).Value = "" 'Eintragen des errungenen Wertes
                 DaGr_BJS.Item("xBJSPkte", ZeileErwerber).Value = Start.intPunkteMK(i, Start.DS)
                 ' Lets pending window messages run so the grid shows the new values before the
                 ' result grid is refilled.
