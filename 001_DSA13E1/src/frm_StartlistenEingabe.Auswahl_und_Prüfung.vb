@@ -168,15 +168,12 @@ Partial Public Class frm_StartlistenEingabe
     End Sub
 
     Private Sub DaGr_Erwerber_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DaGr_Erwerber.CellClick
-        'chg3515
 
         ZeileErwerber = DaGr_Erwerber.CurrentRow.Index
         DS = CInt(DaGr_Erwerber.Rows(ZeileErwerber).Cells(0).Value)
 
         Call WerteDateienDSA_undAKs_einlesen()
-        'chg3520
         ClassDSA.Daten_Disziplin_setzen(strDisziplin)
-        'chg3520 ende
 
         lbl_Bronze.Text = "Br.  " & strOperator & " " & strBronze
         lbl_Silber.Text = "Si.  " & strOperator & " " & strSilber
