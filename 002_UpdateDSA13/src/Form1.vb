@@ -59,9 +59,7 @@ Public Class Form1
             End
         End If
 
-        Dim newline As String
-        newline = "Programm erneuern          Hilfe erneuern         Fehler behoben      neue Funktionen"  'TABs gehen nicht!
-        lbl_Update.Text = "Update Programm auf Version: " & strNeueVersion & "                     mindestens Version: " & strMindestversion & " erforderlich" & vbLf & vbLf & newline & vbLf & vbLf & "Datensicherung angelegt????"
+        lbl_Update.Text = "Update Programm auf Version: " & strNeueVersion & "                     mindestens Version: " & strMindestversion & " erforderlich" & vbLf & vbLf & "Programm erneuern          Hilfe erneuern         Fehler behoben      neue Funktionen" & vbLf & vbLf & "Datensicherung angelegt????"  'TABs gehen nicht!
 
         oTimer = New System.Windows.Forms.Timer
         ' The copy steps run on the UI thread, so ticks are only handled when messages are pumped,
