@@ -1,7 +1,7 @@
 Imports DSA13_E1
 
 ''' <summary>
-''' Dateneingabe und Hauptmenü, Fehler aus dem Lauf als Nutzer (issue 14): Schwimmnachweis-Art,
+''' Dateneingabe und Hauptmenü: Schwimmnachweis-Art,
 ''' neuer Mehrkampf nach dem BJS-Modus, Registriernummer der Erstinstallation, Liste der Sparten,
 ''' Umorganisieren der Sparten.
 ''' Jedes Szenario läuft in einem eigenen Prozess (Kindprozess).
