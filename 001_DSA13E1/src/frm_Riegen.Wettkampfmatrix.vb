@@ -3,9 +3,9 @@ Imports System.Drawing.Printing
 Partial Public Class frm_Riegen
     Inherits System.Windows.Forms.Form
 
-    Dim gk As Integer
-    Dim gl As Integer
-    Dim gm As Integer
+    Dim Druckzeile_BJS_Matrix As Integer
+    Dim Druckzeile_BJS_Matrix_Riegen As Integer
+    Dim Druckzeile_MK_Matrix As Integer
 
     ' Drucken_BJS_Matrix --------------------------------------------------------------------------------
     Sub Drucken_BJS_Matrix(sender As Object, e As PrintPageEventArgs)
@@ -62,28 +62,28 @@ Partial Public Class frm_Riegen
         PY = 31
         Dim D, Bez As String
 
-        ' gk is a form field, so each PrintPage call resumes at the row where the previous page
-        ' stopped. The loop runs up to RowCount, one past the last row index, so the read below
-        ' always fails there, and that failure is how the last page is detected.
-        For gk = gk To DaGr_BJS_Matrix.RowCount
+        ' Druckzeile_BJS_Matrix is a form field, so each PrintPage call resumes at the row where the
+        ' previous page stopped. The loop runs up to RowCount, one past the last row index, so the
+        ' read below always fails there, and that failure is how the last page is detected.
+        For Druckzeile_BJS_Matrix = Druckzeile_BJS_Matrix To DaGr_BJS_Matrix.RowCount
             Try
                 ' A row index past the end, or a Nothing value in column 0, lands in the Catch.
-                ' Printing stops and gk goes back to 0, so the next print run starts at the first
-                ' row.
-                D = DaGr_BJS_Matrix(0, gk).Value.ToString
+                ' Printing stops and Druckzeile_BJS_Matrix goes back to 0, so the next print run starts
+                ' at the first row.
+                D = DaGr_BJS_Matrix(0, Druckzeile_BJS_Matrix).Value.ToString
             Catch ex As Exception
                 e.HasMorePages = False
-                gk = 0
+                Druckzeile_BJS_Matrix = 0
                 Exit Sub
             End Try
-            ' Exit For leaves gk on the row that did not fit, so the next page prints it first.
-            ' Rows step 5 mm from 31, so a page holds at most 32 visible rows (31 to 186).
+            ' Exit For leaves Druckzeile_BJS_Matrix on the row that did not fit, so the next page prints
+            ' it first. Rows step 5 mm from 31, so a page holds at most 32 visible rows (31 to 186).
             If PY > 190 Then Exit For
-            If DaGr_BJS_Matrix.Rows(gk).Visible = True Then
-                hg.DrawString(DaGr_BJS_Matrix(0, gk).Value.ToString, pr.Font9B, pr.FColor, PX, PY)
-                hg.DrawString(DaGr_BJS_Matrix(1, gk).Value.ToString, pr.Font9B, pr.FColor, PX + 5, PY)
-                pr.Right(DaGr_BJS_Matrix(2, gk).Value.ToString, PX + 22, PY, pr.Font9B, e)
-                pr.Right(DaGr_BJS_Matrix(3, gk).Value.ToString, PX + 36, PY, pr.Font9B, e)
+            If DaGr_BJS_Matrix.Rows(Druckzeile_BJS_Matrix).Visible = True Then
+                hg.DrawString(DaGr_BJS_Matrix(0, Druckzeile_BJS_Matrix).Value.ToString, pr.Font9B, pr.FColor, PX, PY)
+                hg.DrawString(DaGr_BJS_Matrix(1, Druckzeile_BJS_Matrix).Value.ToString, pr.Font9B, pr.FColor, PX + 5, PY)
+                pr.Right(DaGr_BJS_Matrix(2, Druckzeile_BJS_Matrix).Value.ToString, PX + 22, PY, pr.Font9B, e)
+                pr.Right(DaGr_BJS_Matrix(3, Druckzeile_BJS_Matrix).Value.ToString, PX + 36, PY, pr.Font9B, e)
 
                 ' The first discipline value is right-aligned at 13 + 40 + 6 = 59 mm, after the
                 ' name, the class and the two certificate columns at 35 and 49 mm.
@@ -93,7 +93,7 @@ Partial Public Class frm_Riegen
                     If ClassDSA.FuncBJS_Disziplin_aktiviert(Bez) Then
                         Try
                             ' A cell whose Value is Nothing is skipped and its place stays blank.
-                            pr.Right(DaGr_BJS_Matrix(I, gk).Value.ToString, PX + PX_DSA + 6, PY, pr.Font9B, e)
+                            pr.Right(DaGr_BJS_Matrix(I, Druckzeile_BJS_Matrix).Value.ToString, PX + PX_DSA + 6, PY, pr.Font9B, e)
                         Catch ex As Exception
 
                         End Try
@@ -180,20 +180,20 @@ Partial Public Class frm_Riegen
         PY = 31
         Dim D, Bez As String
 
-        ' This uses the same paging scheme as gk: gl persists between pages and goes back to 0
-        ' when reading past the last row ends the job.
-        For gl = gl To DaGr_BJS_Matrix.RowCount
+        ' This uses the same paging scheme as Druckzeile_BJS_Matrix: Druckzeile_BJS_Matrix_Riegen
+        ' persists between pages and goes back to 0 when reading past the last row ends the job.
+        For Druckzeile_BJS_Matrix_Riegen = Druckzeile_BJS_Matrix_Riegen To DaGr_BJS_Matrix.RowCount
             Try
-                D = DaGr_BJS_Matrix(0, gl).Value.ToString
+                D = DaGr_BJS_Matrix(0, Druckzeile_BJS_Matrix_Riegen).Value.ToString
             Catch ex As Exception
                 e.HasMorePages = False
-                gl = 0
+                Druckzeile_BJS_Matrix_Riegen = 0
                 Exit Sub
             End Try
             If PY > 190 Then Exit For
-            If DaGr_BJS_Matrix.Rows(gl).Visible = True Then
-                hg.DrawString(DaGr_BJS_Matrix(0, gl).Value.ToString, pr.Font9B, pr.FColor, PX, PY)
-                hg.DrawString(DaGr_BJS_Matrix(1, gl).Value.ToString, pr.Font9B, pr.FColor, PX + 5, PY)
+            If DaGr_BJS_Matrix.Rows(Druckzeile_BJS_Matrix_Riegen).Visible = True Then
+                hg.DrawString(DaGr_BJS_Matrix(0, Druckzeile_BJS_Matrix_Riegen).Value.ToString, pr.Font9B, pr.FColor, PX, PY)
+                hg.DrawString(DaGr_BJS_Matrix(1, Druckzeile_BJS_Matrix_Riegen).Value.ToString, pr.Font9B, pr.FColor, PX + 5, PY)
 
                 ' The squad printout has no class or certificate columns, so values start at 15 mm
                 ' instead of 40 mm.
@@ -202,7 +202,7 @@ Partial Public Class frm_Riegen
                     Bez = DaGr_BJS_Matrix.Columns(I).HeaderText
                     If ClassDSA.FuncBJS_Disziplin_aktiviert(Bez) Then
                         Try
-                            pr.Right(DaGr_BJS_Matrix(I, gl).Value.ToString, PX + PX_DSA + 6, PY, pr.Font9B, e)
+                            pr.Right(DaGr_BJS_Matrix(I, Druckzeile_BJS_Matrix_Riegen).Value.ToString, PX + PX_DSA + 6, PY, pr.Font9B, e)
                         Catch ex As Exception
 
                         End Try
@@ -262,21 +262,21 @@ Partial Public Class frm_Riegen
 
         ' This uses the same paging scheme. MK rows start at 30 mm, so a page holds up to 33 rows
         ' (30 to 190).
-        For gm = gm To DaGr_MK_Matrix.RowCount
+        For Druckzeile_MK_Matrix = Druckzeile_MK_Matrix To DaGr_MK_Matrix.RowCount
             Try
-                D = DaGr_MK_Matrix(0, gm).Value.ToString
+                D = DaGr_MK_Matrix(0, Druckzeile_MK_Matrix).Value.ToString
             Catch ex As Exception
                 e.HasMorePages = False
-                gm = 0
+                Druckzeile_MK_Matrix = 0
                 Exit Sub
             End Try
             If PY > 190 Then Exit For
-            If DaGr_MK_Matrix.Rows(gm).Visible = True Then
-                pr.Right(DaGr_MK_Matrix(0, gm).Value.ToString, PX + 3, PY + 1, pr.Font9B, e)
+            If DaGr_MK_Matrix.Rows(Druckzeile_MK_Matrix).Visible = True Then
+                pr.Right(DaGr_MK_Matrix(0, Druckzeile_MK_Matrix).Value.ToString, PX + 3, PY + 1, pr.Font9B, e)
                 If flag_Matrix_drucken_Riegen = True Then
-                    pr.Right(DaGr_MK_Matrix(1, gm).Value.ToString, PX + 15, PY + 1, pr.Font9B, e)
+                    pr.Right(DaGr_MK_Matrix(1, Druckzeile_MK_Matrix).Value.ToString, PX + 15, PY + 1, pr.Font9B, e)
                 Else
-                    hg.DrawString(DaGr_MK_Matrix(1, gm).Value.ToString, pr.Font9B, pr.FColor, PX + 5, PY + 1)
+                    hg.DrawString(DaGr_MK_Matrix(1, Druckzeile_MK_Matrix).Value.ToString, pr.Font9B, pr.FColor, PX + 5, PY + 1)
                 End If
 
                 ' Values are right-aligned on the header centres. Column 2 ends at 13 + 27 = 40
@@ -284,7 +284,7 @@ Partial Public Class frm_Riegen
                 PX_DSA = 27
                 For I = 2 To DaGr_MK_Matrix.Columns.Count - 1
                     Try
-                        pr.Right(DaGr_MK_Matrix(I, gm).Value.ToString, PX + PX_DSA, PY + 1, pr.Font9B, e)
+                        pr.Right(DaGr_MK_Matrix(I, Druckzeile_MK_Matrix).Value.ToString, PX + PX_DSA, PY + 1, pr.Font9B, e)
                     Catch ex As Exception
                     End Try
                     PX_DSA += 22
