@@ -1,8 +1,8 @@
 Partial Public Class frm_StartlistenEingabe
     Inherits System.Windows.Forms.Form
 
-    Dim gn As Integer
-    Dim go As Integer
+    Dim Druckzeile_Übersicht As Integer
+    Dim Seite_Übersicht As Integer
 
 
 #Region "Disziplinen sichern und abgelegt-daraus review erstellen"
@@ -281,28 +281,29 @@ Partial Public Class frm_StartlistenEingabe
     ''' <param name="e"></param>
     Private Sub SL_Übersicht_drucken(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
-        ClassDSA.Drucken_Kopf(e, 28, go, "Übersicht Startlisten", "")
+        ClassDSA.Drucken_Kopf(e, 28, Seite_Übersicht, "Übersicht Startlisten", "")
         ClassDSA.DemoDruck(e, True, False)
         PX = 15
 
         e.Graphics.PageUnit = GraphicsUnit.Millimeter
-        go += 1 ' Seitenzähler
+        Seite_Übersicht += 1 ' Seitenzähler
 
-        ' gn (row index) and go (page counter) are form fields, so they keep their values between
-        ' PrintPage calls; each call carries on from the row where the previous page stopped. The
-        ' loop runs up to RowCount inclusive so that reaching RowCount marks the end of the list.
-        For gn = gn To DaGr_Startlisten.RowCount
+        ' Druckzeile_Übersicht (row index) and Seite_Übersicht (page counter) are form fields, so
+        ' they keep their values between PrintPage calls; each call carries on from the row where
+        ' the previous page stopped. The loop runs up to RowCount inclusive so that reaching
+        ' RowCount marks the end of the list.
+        For Druckzeile_Übersicht = Druckzeile_Übersicht To DaGr_Startlisten.RowCount
 
 
             Try
                 ' On the last page, both counters go back to 0. The preview dialog already runs
                 ' PrintPage once, and PD.Print runs it again, so without this reset the printout
                 ' would start behind the last row.
-                If gn = DaGr_Startlisten.RowCount Then
+                If Druckzeile_Übersicht = DaGr_Startlisten.RowCount Then
 
                     e.HasMorePages = False
-                    gn = 0
-                    go = 0
+                    Druckzeile_Übersicht = 0
+                    Seite_Übersicht = 0
                     Exit Sub
                 End If
                 ' PY is in millimetres (PageUnit is set above). Below 285 mm the page is full, and
@@ -311,12 +312,12 @@ Partial Public Class frm_StartlistenEingabe
                 If PY > 285 Then Exit For
 
 
-                pr.Right(DaGr_Startlisten.Item(0, gn).Value.ToString, PX, PY, pr.Font12, e)
-                pr.Right(DaGr_Startlisten.Item(1, gn).Value.ToString, PX + 10, PY, pr.Font12, e)
-                pr.Right(DaGr_Startlisten.Item(2, gn).Value.ToString, PX + 27, PY, pr.Font12, e)
+                pr.Right(DaGr_Startlisten.Item(0, Druckzeile_Übersicht).Value.ToString, PX, PY, pr.Font12, e)
+                pr.Right(DaGr_Startlisten.Item(1, Druckzeile_Übersicht).Value.ToString, PX + 10, PY, pr.Font12, e)
+                pr.Right(DaGr_Startlisten.Item(2, Druckzeile_Übersicht).Value.ToString, PX + 27, PY, pr.Font12, e)
 
-                pr.Right(DaGr_Startlisten.Item(3, gn).Value.ToString, PX + 50, PY, pr.Font12, e)
-                e.Graphics.DrawString(DaGr_Startlisten.Item(4, gn).Value.ToString, pr.Font12, pr.FColor, PX + 60, PY)
+                pr.Right(DaGr_Startlisten.Item(3, Druckzeile_Übersicht).Value.ToString, PX + 50, PY, pr.Font12, e)
+                e.Graphics.DrawString(DaGr_Startlisten.Item(4, Druckzeile_Übersicht).Value.ToString, pr.Font12, pr.FColor, PX + 60, PY)
                 pr.LineH(10, PY + 5, 277, e)
 
                 PY += 6
@@ -326,8 +327,8 @@ Partial Public Class frm_StartlistenEingabe
                 ' ends the document and resets the counters, so the next preview starts again at
                 ' the first row.
                 e.HasMorePages = False
-                gn = 0
-                go = 0
+                Druckzeile_Übersicht = 0
+                Seite_Übersicht = 0
                 Exit Sub
             End Try
 
