@@ -202,8 +202,8 @@ Partial Public Class frm_Riegen
         End If
 
         ' Riegenzuordnungsdaten löschen
-        For intRiege As Integer = 0 To DSA.maxDimDaten
-            Erwerber(intRiege).intRiege = 0
+        For intZ1 As Integer = 0 To DSA.maxDimDaten
+            Erwerber(intZ1).intRiege = 0
         Next
         maxRiegen = 1
 
@@ -417,13 +417,13 @@ Partial Public Class frm_Riegen
 
 
             ' weibliche und männliche Jugend des breitensportabzeichens
-            For dsa_widas_byGeschlecht As Integer = 1 To 0 Step -1 ' Geschlecht ab Mädchen bis Jungen
+            For byGeschlecht As Integer = 1 To 0 Step -1 ' Geschlecht ab Mädchen bis Jungen
                 For byAK As Integer = 1 To maxAltersklassen   ' Aktersklasse ab LK bis KK
                     intRiegenmitgliederzähler = 0
 
-                    For dsa_widas_intZ As Integer = 0 To DSA.maxDimDaten
-                        With Erwerber(dsa_widas_intZ)
-                            If .byGeschlecht = dsa_widas_byGeschlecht And
+                    For intZ As Integer = 0 To DSA.maxDimDaten
+                        With Erwerber(intZ)
+                            If .byGeschlecht = byGeschlecht And
                                 .byAK = byAK And
                                 .byaktiv = 1 And
                                 .Gruppe1 = "DSA" Then
