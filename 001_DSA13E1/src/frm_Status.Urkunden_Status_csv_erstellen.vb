@@ -8,14 +8,14 @@ Partial Public Class frm_Status
     ''' </summary>
     Private Sub Urkunden_Status_csv_erstellen()
         Dim anzahl_Urkunden_csv As Int32
-        Dim vrec As String
+        Dim strOrt As String
         Dim filePath2, strDatei As String
         Dim Neuwert As Integer
         Dim myWriter As System.IO.StreamWriter
-        Dim strCsvText As String
+        Dim strPLZ As String
         Dim bydsa As Byte
         Dim unr1 As New List(Of System.Int32)
-        Dim abs, strWeg, dtmsschwimmreis, kuerzel As String
+        Dim strGeschlecht, strWeg, strBehindert, strFamilienname As String
         Dim DisziplinNr1, Wert1 As String
         Dim Stufe1 As String
         Dim DisziplinNr2, Wert2 As String
@@ -76,11 +76,11 @@ MessageBoxButtons.OKCancel, MessageBoxIcon.Warning, MessageBoxDefaultButton.Butt
                     ' False overwrites an existing file. Encoding.Default is the system ANSI code
                     ' page, not UTF-8.
                     myWriter = My.Computer.FileSystem.OpenTextFileWriter(filePath2, False, System.Text.Encoding.Default)
-                    strCsvText = ""
+                    strPLZ = ""
                     bydsa = 0
                     AbzBronze = ""
                     AbzBiColor = ""
-                    kuerzel = ""
+                    strFamilienname = ""
                     ' 31 column names. Each data row below writes the same 31 fields in this
                     ' order, so both lists must change together.
                     myWriter.WriteLine(
@@ -122,8 +122,8 @@ MessageBoxButtons.OKCancel, MessageBoxIcon.Warning, MessageBoxDefaultButton.Butt
                             End If
 
                             ' PLZ und ORT
-                            strCsvText = ""
-                            vrec = ""
+                            strPLZ = ""
+                            strOrt = ""
                             strWeg = ""
 
                             ' Ort is expected to start with the postal code. Val reads only the
@@ -131,33 +131,33 @@ MessageBoxButtons.OKCancel, MessageBoxIcon.Warning, MessageBoxDefaultButton.Butt
                             ' Substring(6) leaves "Berlin". Without a leading number, PLZ, Ort and
                             ' Weg all stay empty.
                             If CInt(Val(Start.Erwerber(I).Ort)) > 0 Then
-                                strCsvText = System.Text.RegularExpressions.Regex.Match(Start.Erwerber(I).Ort, "\d+").Value
+                                strPLZ = System.Text.RegularExpressions.Regex.Match(Start.Erwerber(I).Ort, "\d+").Value
 
                                 If Len(Start.Erwerber(I).Ort) > 5 Then
                                     ' The +1 skips the separator after the number.
-                                    vrec = Start.Erwerber(I).Ort.Substring(CByte(Len(strCsvText) + 1))
+                                    strOrt = Start.Erwerber(I).Ort.Substring(CByte(Len(strPLZ) + 1))
                                 End If
 
                                 strWeg = Start.Erwerber(I).Weg
                             End If
 
                             ' GESCHLECHT
-                            abs = "W"
+                            strGeschlecht = "W"
 
                             ' Any value other than 1 is written as "W".
-                            If Start.Erwerber(I).byGeschlecht = 1 Then abs = "M"
+                            If Start.Erwerber(I).byGeschlecht = 1 Then strGeschlecht = "M"
 
                             ' INKLUSION
-                            dtmsschwimmreis = ""
+                            strBehindert = ""
                             ' The same flag also blanks the discipline numbers and values below.
                             ' Only the levels are exported for these recipients.
-                            If Start.Erwerber(I).byBehindert > 0 Then dtmsschwimmreis = "X"
+                            If Start.Erwerber(I).byBehindert > 0 Then strBehindert = "X"
 
                             ' Familienname is filled only for the family representative.
                             If Start.Erwerber(I).flag_Familienvertreter = True Then
-                                kuerzel = .Nachname
+                                strFamilienname = .Nachname
                             Else
-                                kuerzel = ""
+                                strFamilienname = ""
                             End If
 
                             DisziplinNr1 = "" : Wert1 = "" : Stufe1 = ""
@@ -185,10 +185,10 @@ MessageBoxButtons.OKCancel, MessageBoxIcon.Warning, MessageBoxDefaultButton.Butt
                             End If
 
                             myWriter.WriteLine(I & ";" & Start.Erwerber(I).intID_DOSB & " ;" & Start.Erwerber(I).Nachname & ";" & Start.Erwerber(I).Vorname & ";" &
-  Start.Erwerber(I).dtGeburt & ";" & strCsvText & ";" & vrec & ";" & strWeg & ";" & Start.Erwerber(I).Land & ";" & Start.Erwerber(I).Telefon & ";" &
-  abs & ";" & bydsa & ";" & dtmsschwimmreis & ";" & DisziplinNr1 & ";" & Wert1 & ";" &
+  Start.Erwerber(I).dtGeburt & ";" & strPLZ & ";" & strOrt & ";" & strWeg & ";" & Start.Erwerber(I).Land & ";" & Start.Erwerber(I).Telefon & ";" &
+  strGeschlecht & ";" & bydsa & ";" & strBehindert & ";" & DisziplinNr1 & ";" & Wert1 & ";" &
   Stufe1 & ";" & DisziplinNr2 & ";" & Wert2 & ";" & Stufe2 & ";" & DisziplinNr3 & ";" & Wert3 & ";" & Stufe3 & ";" & DisziplinNr4 & ";" & Wert4 & ";" & Stufe4 & ";" & Start.Erwerber(I).byFamilie &
-  ";" & kuerzel & ";" & AbzBronze & ";" & AbzBiColor & ";" & Start.Erwerber(I).intSchwimmnachweis_bis & ";" & Start.Erwerber(I).Titel)
+  ";" & strFamilienname & ";" & AbzBronze & ";" & AbzBiColor & ";" & Start.Erwerber(I).intSchwimmnachweis_bis & ";" & Start.Erwerber(I).Titel)
                         End With
 
                     Next
