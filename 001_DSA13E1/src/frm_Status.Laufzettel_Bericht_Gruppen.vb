@@ -202,31 +202,31 @@ Partial Public Class frm_Status
         Next i
 
         Dim jg As Integer
-        Dim intPunkte As Integer
+        Dim intAnzahl_Urkunden As Integer
         ' One printed row per age, 6 mm apart from PY 123, so age 10 prints at 123 mm and age 21
         ' at 189 mm. Counts are right-aligned: total at 54, level 1 at 77, level 2 at 95, level 3
         ' at 115 mm. Zero counts leave the cell blank.
         For jg = 10 To 21 Step 1
-            intPunkte = 0
+            intAnzahl_Urkunden = 0
 
             If anzJG_Alt(1, jg - 7) > 0 Then
                 pr.Right(anzJG_Alt(1, jg - 7).ToString, PX + 23, PY, pr.Font12, e)
-                intPunkte += anzJG_Alt(1, jg - 7)
+                intAnzahl_Urkunden += anzJG_Alt(1, jg - 7)
                 anzJG(1) += anzJG_Alt(1, jg - 7)
             End If
             If anzJG_Alt(2, jg - 7) > 0 Then
                 pr.Right(anzJG_Alt(2, jg - 7).ToString, PX + 41, PY, pr.Font12, e)
-                intPunkte += anzJG_Alt(2, jg - 7)
+                intAnzahl_Urkunden += anzJG_Alt(2, jg - 7)
                 anzJG(2) += anzJG_Alt(2, jg - 7)
             End If
             If anzJG_Alt(3, jg - 7) > 0 Then
                 pr.Right(anzJG_Alt(3, jg - 7).ToString, PX + 61, PY, pr.Font12, e)
-                intPunkte += anzJG_Alt(3, jg - 7)
+                intAnzahl_Urkunden += anzJG_Alt(3, jg - 7)
                 anzJG(3) += anzJG_Alt(3, jg - 7)
             End If
-            If intPunkte > 0 Then
-                pr.Right(intPunkte.ToString, PX, PY, pr.Font12, e)
-                anzJG(0) += intPunkte
+            If intAnzahl_Urkunden > 0 Then
+                pr.Right(intAnzahl_Urkunden.ToString, PX, PY, pr.Font12, e)
+                anzJG(0) += intAnzahl_Urkunden
             End If
             PY += 6
         Next jg
