@@ -366,8 +366,7 @@ Partial Public Class frm_StartlistenEingabe
             If strDisziplin.Contains("Schwimmen 25m") Then
                 ' For 25m, stage 0 means the entered value did not meet the requirement. The proof
                 ' text is cleared and bySchwimmnachweisOK stays as it was.
-                Dim Stufe = ClassDSA.FuncStufe_Gruppe_erfüllt_prüfen(Mtb_Eingabe.Text)
-                If Stufe = 0 Then
+                If ClassDSA.FuncStufe_Gruppe_erfüllt_prüfen(Mtb_Eingabe.Text) = 0 Then
                     Erwerber(DS).Schwimmnachweis_Art = ""
                     Exit Sub
                 End If
