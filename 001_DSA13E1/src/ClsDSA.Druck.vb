@@ -96,9 +96,9 @@ Partial Public Class ClsDSA
                 pr.Right("interne ID-Nr.: " & Erwerber(DS).PKintern, PX + 132, PY + 55, pr.Font10, e)
             End If
 
-            Dim byAnzahl_Abzeichen As Byte = Erwerber(DS).byDSAsJug
-            If Erwerber(DS).intAlter > 17 Then byAnzahl_Abzeichen = Erwerber(DS).byDSAsErw
-            .DrawString(CStr(byAnzahl_Abzeichen), pr.Font14B, pr.FColor, PX + 178, PY + 55)
+            Dim byAbz As Byte = Erwerber(DS).byDSAsJug
+            If Erwerber(DS).intAlter > 17 Then byAbz = Erwerber(DS).byDSAsErw
+            .DrawString(CStr(byAbz), pr.Font14B, pr.FColor, PX + 178, PY + 55)
 
             If DSA.flag_PK_als_Laufzettel = False Then
                 If FuncAbzeichenBestellung(DS) <> "" Then
