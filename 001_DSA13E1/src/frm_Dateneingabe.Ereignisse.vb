@@ -874,7 +874,7 @@ Partial Public Class frm_Dateneingabe
         lbl_Schwimmachweis_durch.Text = CStr(lst_SN.SelectedItem)
         lst_SN.Visible = False
         lbl_SN_wählen.Text = "SN-Auswahl anzeigen"
-        cbo_Schwimmnachweis_Leave(sender, e)
+        Schwimmnachweis_Auswahl_übernehmen(sender, e)
     End Sub
 
     ''' <summary>
@@ -884,7 +884,7 @@ Partial Public Class frm_Dateneingabe
         If SN_Art = "" Or Erwerber(DS).Nachname = "|" Then Exit Sub
         mTB_SchwimmnachweisDatum.Text = SN_Datum
         lbl_Schwimmachweis_durch.Text = SN_Art
-        cbo_Schwimmnachweis_Leave(sender, e)
+        Schwimmnachweis_Auswahl_übernehmen(sender, e)
     End Sub
 #End Region
 

@@ -514,7 +514,7 @@ Partial Public Class frm_Dateneingabe
         End If
     End Sub
 
-    Private Sub cbo_Schwimmnachweis_Leave(sender As Object, e As System.EventArgs)
+    Private Sub Schwimmnachweis_Auswahl_übernehmen(sender As Object, e As System.EventArgs)
         Dim Alterstext As String = ""
         Dim Alter As Integer
 
