@@ -19,7 +19,7 @@ Partial Public Class ClsDSA
                 .Close()
             End With
         Catch Ex As Exception
-            Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+            Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
             Beep()
             MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Preise speichern...")
         Finally

@@ -107,7 +107,7 @@ Partial Public Class ClsDSA
             ClassProgs.Einstellungen_speichern()
 
         Catch ex As Exception
-            Dim strerror = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+            Dim strerror = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
             Beep()
             MsgBox(strerror, vbCritical, "Fehler bei Erwerber speichern...")
         Finally
@@ -200,7 +200,7 @@ Partial Public Class ClsDSA
             Next
             sw.Close()
         Catch ex As Exception
-            Dim strerror = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+            Dim strerror = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
             Beep()
             MsgBox(strerror, vbCritical, "Fehler bei Sportwerte speichern...")
         Finally
@@ -258,7 +258,7 @@ Partial Public Class ClsDSA
             Next
             sr.Close()
         Catch ex As Exception
-            Dim strerror = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+            Dim strerror = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
             Beep()
             MsgBox(strerror, vbCritical, "Fehler bei Sportwerte einlesen...")
         Finally
@@ -334,7 +334,7 @@ Partial Public Class ClsDSA
             Next
             sw.Close()
         Catch ex As Exception
-            Dim strerror = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+            Dim strerror = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
             Beep()
             MsgBox(strerror, vbCritical, "Fehler bei Bestellungen speichern...")
         Finally
@@ -413,7 +413,7 @@ Partial Public Class ClsDSA
             Next
             sr.Close()
         Catch ex As Exception
-            Dim strerror = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+            Dim strerror = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
             Beep()
             MsgBox(strerror, vbCritical, "Fehler bei Bestellungen einlesen...")
         Finally
@@ -445,7 +445,7 @@ Partial Public Class ClsDSA
                     End If
                 End While
             Catch Ex As Exception
-                Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+                Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
                 Beep()
                 MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Sparten einlesen...")
             Finally
@@ -467,7 +467,7 @@ Partial Public Class ClsDSA
                 objWriter.WriteLine(strSparten(i))
             Next
         Catch Ex As Exception
-            Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+            Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
             Beep()
             MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Sparten speichern...")
         Finally
@@ -490,7 +490,7 @@ Partial Public Class ClsDSA
                 objWriter.WriteLine(Abnahmeorte(i))
             Next
         Catch Ex As Exception
-            Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+            Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
             Beep()
             MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Abnahmeorte speichern...")
         Finally
@@ -575,7 +575,7 @@ Partial Public Class ClsDSA
                 objWriter.WriteLine(Anrede.ToString)
             Next
         Catch Ex As Exception
-            Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+            Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
             Beep()
             MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in Anreden speichern...")
         Finally
@@ -609,7 +609,7 @@ Partial Public Class ClsDSA
                 Next
             End With
         Catch Ex As Exception
-            Dim errorMessage As String = Ex.Message.ToString() & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace.ToString()
+            Dim errorMessage As String = Ex.Message & vbCrLf & vbCrLf & "Source: " & Ex.StackTrace
             Beep()
             MsgBox(errorMessage, MsgBoxStyle.Critical, "Fehler in PLUS-Sparten speichern...")
         Finally
@@ -654,7 +654,7 @@ Partial Public Class ClsDSA
             Next i
             sw.Close()
         Catch ex As Exception
-            Dim strerror = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+            Dim strerror = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
             Beep()
             MsgBox(strerror, vbCritical, "Fehler bei Sportwerte BJS speichern...")
         Finally
@@ -693,7 +693,7 @@ Partial Public Class ClsDSA
             Next i
             sr.Close()
         Catch ex As Exception
-            Dim strerror = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+            Dim strerror = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
             Beep()
             MsgBox(strerror, vbCritical, "Fehler bei Sportwerte BJS einlesen...")
         Finally
@@ -1029,7 +1029,7 @@ Partial Public Class ClsDSA
                 Next
             End With
         Catch ex As Exception
-            Dim strerror = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+            Dim strerror = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
             Beep()
             MsgBox(strerror, vbCritical, "Fehler bei Historie erstellen...")
         Finally

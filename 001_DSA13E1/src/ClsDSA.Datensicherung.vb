@@ -55,7 +55,7 @@ Partial Public Class ClsDSA
             sw.Close()
 
         Catch ex As Exception
-            Dim strerror = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+            Dim strerror = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
             Beep()
             MsgBox("Die Datensicherung """ & Anlass & """ konnte nicht angelegt werden." & lf2 & strerror, vbCritical, "Fehler bei Datensicherung anlegen...")
         End Try

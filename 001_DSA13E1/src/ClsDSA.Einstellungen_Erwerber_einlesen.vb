@@ -103,7 +103,7 @@ Partial Public Class ClsDSA
                 End With
 
             Catch ex As Exception
-                Dim msg As String = ex.Message.ToString & vbCrLf & vbCrLf & "Source: " & ex.StackTrace.ToString
+                Dim msg As String = ex.Message & vbCrLf & vbCrLf & "Source: " & ex.StackTrace
 
 
                 Beep()

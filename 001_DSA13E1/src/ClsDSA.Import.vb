@@ -105,7 +105,7 @@ Partial Public Class ClsDSA
             objStreamReader_Erwerber = My.Computer.FileSystem.OpenTextFileReader(strImportDateiname, System.Text.Encoding.Default)
         Catch ex As Exception
             Beep()
-            MsgBox(ex.Message.ToString & lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
+            MsgBox(ex.Message & lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
             If Not IsNothing(objStreamReader_Erwerber) Then objStreamReader_Erwerber.Close()
             If flag_Zipdatei Then File.Delete(strImportDateiname)
             Exit Sub

@@ -91,7 +91,7 @@ Partial Public Class ClsDSA
                 objReader.Close()
             Catch ex As Exception
                 Dim errorText As String
-                errorText = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+                errorText = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
                 Beep()
                 MsgBox(errorText, MsgBoxStyle.Critical, "Fehler...")
                 ' nicht speichern, sonst ginge der ungelesene Rest der Datei verloren; die Riegen trotzdem lesen
@@ -202,7 +202,7 @@ Partial Public Class ClsDSA
                 End With
             Catch ex As Exception
                 Dim errorText As String
-                errorText = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+                errorText = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
                 Beep()
                 MsgBox(errorText, MsgBoxStyle.Critical, "Fehler...")
             Finally
@@ -290,7 +290,7 @@ Partial Public Class ClsDSA
                 End With
             Catch ex As Exception
                 Dim errorText As String
-                errorText = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+                errorText = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
                 Beep()
                 MsgBox(errorText, MsgBoxStyle.Critical, "Fehler...")
                 Exit Sub
@@ -368,7 +368,7 @@ Partial Public Class ClsDSA
 
         Catch ex As Exception
             Dim errorText As String
-            errorText = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+            errorText = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
             Beep()
             MsgBox(errorText, MsgBoxStyle.Critical, "Fehler bei Sportwerte MK speichern...")
         End Try
@@ -416,7 +416,7 @@ Partial Public Class ClsDSA
 
         Catch ex As Exception
             Dim errorText As String
-            errorText = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+            errorText = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
             Beep()
             MsgBox(errorText, MsgBoxStyle.Critical, "Fehler bei Riegen speichern...")
         End Try
@@ -480,7 +480,7 @@ Partial Public Class ClsDSA
 
             Catch ex As Exception
                 Dim errorText As String
-                errorText = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+                errorText = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
                 Beep()
                 MsgBox(errorText, MsgBoxStyle.Critical, "Fehler bei MK Riegen lesen...")
             Finally

@@ -620,7 +620,7 @@ Partial Public Class frm_Dateneingabe
                         ' skipped. Values changed in memory by earlier rows are therefore not
                         ' written, except where Erwerber_speichern already ran for a swim
                         ' proof.
-                        txt = ex.Message.ToString & vbCrLf & vbCrLf & "Source: " & ex.StackTrace.ToString
+                        txt = ex.Message & vbCrLf & vbCrLf & "Source: " & ex.StackTrace
                         Beep()
                         MsgBox(txt, MsgBoxStyle.Critical, "Fehler in Daten DSA-App einlesen...")
                         Exit Sub
@@ -684,7 +684,7 @@ Partial Public Class frm_Dateneingabe
             End With
 
         Catch ex As Exception
-            txt = ex.Message.ToString & vbCrLf & vbCrLf & "Source: " & ex.StackTrace.ToString
+            txt = ex.Message & vbCrLf & vbCrLf & "Source: " & ex.StackTrace
             Beep()
             MsgBox(txt, MsgBoxStyle.Critical, "Fehler...")
         Finally

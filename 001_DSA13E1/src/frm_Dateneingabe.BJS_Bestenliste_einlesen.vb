@@ -56,7 +56,7 @@ Partial Public Class frm_Dateneingabe
             ReadFile = My.Computer.FileSystem.OpenTextFileReader(Pfad_Dateiname, System.Text.Encoding.Default)
         Catch ex As Exception
             Beep()
-            MsgBox(ex.Message.ToString & Start.lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
+            MsgBox(ex.Message & Start.lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
             Exit Sub
         End Try
         Zeile = ""

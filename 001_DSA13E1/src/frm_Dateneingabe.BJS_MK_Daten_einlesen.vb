@@ -48,7 +48,7 @@ Partial Public Class frm_Dateneingabe
             datei_BJS = My.Computer.FileSystem.OpenTextFileReader(strBjs_path, System.Text.Encoding.Default)
         Catch ex As Exception
             Beep()
-            MsgBox(ex.Message.ToString + lf2 + "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
+            MsgBox(ex.Message + lf2 + "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
             Exit Sub
         End Try
 

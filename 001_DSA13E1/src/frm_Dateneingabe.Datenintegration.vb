@@ -162,7 +162,7 @@ Partial Public Class frm_Dateneingabe
                 sp = DirectCast(formatter.Deserialize(ablagepfad), Kundendaten1)
                 Kundendaten1 = sp
             Catch ex As Exception
-                Dim Wert = ex.Message.ToString & vbCrLf & vbCrLf & "Source: " & ex.StackTrace.ToString
+                Dim Wert = ex.Message & vbCrLf & vbCrLf & "Source: " & ex.StackTrace
                 Beep()
                 MsgBox(Wert, vbCritical, "Fehler in Datenintegration...")
             Finally
@@ -1390,7 +1390,7 @@ Partial Public Class frm_Dateneingabe
                     lesen1.Close()
                     lesen1 = Nothing
                 Catch ex As Exception
-                    Dim Wert = ex.Message.ToString & vbCrLf & vbCrLf & "Source: " & ex.StackTrace.ToString
+                    Dim Wert = ex.Message & vbCrLf & vbCrLf & "Source: " & ex.StackTrace
                     Beep()
                     MsgBox(Wert, vbCritical, "Fehler...")
                 Finally
@@ -1513,7 +1513,7 @@ Partial Public Class frm_Dateneingabe
                         lesen1.Close()
                         lesen1 = Nothing
                     Catch ex As Exception
-                        Dim Wert = ex.Message.ToString & vbCrLf & vbCrLf & "Source: " & ex.StackTrace.ToString
+                        Dim Wert = ex.Message & vbCrLf & vbCrLf & "Source: " & ex.StackTrace
                         Beep()
                         MsgBox(Wert, vbCritical, "Fehler...")
                     Finally

@@ -139,7 +139,7 @@ Partial Public Class frm_Dateneingabe
                 Data7 = formatter7.Deserialize(fs1)
                 KundenDaten3 = Data7
             Catch ex As Exception
-                Dim ErrorText As String = ex.Message.ToString & lf2 & "Source: " & ex.StackTrace.ToString
+                Dim ErrorText As String = ex.Message & lf2 & "Source: " & ex.StackTrace
                 Beep()
                 MsgBox(ErrorText, MsgBoxStyle.Critical, "Fehler in Datenintegration...")
             Finally

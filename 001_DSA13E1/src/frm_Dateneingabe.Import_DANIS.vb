@@ -49,7 +49,7 @@ Partial Public Class frm_Dateneingabe
             IOReader_csv = My.Computer.FileSystem.OpenTextFileReader(dtName, System.Text.Encoding.UTF8)
         Catch ex As Exception
             Beep()
-            MsgBox(ex.Message.ToString & lf2 & "die Funktion wird abgebrochen", vbCritical, "Fehler...")
+            MsgBox(ex.Message & lf2 & "die Funktion wird abgebrochen", vbCritical, "Fehler...")
             Return
         End Try
 
@@ -252,7 +252,7 @@ Partial Public Class frm_Dateneingabe
             Datensatz_setzen()
             ProgBar1.Visible = False
             Beep()
-            MsgBox(ex.Message.ToString & lf2 & "die Funktion wird abgebrochen", vbCritical, "Fehler...")
+            MsgBox(ex.Message & lf2 & "die Funktion wird abgebrochen", vbCritical, "Fehler...")
             Return
         End Try
         IOReader_csv.Close()

@@ -193,7 +193,7 @@ Partial Public Class frm_Dateneingabe
             StreamR = My.Computer.FileSystem.OpenTextFileReader(txtDatei, System.Text.Encoding.Default)
         Catch ex As Exception
             Beep()
-            MsgBox(ex.Message.ToString & lf2 & "die Funktion wird abgebrochen", vbCritical, "Fehler...")
+            MsgBox(ex.Message & lf2 & "die Funktion wird abgebrochen", vbCritical, "Fehler...")
             Exit Sub
         End Try
 

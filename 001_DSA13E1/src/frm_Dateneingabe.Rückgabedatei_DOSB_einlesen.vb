@@ -153,7 +153,7 @@ Partial Public Class frm_Dateneingabe
             datX = My.Computer.FileSystem.OpenTextFileReader(strPfadPlusNameC)
         Catch ex As Exception
             Beep()
-            MsgBox(ex.Message.ToString & lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
+            MsgBox(ex.Message & lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
             If Fehler = True Then
                 File.Delete(strPfadPlusNameC)
             End If
@@ -385,7 +385,7 @@ Partial Public Class frm_Dateneingabe
                                 File.Delete(ProgVariablen.PfadHistorie & ("DS_") & IX & "alt.txt")
                             End If
                         Catch ex As Exception
-                            Dim ErgebnisZeile As String = ex.Message.ToString
+                            Dim ErgebnisZeile As String = ex.Message
                             AnderesDatum = True
                             sw_AdressCheck.WriteLine("Fehler beim Einlesen der Rückgabedatei im Datensatz: " & IX)
                             sw_AdressCheck.WriteLine(ErgebnisZeile)
@@ -398,7 +398,7 @@ Partial Public Class frm_Dateneingabe
                                 File.Delete(ProgVariablen.PfadHistorie & ("DS_") & IX & "neu.txt")
                             End If
                         Catch ex As Exception
-                            Dim ErgebnisZeile As String = ex.Message.ToString
+                            Dim ErgebnisZeile As String = ex.Message
                             AnderesDatum = True
                             sw_AdressCheck.WriteLine("Fehler beim Einlesen der Rückgabedatei im Datensatz: " & IX)
                             sw_AdressCheck.WriteLine(ErgebnisZeile)
@@ -465,7 +465,7 @@ Partial Public Class frm_Dateneingabe
                                             Exit Do
                                         Loop
                                     Catch ex As Exception
-                                        Dim ErgebnisZeile As String = ex.Message.ToString
+                                        Dim ErgebnisZeile As String = ex.Message
                                         AnderesDatum = True
                                         sw_AdressCheck.WriteLine("Fehler beim Einlesen der Rückgabedatei im Datensatz: " & DS)
                                         sw_AdressCheck.WriteLine(ErgebnisZeile)
@@ -802,7 +802,7 @@ Abbruch_lesen:
                                     File.Delete(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "alt.txt")
                                 End If
                             Catch ex As Exception
-                                Dim ErgebnisZeile As String = ex.Message.ToString
+                                Dim ErgebnisZeile As String = ex.Message
                                 AnderesDatum = True
                                 sw_AdressCheck.WriteLine("Fehler beim Einlesen der Rückgabedatei im Datensatz: " & DS)
                                 sw_AdressCheck.WriteLine(ErgebnisZeile)
@@ -814,7 +814,7 @@ Abbruch_lesen:
                                     File.Delete(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt")
                                 End If
                             Catch ex As Exception
-                                Dim ErgebnisZeile As String = ex.Message.ToString
+                                Dim ErgebnisZeile As String = ex.Message
                                 AnderesDatum = True
                                 sw_AdressCheck.WriteLine("Fehler beim Einlesen der Rückgabedatei im Datensatz: " & DS)
                                 sw_AdressCheck.WriteLine(ErgebnisZeile)

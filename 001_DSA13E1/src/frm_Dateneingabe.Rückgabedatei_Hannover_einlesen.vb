@@ -78,7 +78,7 @@ Partial Public Class frm_Dateneingabe
 
         Catch ex As Exception
             Beep()
-            MsgBox(ex.Message.ToString & lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical,
+            MsgBox(ex.Message & lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical,
                    "Fehler...")
             If blnU9 = True Then
                 System.IO.File.Delete(strPCSV)

@@ -47,7 +47,7 @@ Partial Public Class frm_Dateneingabe
             objReader = My.Computer.FileSystem.OpenTextFileReader(strPfadS, System.Text.Encoding.UTF8)
         Catch ex As Exception
             Beep()
-            MsgBox(ex.Message.ToString & lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
+            MsgBox(ex.Message & lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
             Exit Sub
         End Try
 
@@ -357,7 +357,7 @@ Partial Public Class frm_Dateneingabe
             objReader = My.Computer.FileSystem.OpenTextFileReader(strPfadS, System.Text.Encoding.Default)
         Catch ex As Exception
             Beep()
-            MsgBox(ex.Message.ToString & lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
+            MsgBox(ex.Message & lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
             Exit Sub
         End Try
 

@@ -50,7 +50,7 @@ Partial Public Class frm_Dateneingabe
             SR = My.Computer.FileSystem.OpenTextFileReader(strPfadZiel, Encoding.UTF8)
         Catch ex As Exception
             Beep()
-            MsgBox(ex.Message.ToString & lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
+            MsgBox(ex.Message & lf2 & "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
             Exit Sub
         End Try
 

@@ -564,7 +564,7 @@ Partial Public Class frm_Dateneingabe
                     End With
                 Catch ex As Exception
                     Dim Msg As String
-                    Msg = ex.Message.ToString & vbCrLf & vbCrLf & "Source: " & ex.StackTrace.ToString
+                    Msg = ex.Message & vbCrLf & vbCrLf & "Source: " & ex.StackTrace
                     Beep()
                     MsgBox(Msg, vbCritical, "Fehler in Daten DSA-App einlesen...")
                     Exit Sub
@@ -623,7 +623,7 @@ Partial Public Class frm_Dateneingabe
             ' the saving and reloading below still run, so whatever changed in memory up to the
             ' error is written.
             Dim Msg As String
-            Msg = ex.Message.ToString & vbCrLf & vbCrLf & "Source: " & ex.StackTrace.ToString
+            Msg = ex.Message & vbCrLf & vbCrLf & "Source: " & ex.StackTrace
             Beep()
             MsgBox(Msg, vbCritical, "Fehler...")
         Finally

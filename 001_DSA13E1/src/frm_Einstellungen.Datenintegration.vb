@@ -59,7 +59,7 @@ Partial Public Class frm_Einstellungen
             stmTemp = My.Computer.FileSystem.OpenTextFileReader(dat_Name, System.Text.Encoding.Default)
         Catch ex As Exception
             Beep()
-            MsgBox(ex.Message.ToString + lf2 + "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
+            MsgBox(ex.Message + lf2 + "die Funktion wird abgebrochen", MsgBoxStyle.Critical, "Fehler...")
             Exit Sub
         End Try
 

@@ -264,8 +264,8 @@ Partial Public Class frm_Einstellungen
                 strNameSicherung_neu = "Datensicherung-DSA_V" & My.Application.Info.Version.Major & "_" & strText
 
             Catch ex As Exception
-                Dim strErrMessage As String = ex.Message.ToString & lf2 _
-                                              & "Source: " & ex.StackTrace.ToString
+                Dim strErrMessage As String = ex.Message & lf2 _
+                                              & "Source: " & ex.StackTrace
                 Beep()
                 MsgBox(strErrMessage, MsgBoxStyle.Critical, "Fehler speichern...")
             Finally
@@ -462,7 +462,7 @@ Partial Public Class frm_Einstellungen
                     datei = My.Computer.FileSystem.OpenTextFileReader(strImportfile, System.Text.Encoding.Default)
                 Catch ex As Exception
                     Beep()
-                    MsgBox(ex.Message.ToString & lf2 & "die Funktion wird abgebrochen",
+                    MsgBox(ex.Message & lf2 & "die Funktion wird abgebrochen",
                            MsgBoxStyle.Critical, "Fehler...")
                     Exit Sub
                 End Try

@@ -109,7 +109,7 @@ Partial Public Class frm_Einstellungen
             ' matches the file.
             Call ClassDSA.AbnahmeOrte_einlesen()
         Catch ex As Exception
-            Dim exResult As String = ex.Message.ToString & vbCrLf & vbCrLf & "Source: " & ex.StackTrace.ToString
+            Dim exResult As String = ex.Message & vbCrLf & vbCrLf & "Source: " & ex.StackTrace
             Beep()
             MsgBox(exResult, MsgBoxStyle.Critical, "Fehler bei Abnahmeorte speichern...")
         End Try

@@ -220,8 +220,8 @@ Partial Public Class frm_Hauptmenü
                 Urkundeneinstellung = CType(formatter.Deserialize(stream), Urkkonfig1)
                 frm_Urkundenkonfig.Einstellungen_setzen()
             Catch system_exception As Exception
-                MsgBox(system_exception.Message.ToString & vbCrLf & vbCrLf &
-                       "Source: " & system_exception.StackTrace.ToString, MsgBoxStyle.Critical, "Fehler...")
+                MsgBox(system_exception.Message & vbCrLf & vbCrLf &
+                       "Source: " & system_exception.StackTrace, MsgBoxStyle.Critical, "Fehler...")
                 Beep()
             Finally
                 stream.Close()   ' Stream wird wieder geschlossen

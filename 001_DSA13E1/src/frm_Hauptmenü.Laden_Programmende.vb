@@ -484,7 +484,7 @@ Partial Public Class frm_Hauptmenü
             Catch ex As Exception
                 MsgBox("Es gibt ein Problem mit dem/den Druckern." & lf2 &
                        "Die Einrichtung der Drucker ist nicht möglich." & lf2 &
-                       "Fehler: " & lf & ex.Message.ToString, vbInformation, strPI)
+                       "Fehler: " & lf & ex.Message, vbInformation, strPI)
             End Try
 
 

@@ -57,7 +57,7 @@ Partial Public Class frm_Hauptmenü
                     ' After an error the loop goes on with the next category.
                     Schreiber.Close()
                     System.IO.File.Delete(strDatName)
-                    Dim strFehler As String = ex.Message.ToString & vbNewLine & vbNewLine & "Source: " & ex.StackTrace.ToString
+                    Dim strFehler As String = ex.Message & vbNewLine & vbNewLine & "Source: " & ex.StackTrace
                     Beep()
                     MsgBox(strFehler, MsgBoxStyle.Critical, "Fehler in analyse Dateien speichern...")
                 Finally

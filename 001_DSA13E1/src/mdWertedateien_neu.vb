@@ -143,7 +143,7 @@ Public Module mdWertedateien_neu
             End With
 
         Catch ex As Exception
-            Dim msg As String = ex.Message.ToString & vbCrLf & vbCrLf & "Source: " & ex.StackTrace.ToString
+            Dim msg As String = ex.Message & vbCrLf & vbCrLf & "Source: " & ex.StackTrace
             Beep()
             MsgBox("Die Wertedatei " & strDatei & " ist fehlerhaft." & lf2 & msg, MsgBoxStyle.Critical, "Fehler in Wertedatei einlesen...")
         Finally
