@@ -22,12 +22,12 @@ Partial Public Class ClsDSA
         Dim X_Verschiebung_Gruppe_In As Single
 
         Dim X_Mitte As Single = X0 + PX_Korrektur
-        Dim graph_Settings As System.Drawing.Graphics
+        Dim Graf As System.Drawing.Graphics
 
-        graph_Settings = e.Graphics
+        Graf = e.Graphics
 
         ' All coordinates below are in millimetres on the page.
-        graph_Settings.PageUnit = GraphicsUnit.Millimeter
+        Graf.PageUnit = GraphicsUnit.Millimeter
         Debug.WriteLine(e.PageSettings.PaperSize)
 
         Dim font_sehr_klein As New Font("Comic Sans MS", 8, FontStyle.Bold)
@@ -54,7 +54,7 @@ Partial Public Class ClsDSA
                 ' Only certificate levels 2 and 3 print a medal line. Other values skip it.
                 If ((Erwerber(DS).byUrkunde > 1) And (Erwerber(DS).byUrkunde < 4)) Then
                     'Urkunde-in Bronze/ Silber/ Gold
-                    graph_Settings.DrawString("DSA Urkunde in", font_klein, pr.FColor, PX + 133, PY + 110)
+                    Graf.DrawString("DSA Urkunde in", font_klein, pr.FColor, PX + 133, PY + 110)
                     pr.Center(strUrkunde(Erwerber(DS).byUrkunde), X_Mitte + 73, PY + 114, font_gross, e)
                 End If
                 ' Group labels print only when at least one discipline is filled in.
@@ -68,47 +68,47 @@ Partial Public Class ClsDSA
                 End If
                 If Sportwerte(DS).Disziplin1 <> "" Then
 
-                    graph_Settings.DrawString(strUrkunde(Sportwerte(DS).byStufe1), font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 110)
-                    graph_Settings.DrawString(Sportwerte(DS).Wert1, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 113)
-                    graph_Settings.DrawString(Sportwerte(DS).Disziplin1, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 116)
+                    Graf.DrawString(strUrkunde(Sportwerte(DS).byStufe1), font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 110)
+                    Graf.DrawString(Sportwerte(DS).Wert1, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 113)
+                    Graf.DrawString(Sportwerte(DS).Disziplin1, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 116)
                 End If
                 If Sportwerte(DS).Disziplin2 <> "" Then
 
-                    graph_Settings.DrawString(strUrkunde(Sportwerte(DS).byStufe2), font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 122)
+                    Graf.DrawString(strUrkunde(Sportwerte(DS).byStufe2), font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 122)
                     ' Gymnastics has no value line, so its name moves up onto the value row and
                     ' the block uses two rows instead of three.
                     If Sportwerte(DS).Disziplin2.Contains("Turnen") Then
 
-                        graph_Settings.DrawString(Sportwerte(DS).Disziplin2, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 125)
+                        Graf.DrawString(Sportwerte(DS).Disziplin2, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 125)
                     Else
 
-                        graph_Settings.DrawString(Sportwerte(DS).Wert2, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 125)
-                        graph_Settings.DrawString(Sportwerte(DS).Disziplin2, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 128)
+                        Graf.DrawString(Sportwerte(DS).Wert2, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 125)
+                        Graf.DrawString(Sportwerte(DS).Disziplin2, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 128)
                     End If
                 End If
                 If Sportwerte(DS).Disziplin3 <> "" Then
 
-                    graph_Settings.DrawString(strUrkunde(Sportwerte(DS).byStufe3), font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 133)
+                    Graf.DrawString(strUrkunde(Sportwerte(DS).byStufe3), font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 133)
 
                     If Sportwerte(DS).Disziplin3.Contains("Turnen") Then
 
-                        graph_Settings.DrawString(Sportwerte(DS).Disziplin3, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 136)
+                        Graf.DrawString(Sportwerte(DS).Disziplin3, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 136)
                     Else
 
-                        graph_Settings.DrawString(Sportwerte(DS).Wert3, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 136)
-                        graph_Settings.DrawString(Sportwerte(DS).Disziplin3, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 139)
+                        Graf.DrawString(Sportwerte(DS).Wert3, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 136)
+                        Graf.DrawString(Sportwerte(DS).Disziplin3, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 139)
                     End If
                 End If
                 If Sportwerte(DS).Disziplin4 <> "" Then
 
-                    graph_Settings.DrawString(strUrkunde(Sportwerte(DS).byStufe4), font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 144)
+                    Graf.DrawString(strUrkunde(Sportwerte(DS).byStufe4), font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 144)
                     If Sportwerte(DS).Disziplin4.Contains("Turnen") Then
 
-                        graph_Settings.DrawString(Sportwerte(DS).Disziplin4, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 147)
+                        Graf.DrawString(Sportwerte(DS).Disziplin4, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 147)
                     Else
 
-                        graph_Settings.DrawString(Sportwerte(DS).Wert4, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 147)
-                        graph_Settings.DrawString(Sportwerte(DS).Disziplin4, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 150)
+                        Graf.DrawString(Sportwerte(DS).Wert4, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 147)
+                        Graf.DrawString(Sportwerte(DS).Disziplin4, font_sehr_klein, pr.FColor, PX + X_Verschiebung_Gruppe_In, PY + 150)
                     End If
                 End If
             End If
@@ -144,7 +144,7 @@ Partial Public Class ClsDSA
         font_sehr_gross.Dispose()
 
         e.HasMorePages = False
-        graph_Settings = Nothing
+        Graf = Nothing
 
     End Sub
 #End Region
@@ -163,11 +163,11 @@ Partial Public Class ClsDSA
         Const X0 As Single = 103
         Dim YR As Single
 
-        Dim graph_Settings As System.Drawing.Graphics
+        Dim Graf As System.Drawing.Graphics
 
-        graph_Settings = e.Graphics
+        Graf = e.Graphics
 
-        graph_Settings.PageUnit = GraphicsUnit.Millimeter
+        Graf.PageUnit = GraphicsUnit.Millimeter
 
         Dim font As New Font("Comic Sans MS", 7, FontStyle.Bold)
         Dim font_sehr_klein As New Font("Comic Sans MS", 8, FontStyle.Bold)
@@ -196,7 +196,7 @@ Partial Public Class ClsDSA
             pr.Right(Platz & ".", PX + 93, PY + 49, font_sehr_gross, e)
         End If
 
-        graph_Settings.DrawString(Erwerber(DS).AK, pr.Font16, pr.FColor, PX + 65, PY + 73)
+        Graf.DrawString(Erwerber(DS).AK, pr.Font16, pr.FColor, PX + 65, PY + 73)
 
         ' The custom format "#,###" groups thousands by the current culture and prints nothing at
         ' all for 0 points.
