@@ -40,9 +40,9 @@ Partial Public Class ClsDSA
         '--- Sammellaufzettel Kopfziele für Anwesenheit ----
         '---------------------------------------------------
         PX = 10
-        Dim Pdo As Graphics = e.Graphics
+        Dim g As Graphics = e.Graphics
         ' All coordinates on this page are in millimetres from here on.
-        Pdo.PageUnit = GraphicsUnit.Millimeter
+        g.PageUnit = GraphicsUnit.Millimeter
         PY = 10
 
         '------------------------------------------------
@@ -61,65 +61,65 @@ Partial Public Class ClsDSA
         '--- Ausdruck Text für Laufzettel oben
         '-------------------------------------------------------------
         If frm_Dateneingabe.chk_Text_auf_Laufzettel.Checked Then
-            Pdo.DrawString(Kundendaten.strTextaufLaufzettel, pr.Font10, pr.FColor, PX - 1, PY - 4)
+            g.DrawString(Kundendaten.strTextaufLaufzettel, pr.Font10, pr.FColor, PX - 1, PY - 4)
         End If
 
-        Pdo.DrawString("Nachname:", pr.Font8B, pr.FColor, PX + 1, PY)
+        g.DrawString("Nachname:", pr.Font8B, pr.FColor, PX + 1, PY)
         ' The box positions use fixed y values, so changing PY moves only the labels, not the
         ' boxes.
         e.Graphics.DrawRectangle(rahmen, PX, 10, 70, 8)
 
-        Pdo.DrawString("PLZ Ort:", pr.Font8B, pr.FColor, PX + 1, PY + 8)
+        g.DrawString("PLZ Ort:", pr.Font8B, pr.FColor, PX + 1, PY + 8)
         e.Graphics.DrawRectangle(rahmen, PX, 18, 70, 8)
 
-        Pdo.DrawString("Sparte:", pr.Font8B, pr.FColor, PX + 1, PY + 16)
+        g.DrawString("Sparte:", pr.Font8B, pr.FColor, PX + 1, PY + 16)
         e.Graphics.DrawRectangle(rahmen, PX, 26, 70, 8)
 
-        Pdo.DrawString("Schwimmnachweis vom:", pr.Font8B, pr.FColor, PX + 1, PY + 24)
+        g.DrawString("Schwimmnachweis vom:", pr.Font8B, pr.FColor, PX + 1, PY + 24)
         e.Graphics.DrawRectangle(rahmen, 10, 34, 39, 8)
 
-        Pdo.DrawString("bisher DSA´s erfüllt", pr.Font8B, pr.FColor, PX + 1, PY + 32)
+        g.DrawString("bisher DSA´s erfüllt", pr.Font8B, pr.FColor, PX + 1, PY + 32)
         e.Graphics.DrawRectangle(rahmen, 10, 42, 39, 8)
 
-        Pdo.DrawString("Vorname:", pr.Font8B, pr.FColor, PX + 71, PY)
+        g.DrawString("Vorname:", pr.Font8B, pr.FColor, PX + 71, PY)
         e.Graphics.DrawRectangle(rahmen, PX + 70, 10, 53, 8)
 
-        Pdo.DrawString("Straße:", pr.Font8B, pr.FColor, PX + 71, PY + 8)
+        g.DrawString("Straße:", pr.Font8B, pr.FColor, PX + 71, PY + 8)
         e.Graphics.DrawRectangle(rahmen, PX + 70, 18, 53, 8)
 
-        Pdo.DrawString("Gruppe1:", pr.Font8B, pr.FColor, PX + 71, PY + 16)
+        g.DrawString("Gruppe1:", pr.Font8B, pr.FColor, PX + 71, PY + 16)
         e.Graphics.DrawRectangle(rahmen, PX + 70, 26, 53, 8)
 
-        Pdo.DrawString("Gruppe2:", pr.Font8B, pr.FColor, PX + 71, PY + 21)
+        g.DrawString("Gruppe2:", pr.Font8B, pr.FColor, PX + 71, PY + 21)
 
-        Pdo.DrawString("Geburtsdatum:", pr.Font8B, pr.FColor, PX + 124, PY)
+        g.DrawString("Geburtsdatum:", pr.Font8B, pr.FColor, PX + 124, PY)
         e.Graphics.DrawRectangle(rahmen, PX + 123, 10, 44, 8)
 
-        Pdo.DrawString("Telefon:", pr.Font8B, pr.FColor, PX + 124, PY + 8)
+        g.DrawString("Telefon:", pr.Font8B, pr.FColor, PX + 124, PY + 8)
         e.Graphics.DrawRectangle(rahmen, PX + 123, 18, 44, 8)
 
-        Pdo.DrawString("E-Mail:", pr.Font8B, pr.FColor, PX + 124, PY + 16)
+        g.DrawString("E-Mail:", pr.Font8B, pr.FColor, PX + 124, PY + 16)
         e.Graphics.DrawRectangle(rahmen, PX + 123, 26, 44, 8)
 
-        Pdo.DrawString("Schwimmnachweis bis:", pr.Font8B, pr.FColor, PX + 124, PY + 24)
+        g.DrawString("Schwimmnachweis bis:", pr.Font8B, pr.FColor, PX + 124, PY + 24)
         e.Graphics.DrawRectangle(rahmen, PX + 123, 34, 44, 8)
 
-        Pdo.DrawString("Schwimmnachweis Art:", pr.Font8B, pr.FColor, PX + 40, 34)
+        g.DrawString("Schwimmnachweis Art:", pr.Font8B, pr.FColor, PX + 40, 34)
         e.Graphics.DrawRectangle(rahmen, 49, 34, 84, 8)
 
-        Pdo.DrawString("letztmalig:", pr.Font8B, pr.FColor, PX + 41, 42)
+        g.DrawString("letztmalig:", pr.Font8B, pr.FColor, PX + 41, 42)
         e.Graphics.DrawRectangle(rahmen, 49, 42, 20, 8)
 
         e.Graphics.DrawRectangle(rahmen, 69, 42, 108, 8)
 
         pr.LineH(170, 26, 210, e)
-        Pdo.DrawString("Datensatz Nr:", pr.Font8B, pr.FColor, PX + 167, PY + 16)
+        g.DrawString("Datensatz Nr:", pr.Font8B, pr.FColor, PX + 167, PY + 16)
 
         pr.LineH(170, 34, 210, e)
-        Pdo.DrawString("DOSB-ID:", pr.Font8B, pr.FColor, PX + 167, PY + 24)
+        g.DrawString("DOSB-ID:", pr.Font8B, pr.FColor, PX + 167, PY + 24)
 
         pr.LineH(170, 42, 210, e)
-        Pdo.DrawString("PK-intern:", pr.Font8B, pr.FColor, PX + 167, PY + 32)
+        g.DrawString("PK-intern:", pr.Font8B, pr.FColor, PX + 167, PY + 32)
 
         pr.LineH(170, 50, 210, e)
 
@@ -127,7 +127,7 @@ Partial Public Class ClsDSA
         PY = 18
         e.Graphics.DrawString("bitte ausfüllen", pr.Font12B, pr.FColor, PX - 6, PY - 8, format1)
 
-        Pdo.DrawString("in Bronze (    )   Silber (     )   Gold  (     )", pr.Font8B, pr.FColor, PX + 61, PY + 28)
+        g.DrawString("in Bronze (    )   Silber (     )   Gold  (     )", pr.Font8B, pr.FColor, PX + 61, PY + 28)
 
         Dim Sparte As String = ""
         ' Each sheet covers three consecutive age classes, for example option 3 gives indices 7 to
@@ -168,7 +168,7 @@ Partial Public Class ClsDSA
         Else
             strGesamt = "M " & Sparte
         End If
-        Pdo.DrawString(strGesamt, pr.Font14B, pr.FColor, PX + 168, PY + 2)
+        g.DrawString(strGesamt, pr.Font14B, pr.FColor, PX + 168, PY + 2)
 
         ' Column headers start at PX + 67. The requirement values start at PX + 60 + 1, each age
         ' class being 23 mm wide.
@@ -179,11 +179,11 @@ Partial Public Class ClsDSA
         '--- Sparten-Kopf setzen -------------------------------
         '-------------------------------------------------------
         For A = xVon To xBis
-            Pdo.DrawString(strAK(A), pr.Font12B, pr.FColor, PX3, PY - 1)
+            g.DrawString(strAK(A), pr.Font12B, pr.FColor, PX3, PY - 1)
             PX3 += 23
         Next A
 
-        Dim listOfWorkouts As New List(Of String)
+        Dim listDisziplinen As New List(Of String)
 
         '---------------------------------------------------------------
         '--- alle Disziplinen anhand der Startgruppe einlesen ----------
@@ -195,7 +195,7 @@ Partial Public Class ClsDSA
         ' Koordination  (4)
         Dim intGruppe As Integer = 1
         For intGruppe = 1 To 4
-            listOfWorkouts.Clear()
+            listDisziplinen.Clear()
             If flag_nextpage = False Then
                 Select Case intGruppe
                     Case 1
@@ -208,7 +208,7 @@ Partial Public Class ClsDSA
                                 For intzähler = 0 To maxDisziplinen(xGS)
                                     If byGruppe(xGS, intzähler) = intGruppe And strSportDisziplin(xGS, intzähler) <> "durch Verband" Then
                                         If strBedingungBronze(xGS, intzähler, A) <> "x" Then
-                                            listOfWorkouts.Add(strSportDisziplin(xGS, intzähler))
+                                            listDisziplinen.Add(strSportDisziplin(xGS, intzähler))
                                         End If
                                     End If
                                 Next
@@ -225,11 +225,11 @@ Partial Public Class ClsDSA
                                         ' group 2 leaves them out.
                                         If flag_nur_erwLK_drucken = True Then
                                             If strSportDisziplin(xGS, intzähler).Contains("erw.LK") Then
-                                                listOfWorkouts.Add(strSportDisziplin(xGS, intzähler))
+                                                listDisziplinen.Add(strSportDisziplin(xGS, intzähler))
                                             End If
                                         Else
                                             If strSportDisziplin(xGS, intzähler).Contains("erw.LK") = False Then
-                                                listOfWorkouts.Add(strSportDisziplin(xGS, intzähler))
+                                                listDisziplinen.Add(strSportDisziplin(xGS, intzähler))
                                             End If
                                         End If
                                     End If
@@ -243,7 +243,7 @@ Partial Public Class ClsDSA
                                 For intzähler = 0 To maxDisziplinen(xGS)
                                     If byGruppe(xGS, intzähler) = intGruppe And strSportDisziplin(xGS, intzähler) <> "durch Verband" Then
                                         If strBedingungBronze(xGS, intzähler, A) <> "x" Then
-                                            listOfWorkouts.Add(strSportDisziplin(xGS, intzähler))
+                                            listDisziplinen.Add(strSportDisziplin(xGS, intzähler))
                                         End If
                                     End If
                                 Next
@@ -256,7 +256,7 @@ Partial Public Class ClsDSA
                                 For intzähler = 0 To maxDisziplinen(xGS)
                                     If byGruppe(xGS, intzähler) = intGruppe And strSportDisziplin(xGS, intzähler) <> "durch Verband" Then
                                         If strBedingungBronze(xGS, intzähler, A) <> "x" Then
-                                            listOfWorkouts.Add(strSportDisziplin(xGS, intzähler))
+                                            listDisziplinen.Add(strSportDisziplin(xGS, intzähler))
                                         End If
                                     End If
                                 Next
@@ -266,19 +266,19 @@ Partial Public Class ClsDSA
                 ' row marks the top of this group's frame, which is drawn once all its rows are
                 ' known.
                 row = PY + 4
-                Pdo.DrawString(strGruppe, pr.Font10B, pr.FColor, PX, PY)
+                g.DrawString(strGruppe, pr.Font10B, pr.FColor, PX, PY)
 
-                Pdo.DrawString("Leistung              Datum       Prüfer        Pkte.", pr.Font8B, pr.FColor, PX + 132, PY)
+                g.DrawString("Leistung              Datum       Prüfer        Pkte.", pr.Font8B, pr.FColor, PX + 132, PY)
 
             End If
 
             ' Duplicates from the three age classes are removed, then the rows are sorted
             ' alphabetically.
-            listOfWorkouts = ClassProgs.DeleteDoublicates(listOfWorkouts)
-            listOfWorkouts.Sort()
-            For Each Disziplin As String In listOfWorkouts
+            listDisziplinen = ClassProgs.DeleteDoublicates(listDisziplinen)
+            listDisziplinen.Sort()
+            For Each Disziplin As String In listDisziplinen
                 PX3 = PX + 60
-                Pdo.DrawString(Disziplin, pr.Font9, pr.FColor, PX, PY + 4)
+                g.DrawString(Disziplin, pr.Font9, pr.FColor, PX, PY + 4)
                 If Disziplin.Contains("Turnen") = False Then
                     pr.Right("B", PX3, PY + 4, pr.Font8, e)
                     pr.Right("S", PX3, PY + 7, pr.Font8, e)
@@ -293,11 +293,11 @@ Partial Public Class ClsDSA
                             ' Gymnastics entries get a single points line instead of three
                             ' requirement lines, and so a 5 mm row instead of 9 mm.
                             If Disziplin.Contains("Turnen") = False Then
-                                Pdo.DrawString(strBedingungBronze(xGS, intzähler, A), pr.Font8, pr.FColor, PX3 + 1, PY + 4)
-                                Pdo.DrawString(strBedingungSilber(xGS, intzähler, A), pr.Font8, pr.FColor, PX3 + 1, PY + 7)
-                                Pdo.DrawString(strBedingungGold(xGS, intzähler, A), pr.Font8, pr.FColor, PX3 + 1, PY + 10)
+                                g.DrawString(strBedingungBronze(xGS, intzähler, A), pr.Font8, pr.FColor, PX3 + 1, PY + 4)
+                                g.DrawString(strBedingungSilber(xGS, intzähler, A), pr.Font8, pr.FColor, PX3 + 1, PY + 7)
+                                g.DrawString(strBedingungGold(xGS, intzähler, A), pr.Font8, pr.FColor, PX3 + 1, PY + 10)
                             Else
-                                Pdo.DrawString("B 1  S 2   G 3", pr.Font8, pr.FColor, PX3, PY + 5)
+                                g.DrawString("B 1  S 2   G 3", pr.Font8, pr.FColor, PX3, PY + 5)
                             End If
                             ' Only the first matching entry for a discipline in an age class is
                             ' printed.
@@ -337,18 +337,18 @@ Partial Public Class ClsDSA
         pr.LineV(PX3, 53, PY - 54, e)
         pr.LineV(PX3 + 1, 53, PY - 54, e)
 
-        Pdo.DrawString("Aus jeder Gruppe ist mindestens eine Disziplin zu erfüllen", pr.Font8, pr.FColor, PX, PY - 1)
+        g.DrawString("Aus jeder Gruppe ist mindestens eine Disziplin zu erfüllen", pr.Font8, pr.FColor, PX, PY - 1)
         ' Each group gives 1 to 3 points (B 1, S 2, G 3), so four groups give 4 to 12 points in
         ' total.
-        Pdo.DrawString("4-7 P. Bronze  8-10 P. Silber  11-12 P. Gold", pr.Font8B, pr.FColor, PX + 90, PY)
+        g.DrawString("4-7 P. Bronze  8-10 P. Silber  11-12 P. Gold", pr.Font8B, pr.FColor, PX + 90, PY)
 
         ' Prints the version of the requirement tables used for this gender.
-        Pdo.DrawString(strVersionWertedateien(xGS), pr.Font8, pr.FColor, PX, PY + 2)
+        g.DrawString(strVersionWertedateien(xGS), pr.Font8, pr.FColor, PX, PY + 2)
 
-        Pdo.DrawString("Summe:", pr.Font10B, pr.FColor, PX + 160, PY - 1)
+        g.DrawString("Summe:", pr.Font10B, pr.FColor, PX + 160, PY - 1)
         ' The whole sheet fits on one page.
         e.HasMorePages = False
-        Pdo = Nothing
+        g = Nothing
     End Sub
 #End Region
 
