@@ -7,7 +7,7 @@ Partial Public Class ClsDSA
     ''' either over the scanned form or onto a pre-printed card.
     ''' </summary>
     Public Sub Prüfkarte_2016_drucken(sender As Object, e As PrintPageEventArgs) 'Handles pd.PrintPage
-        Dim goon As Boolean
+        Dim flag_Prüfer_für_Unterschrift As Boolean
         Dim PrüferName As String = ""
         Dim Pen As New Pen(Color.Black, 0.5)
 
@@ -473,9 +473,9 @@ Partial Public Class ClsDSA
             If PrüferName = "" Then
                 'Der Schwimmprüfer wird direkt beim Prüfer in der Nachweisliste eingetragen.
                 If Start.Erwerber(DS).Prüfer_für_Unterschrift <> "" Then
-                    ' goon is set as soon as a Kürzel is given, even if it matches no examiner, so
-                    ' the split fallback below is skipped in that case.
-                    goon = True
+                    ' flag_Prüfer_für_Unterschrift is set as soon as a Kürzel is given, even if it
+                    ' matches no examiner, so the split fallback below is skipped in that case.
+                    flag_Prüfer_für_Unterschrift = True
                     For i = 0 To DSA.maxPrüfer
                         If Start.Erwerber(DS).Prüfer_für_Unterschrift = Start.Prüfer(i).Kürzel Then
                             PrüferName = Start.Prüfer(i).Name
@@ -488,7 +488,7 @@ Partial Public Class ClsDSA
                         End If
                     Next i
                 End If
-                If Start.Erwerber(DS).Schwimmnachweis_Art.Contains("Schwimmen") And Not goon Then
+                If Start.Erwerber(DS).Schwimmnachweis_Art.Contains("Schwimmen") And Not flag_Prüfer_für_Unterschrift Then
                     ' Only a value with exactly four "*"-separated parts is used, and res(3) is
                     ' the examiner Kürzel, e.g. "a*b*c*XY" gives XY.
                     Dim res() As String = Split(Start.Erwerber(DS).Schwimmnachweis_Art, "*")

@@ -24,7 +24,7 @@ Partial Public Class ClsDSA
             flag_PK_gedruckt = False
             Exit Sub
         End If
-        Dim flag_BLSV_Obmann As Boolean
+        Dim flag_Prüfer_für_Unterschrift As Boolean
         Dim pen As New Drawing.Pen(Color.Black, 0.5)
         Dim tX As String
         Dim strPrüferName As String = ""
@@ -128,8 +128,6 @@ Partial Public Class ClsDSA
             If flag_PlusVersion Or UCase(Kundendaten.Name) = "KLAUS MUSTERTAL" Or UCase(Kundendaten.Organisation) = "BLSV SPORTKREIS FÜRTH" Then
                 .DrawString(Erwerber(DS).Sparte, pr.Font12, pr.FColor, aPX + 82, aPY + 8)
             Else
-                ' This reads the DSA-level flag, not the local flag_BLSV_Obmann declared in this
-                ' method.
                 If DSA.flag_BLSV_Obmann Then
                     .DrawString(Erwerber(DS).Sparte, pr.Font12, pr.FColor, aPX + 82, aPY + 8)
                 Else
@@ -499,7 +497,7 @@ Partial Public Class ClsDSA
                         ' This local flag is set before the search runs, whether or not a match is
                         ' found, so the Schwimmnachweis_Art fallback below is skipped whenever
                         ' this branch was entered.
-                        flag_BLSV_Obmann = True
+                        flag_Prüfer_für_Unterschrift = True
                         For intP As Integer = 0 To DSA.maxPrüfer
                             If Erwerber(DS).Prüfer_für_Unterschrift = Prüfer(intP).Kürzel Then
                                 strPrüferName = Prüfer(intP).Name
@@ -512,7 +510,7 @@ Partial Public Class ClsDSA
                     End If
 
 
-                    If Erwerber(DS).Schwimmnachweis_Art.Contains("Schwimmen") And Not flag_BLSV_Obmann Then
+                    If Erwerber(DS).Schwimmnachweis_Art.Contains("Schwimmen") And Not flag_Prüfer_für_Unterschrift Then
                         Dim strXKS() As String = Split(Erwerber(DS).Schwimmnachweis_Art, "*")
                         Dim byStelle As Byte = strXKS.Count
                         ' Only an entry with exactly four "*"-separated parts is read, and the

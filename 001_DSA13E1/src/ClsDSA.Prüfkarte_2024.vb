@@ -449,7 +449,7 @@ Partial Public Class ClsDSA
                 ' swimming proof.
                 gDrucker.DrawString(System.DateTime.Today.ToString("d"), pr.Font10B, pr.FColor, X + 148, Y + 10)
 
-                Dim flag_Bild_gefunden As Boolean = False
+                Dim flag_Prüfer_für_Unterschrift As Boolean = False
 
                 ' The examiner for the swimming proof is chosen in this order. First comes an
                 ' examiner found through a swimming discipline in group 1 or 3. Next comes
@@ -460,7 +460,7 @@ Partial Public Class ClsDSA
                         ' The flag is set before the search, so the fallback below is skipped
                         ' whenever Prüfer_für_Unterschrift is filled in, even if no examiner code
                         ' matches.
-                        flag_Bild_gefunden = True
+                        flag_Prüfer_für_Unterschrift = True
                         For p As Integer = 0 To DSA.maxPrüfer
                             If Erwerber(DS).Prüfer_für_Unterschrift = Prüfer(p).Kürzel Then
                                 PrüferName = Prüfer(p).Name
@@ -475,7 +475,7 @@ Partial Public Class ClsDSA
                             End If
                         Next
                     End If
-                    If Erwerber(DS).Schwimmnachweis_Art.Contains("Schwimmen") = True And flag_Bild_gefunden = False Then
+                    If Erwerber(DS).Schwimmnachweis_Art.Contains("Schwimmen") = True And flag_Prüfer_für_Unterschrift = False Then
                         ' Only a value with exactly four '*'-separated fields is used. The fourth
                         ' field, s(3), is compared with the examiner codes.
                         Dim s() As String = Split(Erwerber(DS).Schwimmnachweis_Art, "*")
