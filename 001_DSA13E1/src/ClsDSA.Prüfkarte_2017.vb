@@ -29,7 +29,7 @@ Partial Public Class ClsDSA
         Dim tX As String
         Dim strPrüferName As String = ""
         Dim x2 As Single, aPX As Single, aPY As Single
-        Dim z As Integer, bNr As Byte, byTest As Byte
+        Dim z As Integer, bNr As Byte, Gruppe As Byte
 
         Dim strPrüferLizenz As String = ""
 
@@ -225,8 +225,8 @@ Partial Public Class ClsDSA
                 If flag_PK_auf_Original Then aPX = aPX + PX_Korrektur
 #Region "Leistungswerte"
                 'ab 2018 auch stufe 4
-                For byTest = 1 To 4
-                    Select Case byTest
+                For Gruppe = 1 To 4
+                    Select Case Gruppe
                         Case 1
                             If Sportwerte(DS).Disziplin1 <> "" Then
                                 If Not DSA.flag_PK_als_Laufzettel Then
@@ -458,7 +458,7 @@ Partial Public Class ClsDSA
                             End If
 
                     End Select
-                Next byTest
+                Next Gruppe
 
 #End Region
             End If

@@ -26,7 +26,7 @@ Partial Public Class ClsDSA
         Dim PEN As New Pen(Color.Black, 1 / 2)
         Dim Name, Titel, strGbDatum, Disz1, Disz2, Disz3, Disz4, strUrk As String
         Dim X, X1, Y As Single
-        Dim N As Integer, PUF, NG As Byte
+        Dim N As Integer, Gruppe, NG As Byte
         Dim Bild1 As Image = Nothing
         Dim Bild2 As Image = Nothing
         Dim PrüferName As String = ""
@@ -203,8 +203,8 @@ Partial Public Class ClsDSA
                 ' X now becomes the right edge of the value column for all four groups. It is
                 ' reset from 120 mm, plus PX_Korrektur only on the printed form (as Y1 to Y4).
                 X = 120.0F + If(flag_PK_auf_Original, PX_Korrektur, 0)
-                For PUF = 1 To 4
-                    Select Case PUF
+                For Gruppe = 1 To 4
+                    Select Case Gruppe
                         Case 1
                             If Sportwerte(DS).Disziplin1 <> "" Then
                                 If DSA.flag_PK_als_Laufzettel = False Then
