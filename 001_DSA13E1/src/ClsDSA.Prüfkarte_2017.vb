@@ -51,15 +51,15 @@ Partial Public Class ClsDSA
         With e.Graphics
             .PageUnit = GraphicsUnit.Millimeter
 
-            Dim papage As Rectangle
+            Dim Rechteck As Rectangle
             ' Scanned-template path. The image is drawn before any text so that the text lands on
             ' top of it. It starts 4 mm (or 3 mm) above and left of the page origin.
             If Not flag_PK_auf_Original Then
                 If DSA.akt_Jahr >= 2019 Then
                     'Vorlage DTB lt. DLV
-                    papage = New Rectangle(-4, -4, 210, 296)
+                    Rechteck = New Rectangle(-4, -4, 210, 296)
                     Dim bmpZeugnis As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Prüfkarte2023.jpg")
-                    .DrawImage(bmpZeugnis, papage)
+                    .DrawImage(bmpZeugnis, Rechteck)
                     bmpZeugnis.Dispose()
                     Dim printFormat As New StringFormat
                     printFormat.FormatFlags = StringFormatFlags.DirectionVertical
@@ -69,9 +69,9 @@ Partial Public Class ClsDSA
 
                     e.Graphics.DrawString("Gültig ab 2020", pr.Font6, pr.FColor, 197.0F, 245.0F, printFormat)
                 Else
-                    papage = New Rectangle(-3, -3, 212, 298)
+                    Rechteck = New Rectangle(-3, -3, 212, 298)
                     Dim bmpZeugnis As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Prüfkarte2017.jpg")
-                    .DrawImage(bmpZeugnis, papage)
+                    .DrawImage(bmpZeugnis, Rechteck)
                     bmpZeugnis.Dispose()
                 End If
 
