@@ -237,8 +237,8 @@ Partial Public Class ClsDSA
         Dim strDis_Name3 As String
         Dim strDis_Name4 As String
         Dim Geburtsdatum As String
-        Dim strNeoCleanSchwimmArt As String
-        Dim strSwimData As String
+        Dim strSchwimmnachweis_Art As String
+        Dim strLetzteUrkunde As String
         '----------------------------------------------
         Dim LSB As String = Start.Kundendaten.LSB
         Dim KSB As String = Start.Kundendaten.KSB
@@ -583,33 +583,33 @@ Partial Public Class ClsDSA
                     ' checks decides the label. A long text that matches nothing becomes
                     ' "Schwimmen 200m". A text of 8 characters or fewer is passed on as it is. The
                     ' control file always receives the untrimmed original text.
-                    strNeoCleanSchwimmArt = Trim(Start.Erwerber(Start.DS).Schwimmnachweis_Art)
-                    If strNeoCleanSchwimmArt <> "" And Len(strNeoCleanSchwimmArt) > 8 Then
-                        If strNeoCleanSchwimmArt.Contains("11min") Then
-                            strNeoCleanSchwimmArt = ">= 12 Jahre 200m In max. 11 min"
-                        ElseIf strNeoCleanSchwimmArt.Contains("Zeitlimit") Then
-                            strNeoCleanSchwimmArt = "<12 Jahren: 50 m ohne Zeitlimit"
-                        ElseIf strNeoCleanSchwimmArt.Contains("Rettung") Then
-                            strNeoCleanSchwimmArt = "Deutschen Rettungsschwimmabzeichens"
-                        ElseIf strNeoCleanSchwimmArt.Contains("Kleider") Then
-                            strNeoCleanSchwimmArt = "100 m Kleiderschwimmen in max. 4 min"
-                        ElseIf strNeoCleanSchwimmArt.Contains("Tria") Then
-                            strNeoCleanSchwimmArt = "Deutschen Triathlon-Abzeichens"
-                        ElseIf strNeoCleanSchwimmArt.Contains("Schwimmabzeichen") Or strNeoCleanSchwimmArt.Contains("Jugend") Then
-                            strNeoCleanSchwimmArt = "Deutschen Schwimmabzeichen"
-                        ElseIf strNeoCleanSchwimmArt.Contains("25m") Then
-                            strNeoCleanSchwimmArt = "Schnelligkeit min. Bronze"
-                        ElseIf strNeoCleanSchwimmArt.Contains("Schwimmen 200m") Or strNeoCleanSchwimmArt.Contains("400m") Or strNeoCleanSchwimmArt.Contains("800m") Then
-                            strNeoCleanSchwimmArt = "Ausdauer durchgeführt"
+                    strSchwimmnachweis_Art = Trim(Start.Erwerber(Start.DS).Schwimmnachweis_Art)
+                    If strSchwimmnachweis_Art <> "" And Len(strSchwimmnachweis_Art) > 8 Then
+                        If strSchwimmnachweis_Art.Contains("11min") Then
+                            strSchwimmnachweis_Art = ">= 12 Jahre 200m In max. 11 min"
+                        ElseIf strSchwimmnachweis_Art.Contains("Zeitlimit") Then
+                            strSchwimmnachweis_Art = "<12 Jahren: 50 m ohne Zeitlimit"
+                        ElseIf strSchwimmnachweis_Art.Contains("Rettung") Then
+                            strSchwimmnachweis_Art = "Deutschen Rettungsschwimmabzeichens"
+                        ElseIf strSchwimmnachweis_Art.Contains("Kleider") Then
+                            strSchwimmnachweis_Art = "100 m Kleiderschwimmen in max. 4 min"
+                        ElseIf strSchwimmnachweis_Art.Contains("Tria") Then
+                            strSchwimmnachweis_Art = "Deutschen Triathlon-Abzeichens"
+                        ElseIf strSchwimmnachweis_Art.Contains("Schwimmabzeichen") Or strSchwimmnachweis_Art.Contains("Jugend") Then
+                            strSchwimmnachweis_Art = "Deutschen Schwimmabzeichen"
+                        ElseIf strSchwimmnachweis_Art.Contains("25m") Then
+                            strSchwimmnachweis_Art = "Schnelligkeit min. Bronze"
+                        ElseIf strSchwimmnachweis_Art.Contains("Schwimmen 200m") Or strSchwimmnachweis_Art.Contains("400m") Or strSchwimmnachweis_Art.Contains("800m") Then
+                            strSchwimmnachweis_Art = "Ausdauer durchgeführt"
                         Else
-                            strNeoCleanSchwimmArt = "Schwimmen 200m"
+                            strSchwimmnachweis_Art = "Schwimmen 200m"
                         End If
                     End If
                     ' CStr of the birth date uses the current culture's date format, so the column
                     ' format depends on the Windows settings.
                     Geburtsdatum = CStr(Start.Erwerber(Start.DS).dtGeburt)
                     Dim strArr() As String = Split(.letzteUrkunde, " ")
-                    strSwimData = strArr(0)
+                    strLetzteUrkunde = strArr(0)
                     Dim strOrgArt As String = Start.strOrgFormBezeichnung(Start.Kundendaten.byOrgForm).Substring(2)
                     If strOrgArt = "Verein" Then
                         strOrgArt = "Sportverein"
@@ -637,7 +637,7 @@ Partial Public Class ClsDSA
                                     strDis2 & ";" & Start.Sportwerte(Start.DS).Abnahmedatum2 & CStr(Start.DSA.akt_Jahr) & ";" & Kraft_Wert & ";" & Start.strUrkunde(Start.Sportwerte(Start.DS).byStufe2) & ";" &
                                     strDis3 & ";" & Start.Sportwerte(Start.DS).Abnahmedatum3 & CStr(Start.DSA.akt_Jahr) & ";" & Schnelligkeit_Wert & ";" & Start.strUrkunde(Start.Sportwerte(Start.DS).byStufe3) & ";" &
                                     strDis4 & ";" & Start.Sportwerte(Start.DS).Abnahmedatum4 & CStr(Start.DSA.akt_Jahr) & ";" & Koordination_Wert & ";" & Start.strUrkunde(Start.Sportwerte(Start.DS).byStufe4) & ";" &
-                                    strNeoCleanSchwimmArt & ";" & Start.Erwerber(Start.DS).intSchwimmnachweis_bis & ";")
+                                    strSchwimmnachweis_Art & ";" & Start.Erwerber(Start.DS).intSchwimmnachweis_bis & ";")
                 Catch ex As Exception
                     Beep()
                     MessageBox.Show("Da ist was nicht in Ordnung." & Start.lf2 &
