@@ -258,7 +258,7 @@ Partial Public Class ClsDSA
 
     Public Function FuncWerte_Meter_nach_Zentimeter_wandeln(ByVal Wert As String) As Integer
         Dim MeterString() As String
-        Dim CMInteger As Integer
+        Dim intZentimeter As Integer
 
         ' The message does not stop the conversion.
         If Wert.Contains("sec") Then
@@ -270,13 +270,13 @@ Partial Public Class ClsDSA
         MeterString = Split(Wert, ",")
         ' "5,20m" gives 5 * 100 + 20 = 520. The part after the comma is added as whole
         ' centimetres, so it needs two digits: "5,2" gives 502.
-        CMInteger = CInt(CDbl(MeterString(0)) * 100)
+        intZentimeter = CInt(CDbl(MeterString(0)) * 100)
 
         If MeterString.Length = 2 Then
-            CMInteger = CInt(CMInteger + CDbl(MeterString(1)))
+            intZentimeter = CInt(intZentimeter + CDbl(MeterString(1)))
         End If
 
-        Return CMInteger
+        Return intZentimeter
     End Function
 
     ''' <summary>
