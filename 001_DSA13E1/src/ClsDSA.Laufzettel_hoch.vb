@@ -17,7 +17,7 @@ Partial Public Class ClsDSA
         Dim strGruppe As String = ""
         Dim strUrkAbk_lang As String = ""
 
-        Dim Str05 As String = ""
+        Dim strText As String = ""
         Dim flag_nicht_privat As Boolean
         Dim flag_gelernt As Boolean
         Dim Ypos1 As Single
@@ -128,9 +128,7 @@ Partial Public Class ClsDSA
                 End If
 
                 If Erwerber(DS).byBehindert > 0 Then
-                    Dim imagfoto1 As Image
-                    imagfoto1 = frm_Status.ImageList1.Images(0)
-                    e.Graphics.DrawImage(imagfoto1, PX + 90, PY - 1)
+                    e.Graphics.DrawImage(frm_Status.ImageList1.Images(0), PX + 90, PY - 1)
 
                     .DrawString(Erwerber(DS).BehinderungsKlasse, pr.Font12B, pr.FColor, PX + 96, PY - 1)
                 End If
@@ -167,23 +165,23 @@ Partial Public Class ClsDSA
 
                 ' Any value containing "OHNE", in any case, is printed blank. The same rule
                 ' applies to Sparte, Gruppe1 and Gruppe2.
-                Str05 = UCase(Erwerber(DS).Sparte)
-                If Str05.Contains("OHNE") Then
-                    Str05 = ""
+                strText = UCase(Erwerber(DS).Sparte)
+                If strText.Contains("OHNE") Then
+                    strText = ""
                 End If
-                .DrawString(Str05, pr.Font10, pr.FColor, 11, PY + 16)
+                .DrawString(strText, pr.Font10, pr.FColor, 11, PY + 16)
 
-                Str05 = UCase(Erwerber(DS).Gruppe1)
-                If Str05.Contains("OHNE") Then
-                    Str05 = ""
+                strText = UCase(Erwerber(DS).Gruppe1)
+                If strText.Contains("OHNE") Then
+                    strText = ""
                 End If
-                .DrawString(Str05, pr.Font8, pr.FColor, 94, PY + 13)
+                .DrawString(strText, pr.Font8, pr.FColor, 94, PY + 13)
 
-                Str05 = UCase(Erwerber(DS).Gruppe2)
-                If Str05.Contains("OHNE") Then
-                    Str05 = ""
+                strText = UCase(Erwerber(DS).Gruppe2)
+                If strText.Contains("OHNE") Then
+                    strText = ""
                 End If
-                .DrawString(Str05, pr.Font8, pr.FColor, 94, PY + 17)
+                .DrawString(strText, pr.Font8, pr.FColor, 94, PY + 17)
 
                 .DrawString(Erwerber(DS).EMail, pr.Font8, pr.FColor, 136, PY + 16)
                 ' DS is the record number, printed in the "Datensatz Nr" slot. The derived ID goes
@@ -295,11 +293,11 @@ Partial Public Class ClsDSA
             ' xGS and xAkKl are not set in the blank-form branch. There they keep whatever values
             ' they held before this page was printed.
             If xGS = 0 Then
-                Str05 = "W" & strAK(xAkKl)
+                strText = "W" & strAK(xAkKl)
             Else
-                Str05 = "M" & strAK(xAkKl)
+                strText = "M" & strAK(xAkKl)
             End If
-            .DrawString(Str05, pr.Font14B, pr.FColor, 180, 20)
+            .DrawString(strText, pr.Font14B, pr.FColor, 180, 20)
 
             ' The current year's value files are always loaded first. In next-year mode they are
             ' replaced only if an M value file for the next year exists, and the Boolean records
@@ -322,7 +320,7 @@ Partial Public Class ClsDSA
                 Ypos1 = PY
                 Ypos2 = 0
                 ' Two header copies, 60 mm apart, give two result columns for attempts.
-                For loo01 = 1 To 2
+                For i = 1 To 2
                     .DrawString("Leistung            Datum       Prüfer    Pkte.", pr.Font8, pr.FColor, 82 + Ypos2, PY)
                     Ypos2 = Ypos2 + 60
                 Next
@@ -427,12 +425,12 @@ Partial Public Class ClsDSA
                                         Dim objReader As StreamReader = Nothing
                                         objReader = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadDaten_besteDisziplinen)
                                         Do While Not objReader.EndOfStream
-                                            Str05 = objReader.ReadLine()
-                                            If Str05 <> Nothing Then
+                                            strText = objReader.ReadLine()
+                                            If strText <> Nothing Then
                                                 ' In next-year mode the lines are read but nothing
                                                 ' is printed from them.
                                                 If flag_nächstes_Jahr_drucken = False Then
-                                                    Dim Erfasste() As String = Split(Str05, ";")
+                                                    Dim Erfasste() As String = Split(strText, ";")
                                                     If CDbl(Erfasste(0)) = DS And strSportDisziplin(xGS, yy) = Erfasste(3) Then
                                                         ' The result equal to the group's recorded value is
                                                         ' the best attempt and is printed in red. Other
@@ -455,23 +453,23 @@ Partial Public Class ClsDSA
 
                                 End If
 
-                                Str05 = ""
+                                strText = ""
 
                                 ' The suffix is appended to all three targets of the discipline:
                                 ' "P." for Turnen names and "x" for Seil names.
                                 If strSportDisziplin(xGS, yy).Contains("Turnen") Then
-                                    Str05 = "P."
+                                    strText = "P."
                                 ElseIf strSportDisziplin(xGS, yy).Contains("Seil") Then
-                                    Str05 = "x"
+                                    strText = "x"
                                 End If
-                                pr.Right("B " & strBedingungBronze(xGS, yy, xAkKl) & Str05, PX + 65, PY + 4, pr.Font8, e)
-                                pr.Right("S " & strBedingungSilber(xGS, yy, xAkKl) & Str05, PX + 65, PY + 7, pr.Font8, e)
-                                pr.Right("G " & strBedingungGold(xGS, yy, xAkKl) & Str05, PX + 65, PY + 10, pr.Font8, e)
+                                pr.Right("B " & strBedingungBronze(xGS, yy, xAkKl) & strText, PX + 65, PY + 4, pr.Font8, e)
+                                pr.Right("S " & strBedingungSilber(xGS, yy, xAkKl) & strText, PX + 65, PY + 7, pr.Font8, e)
+                                pr.Right("G " & strBedingungGold(xGS, yy, xAkKl) & strText, PX + 65, PY + 10, pr.Font8, e)
                                 ' Zonenweitsprung gets two jump tally blocks, 65 mm apart. Its row
                                 ' is 10 mm taller, 19.5 mm in total.
                                 If strSportDisziplin(xGS, yy) = "Zonenweitsprung" Then
                                     Ypos2 = 66
-                                    For loo02 = 1 To 2
+                                    For i = 1 To 2
                                         .DrawString("1.Spr.:          P.  2.Spr.:       P.", pr.Font8, pr.FColor, PX + Ypos2, PY + 6)
                                         .DrawString("3.Spr.:          P.  4.Spr.:       P.", pr.Font8, pr.FColor, PX + Ypos2, PY + 12)
                                         .DrawString("Summe best.3 Spr.            P.", pr.Font8, pr.FColor, PX + Ypos2, PY + 19)
@@ -481,7 +479,7 @@ Partial Public Class ClsDSA
                                     YEnde = PY
                                 ElseIf strSportDisziplin(xGS, yy).Contains("Stein") Then
                                     Ypos2 = 66
-                                    For loo02 = 1 To 2
+                                    For i = 1 To 2
                                         .DrawString("links:              rechts:              gesamt:", pr.Font8, pr.FColor, PX + Ypos2, PY + 10)
                                         Ypos2 = Ypos2 + 64
                                     Next
