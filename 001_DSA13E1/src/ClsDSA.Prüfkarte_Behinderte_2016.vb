@@ -47,9 +47,9 @@ Partial Public Class ClsDSA
         ' the correction offsets are applied.
         If Start.flag_PK_auf_Original = False Then
             Dim rg As New System.Drawing.Rectangle(-2, -3, 215, 296)
-            Dim iii As Image = Image.FromFile(Start.ProgVariablen.PfadFormulare & "PK_Behinderung_2016.jpg")
-            e.Graphics.DrawImage(iii, rg)
-            iii.Dispose()
+            Dim imgPrüfkarte As Image = Image.FromFile(Start.ProgVariablen.PfadFormulare & "PK_Behinderung_2016.jpg")
+            e.Graphics.DrawImage(imgPrüfkarte, rg)
+            imgPrüfkarte.Dispose()
         Else
             Start.PX += Start.PX_Korrektur
             ' The sign is inverted: PX_Korrektur is added but PY_Korrektur is subtracted. With

@@ -22,7 +22,7 @@ Partial Public Class ClsDSA
         Static nur_SIngle_druck As Boolean = False
         Dim myPen As New Pen(System.Drawing.Color.Black, 1.0!)
         Dim rectImage As New Rectangle
-        Dim pmg As Image = Nothing
+        Dim imgPrüfkarte As Image = Nothing
         Dim BLSV_Unterschrift As Image = Nothing
         Dim Alter As String = ""
         Dim XVersatz As Single = 9.0!
@@ -40,10 +40,10 @@ Partial Public Class ClsDSA
 
             If flag_PK_auf_Original = False Then
                 If ee = 1 Then
-                    pmg = Image.FromFile(ProgVariablen.PfadFormulare + "Gruppenprüfkarte2024.jpg")
+                    imgPrüfkarte = Image.FromFile(ProgVariablen.PfadFormulare + "Gruppenprüfkarte2024.jpg")
                     rectImage = New Rectangle(-7, -7, 304, 216)
                 Else
-                    pmg = Image.FromFile(ProgVariablen.PfadFormulare + "Gruppenprüfkarte2024_S2.jpg")
+                    imgPrüfkarte = Image.FromFile(ProgVariablen.PfadFormulare + "Gruppenprüfkarte2024_S2.jpg")
                     rectImage = New Rectangle(-7, -6, 304, 216)
                 End If
                 If Kundendaten.LSB = "09 BLSV Bayern" Then
@@ -54,12 +54,12 @@ Partial Public Class ClsDSA
                 ' In Obmann mode every page uses the first-page form, which matches the 10-row
                 ' limit used in that mode.
                 If DSA.flag_BLSV_Obmann Then
-                    pmg.Dispose()
-                    pmg = Image.FromFile(ProgVariablen.PfadFormulare + "Gruppenprüfkarte2024.jpg")
+                    imgPrüfkarte.Dispose()
+                    imgPrüfkarte = Image.FromFile(ProgVariablen.PfadFormulare + "Gruppenprüfkarte2024.jpg")
                     rectImage = New Rectangle(-7, -6, 304, 216)
                 End If
-                .DrawImage(pmg, rectImage)
-                pmg.Dispose()
+                .DrawImage(imgPrüfkarte, rectImage)
+                imgPrüfkarte.Dispose()
 
                 ' Erläuterungen drucken
                 .FillRectangle(Brushes.White, XVersatz - 4.0!, YVersatz + 30.0!, 66.0!, 9.0!)
