@@ -15,10 +15,10 @@ Partial Public Class frm_Dateneingabe
         Dim strBackupPfadDaSi As String
         Dim Kundendaten1 As Kundendaten1
         Dim nr As Integer
-        Dim [on] As Integer
-        Dim onn As Integer
-        Dim pk As Integer
-        Dim pr As Integer
+        Dim intNeue_Erwerber As Integer
+        Dim intDS_verbessert As Integer
+        Dim intSportwerte_verbessert As Integer
+        Dim intDisziplinen_neu As Integer
         Dim flag_neue_DS_aufnehmen As Boolean
         If Not flag_Vollversion Then
             MsgBox("Diese Funktion ist in der DEMO-Version" & lf2 & "gesperrt.", vbExclamation, strPI)
@@ -947,8 +947,8 @@ Partial Public Class frm_Dateneingabe
                                 End With
 
                                 If flag_verbesserung Then
-                                    onn += 1
-                                    pk += 1
+                                    intDS_verbessert += 1
+                                    intSportwerte_verbessert += 1
                                     Urkunde_prüfen(j)
                                     wstreamVerb.WriteLine("verbessert DS Nr.: " & j & " " & Nachnamen1 & ", " & Vorname1 & " " & CStr(dtGeburt1) & " " & Sparte1 & " " & Gruppe11)
                                 End If
@@ -959,7 +959,7 @@ Partial Public Class frm_Dateneingabe
                     j += 1
                 End While
                 If flag_neuer_DS Then
-                    [on] += 1
+                    intNeue_Erwerber += 1
                     flag_Raum_vorhanden = True
                     Dim end4 As Integer = DSA.maxDimDaten
                     j = 0
@@ -1202,8 +1202,8 @@ Partial Public Class frm_Dateneingabe
                                     End Select
                             End Select
                             If flag_Disziplinen_geändert Then
-                                pk += 1
-                                onn += 1
+                                intSportwerte_verbessert += 1
+                                intDS_verbessert += 1
                                 DaGr_beste_Disziplinen.Item(2, j).Value = strUrkunde(CInt(Altersklasse))
                                 DaGr_beste_Disziplinen.Item(4, j).Value = Wert
                                 DaGr_beste_Disziplinen.Item(5, j).Value = Abnahmedatum
@@ -1217,7 +1217,7 @@ Partial Public Class frm_Dateneingabe
                     End While
                 End If
                 If flag_neue_DS_aufnehmen Then
-                    pr += 1
+                    intDisziplinen_neu += 1
                     DaGr_beste_Disziplinen.Rows.Add(ZeileMitText(0), Gruppe, strUrkunde(CInt(Altersklasse)), Disziplin, Wert, Abnahmedatum, Abnahmeort, Prüfer)
                     Application.DoEvents()
                 End If
@@ -1297,14 +1297,14 @@ Partial Public Class frm_Dateneingabe
         wstreamVerb.Close()
         lbl_Info_Aktion.Visible = False
         lbl_Info_Aktion.Text = ""
-        If [on] > 0 Then
-            If MessageBox.Show("" & [on] & " neue Erwerber übernommen" & lf2 & "Protokoll anzeigen?", "Datenintegration", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then ClassProgs.OpenDocument(Datei_neue_DS, "C:\Windows\Notepad.exe")
+        If intNeue_Erwerber > 0 Then
+            If MessageBox.Show("" & intNeue_Erwerber & " neue Erwerber übernommen" & lf2 & "Protokoll anzeigen?", "Datenintegration", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then ClassProgs.OpenDocument(Datei_neue_DS, "C:\Windows\Notepad.exe")
         Else
             If File.Exists(Datei_neue_DS) Then File.Delete(Datei_neue_DS)
             MsgBox("Keine neuen Erwerber wurden übernommen.", vbOKOnly, "Datenintegration")
         End If
-        If onn > 0 Then
-            If MessageBox.Show(" Bei " & onn & " Datensätze wurden:" & vbLf & pk & "  Sportwerte verbessert und " & pr & " neu aufgenommen" & lf2 & "Protokoll anzeigen?", "Datenintegration", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then ClassProgs.OpenDocument(Datei_versbesserte_DS, "C:\Windows\Notepad.exe")
+        If intDS_verbessert > 0 Then
+            If MessageBox.Show(" Bei " & intDS_verbessert & " Datensätze wurden:" & vbLf & intSportwerte_verbessert & "  Sportwerte verbessert und " & intDisziplinen_neu & " neu aufgenommen" & lf2 & "Protokoll anzeigen?", "Datenintegration", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then ClassProgs.OpenDocument(Datei_versbesserte_DS, "C:\Windows\Notepad.exe")
         Else
             If File.Exists(Datei_versbesserte_DS) Then File.Delete(Datei_versbesserte_DS)
             MsgBox("Keine Sportwerteverbesserungen wurden übernommen.", vbOKOnly, "Datenintegration")
