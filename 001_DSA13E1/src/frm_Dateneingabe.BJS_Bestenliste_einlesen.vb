@@ -43,7 +43,7 @@ Partial Public Class frm_Dateneingabe
         Start.ClassDSA.Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
         Start.ClassDSA.Sportwerte_speichern(ProgVariablen.PfadDSA_Jahr)
         Start.ClassDSA.Bestellungen_speichern(ProgVariablen.PfadDSA_Jahr)
-        Dim NameAbweichend As Boolean = False
+        Dim flag_Name_gefunden As Boolean = False
         Call Start.ClassDSA.Datensicherung_anlegen("BuJu Website eingelesen", 0)
         ' Called before the import sets Prüfer fields and cbo_Prüfer to "BJS".
         BJS_Prüfer_hinzufügen()
@@ -182,22 +182,22 @@ Partial Public Class frm_Dateneingabe
                 ' text must put the year there. Example: "14.03.2009 00:00:00" gives "2009", so
                 ' the key is "MusterMax2009".
                 Dim strVergleichsname As String = ArrInput(Position_Name, nr) & ArrInput(Position_Vorname, nr) & ArrInput(Position_Gebdat, nr)  'Vergleichsname
-                ' NameAbweichend is set True when a matching record is found.
-                NameAbweichend = False
+                ' flag_Name_gefunden is set True when a matching record is found.
+                flag_Name_gefunden = False
 
-                For [dim] As Integer = 0 To Start.DSA.maxDimDaten
-                    With Start.Erwerber([dim])
+                For intZ As Integer = 0 To Start.DSA.maxDimDaten
+                    With Start.Erwerber(intZ)
                         ' Records whose Nachname is "|" are never matched.
                         If .Nachname <> "|" Then
-                            Dim vergleichsname As String = .Nachname & .Vorname & Start.Erwerber([dim]).dtGeburt.Year
+                            Dim vergleichsname As String = .Nachname & .Vorname & Start.Erwerber(intZ).dtGeburt.Year
                             If strVergleichsname = vergleichsname Then
-                                NameAbweichend = True
+                                flag_Name_gefunden = True
                                 Exit For
                             End If
                         End If
                     End With
                 Next
-                If Not NameAbweichend AndAlso ArrInput(Position_Name, nr) <> Nothing Then
+                If Not flag_Name_gefunden AndAlso ArrInput(Position_Name, nr) <> Nothing Then
                     ArrName.Add(ArrInput(Position_Name, nr) & ", " & ArrInput(Position_Vorname, nr) & "  " & ArrInput(Position_Gebdat, nr))
                 End If
             End If
@@ -228,21 +228,21 @@ Partial Public Class frm_Dateneingabe
                 ' The BJS class is compared verbatim with .Sparte. Participants not found at all
                 ' also land in this log.
                 Dim VergleichsnameMitKlasse As String = ArrInput(Position_Name, nr) & ArrInput(Position_Vorname, nr) & ArrInput(Position_Gebdat, nr) & ArrInput(Position_Klasse, nr)
-                NameAbweichend = False
+                flag_Name_gefunden = False
 
-                For [dim] As Integer = 0 To Start.DSA.maxDimDaten
-                    With Start.Erwerber([dim])
+                For intZ As Integer = 0 To Start.DSA.maxDimDaten
+                    With Start.Erwerber(intZ)
                         If .Nachname <> "|" Then
-                            Dim vergleichsname As String = .Nachname & .Vorname & Start.Erwerber([dim]).dtGeburt.Year & .Sparte
+                            Dim vergleichsname As String = .Nachname & .Vorname & Start.Erwerber(intZ).dtGeburt.Year & .Sparte
                             If VergleichsnameMitKlasse = vergleichsname Then
-                                NameAbweichend = True
+                                flag_Name_gefunden = True
                                 Exit For
                             End If
                         End If
                     End With
                 Next
 
-                If Not NameAbweichend Then
+                If Not flag_Name_gefunden Then
                     Try
                         If ArrInput(Position_Name, nr) <> Nothing Then
                             ArrName.Add(ArrInput(Position_Name, nr) & ", " & ArrInput(Position_Vorname, nr) & "  " & ArrInput(Position_Gebdat, nr) & "  " & "im BJS: " & ArrInput(Position_Klasse, nr))
@@ -364,10 +364,10 @@ Partial Public Class frm_Dateneingabe
 
             If strDisziplin <> "Disziplin nicht DSA konform" Then
 
-                For [dim] As Integer = 0 To Start.DSA.maxDimDaten
-                    With Start.Erwerber([dim])
+                For intZ As Integer = 0 To Start.DSA.maxDimDaten
+                    With Start.Erwerber(intZ)
                         If .Nachname <> "|" Then
-                            Dim vergleichsname As String = .Nachname + .Vorname + Start.Erwerber([dim]).dtGeburt.Year.ToString
+                            Dim vergleichsname As String = .Nachname + .Vorname + Start.Erwerber(intZ).dtGeburt.Year.ToString
                             If strVergleichsname = vergleichsname Then
                                 Dim LeistungVerbessert As Boolean = False
                                 Dim Stufe_verbessert As Boolean = False
@@ -388,16 +388,16 @@ Partial Public Class frm_Dateneingabe
                                         Dim byAlteStufe As Byte
                                         Gruppe = byGruppe(.byGeschlecht, i)
                                         strWert = Start.ClassDSA.FuncWerteDOSBnachDSAwandeln(ArrInput(Position_ErreichterWert, nr), strFormat(.byGeschlecht, i))
-                                        DS = [dim]
+                                        DS = intZ
                                         ' Called before strBronze, strOperator and
                                         ' FuncStufe_Gruppe_erfüllt_prüfen are used below. DS is
                                         ' assigned just before it.
                                         Start.ClassDSA.Daten_Disziplin_setzen(strDisziplin)
                                         If strBronze <> "x" Then
-                                            With Start.Sportwerte([dim])
+                                            With Start.Sportwerte(intZ)
                                                 Select Case Gruppe
                                                     Case 1
-                                                        byAlteStufe = Start.Sportwerte([dim]).byStufe1
+                                                        byAlteStufe = Start.Sportwerte(intZ).byStufe1
                                                         '------ Disziplin 1 Gruppe 1-----------------------------------------------
                                                         If .Disziplin1 = strDisziplin Then
                                                             Wert_alt = .Wert1
@@ -450,11 +450,11 @@ Partial Public Class frm_Dateneingabe
                                                             End If
                                                         End If
                                                         If byAlteStufe < zwbyStufe Then
-                                                            Sportwerte([dim]).byStufe1 = zwbyStufe
+                                                            Sportwerte(intZ).byStufe1 = zwbyStufe
                                                             Stufe_verbessert = True
                                                         End If
                                                     Case 2
-                                                        byAlteStufe = Start.Sportwerte([dim]).byStufe2
+                                                        byAlteStufe = Start.Sportwerte(intZ).byStufe2
                                                         '------ Disziplin 1 Gruppe 2-----------------------------------------------
                                                         If .Disziplin2 = strDisziplin Then
                                                             Wert_alt = .Wert2
@@ -497,11 +497,11 @@ Partial Public Class frm_Dateneingabe
                                                             End If
                                                         End If
                                                         If byAlteStufe < zwbyStufe Then
-                                                            Sportwerte([dim]).byStufe2 = zwbyStufe
+                                                            Sportwerte(intZ).byStufe2 = zwbyStufe
                                                             Stufe_verbessert = True
                                                         End If
                                                     Case 3
-                                                        byAlteStufe = Start.Sportwerte([dim]).byStufe3
+                                                        byAlteStufe = Start.Sportwerte(intZ).byStufe3
                                                         '------ Disziplin 1 Gruppe 3-----------------------------------------------
                                                         If .Disziplin3 = strDisziplin Then
                                                             Wert_alt = .Wert3
@@ -544,13 +544,13 @@ Partial Public Class frm_Dateneingabe
                                                             End If
                                                         End If
                                                         If byAlteStufe < zwbyStufe Then
-                                                            Sportwerte([dim]).byStufe3 = zwbyStufe
+                                                            Sportwerte(intZ).byStufe3 = zwbyStufe
                                                             Stufe_verbessert = True
                                                         End If
                                                     Case 4
-                                                        byAlteStufe = Start.Sportwerte([dim]).byStufe4
+                                                        byAlteStufe = Start.Sportwerte(intZ).byStufe4
                                                         '------ Disziplin 1 Gruppe 4-----------------------------------------------
-                                                        If Sportwerte([dim]).Disziplin4 = strDisziplin Then
+                                                        If Sportwerte(intZ).Disziplin4 = strDisziplin Then
                                                             Wert_alt = .Wert4
                                                             Select Case strOperator
                                                                 Case "<"
@@ -591,7 +591,7 @@ Partial Public Class frm_Dateneingabe
                                                             End If
                                                         End If
                                                         If byAlteStufe < zwbyStufe Then
-                                                            Sportwerte([dim]).byStufe4 = zwbyStufe
+                                                            Sportwerte(intZ).byStufe4 = zwbyStufe
                                                             Stufe_verbessert = True
                                                         End If
                                                 End Select
@@ -602,26 +602,26 @@ Partial Public Class frm_Dateneingabe
                                                 If LeistungVerbessert = False And Stufe_verbessert = False Then
                                                     Exit For
                                                 End If
-                                                DS = [dim]
+                                                DS = intZ
 
                                                 cbo_Prüfer.Text = "BJS"
 
                                                 ' Stores the changed group for this record before
                                                 ' its certificate is checked.
-                                                abgelegte_Disziplinen_speichern(Gruppe, [dim])
+                                                abgelegte_Disziplinen_speichern(Gruppe, intZ)
 
                                                 ' Records whose byUrkunde is 3 are not rechecked.
-                                                If Erwerber([dim]).byUrkunde <> 3 Then
+                                                If Erwerber(intZ).byUrkunde <> 3 Then
                                                     Urkunde_prüfen(DS)
                                                     ' Only levels 1 to 3 count as a certificate for the
                                                     ' counters.
-                                                    If Erwerber([dim]).byUrkunde > 0 And Erwerber(DS).byUrkunde < 4 Then
+                                                    If Erwerber(intZ).byUrkunde > 0 And Erwerber(DS).byUrkunde < 4 Then
                                                         'Neue Urkunde verbessert?
-                                                        If byAlteUrkunde < Erwerber([dim]).byUrkunde And byAlteUrkunde <> 0 Then
+                                                        If byAlteUrkunde < Erwerber(intZ).byUrkunde And byAlteUrkunde <> 0 Then
                                                             Urkunde_verbessert = True
                                                         End If
                                                         'Neue Urkunde erhalten?
-                                                        If byAlteUrkunde = 0 And Erwerber([dim]).byUrkunde > 0 And Erwerber(DS).byUrkunde < 4 Then
+                                                        If byAlteUrkunde = 0 And Erwerber(intZ).byUrkunde > 0 And Erwerber(DS).byUrkunde < 4 Then
                                                             Neue_Urkunde_erhalten = True
                                                         End If
                                                     End If
@@ -635,16 +635,16 @@ Partial Public Class frm_Dateneingabe
                                                     Neue_Leistungen = Neue_Leistungen + 1
                                                     ' Example: record 7 is written as "DS 0007  "
                                                     ' followed by the name.
-                                                    ProtokollStream_2.WriteLine(Format([dim], "DS 0000  ") & Erwerber([dim]).Nachname & ", " & Erwerber([dim]).Vorname & " >>>>> " & strDisziplin & " von " & Wert_alt & " auf " & strWert)
+                                                    ProtokollStream_2.WriteLine(Format(intZ, "DS 0000  ") & Erwerber(intZ).Nachname & ", " & Erwerber(intZ).Vorname & " >>>>> " & strDisziplin & " von " & Wert_alt & " auf " & strWert)
                                                     If Stufe_verbessert = True Then
                                                         Neue_Stufen = Neue_Stufen + 1
                                                         ProtokollStream_2.WriteLine("               in Gruppe: " & Gruppe & "  von Stufe " & byAlteStufe & " auf " & zwbyStufe)
                                                         If Urkunde_verbessert = True Then
                                                             Neue_Urkunden = Neue_Urkunden + 1
-                                                            ProtokollStream_2.WriteLine("                 alte Urkunde: " & strUrkunde(byAlteUrkunde) & "  neue Urkunde: " & strUrkunde(Erwerber([dim]).byUrkunde))
+                                                            ProtokollStream_2.WriteLine("                 alte Urkunde: " & strUrkunde(byAlteUrkunde) & "  neue Urkunde: " & strUrkunde(Erwerber(intZ).byUrkunde))
                                                         ElseIf Neue_Urkunde_erhalten = True Then
                                                             Erhaltene_Urkunden = Erhaltene_Urkunden + 1
-                                                            ProtokollStream_2.WriteLine("                 neue Urkunde: " & strUrkunde(Erwerber([dim]).byUrkunde))
+                                                            ProtokollStream_2.WriteLine("                 neue Urkunde: " & strUrkunde(Erwerber(intZ).byUrkunde))
                                                         End If
                                                     End If
                                                 End If
