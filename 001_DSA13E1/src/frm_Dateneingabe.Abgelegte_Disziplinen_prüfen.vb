@@ -1236,15 +1236,15 @@ Partial Public Class frm_Dateneingabe
             reader.Close()
             reader.Dispose()
             meindatenliste = ClassProgs.DeleteDoublicates(meindatenliste)
-            Dim transformText As IO.StreamWriter
+            Dim objWriter As IO.StreamWriter
             ' No encoding is passed here, unlike the logs of this method, which use
             ' Encoding.Default.
-            transformText = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadDaten_alleDisziplinen, False)
+            objWriter = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadDaten_alleDisziplinen, False)
             For Each zeile As String In meindatenliste
-                transformText.WriteLine(zeile)
+                objWriter.WriteLine(zeile)
             Next
-            transformText.Close()
-            transformText.Dispose()
+            objWriter.Close()
+            objWriter.Dispose()
 
             DaGr_Disziplinen_füllen()
         End If
