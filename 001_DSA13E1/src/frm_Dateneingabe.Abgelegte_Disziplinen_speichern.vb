@@ -290,24 +290,24 @@ Partial Public Class frm_Dateneingabe
                                     ' InvalidCastException if either value is non-empty text
                                     ' that is not numeric.
                                     If textformat = "" Or textformat = "#" Or textformat = "##" Then
-                                        Dim test As Integer
+                                        Dim intWert As Integer
                                         Dim vgl As Integer
-                                        ' test holds the entered value and vgl the stored one. An
+                                        ' intWert holds the entered value and vgl the stored one. An
                                         ' empty entered or stored value counts as 0.
-                                        If Sportwerte(DS).Wert4 <> "" Then test = CInt(Sportwerte(DS).Wert4)
+                                        If Sportwerte(DS).Wert4 <> "" Then intWert = CInt(Sportwerte(DS).Wert4)
                                         If CStr(DaGr_beste_Disziplinen.Item(4, i).Value) <> "" Then vgl = CInt(DaGr_beste_Disziplinen.Item(4, i).Value)
                                         If strOperator = ">" Then
-                                            If test > vgl Then
+                                            If intWert > vgl Then
                                                 DaGr_beste_Disziplinen.Item(4, i).Value = .Wert4
                                             End If
-                                            If vgl > test Then
+                                            If vgl > intWert Then
                                                 updateWert = True
                                             End If
                                         ElseIf strOperator = "<" Then
-                                            If test < vgl Then
+                                            If intWert < vgl Then
                                                 DaGr_beste_Disziplinen.Item(4, i).Value = .Wert4
                                             End If
-                                            If vgl < test Then
+                                            If vgl < intWert Then
                                                 updateWert = True
                                             End If
                                         End If
