@@ -214,7 +214,7 @@ Partial Public Class frm_Dateneingabe
                 If chk_Ausdruck_A4_zentriert.Checked Then
                     SetPageSize(PaperKind.A4)
                     ' offset_BuJu_A5 shifts every x position of the winner certificate. For
-                    ' example, lf starts at 124 mm on A4 and at 124 - 33 = 91 mm on A5, before
+                    ' example, PX_Mitte starts at 124 mm on A4 and at 124 - 33 = 91 mm on A5, before
                     ' PX_Korrektur is added.
                     offset_BuJu_A5 = 0
                 Else
@@ -252,7 +252,7 @@ Partial Public Class frm_Dateneingabe
 
         ' Horizontal centre line for the name, Sparte and organisation lines, including the
         ' correction and the A5 offset.
-        Dim lf As Single = 124 + PX_Korrektur + offset_BuJu_A5
+        Dim PX_Mitte As Single = 124 + PX_Korrektur + offset_BuJu_A5
 
         With e.Graphics
 
@@ -278,19 +278,19 @@ Partial Public Class frm_Dateneingabe
             pr.LineH(PX - 47, PY + 6, 27, e)
             ' "N0" adds the current culture's group separator, so 1234 prints as "1.234" under
             ' German settings.
-            pr.Center(int_BJS_GesamtPunkte(DS).ToString("N0"), lf - 19, PY + 34, font12, e)
+            pr.Center(int_BJS_GesamtPunkte(DS).ToString("N0"), PX_Mitte - 19, PY + 34, font12, e)
 
             'Name Athlet
-            pr.Center(Erwerber(DS).Vorname & " " & Erwerber(DS).Nachname, lf, PY + 51, font14, e)
+            pr.Center(Erwerber(DS).Vorname & " " & Erwerber(DS).Nachname, PX_Mitte, PY + 51, font14, e)
 
             'Sparte
-            pr.Center(Erwerber(DS).Sparte, lf, PY + 57, font10, e)
+            pr.Center(Erwerber(DS).Sparte, PX_Mitte, PY + 57, font10, e)
 
             'Verein 
             If flag_PlusVersion Then
-                pr.Center(Kundendaten.Organisation, lf, PY + 109, font12, e)
+                pr.Center(Kundendaten.Organisation, PX_Mitte, PY + 109, font12, e)
             Else
-                pr.Center(Kundendaten.Organisation, lf, PY + 110, font14, e)
+                pr.Center(Kundendaten.Organisation, PX_Mitte, PY + 110, font14, e)
             End If
 
 
