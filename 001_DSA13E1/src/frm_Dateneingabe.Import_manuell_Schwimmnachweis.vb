@@ -141,7 +141,7 @@ Partial Public Class frm_Dateneingabe
         Dim spc_14() As String
 
         Dim bGebtag As Boolean = False
-        Dim byAK As Integer
+        Dim intAlter As Integer
         Dim str1 As String
 
         ' A header without a semicolon only chooses the comma message when a row later fails.
@@ -271,9 +271,9 @@ Partial Public Class frm_Dateneingabe
                                 check_Geschlecht = CStr(.dtGeburt)
                                 ' Age is by year only. For current year 2024 and birth year 2010
                                 ' it gives 14.
-                                byAK = DSA.akt_Jahr - .dtGeburt.Year
-                                .intAlter = byAK
-                                .byAK = ClassDSA.ByAK_feststellen(byAK)
+                                intAlter = DSA.akt_Jahr - .dtGeburt.Year
+                                .intAlter = intAlter
+                                .byAK = ClassDSA.ByAK_feststellen(intAlter)
                                 .AK = ClassDSA.StrAK_feststellen(.byAK, .byGeschlecht)
 
 
@@ -327,7 +327,7 @@ Partial Public Class frm_Dateneingabe
                                 Dim strUrkunden As String = ""
                                 Dim y As Integer
                                 Dim cnt As Integer
-                                Dim byy As Byte
+                                Dim byAK As Byte
                                 Dim Jahr_akt_Urkunde As Integer
                                 ' The birth year is taken from the stored birth date.
                                 Dim geb_year As Integer = .dtGeburt.Year
@@ -349,8 +349,8 @@ Partial Public Class frm_Dateneingabe
                                         Case Is > 4
                                             strUrkunden = "Gold"
                                     End Select
-                                    byy = ClassDSA.ByAK_feststellen(Jahr_akt_Urkunde)
-                                    FileWriter3.WriteLine(strAK(byy))
+                                    byAK = ClassDSA.ByAK_feststellen(Jahr_akt_Urkunde)
+                                    FileWriter3.WriteLine(strAK(byAK))
                                     FileWriter3.WriteLine(strUrkunden)
                                     FileWriter3.WriteLine("keine Daten")
                                 Next
