@@ -62,7 +62,7 @@ und muss dann in MS .xlsx Format gespeichert werden." & Start.lf2 &
             .Visible = True
         End With
 
-        Dim ds As String
+        Dim strOrt As String
         Dim PostLeitzahl As String
         Dim grDatei_Fehler = My.Computer.FileSystem.OpenTextFileWriter(dateiname_bearbeitet_Fehler, False, System.Text.Encoding.UTF8)
         Dim Gruppendatei As StreamWriter = Nothing
@@ -88,18 +88,18 @@ und muss dann in MS .xlsx Format gespeichert werden." & Start.lf2 &
             ' Lets the progress bar repaint while the loop runs.
             Application.DoEvents()
             ' Column 0 holds the index into Start.Erwerber.
-            Dim aa As Integer = CInt(DaGr_Erwerber.Item(0, ii).Value)
-            If Start.Erwerber(aa).byDSAgesperrt = 0 Then
+            Dim intErwerber As Integer = CInt(DaGr_Erwerber.Item(0, ii).Value)
+            If Start.Erwerber(intErwerber).byDSAgesperrt = 0 Then
                 ' With multiple selection on, only selected rows are exported; otherwise every
                 ' visible row is, which follows the current table filter.
-                If Start.Erwerber(aa).byDSAgesperrt = 0 And ((flag_Mehrfachauswahl = True And DaGr_Erwerber.Rows.Item(ii).Selected = True) Or (flag_Mehrfachauswahl = False And DaGr_Erwerber.Rows.Item(ii).Visible = True)) Then
-                    With Start.Erwerber(aa)
-                        If Start.Erwerber(aa).byDSAgesperrt = 0 Then
+                If Start.Erwerber(intErwerber).byDSAgesperrt = 0 And ((flag_Mehrfachauswahl = True And DaGr_Erwerber.Rows.Item(ii).Selected = True) Or (flag_Mehrfachauswahl = False And DaGr_Erwerber.Rows.Item(ii).Visible = True)) Then
+                    With Start.Erwerber(intErwerber)
+                        If Start.Erwerber(intErwerber).byDSAgesperrt = 0 Then
 
                             ' Defaults to the club's own address. A record whose place cannot be
                             ' split into postcode and town keeps these values in the catch branch
                             ' below.
-                            ds = Start.Kundendaten.Ort
+                            strOrt = Start.Kundendaten.Ort
                             PostLeitzahl = Start.Kundendaten.PLZ
                             weg = Start.Kundendaten.Weg
 
@@ -129,7 +129,7 @@ und muss dann in MS .xlsx Format gespeichert werden." & Start.lf2 &
 
                             Try
 
-                                Dim split_0 = Split(Start.Erwerber(aa).Ort, " ")
+                                Dim split_0 = Split(Start.Erwerber(intErwerber).Ort, " ")
                                 zaehler = zaehler + 1
 
                                 ' The first word of the place field must be a postcode between
@@ -138,28 +138,28 @@ und muss dann in MS .xlsx Format gespeichert werden." & Start.lf2 &
                                 ' leading zero is kept. Only the second word becomes the town, and
                                 ' a number outside the range writes no export line.
                                 If Int(split_0(0)) >= 1067 And Int(split_0(0)) <= 99998 Then
-                                    ds = split_0(1)
+                                    strOrt = split_0(1)
                                     PostLeitzahl = split_0(0)
-                                    weg = Start.Erwerber(aa).Weg
+                                    weg = Start.Erwerber(intErwerber).Weg
                                     zs = zs + 1
 
                                     ' Country is always "DE". The trailing ";" gives each data row
                                     ' one field more than the header.
-                                    Gruppendatei.WriteLine(Start.Erwerber(aa).strID_DOSB & ";" & .dtGeburt & ";" & .Titel & ";" & .Nachname & ";" & .Vorname & ";" & geschlecht & ";" & Start.strBehKl & ";" & weg & ";" & PostLeitzahl & ";" & ds & ";" & "DE" & ";" & .EMail & ";")
+                                    Gruppendatei.WriteLine(Start.Erwerber(intErwerber).strID_DOSB & ";" & .dtGeburt & ";" & .Titel & ";" & .Nachname & ";" & .Vorname & ";" & geschlecht & ";" & Start.strBehKl & ";" & weg & ";" & PostLeitzahl & ";" & strOrt & ";" & "DE" & ";" & .EMail & ";")
                                 Else
                                     zaehl_Adressfehler = zaehl_Adressfehler + 1
-                                    grDatei_Fehler.WriteLine(aa & ";" & "  " & .Nachname & "," & .Vorname & ";" & .Ort & ";" & .Land)
+                                    grDatei_Fehler.WriteLine(intErwerber & ";" & "  " & .Nachname & "," & .Vorname & ";" & .Ort & ";" & .Land)
                                 End If
                             Catch ex As Exception
                                 zs = zs + 1
-                                Gruppendatei.WriteLine(Start.Erwerber(aa).strID_DOSB & ";" & .dtGeburt & ";" & .Titel & ";" & .Nachname & ";" & .Vorname & ";" & geschlecht & ";" & Start.strBehKl & ";" & weg & ";" & PostLeitzahl & ";" & ds & ";" & "DE" & ";" & .EMail & ";")
+                                Gruppendatei.WriteLine(Start.Erwerber(intErwerber).strID_DOSB & ";" & .dtGeburt & ";" & .Titel & ";" & .Nachname & ";" & .Vorname & ";" & geschlecht & ";" & Start.strBehKl & ";" & weg & ";" & PostLeitzahl & ";" & strOrt & ";" & "DE" & ";" & .EMail & ";")
                                 zaehl_Adressfehler = zaehl_Adressfehler + 1
-                                grDatei_Fehler.WriteLine(aa & ";" & "  " & .Nachname & "," & .Vorname & ";" & .Ort & ";" & .Land)
+                                grDatei_Fehler.WriteLine(intErwerber & ";" & "  " & .Nachname & "," & .Vorname & ";" & .Ort & ";" & .Land)
                             End Try
 
                         Else
                             zaehl_Adressfehler = zaehl_Adressfehler + 1
-                            grDatei_Fehler.WriteLine(aa & ";" & "  " & .Nachname & "," & .Vorname & ";" & .Ort & ";" & .Land)
+                            grDatei_Fehler.WriteLine(intErwerber & ";" & "  " & .Nachname & "," & .Vorname & ";" & .Ort & ";" & .Land)
                         End If
 
                     End With
