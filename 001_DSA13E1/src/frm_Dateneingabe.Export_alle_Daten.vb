@@ -18,19 +18,19 @@ Partial Public Class frm_Dateneingabe
             Exit Sub
         End If
         Dim intWert, m, intZaehler As Integer
-        Dim eintrag As DialogResult
+        Dim Antwort As DialogResult
 
         intWert = DaGr_Erwerber(0, m).Value
         If DSA.flag_DSA_Modus Then
-            eintrag = MessageBox.Show(DaGr_Erwerber.Rows.GetRowCount(DataGridViewElementStates.Visible) & " Datensätze, die in der Tabelle angezeigt werden, können in eine .csv Datei exportiert werden." & lf2 _
+            Antwort = MessageBox.Show(DaGr_Erwerber.Rows.GetRowCount(DataGridViewElementStates.Visible) & " Datensätze, die in der Tabelle angezeigt werden, können in eine .csv Datei exportiert werden." & lf2 _
                       & "Hinweis:" & vbLf & "In diese Datei werden die im Moment der Erstellung tatsächliche Anzahl von DSA´s geschrieben." & lf2 _
                       & "Achtung:" & vbLf & "Diese Datei kann nicht wieder in das Programm importiert werden." & vbLf & "Sie dient nur zur individuellen externen weiteren Verarbeitung." & lf2 _
                       & "Mit dieser Datei können KEINE Urkunden beim KSB/SK bestellt werden." & vbLf & "Dies geht über die Funktion ""Status Sportabzeichen""" & lf2 _
                       & "Wählen Sie nun im nächsten Schritt den Speicherort und Dateinamen.", strPA, MessageBoxButtons.OKCancel, MessageBoxIcon.Question,
                             MessageBoxDefaultButton.Button1, 0, ProgVariablen.PfadHilfedatei, HelpNavigator.TopicId, "47")
-            If eintrag = DialogResult.Cancel Then Exit Sub
+            If Antwort = DialogResult.Cancel Then Exit Sub
         ElseIf DSA.flag_BJS_Modus Or DSA.flag_MK_Modus Then
-            eintrag = MessageBox.Show(DaGr_Erwerber.Rows.GetRowCount(DataGridViewElementStates.Visible) & " Datensätze, die in der Tabelle angezeigt werden, können in eine .csv Datei exportiert werden." & lf2 _
+            Antwort = MessageBox.Show(DaGr_Erwerber.Rows.GetRowCount(DataGridViewElementStates.Visible) & " Datensätze, die in der Tabelle angezeigt werden, können in eine .csv Datei exportiert werden." & lf2 _
                       & "Achtung:" & vbLf & "Diese Datei kann nicht wieder in das Programm importiert werden." & vbLf & "Sie dient nur zur individuellen externen weiteren Verarbeitung." & lf2 _
                       & "Wählen Sie nun im nächsten Schritt den Speicherort und Dateinamen.", strPA, MessageBoxButtons.OKCancel, MessageBoxIcon.Question,
                             MessageBoxDefaultButton.Button1, 0, ProgVariablen.PfadHilfedatei, HelpNavigator.TopicId, "47")
@@ -38,23 +38,21 @@ Partial Public Class frm_Dateneingabe
 
 
         ' In DSA mode a Cancel has already returned above; for BJS and MK it is caught here.
-        ' If no mode flag is set, no prompt appears and eintrag keeps its default None, so the
+        ' If no mode flag is set, no prompt appears and Antwort keeps its default None, so the
         ' export goes ahead. The file then holds only the metadata line, because no header or
         ' row branch matches.
-        If eintrag <> DialogResult.Cancel Then
+        If Antwort <> DialogResult.Cancel Then
             Dim Pfad As String
             Dim Datei As System.IO.StreamWriter
             Dim strAbnahme(4) As String
             Dim strGeburt, strAlter As String
             Dim strOrt As String = ""
             Dim strPLZ As String = ""
-            Dim strNummer As String = ""
             Dim strGast As String = ""
             Dim strGesperrt As String = ""
             Dim strZuweisungBestätigung As String = ""
             Dim urkunde As String = ""
             Dim Geschlecht As String = ""
-            Dim strDSA As String = ""
             Dim strBehinderung As String = ""
             Dim strUrkundegedruckt As String
             Dim strPrüfkartegedruckt As String
@@ -92,10 +90,10 @@ Partial Public Class frm_Dateneingabe
                 If .ShowDialog() = DialogResult.OK Then
                     Pfad = .FileName
 
-                    eintrag = MessageBox.Show("Daten nach:" & lf2 & .FileName & lf2 & "speichern?", "Datenexport", MessageBoxButtons.YesNo,
+                    Antwort = MessageBox.Show("Daten nach:" & lf2 & .FileName & lf2 & "speichern?", "Datenexport", MessageBoxButtons.YesNo,
                                               MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                     ' Any answer other than No continues with the export.
-                    If eintrag <> DialogResult.No Then
+                    If Antwort <> DialogResult.No Then
                         ' The array is recreated with indices 0 to 4. Only 1 to 4 are used,
                         ' one per test, and index 0 stays unused.
                         ReDim strAbnahme(4)
@@ -265,16 +263,16 @@ Partial Public Class frm_Dateneingabe
                                             byDSAs += 1
                                         End If
 
-                                        Dim newVal As Integer
+                                        Dim intPLZ As Integer
                                         ' Val reads the leading number of the place field.
                                         ' "12345 Stadt" gives 12345, so strPLZ becomes "12345"
                                         ' and the rest after those five characters, trimmed,
                                         ' becomes "Stadt". With no leading number Val returns
                                         ' 0. The postcode column then gets "0", and the whole
                                         ' text stays in the place column.
-                                        newVal = Val(.Ort)
-                                        strPLZ = CStr(newVal)
-                                        If newVal > 0 Then
+                                        intPLZ = Val(.Ort)
+                                        strPLZ = CStr(intPLZ)
+                                        If intPLZ > 0 Then
                                             strPLZ = .Ort.Substring(0, .Ort.Length - .Ort.TrimStart("0123456789".ToCharArray()).Length)
                                             strOrt = Trim(.Ort.Substring(Len(strPLZ)))
                                         Else
@@ -285,15 +283,15 @@ Partial Public Class frm_Dateneingabe
                                         ' the class text itself goes into the next column.
                                         If .byBehindert > 0 Then strBehinderung = "beh."
 
-                                        strNummer = ""
-                                        If .flag_Gast Then strNummer = "Gast"
+                                        strGast = ""
+                                        If .flag_Gast Then strGast = "Gast"
 
 
                                         ' Only code 1 is written as "M"; every other value,
                                         ' including 0, becomes "W". This text goes into the
                                         ' column headed "Geschlecht".
-                                        strDSA = "W"
-                                        If .byGeschlecht = 1 Then strDSA = "M"
+                                        Geschlecht = "W"
+                                        If .byGeschlecht = 1 Then Geschlecht = "M"
 
 
                                         strGesperrt = ""
@@ -348,7 +346,7 @@ Partial Public Class frm_Dateneingabe
                                             'Zeile2
                                             Datei.WriteLine(m + 1 & ";" & intWert & ";" & Erwerber(intWert).strID_DOSB & ";" & Erwerber(intWert).intID_DOSB & ";" &
                                                        .intStNr & ";" & .intRiege & ";" & strGesperrt & ";" & .Nachname & ";" & .Vorname & ";" & .Sparte & ";" & .dtGeburt & ";" & .intAlter & ";" &
-                                                       .AK & ";" & strNummer & ";" & strPLZ & ";" & strOrt & ";" & .Weg & ";" & .Land & ";" & .Telefon & ";" & .EMail & ";" & strDSA & ";" & byDSAs & ";" & strZuweisungBestätigung & ";" & strBehinderung & ";" &
+                                                       .AK & ";" & strGast & ";" & strPLZ & ";" & strOrt & ";" & .Weg & ";" & .Land & ";" & .Telefon & ";" & .EMail & ";" & Geschlecht & ";" & byDSAs & ";" & strZuweisungBestätigung & ";" & strBehinderung & ";" &
                                                        strBehindertenklasse(.byBehindert) & ";" & .dtSchwimmnachweis_am & ";" & .intSchwimmnachweis_bis & ";" & urkunde & ";" & .UrkNr & ";" & .letzteUrkunde & ";" & .intLetzteUrkundeJahr & ";" & .letzteUrkNr & ";" & strGruppe1 & ";" & strGruppe2 & ";" &
                                                        strUrkundegedruckt & ";" & strUrkundendatei_geschrieben & ";" & strPrüfkartegedruckt & ";" & strFamilieNr & ";" & strFamilienvorstand & ";" & strFamilieUrk & ";" &
                                                        Sportwerte(intWert).Disziplin1 & ";" & Sportwerte(intWert).Wert1 & ";" & strUrkAbk(Sportwerte(intWert).byStufe1) & ";" & Sportwerte(intWert).Prüfer1 & ";" & strAbnahme(1) & ";" & Sportwerte(intWert).AbnahmeOrt1 & ";" &
@@ -479,7 +477,7 @@ Partial Public Class frm_Dateneingabe
                                             ' from strBehindertenklasse_BJS indexed by
                                             ' byBJS_BehKl, not by byBehindert.
                                             Datei.WriteLine(m + 1 & ";" & intWert & ";" & .intStNr & ";" & .intRiege & ";" & .Nachname & ";" & .Vorname & ";" & .Sparte & ";" & .dtGeburt & ";" & .intAlter & ";" & .AK & ";" &
-                                                       strPLZ & ";" & strOrt & ";" & .Weg & ";" & .Land & ";" & .Telefon & ";" & .EMail & ";" & strDSA & ";" &
+                                                       strPLZ & ";" & strOrt & ";" & .Weg & ";" & .Land & ";" & .Telefon & ";" & .EMail & ";" & Geschlecht & ";" &
                                                        strBehinderung & ";" & strBehindertenklasse_BJS(.byBJS_BehKl) & ";" & strGruppe1 & ";" & strGruppe2 & ";" & int_BJS_GesamtPunkte(intWert) & ";" &
                                                        strBJS_PunkteLaufen_Pkte(1) & ";" & strBJS_PunkteLaufen_Zeit(1) & ";" & strBJS_PunkteLaufen_Pkte(2) & ";" & strBJS_PunkteLaufen_Zeit(2) & ";" & strBJS_PunkteLaufen_Pkte(3) & ";" & strBJS_PunkteLaufen_Zeit(3) & ";" & strBJS_PunkteLaufen_Pkte(4) & ";" & strBJS_PunkteLaufen_Zeit(4) & ";" & strBJS_PunkteLaufen_Pkte(5) & ";" & strBJS_PunkteLaufen_Zeit(5) & ";" & strBJS_PunkteLaufen_Pkte(6) & ";" & strBJS_PunkteLaufen_Zeit(6) & ";" &
                                                        strBJS_PunkteLaufen_Pkte(7) & ";" & strBJS_PunkteLaufen_Zeit(7) & ";" & strBJS_PunkteLaufen_Pkte(8) & ";" & strBJS_PunkteLaufen_Zeit(8) & ";" & strBJS_PunkteLaufen_Pkte(9) & ";" & strBJS_PunkteLaufen_Zeit(9) & ";" & strBJS_PunkteLaufen_Pkte(10) & ";" & strBJS_PunkteLaufen_Zeit(10) & ";" &
@@ -624,7 +622,7 @@ Partial Public Class frm_Dateneingabe
                                             ' strBehindertenklasse(.byBehindert). The total is
                                             ' still read from int_BJS_GesamtPunkte.
                                             Datei.WriteLine(m + 1 & ";" & intWert & ";" & .intStNr & ";" & .intRiege & ";" & .Nachname & ";" & .Vorname & ";" & .Sparte & ";" & .dtGeburt & ";" & .intAlter & ";" & .AK & ";" &
-                                                       strPLZ & ";" & strOrt & ";" & .Weg & ";" & .Land & ";" & .Telefon & ";" & .EMail & ";" & strDSA & ";" &
+                                                       strPLZ & ";" & strOrt & ";" & .Weg & ";" & .Land & ";" & .Telefon & ";" & .EMail & ";" & Geschlecht & ";" &
                                                        strBehinderung & ";" & strBehindertenklasse(.byBehindert) & ";" & strGruppe1 & ";" & strGruppe2 & ";" & int_BJS_GesamtPunkte(intWert) & ";" &
                                                        strMK_PunkteLaufen_Pkte(1) & ";" & strMK_PunkteLaufen_Zeit(1) & ";" & strMK_PunkteLaufen_Pkte(2) & ";" & strMK_PunkteLaufen_Zeit(2) & ";" & strMK_PunkteLaufen_Pkte(3) & ";" & strMK_PunkteLaufen_Zeit(3) & ";" & strMK_PunkteLaufen_Pkte(4) & ";" & strMK_PunkteLaufen_Zeit(4) & ";" & strMK_PunkteLaufen_Pkte(5) & ";" & strMK_PunkteLaufen_Zeit(5) & ";" & strMK_PunkteLaufen_Pkte(6) & ";" & strMK_PunkteLaufen_Zeit(6) & ";" &
                                                        strMK_PunkteLaufen_Pkte(7) & ";" & strMK_PunkteLaufen_Zeit(7) & ";" & strMK_PunkteLaufen_Pkte(8) & ";" & strMK_PunkteLaufen_Zeit(8) & ";" & strMK_PunkteLaufen_Pkte(9) & ";" & strMK_PunkteLaufen_Zeit(9) & ";" & strMK_PunkteLaufen_Pkte(10) & ";" & strMK_PunkteLaufen_Zeit(10) & ";" &
