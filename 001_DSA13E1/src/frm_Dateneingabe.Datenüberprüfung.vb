@@ -21,7 +21,7 @@ Partial Public Class frm_Dateneingabe
         strPruef(3) = "auf Familienvertreter prüfen" & vbLf & vbLf
         strPruef(4) = "verschiedene Prüfungen" & vbLf & vbLf
 
-        Dim i, k, c, z, iPEr, pk As Integer
+        Dim i, k, c, z, iPEr, anzahl_Alter As Integer
         Dim IndexNr1, IndexNr2, IndexNr3, IndexNr4, iX1, iX2, anzahl, iAlter, dsa_ak_s As Integer
         Dim flag_Prüf1, flag_Familienvertreter_gefunden As Boolean
         Dim nrFamVertreter As List(Of Byte)
@@ -278,7 +278,7 @@ Partial Public Class frm_Dateneingabe
 
         Application.DoEvents()
 
-        Dim inpr As Integer
+        Dim intIndexNrAlt As Integer
         anzahl = 0
         ProgBar1.Maximum = DSA.maxDimDaten
         For i = 0 To DSA.maxDimDaten
@@ -320,7 +320,7 @@ Partial Public Class frm_Dateneingabe
 
                     ' Keeps the index from before the lookup, so the protocol can show old and new
                     ' values.
-                    inpr = Sportwerte(i).intDisziplinNr1
+                    intIndexNrAlt = Sportwerte(i).intDisziplinNr1
 
                     ClassDSA.IndexNr_suchen_für_Disziplin(Sportwerte(i).Disziplin1, Sportwerte(i).intDisziplinNr1, 1, i)
 
@@ -328,7 +328,7 @@ Partial Public Class frm_Dateneingabe
                     ' only together with that line.
                     If flag_Programmierfunktion_eingeschaltet And flag_Meldung_ausgeben Then
                         anzahl += 1
-                        streamWriter1.WriteLine("DS Nr. " & i & " " & Sportwerte(i).Disziplin1 & "  Index berichtigt von " & inpr & " auf " & Sportwerte(i).intDisziplinNr1)
+                        streamWriter1.WriteLine("DS Nr. " & i & " " & Sportwerte(i).Disziplin1 & "  Index berichtigt von " & intIndexNrAlt & " auf " & Sportwerte(i).intDisziplinNr1)
                         streamWriter1.WriteLine()
                     End If
 
@@ -364,12 +364,12 @@ Partial Public Class frm_Dateneingabe
                         streamWriter1.WriteLine()
                     End If
 
-                    inpr = Sportwerte(i).intDisziplinNr2
+                    intIndexNrAlt = Sportwerte(i).intDisziplinNr2
                     ClassDSA.IndexNr_suchen_für_Disziplin(Sportwerte(i).Disziplin2, Sportwerte(i).intDisziplinNr2, 2, i)
 
                     If flag_Programmierfunktion_eingeschaltet And flag_Meldung_ausgeben Then
                         anzahl += 1
-                        streamWriter1.WriteLine("DS Nr. " & i & " " & Sportwerte(i).Disziplin2 & "  Index berichtigt von " & inpr & " auf " & Sportwerte(i).intDisziplinNr2)
+                        streamWriter1.WriteLine("DS Nr. " & i & " " & Sportwerte(i).Disziplin2 & "  Index berichtigt von " & intIndexNrAlt & " auf " & Sportwerte(i).intDisziplinNr2)
                         streamWriter1.WriteLine()
                     End If
                     IndexNr2 = Sportwerte(i).intDisziplinNr2
@@ -402,11 +402,11 @@ Partial Public Class frm_Dateneingabe
                     ' discipline.
                     flag_Meldung_ausgeben = False
 
-                    inpr = Sportwerte(i).intDisziplinNr3
+                    intIndexNrAlt = Sportwerte(i).intDisziplinNr3
                     ClassDSA.IndexNr_suchen_für_Disziplin(Sportwerte(i).Disziplin3, Sportwerte(i).intDisziplinNr3, 3, i)
                     If flag_Programmierfunktion_eingeschaltet And flag_Meldung_ausgeben Then
                         anzahl += 1
-                        streamWriter1.WriteLine("DS Nr. " & i & " " & Sportwerte(i).Disziplin3 & "  Index berichtigt von " & inpr & " auf " & Sportwerte(i).intDisziplinNr3)
+                        streamWriter1.WriteLine("DS Nr. " & i & " " & Sportwerte(i).Disziplin3 & "  Index berichtigt von " & intIndexNrAlt & " auf " & Sportwerte(i).intDisziplinNr3)
                         streamWriter1.WriteLine()
 
                     End If
@@ -438,11 +438,11 @@ Partial Public Class frm_Dateneingabe
                     End If
 
                     flag_Meldung_ausgeben = False
-                    inpr = Sportwerte(i).intDisziplinNr4
+                    intIndexNrAlt = Sportwerte(i).intDisziplinNr4
                     ClassDSA.IndexNr_suchen_für_Disziplin(Sportwerte(i).Disziplin4, Sportwerte(i).intDisziplinNr4, 4, i)
                     If flag_Programmierfunktion_eingeschaltet And flag_Meldung_ausgeben Then
                         anzahl += 1
-                        streamWriter1.WriteLine("DS Nr. " & i & " " & Sportwerte(i).Disziplin4 & "  Index berichtigt von " & inpr & " auf " & Sportwerte(i).intDisziplinNr4)
+                        streamWriter1.WriteLine("DS Nr. " & i & " " & Sportwerte(i).Disziplin4 & "  Index berichtigt von " & intIndexNrAlt & " auf " & Sportwerte(i).intDisziplinNr4)
 
                     End If
 
@@ -611,16 +611,16 @@ Partial Public Class frm_Dateneingabe
 
                         .byAK = ClassDSA.ByAK_feststellen(.intAlter)
                         .AK = ClassDSA.StrAK_feststellen(.byAK, .byGeschlecht)
-                        ' Age corrections are counted in pk, not anzahl, and reported separately
-                        ' in the final message.
+                        ' Age corrections are counted in anzahl_Alter, not anzahl, and reported
+                        ' separately in the final message.
                         If iAlter <> .intAlter Then
-                            pk += 1
+                            anzahl_Alter += 1
                             streamWriter1.WriteLine("    DS " & i & " Alter falsch:  " & iAlter & "  richtig: " & .intAlter & "   " & .Nachname & ", " & .Vorname)
                         End If
                         ' Ages outside 6 to 100 are only reported, not changed. Usually the birth
                         ' date is wrong.
                         If Erwerber(i).intAlter < 6 Or Erwerber(i).intAlter > 100 Then
-                            pk += 1
+                            anzahl_Alter += 1
                             streamWriter1.WriteLine("    DS " & i & " Alter prüfen:  " & .intAlter & "  bei " & .Nachname & ", " & .Vorname)
                             streamWriter1.WriteLine("eventuell falsches Geburtsdatum " & .dtGeburt)
                         End If
@@ -864,12 +864,12 @@ Partial Public Class frm_Dateneingabe
             streamWriter1.Close()
         End Try
 
-        ' The heading is always built, but the message is shown only when pk or anzahl is above
-        ' zero.
+        ' The heading is always built, but the message is shown only when anzahl_Alter or
+        ' anzahl is above zero.
         strMeldung = "Bei weiteren Prüfungen wurden Unregelmäßigkeiten festgestellt." & lf2
-        If pk > 0 Then strMeldung &= lf2 & pk & " AK, Alter falsch. Bitte prüfen" & lf2
+        If anzahl_Alter > 0 Then strMeldung &= lf2 & anzahl_Alter & " AK, Alter falsch. Bitte prüfen" & lf2
         If anzahl > 0 Then strMeldung &= lf2 & anzahl & " weitere Unstimmigkeiten oder Berichtigungen. Bitte prüfen."
-        If anzahl > 0 Or pk > 0 Then
+        If anzahl > 0 Or anzahl_Alter > 0 Then
             If MessageBox.Show(strMeldung & lf2 & "Liste anzeigen?", "Datenüberprüfung",
                                     MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
 
