@@ -115,9 +115,9 @@ Partial Public Class frm_Dateneingabe
         Dim ziel As New Rectangle(-10, -10, 215, 305)
         ' The folder path is joined without a separator, so PfadFormulare has to end with one. A
         ' missing file makes Image.FromFile throw.
-        Dim da As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Gutachten_Behindert.jpg")
-        e.Graphics.DrawImage(da, ziel)
-        da.Dispose()
+        Dim bild As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Gutachten_Behindert.jpg")
+        e.Graphics.DrawImage(bild, ziel)
+        bild.Dispose()
 
         With Erwerber(DS)
             e.Graphics.DrawString(Kundendaten.Organisation, pr.Font9, pr.FColor, 10, 5)
@@ -303,10 +303,10 @@ Partial Public Class frm_Dateneingabe
                         End If
                         If Erwerber(i).flag_Fotosperre = True Then
                             ' Fotosperre einsetzen
-                            Dim da As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Fotoverbot.png")
+                            Dim bild As Image = Image.FromFile(ProgVariablen.PfadFormulare & "Fotoverbot.png")
                             Dim ziel As New Rectangle(PX + 50, PY + 2, 6, 6)
-                            e.Graphics.DrawImage(da, ziel)
-                            da.Dispose()
+                            e.Graphics.DrawImage(bild, ziel)
+                            bild.Dispose()
                         End If
 
                         e.Graphics.DrawString(.Nachname & ", " & .Vorname, pr.Font8, pr.FColor, PX + 2, PY + 2)
