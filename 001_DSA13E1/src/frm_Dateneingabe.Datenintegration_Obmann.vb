@@ -75,10 +75,10 @@ Partial Public Class frm_Dateneingabe
         ' Version Prüfen
         Dim VersionDatensicherung As String = ""
         If File.Exists(Auswahl & "Version.txt") Then
-            Dim v1 As StreamReader
-            v1 = My.Computer.FileSystem.OpenTextFileReader(Auswahl & "Version.txt")
-            VersionDatensicherung = v1.ReadLine()
-            v1.Close()
+            Dim objReader As StreamReader
+            objReader = My.Computer.FileSystem.OpenTextFileReader(Auswahl & "Version.txt")
+            VersionDatensicherung = objReader.ReadLine()
+            objReader.Close()
             Dim VersionProgramm1() As String = Split(VersionDatensicherung, ".")
             Dim VersionProgramm2() As String = Split(Start.strVersion, ".")
             If VersionProgramm1(0) + VersionProgramm1(1) <> VersionProgramm2(0) + VersionProgramm2(1) Then
