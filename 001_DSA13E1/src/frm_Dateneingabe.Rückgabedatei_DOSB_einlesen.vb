@@ -452,14 +452,14 @@ Partial Public Class frm_Dateneingabe
 
                                     Leser_AnzahlDSA.Close()
                                     Leser_AnzahlDSA.Dispose()
-                                    Dim ScHr As StreamReader = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "alt.txt", System.Text.Encoding.Default)
+                                    Dim objReader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "alt.txt", System.Text.Encoding.Default)
                                     Try
                                         Do
-                                            If ScHr.EndOfStream Then Exit Do
-                                            ZeileLesen = ScHr.ReadLine
-                                            strzeile = ScHr.ReadLine
-                                            strzeile = ScHr.ReadLine
-                                            strzeile = ScHr.ReadLine
+                                            If objReader.EndOfStream Then Exit Do
+                                            ZeileLesen = objReader.ReadLine
+                                            strzeile = objReader.ReadLine
+                                            strzeile = objReader.ReadLine
+                                            strzeile = objReader.ReadLine
                                             If strzeile.Contains("keine Daten") Then Continue Do
                                             zeileAnzahlalt = ZeileLesen
                                             Exit Do
@@ -470,18 +470,18 @@ Partial Public Class frm_Dateneingabe
                                         sw_AdressCheck.WriteLine("Fehler beim Einlesen der Rückgabedatei im Datensatz: " & DS)
                                         sw_AdressCheck.WriteLine(ErgebnisZeile)
                                         sw_AdressCheck.WriteLine()
-                                        ScHr.Close()
+                                        objReader.Close()
                                         ' A read or conversion error ends the scan for this
                                         ' record only. Calling Close on an already closed
                                         ' StreamReader has no effect, so the repeated Close
                                         ' calls are harmless.
                                         GoTo Abbruch_lesen
                                     Finally
-                                        ScHr.Close()
+                                        objReader.Close()
                                     End Try
 Abbruch_lesen:
-                                    ScHr.Close()
-                                    ScHr.Dispose()
+                                    objReader.Close()
+                                    objReader.Dispose()
 
                                 End If
                                 FileClose()
@@ -526,7 +526,7 @@ Abbruch_lesen:
                                     End Select
 
                                     If neueAnzahl > byDSAs_Programm Then
-                                        Dim byTart As Byte
+                                        Dim byStufe As Byte
                                         ' The user is asked only once per import, and the
                                         ' answer applies to every later record with a higher
                                         ' DOSB count. aendern_SA starts False.
@@ -548,11 +548,11 @@ Abbruch_lesen:
                                             'dass der DOSB einen falschen Datensatz übermittelt.
 
                                             If teile(6) = "Bronze" Then
-                                                byTart = 1
+                                                byStufe = 1
                                             ElseIf teile(6) = "Silber" Then
-                                                byTart = 2
+                                                byStufe = 2
                                             ElseIf teile(6) = "Gold" Then
-                                                byTart = 3
+                                                byStufe = 3
                                             End If
                                             ' intAlter is an integer, so exactly one of the two
                                             ' branches, over 17 or under 18, runs for a record.
@@ -565,7 +565,7 @@ Abbruch_lesen:
                                                     ' the DOSB count.
                                                     If anzDSAalt = 0 Then
                                                         Erwerber(DS).intLetzteUrkundeJahr = DSA.akt_Jahr - 1
-                                                        ClassDSA.Erstbefüllung_Historie_erstellen(DS, neueAnzahl, byTart, aendern_SA)
+                                                        ClassDSA.Erstbefüllung_Historie_erstellen(DS, neueAnzahl, byStufe, aendern_SA)
                                                         anzDSAalt = Erwerber(DS).intLetzteUrkundeJahr = DSA.akt_Jahr - 1
                                                     End If
                                                     ' Rebuild: the 4-line blocks that
@@ -575,28 +575,28 @@ Abbruch_lesen:
                                                     ' snapshot are then appended, and the result
                                                     ' replaces DS_n.txt.
                                                     If anzDSAalt > 0 Then
-                                                        ClassDSA.Erstbefüllung_Historie_erstellen(DS, neueAnzahl, byTart, aendern_SA)
+                                                        ClassDSA.Erstbefüllung_Historie_erstellen(DS, neueAnzahl, byStufe, aendern_SA)
                                                         FileClose()
-                                                        Dim ScHr As StreamReader = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & ".txt", System.Text.Encoding.Default)
-                                                        Do While ScHr.EndOfStream = False
-                                                            ZeileLesen = ScHr.ReadLine
+                                                        Dim objReader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & ".txt", System.Text.Encoding.Default)
+                                                        Do While objReader.EndOfStream = False
+                                                            ZeileLesen = objReader.ReadLine
                                                             If ZeileLesen = zeileAnzahlalt Then Exit Do
 
                                                             ListesaNeu.Add(ZeileLesen)
-                                                            strzeile = ScHr.ReadLine
+                                                            strzeile = objReader.ReadLine
                                                             ListesaNeu.Add(strzeile)
-                                                            strzeile = ScHr.ReadLine
+                                                            strzeile = objReader.ReadLine
                                                             ListesaNeu.Add(strzeile)
-                                                            strzeile = ScHr.ReadLine
+                                                            strzeile = objReader.ReadLine
                                                             ListesaNeu.Add(strzeile)
                                                         Loop
-                                                        ScHr.Close()
+                                                        objReader.Close()
 
-                                                        Dim sswAa As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", False, System.Text.Encoding.Default)
+                                                        Dim objWriter As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", False, System.Text.Encoding.Default)
                                                         For Each z As String In ListesaNeu
-                                                            sswAa.WriteLine(z)
+                                                            objWriter.WriteLine(z)
                                                         Next
-                                                        sswAa.Close()
+                                                        objWriter.Close()
 
                                                         Dim datAlt As StreamReader
                                                         datAlt = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "alt.txt", System.Text.Encoding.Default)
@@ -648,11 +648,11 @@ Abbruch_lesen:
                                                         Loop
                                                         datAlt.Close()
 
-                                                        sswAa = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", True, System.Text.Encoding.Default)
+                                                        objWriter = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", True, System.Text.Encoding.Default)
                                                         For Each z As String In ListesaAlt
-                                                            sswAa.WriteLine(z)
+                                                            objWriter.WriteLine(z)
                                                         Next
-                                                        sswAa.Close()
+                                                        objWriter.Close()
 
                                                         FileClose()
 
@@ -674,31 +674,31 @@ Abbruch_lesen:
                                                 If byDSAs_Programm < neueAnzahl Then
                                                     If anzDSAalt = 0 Then
                                                         Erwerber(DS).intLetzteUrkundeJahr = DSA.akt_Jahr - 1
-                                                        ClassDSA.Erstbefüllung_Historie_erstellen(DS, neueAnzahl, byTart, aendern_SA)
+                                                        ClassDSA.Erstbefüllung_Historie_erstellen(DS, neueAnzahl, byStufe, aendern_SA)
                                                         anzDSAalt = Erwerber(DS).intLetzteUrkundeJahr = DSA.akt_Jahr - 1
                                                     End If
                                                     If anzDSAalt > 0 Then
-                                                        ClassDSA.Erstbefüllung_Historie_erstellen(DS, neueAnzahl, byTart, aendern_SA)
+                                                        ClassDSA.Erstbefüllung_Historie_erstellen(DS, neueAnzahl, byStufe, aendern_SA)
                                                         FileClose()
-                                                        Dim ScHr As StreamReader = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & ".txt", System.Text.Encoding.Default)
-                                                        Do While ScHr.EndOfStream = False
-                                                            ZeileLesen = ScHr.ReadLine
+                                                        Dim objReader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & ".txt", System.Text.Encoding.Default)
+                                                        Do While objReader.EndOfStream = False
+                                                            ZeileLesen = objReader.ReadLine
                                                             If ZeileLesen = zeileAnzahlalt Then Exit Do
                                                             ListesaNeu.Add(ZeileLesen)
-                                                            strzeile = ScHr.ReadLine
+                                                            strzeile = objReader.ReadLine
                                                             ListesaNeu.Add(strzeile)
-                                                            strzeile = ScHr.ReadLine
+                                                            strzeile = objReader.ReadLine
                                                             ListesaNeu.Add(strzeile)
-                                                            strzeile = ScHr.ReadLine
+                                                            strzeile = objReader.ReadLine
                                                             ListesaNeu.Add(strzeile)
                                                         Loop
-                                                        ScHr.Close()
+                                                        objReader.Close()
 
-                                                        Dim sswAa As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", False, System.Text.Encoding.Default)
+                                                        Dim objWriter As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", False, System.Text.Encoding.Default)
                                                         For Each z As String In ListesaNeu
-                                                            sswAa.WriteLine(z)
+                                                            objWriter.WriteLine(z)
                                                         Next
-                                                        sswAa.Close()
+                                                        objWriter.Close()
 
                                                         Dim datAlt As StreamReader
                                                         datAlt = My.Computer.FileSystem.OpenTextFileReader(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "alt.txt", System.Text.Encoding.Default)
@@ -745,11 +745,11 @@ Abbruch_lesen:
                                                         Loop
                                                         datAlt.Close()
 
-                                                        sswAa = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", True, System.Text.Encoding.Default)
+                                                        objWriter = My.Computer.FileSystem.OpenTextFileWriter(ProgVariablen.PfadHistorie & "" & "DS_" & DS & "neu.txt", True, System.Text.Encoding.Default)
                                                         For Each z As String In ListesaAlt
-                                                            sswAa.WriteLine(z)
+                                                            objWriter.WriteLine(z)
                                                         Next
-                                                        sswAa.Close()
+                                                        objWriter.Close()
 
                                                         FileClose()
 
