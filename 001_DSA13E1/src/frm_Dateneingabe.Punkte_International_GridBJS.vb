@@ -310,9 +310,9 @@ Partial Public Class frm_Dateneingabe
                 dPunkte = Faktor(GS) * ((dZiel - (dWert + Verzögerung_Sekunden)) ^ Exponent(GS))
             Else
                 ' v3.01 Bug: Wurfweiten Ergebnis (Weitsprung) wird nicht erkannt, m hinter Zahl steht, z.B. 1,30m.
-                Dim meters As Long = InStr(Ergebnis, "m")
-                If meters Then
-                    dWeite = Ergebnis.Substring(0, meters - 1)   ' neu 3.01
+                Dim lngMtr_Position As Long = InStr(Ergebnis, "m")
+                If lngMtr_Position Then
+                    dWeite = Ergebnis.Substring(0, lngMtr_Position - 1)   ' neu 3.01
                 End If
 
                 If Wettbewerb = "Standweitsprung" Then
@@ -587,9 +587,9 @@ Partial Public Class frm_Dateneingabe
                     Erwerber(DS).byBJS_Urkunde = 1   ' kein Urkundenanspruch
                 End If
 
-                Dim dZeile As Double = Val(DaGr_BJS.Item("xPlatz", zeile).Value)
+                Dim dPlatz As Double = Val(DaGr_BJS.Item("xPlatz", zeile).Value)
                 ' Only placed rows 1 to 3 that have points are marked as scored.
-                If dZeile = 1 Or dZeile = 2 Or dZeile = 3 Then
+                If dPlatz = 1 Or dPlatz = 2 Or dPlatz = 3 Then
                     If intPunkteMK(zeile + 1, DS) > 0 Then
                         byGewertet(zeile + 1, DS) = 1
                     End If
