@@ -541,11 +541,11 @@ Partial Public Class frm_Dateneingabe
 
         ' The bound is inclusive. ToShortDateString follows the current culture, so the literal
         ' matches an unset date only with a dd.MM.yyyy format.
-        For pr As Integer = 0 To DSA.maxDimDaten
-            If dtUrkDat = Erwerber(pr).dtUrkundendatei_geschrieben Then
-                If Erwerber(pr).dtUrkundegedruckt.ToShortDateString = "01.01.0001" Then
-                    OutputFile.WriteLine("Urkunde bereits gedruckt: " & pr & "  " & Erwerber(pr).Nachname & ", " &
-                                         Erwerber(pr).Vorname)
+        For i As Integer = 0 To DSA.maxDimDaten
+            If dtUrkDat = Erwerber(i).dtUrkundendatei_geschrieben Then
+                If Erwerber(i).dtUrkundegedruckt.ToShortDateString = "01.01.0001" Then
+                    OutputFile.WriteLine("Urkunde bereits gedruckt: " & i & "  " & Erwerber(i).Nachname & ", " &
+                                         Erwerber(i).Vorname)
                     blnfound = True
                 End If
             End If
