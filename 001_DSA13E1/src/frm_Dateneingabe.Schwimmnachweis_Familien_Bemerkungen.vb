@@ -300,7 +300,7 @@ Partial Class frm_Dateneingabe
     ''' </summary>
     Private Sub Bemerkungenlöschen(ByVal Index As Byte, ByVal Bemerkung As String)
         Dim y As Integer
-        Dim Search_ds As Integer
+        Dim intAnzahl_gelöscht As Integer
         With DaGr_Erwerber
             For i As Integer = 0 To .RowCount - 1
                 If .Rows(i).Visible Then
@@ -309,31 +309,31 @@ Partial Class frm_Dateneingabe
                         Case 1 'löschen
                             Erwerber(y).Bemerkung = ""
                             ' Every visible row is counted, even if its remark was already empty.
-                            Search_ds += 1
+                            intAnzahl_gelöscht += 1
                         Case 2 'String löschen
                             If Erwerber(y).Bemerkung.Contains(Bemerkung) Then
                                 Erwerber(y).Bemerkung = ""
-                                Search_ds += 1
+                                intAnzahl_gelöscht += 1
                             End If
                         Case 3 'Systembemerkung löschen
                             If Erwerber(y).Bemerkung.Contains("*") Then
                                 Erwerber(y).Bemerkung = ""
-                                Search_ds += 1
+                                intAnzahl_gelöscht += 1
                             End If
                         Case 4 'interne Bemerkung löschen
                             If Erwerber(y).Bemerkung_intern <> "" Then
                                 Erwerber(y).Bemerkung_intern = ""
-                                Search_ds += 1
+                                intAnzahl_gelöscht += 1
                             End If
                     End Select
                 End If
             Next
         End With
         ' Data are saved only if something was cleared. It is then reloaded and the grid is reset.
-        If Search_ds = 0 Then
-            MsgBox(Search_ds & "  es wurde keine Bemerkungen gelöscht.", MsgBoxStyle.Information, strPI)
+        If intAnzahl_gelöscht = 0 Then
+            MsgBox(intAnzahl_gelöscht & "  es wurde keine Bemerkungen gelöscht.", MsgBoxStyle.Information, strPI)
         Else
-            MsgBox("es wurden  " & Search_ds & "  Bemerkungen gelöscht.", MsgBoxStyle.Information, strPI)
+            MsgBox("es wurden  " & intAnzahl_gelöscht & "  Bemerkungen gelöscht.", MsgBoxStyle.Information, strPI)
             ClassDSA.Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
             ClassDSA.Erwerber_einlesen(ProgVariablen.PfadDSA_Jahr)
             btn_Reset_Grid_Erwerber.PerformClick()
@@ -352,9 +352,9 @@ Partial Class frm_Dateneingabe
             Case DialogResult.No
                 Exit Sub
             Case Else
-                Dim sC As String = InputBox("Geben Sie eine Zeichenfolge ein ")
+                Dim strZeichenfolge As String = InputBox("Geben Sie eine Zeichenfolge ein ")
                 ' Empty input, which is also what Cancel returns, deletes nothing.
-                If sC <> "" Then Bemerkungenlöschen(2, sC)
+                If strZeichenfolge <> "" Then Bemerkungenlöschen(2, strZeichenfolge)
         End Select
     End Sub
     Private Sub SystembemerkungenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SystembemerkungenToolStripMenuItem.Click
