@@ -31,11 +31,11 @@ Partial Public Class frm_Dateneingabe
             End If
         End With
 
-        Dim strD As DialogResult = MessageBox.Show("Daten aus:" & lf2 & strPfadS & lf2 & "einlesen?", strPI,
+        Dim Antwort As DialogResult = MessageBox.Show("Daten aus:" & lf2 & strPfadS & lf2 & "einlesen?", strPI,
                                              MessageBoxButtons.YesNo,
                                              MessageBoxIcon.Question,
                                              MessageBoxDefaultButton.Button2)
-        If strD = DialogResult.No Then Exit Sub
+        If Antwort = DialogResult.No Then Exit Sub
 
         ' Current data are written to disk before the import changes anything in memory.
         ClassDSA.Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)
@@ -135,13 +135,13 @@ Partial Public Class frm_Dateneingabe
                         If .Nachname <> "|" Then ' "|" = Kennzeichen, dass der Platz noch nicht gefüllt wurde
                             ' Vergleich nur mit nicht leerem Feldinhalt
                             intTempDS = DS
-                            Dim stg As String
-                            stg = "W"
-                            If .byGeschlecht = 1 Then stg = "M"
+                            Dim strGeschlecht As String
+                            strGeschlecht = "W"
+                            If .byGeschlecht = 1 Then strGeschlecht = "M"
                             ' Stored records give only "M" or "W", so a file row with any other
                             ' sex value in column 16 never matches and is added again.
                             Dim tempID As String = Erwerber(DS).intID_DOSB & Erwerber(DS).Vorname & Erwerber(DS).Nachname &
-                                Erwerber(DS).dtGeburt & stg
+                                Erwerber(DS).dtGeburt & strGeschlecht
                             If strImportID = tempID Then
                                 ' True here means the record already exists. The next loop adds
                                 ' the row only when this stays False.
@@ -344,11 +344,11 @@ Partial Public Class frm_Dateneingabe
             End If
         End With
 
-        Dim strD As DialogResult = MessageBox.Show("Daten aus:" & lf2 & strPfadS & lf2 & "einlesen?", "Datenimport",
+        Dim Antwort As DialogResult = MessageBox.Show("Daten aus:" & lf2 & strPfadS & lf2 & "einlesen?", "Datenimport",
                                              MessageBoxButtons.YesNo,
                                              MessageBoxIcon.Question,
                                              MessageBoxDefaultButton.Button2)
-        If strD = DialogResult.No Then Exit Sub
+        If Antwort = DialogResult.No Then Exit Sub
 
         Dim objReader As StreamReader
         Dim intAnzZeilen As Integer
