@@ -10,9 +10,9 @@ Partial Public Class frm_Dateneingabe
         Dim Nachricht As String
         Dim Antwort1, Antwort4 As DialogResult
         Dim Antwort3 As MsgBoxResult
-        Dim DiszNr, I, k, n, zz, b, Z, aktDS, Ergebnis, Jahr, pr, bz As Integer
+        Dim DiszNr, I, k, n, zz, b, Z, aktDS, Ergebnis, Jahr, AnzahlneueDS, bz As Integer
         Dim byStufe As Byte
-        Dim Bemerkung As Byte
+        Dim byGeschlecht As Byte
         Dim strPrüfer, AktDatum, strOrt, strdisziplin, strGeburt, strWert As String
         Dim flag_Gefunden, flag_Disziplin_erfüllt, flag_neueDS, z_doppeltDS As Boolean
         Dim str1() As String         'StringArray für Verarbeitung ausgelesener Zeilenwerte
@@ -83,7 +83,7 @@ Partial Public Class frm_Dateneingabe
         Protokolldatei_neueDS = Nothing
         prtNeue_DS = ProgVariablen.PfadDaten & "Protokoll DSA_App neue DS.txt"
         ' These counters live outside this method and are reset for each run. The local counters
-        ' Ergebnis, I, Z and pr start at 0.
+        ' Ergebnis, I, Z and AnzahlneueDS start at 0.
         lgNeu = 0
         lgneueDisziplinen = 0 'Anzahl neu aufgenommener Disziplinen
 
@@ -136,15 +136,15 @@ Partial Public Class frm_Dateneingabe
                             z_doppeltDS = True
                             For n = 0 To DSA.maxDimDaten
                                 With Erwerber(n)
-                                    Bemerkung = 0
+                                    byGeschlecht = 0
                                     If UCase(str1(9)) = "M" Then
-                                        Bemerkung = 1
+                                        byGeschlecht = 1
                                     End If
                                     ' A person counts as existing only if surname, first name,
                                     ' birth date and gender code (1 for "M", else 0) all match.
                                     ' The stored birth date is compared as text against the CSV
                                     ' text, so a different date format means no match.
-                                    If .Nachname & .Vorname & .dtGeburt & .byGeschlecht = str1(6) & str1(7) & str1(8) & Bemerkung Then
+                                    If .Nachname & .Vorname & .dtGeburt & .byGeschlecht = str1(6) & str1(7) & str1(8) & byGeschlecht Then
                                         Beep()
                                         ' The default button is No. No reuses record n and stores
                                         ' the mapping. Yes keeps searching, and unless a later
@@ -191,7 +191,7 @@ Partial Public Class frm_Dateneingabe
                                             ' incremented.
                                             Bezahltliste(bz) = str1(0) & "-" & zz
                                             .byaktiv = 1
-                                            pr = pr + 1
+                                            AnzahlneueDS = AnzahlneueDS + 1
                                             bz = bz + 1
                                             aktDS = zz
 
@@ -638,10 +638,10 @@ Partial Public Class frm_Dateneingabe
         ClassDSA.Sportwerte_einlesen(ProgVariablen.PfadDSA_Jahr)           'Sportwertedatei einlesen...
         ClassDSA.Erwerber_speichern(ProgVariablen.PfadDSA_Jahr)            'Erwerberdatei speichern...
         ClassDSA.Erwerber_einlesen(ProgVariablen.PfadDSA_Jahr)             'Erwerberdatei einlesen...
-        ' pr counts only records created in this run. When none were created, the new-record log
+        ' AnzahlneueDS counts only records created in this run. When none were created, the new-record log
         ' is deleted.
-        If pr > 0 Then
-            Antwort4 = MessageBox.Show("Es sind " & pr & " neue Erwerber/innen übernommen worden" & lf2 &
+        If AnzahlneueDS > 0 Then
+            Antwort4 = MessageBox.Show("Es sind " & AnzahlneueDS & " neue Erwerber/innen übernommen worden" & lf2 &
                                        "Diese müssen noch bearbeitet werden." & lf2 & "Protokoll anzeigen?",
                                        AktDatum, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
             If Antwort4 = System.Windows.Forms.DialogResult.Yes Then
