@@ -259,12 +259,12 @@ Partial Public Class frm_Dateneingabe
         If textformat = "" Or textformat = "#" Or textformat = "##" Then
             ' CInt throws if Wert or zwstrWerte is not an integer, so callers must pass masked,
             ' numeric text.
-            Dim tonumber As Integer = CInt(Wert)
+            Dim intWert As Integer = CInt(Wert)
             Dim Vergleichswert As Integer = CInt(zwstrWerte)
             If strOperator = ">" Then
-                If tonumber <= Vergleichswert Then FuncWert_schlechter_prüfen = True
+                If intWert <= Vergleichswert Then FuncWert_schlechter_prüfen = True
             ElseIf strOperator = "<" Then
-                If tonumber >= Vergleichswert Then FuncWert_schlechter_prüfen = True
+                If intWert >= Vergleichswert Then FuncWert_schlechter_prüfen = True
             End If
         ElseIf strOperator = ">" Then
             If Wert <= zwstrWerte Then FuncWert_schlechter_prüfen = True
