@@ -176,7 +176,7 @@ Partial Public Class frm_Dateneingabe
                                             ' character 7 onward of the birth date, which assumes
                                             ' the form dd.mm.yyyy. A birth year 40 years before
                                             ' akt_Jahr gives intAlter 40, whatever the birthday.
-                                            .intAlter = CInt(CStr(DSA.akt_Jahr - CInt(str1(8).Substring(6))))
+                                            .intAlter = DSA.akt_Jahr - CInt(str1(8).Substring(6))
                                             ' The age class must be known before
                                             ' StrAK_feststellen, which combines it with the gender
                                             ' set just below.
