@@ -134,7 +134,7 @@ Partial Public Class frm_Ausdrucke
         Static intZ As Integer = 0, Seite As Integer = 0
 
         Dim x, y As Integer
-        Dim blu As Boolean
+        Dim flag_drucken As Boolean
         Dim strUrk, strGen As String
         Dim GenAlt As Integer, GenMarkierung As Boolean
         Dim listFam As List(Of Integer)
@@ -167,11 +167,11 @@ Partial Public Class frm_Ausdrucke
                 If Erwerber(y).byGesperrt = 0 Then
                     ' Column 2 of DaGr_Serie holds the family number.
                     If Erwerber(y).byFamilie = CInt(DaGr_Serie(2, iAnfang).Value) Then
-                        blu = False
+                        flag_drucken = False
                         If rdb_Familienmitglieder_alle.Checked = True Then
-                            blu = True
+                            flag_drucken = True
                         ElseIf rdb_Familien_mit_Urkunden.Checked AndAlso Familie_Urkunde(Erwerber(y).byFamilie) Then
-                            blu = True
+                            flag_drucken = True
                         End If
 
                         If chk_Familienmitglieder_mitUrkunde.Checked Then
@@ -179,13 +179,13 @@ Partial Public Class frm_Ausdrucke
                             ' byUrkunde 0 or above 4 drops the member. A value of 4 passes this
                             ' check but prints no certificate text.
                             If Erwerber(y).byUrkunde = 0 Or Erwerber(y).byUrkunde > 4 Then
-                                blu = False
+                                flag_drucken = False
                             End If
                         End If
 
                         ' The representative is always collected, even when filtered out, so the
                         ' family header can be found. The member loop below filters it again.
-                        If blu Or Erwerber(y).flag_Familienvertreter Then
+                        If flag_drucken Or Erwerber(y).flag_Familienvertreter Then
                             x += 1
                             listFam.Add(y)
 
@@ -205,19 +205,19 @@ Partial Public Class frm_Ausdrucke
             For Each DSFam As Integer In listFam
                 x = 0
                 With Erwerber(DSFam)
-                    blu = False
+                    flag_drucken = False
                     ' Only the first representative that is not blocked prints the header, because
                     ' of the Exit For below. The header is skipped when only certificate families
                     ' are wanted and this family has none.
                     If .flag_Familienvertreter And .byGesperrt = 0 Then
                         If rdb_Familien_mit_Urkunden.Checked And Familie_Urkunde(Erwerber(DSFam).byFamilie) Then
-                            blu = True
+                            flag_drucken = True
                         End If
                         If rdb_Familien_mit_Urkunden.Checked = False Then
-                            blu = True
+                            flag_drucken = True
                         End If
                     End If
-                    If blu = True Then
+                    If flag_drucken = True Then
                         intZeile += 1
                         PY += 5
                         If Familie_markiert(Erwerber(DSFam).byFamilie) = True Then
@@ -263,20 +263,20 @@ Partial Public Class frm_Ausdrucke
                         ' certificate column blank.
                         If .byUrkunde >= 0 And .byUrkunde < 4 Then strUrk = strUrkunde(.byUrkunde)
 
-                        blu = False
+                        flag_drucken = False
                         If rdb_Familienmitglieder_alle.Checked = True Then
-                            blu = True
+                            flag_drucken = True
                         ElseIf rdb_Familien_mit_Urkunden.Checked AndAlso Familie_Urkunde(Erwerber(DS).byFamilie) Then
-                            blu = True
+                            flag_drucken = True
                         End If
 
                         If chk_Familienmitglieder_mitUrkunde.Checked Then
                             If .byUrkunde = 0 Or .byUrkunde > 4 Then
-                                blu = False
+                                flag_drucken = False
                             End If
                         End If
 
-                        If blu Then
+                        If flag_drucken Then
                             strGen = ""
                             x += 1
 
