@@ -16,13 +16,13 @@ Partial Public Class frm_Ausdrucke
         Dim i19 As Integer, i20 As Integer, i21 As Integer
         Dim i22 As Integer, i23 As Integer, i24 As Integer, i25 As Integer, i26 As Integer
         Dim i28 As Integer, i29 As Integer, i30 As Integer, i31 As Integer
-        Dim iEx() As Integer, iEy() As Integer
+        Dim iMännlich() As Integer, iWeiblich() As Integer
         Dim iZahl As Integer
         Dim bts As Byte, btf As Byte
 
         Ax = 0
-        ReDim iEx(16)
-        ReDim iEy(16)
+        ReDim iMännlich(16)
+        ReDim iWeiblich(16)
         ReDim biColor(16)
         Call ClassDSA.Drucken_Kopf(e, 0, Ax, "", "")
         Call ClassDSA.DemoDruck(e, True, False)
@@ -42,7 +42,7 @@ Partial Public Class frm_Ausdrucke
                 i22 = 0 : i23 = 0 : i24 = 0 : i25 = 0 : i26 = 0 : i28 = 0 : i29 = 0 : i30 = 0 : i31 = 0
                 ' ReDim without Preserve zeroes the bicolor arrays, so pass 2 counts only its own
                 ' rows.
-                ReDim iEx(16) : ReDim iEy(16) : ReDim biColor(16)
+                ReDim iMännlich(16) : ReDim iWeiblich(16) : ReDim biColor(16)
             End If
             For i = 0 To DSA.maxDimDaten
                 With Erwerber(i)
@@ -223,9 +223,9 @@ Partial Public Class frm_Ausdrucke
                                     iZahl = iZahl + 1
                                     biColor(Ax) += 1
                                     If .byGeschlecht = 0 Then
-                                        iEy(Ax) += 1
+                                        iWeiblich(Ax) += 1
                                     Else
-                                        iEx(Ax) += 1
+                                        iMännlich(Ax) += 1
                                     End If
                                 End If
                             Next
@@ -249,9 +249,9 @@ Partial Public Class frm_Ausdrucke
                                     iZahl = iZahl + 1
                                     biColor(Ax) = biColor(Ax) + 1
                                     If .byGeschlecht = 0 Then
-                                        iEy(Ax) += 1
+                                        iWeiblich(Ax) += 1
                                     Else
-                                        iEx(Ax) += 1
+                                        iMännlich(Ax) += 1
                                     End If
                                 End If
                             Next
@@ -271,8 +271,8 @@ Partial Public Class frm_Ausdrucke
                 If biColor(ix) > 0 Then
                     e.Graphics.DrawString("bicolor " & bts, pr.Font10, pr.FColor, pX + 5, pY)
                     pr.Right(biColor(ix).ToString, pX + 34, pY, pr.Font10, e)
-                    pr.Right(iEx(ix).ToString, pX + 55, pY, pr.Font10, e)
-                    pr.Right(iEy(ix).ToString, pX + 76, pY, pr.Font10, e)
+                    pr.Right(iMännlich(ix).ToString, pX + 55, pY, pr.Font10, e)
+                    pr.Right(iWeiblich(ix).ToString, pX + 76, pY, pr.Font10, e)
                     pY = pY + 5
                     ' Each printed row moves yB down 5 mm while the row cursor is below it. Across
                     ' both passes this keeps yB close behind the longer of the two lists, so the
