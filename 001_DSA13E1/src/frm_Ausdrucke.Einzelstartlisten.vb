@@ -9,7 +9,7 @@ Partial Public Class frm_Ausdrucke
     Private Sub Drucken_Einzelstartlisten_DSA(ByVal strdisziplin As String, ByVal Gruppe As Byte)
 
 #Region "Disziplinparameter ermitteln"
-        Dim xAK As Integer
+        Dim xDS As Integer
         Dim Sp_bedingung As Boolean = False
         ' Print handlers are cleared again in Startformular_Auswahl_drucken before the template's
         ' handler is attached.
@@ -29,22 +29,22 @@ Partial Public Class frm_Ausdrucke
             For xR = 0 To .RowCount - 1
 
                 ' Column 0 of DaGr_Namen holds the index into Erwerber and Sportwerte.
-                xAK = DaGr_Namen(0, xR).Value
+                xDS = DaGr_Namen(0, xR).Value
                 Sp_bedingung = False
 
-                If Erwerber(xAK).flag_verbessern = True Then
+                If Erwerber(xDS).flag_verbessern = True Then
                     Select Case Gruppe
                         Case 1
                             ' The Stufe range is inclusive at both ends: with byStufe_unten = 2
                             ' and byStufe_oben = 4, Stufe 2, 3 and 4 pass, while 1 and 5 do not.
                             ' The group picks which of the four Stufe fields is tested.
-                            If Sportwerte(xAK).byStufe1 >= byStufe_unten And Sportwerte(xAK).byStufe1 <= byStufe_oben Then Sp_bedingung = True
+                            If Sportwerte(xDS).byStufe1 >= byStufe_unten And Sportwerte(xDS).byStufe1 <= byStufe_oben Then Sp_bedingung = True
                         Case 2
-                            If Sportwerte(xAK).byStufe2 >= byStufe_unten And Sportwerte(xAK).byStufe2 <= byStufe_oben Then Sp_bedingung = True
+                            If Sportwerte(xDS).byStufe2 >= byStufe_unten And Sportwerte(xDS).byStufe2 <= byStufe_oben Then Sp_bedingung = True
                         Case 3
-                            If Sportwerte(xAK).byStufe3 >= byStufe_unten And Sportwerte(xAK).byStufe3 <= byStufe_oben Then Sp_bedingung = True
+                            If Sportwerte(xDS).byStufe3 >= byStufe_unten And Sportwerte(xDS).byStufe3 <= byStufe_oben Then Sp_bedingung = True
                         Case 4
-                            If Sportwerte(xAK).byStufe4 >= byStufe_unten And Sportwerte(xAK).byStufe4 <= byStufe_oben Then Sp_bedingung = True
+                            If Sportwerte(xDS).byStufe4 >= byStufe_unten And Sportwerte(xDS).byStufe4 <= byStufe_oben Then Sp_bedingung = True
                     End Select
                 End If
 
@@ -52,16 +52,16 @@ Partial Public Class frm_Ausdrucke
 
                     ' This runs for each passing participant before the discipline tables are read
                     ' for them.
-                    ClassDSA.Wertedatei_zum_DS_setzen(xAK)
+                    ClassDSA.Wertedatei_zum_DS_setzen(xDS)
 
                     ' The template and the sort direction are taken once, from the first
                     ' participant who passes the filter, using that participant's gender row of
                     ' the tables. Later participants do not change them.
                     If flag_erster_Durchgang = False Then
 
-                        For x1 As Integer = 1 To maxDisziplinen(Erwerber(xAK).byGeschlecht)
-                            If strSportDisziplin(Erwerber(xAK).byGeschlecht, x1) = strdisziplin Then
-                                byStartliste = byStartlistenvordruck(Erwerber(xAK).byGeschlecht, x1) ' Arrayabfrage 
+                        For x1 As Integer = 1 To maxDisziplinen(Erwerber(xDS).byGeschlecht)
+                            If strSportDisziplin(Erwerber(xDS).byGeschlecht, x1) = strdisziplin Then
+                                byStartliste = byStartlistenvordruck(Erwerber(xDS).byGeschlecht, x1) ' Arrayabfrage 
                                 flag_erster_Durchgang = True
                                 Exit For
                             End If
@@ -91,14 +91,14 @@ Partial Public Class frm_Ausdrucke
                         End Select
                     End If
 
-                    For x1 As Integer = 0 To maxDisziplinen(Erwerber(xAK).byGeschlecht)
-                        If strdisziplin = strSportDisziplin(Erwerber(xAK).byGeschlecht, x1) Then
+                    For x1 As Integer = 0 To maxDisziplinen(Erwerber(xDS).byGeschlecht)
+                        If strdisziplin = strSportDisziplin(Erwerber(xDS).byGeschlecht, x1) Then
                             ' A bronze condition of "x" keeps the participant off this
                             ' discipline's list. The same rule decides the counts in the
                             ' Startliste_Disziplinen methods.
-                            If Not strBedingungBronze(Erwerber(xAK).byGeschlecht, x1, Erwerber(xAK).byAK) = "x" Then
+                            If Not strBedingungBronze(Erwerber(xDS).byGeschlecht, x1, Erwerber(xDS).byAK) = "x" Then
 
-                                SL_erfüllt_setzen(xAK)
+                                SL_erfüllt_setzen(xDS)
                                 ' SL_Wert_vorhanden is a form field and is not reset here. The
                                 ' placeholder Wert only fills it while it is empty after
                                 ' SL_erfüllt_setzen, so each row gets a non-empty xWert.
@@ -106,7 +106,7 @@ Partial Public Class frm_Ausdrucke
 
                                 ' Columns in order: Erwerber index, bronze, silver and gold
                                 ' condition texts, xWert, xStartNr.
-                                DaGr_DisziplinDrucken.Rows.Add(xAK, "B " + strVergleich(Erwerber(xAK).byGeschlecht, x1) + " " + strBedingungBronze(Erwerber(xAK).byGeschlecht, x1, Erwerber(xAK).byAK), "S " + strVergleich(Erwerber(xAK).byGeschlecht, x1) + " " + strBedingungSilber(Erwerber(xAK).byGeschlecht, x1, Erwerber(xAK).byAK), "G " + strVergleich(Erwerber(xAK).byGeschlecht, x1) + " " + strBedingungGold(Erwerber(xAK).byGeschlecht, x1, Erwerber(xAK).byAK), SL_Wert_vorhanden, Erwerber(xAK).intStNr)
+                                DaGr_DisziplinDrucken.Rows.Add(xDS, "B " + strVergleich(Erwerber(xDS).byGeschlecht, x1) + " " + strBedingungBronze(Erwerber(xDS).byGeschlecht, x1, Erwerber(xDS).byAK), "S " + strVergleich(Erwerber(xDS).byGeschlecht, x1) + " " + strBedingungSilber(Erwerber(xDS).byGeschlecht, x1, Erwerber(xDS).byAK), "G " + strVergleich(Erwerber(xDS).byGeschlecht, x1) + " " + strBedingungGold(Erwerber(xDS).byGeschlecht, x1, Erwerber(xDS).byAK), SL_Wert_vorhanden, Erwerber(xDS).intStNr)
                                 Exit For
                             End If
                         End If
@@ -146,7 +146,7 @@ Partial Public Class frm_Ausdrucke
     Private Sub Drucken_Einzelstartliste_BJS(ByVal strdisziplin As String, ByVal Gruppe As Byte)
 
 #Region "Vordruck abfragen"
-        Dim xAK As Integer
+        Dim xDS As Integer
         Dim alter As Integer
         ' The template is always taken from gender row 2 of the tables, whatever the participants'
         ' gender.
@@ -164,12 +164,12 @@ Partial Public Class frm_Ausdrucke
         With DaGr_Namen
             DaGr_DisziplinDrucken.Rows.Clear()
             For xR = 0 To .RowCount - 1
-                xAK = DaGr_Namen(0, xR).Value
+                xDS = DaGr_Namen(0, xR).Value
 
 
-                If Erwerber(xAK).byaktiv = 1 Then
+                If Erwerber(xDS).byaktiv = 1 Then
                     ' Tabellenarray wird mit der Altersklasse (BJS: Altersgruppe) angesprungen
-                    alter = Erwerber(xAK).byAK
+                    alter = Erwerber(xDS).byAK
                     ' The condition table is indexed by age group, so a group below 1 is read as 1.
                     If alter < 1 Then alter = 1
                     ' Gruppe only decides whether a row can be added at all (1 to 4). The check is
@@ -177,38 +177,38 @@ Partial Public Class frm_Ausdrucke
                     Select Case Gruppe
                         Case 1
                             For x1 As Integer = 0 To maxDisziplinen(byIndexWerteArray)
-                                If strdisziplin = strSportDisziplin(Erwerber(xAK).byGeschlecht, x1) Then
-                                    If Not strBedingungBronze(Erwerber(xAK).byGeschlecht, x1, alter) = "x" Then
+                                If strdisziplin = strSportDisziplin(Erwerber(xDS).byGeschlecht, x1) Then
+                                    If Not strBedingungBronze(Erwerber(xDS).byGeschlecht, x1, alter) = "x" Then
                                         ' Every column gets the Erwerber index. No sort follows,
                                         ' so rows keep the order of DaGr_Namen.
-                                        DaGr_DisziplinDrucken.Rows.Add(xAK, xAK, xAK, xAK, xAK)
+                                        DaGr_DisziplinDrucken.Rows.Add(xDS, xDS, xDS, xDS, xDS)
                                         Exit For
                                     End If
                                 End If
                             Next
                         Case 2
                             For x1 As Integer = 0 To maxDisziplinen(byIndexWerteArray)
-                                If strdisziplin = strSportDisziplin(Erwerber(xAK).byGeschlecht, x1) Then
-                                    If Not strBedingungBronze(Erwerber(xAK).byGeschlecht, x1, alter) = "x" Then
-                                        DaGr_DisziplinDrucken.Rows.Add(xAK, xAK, xAK, xAK, xAK)
+                                If strdisziplin = strSportDisziplin(Erwerber(xDS).byGeschlecht, x1) Then
+                                    If Not strBedingungBronze(Erwerber(xDS).byGeschlecht, x1, alter) = "x" Then
+                                        DaGr_DisziplinDrucken.Rows.Add(xDS, xDS, xDS, xDS, xDS)
                                         Exit For
                                     End If
                                 End If
                             Next
                         Case 3
                             For x1 As Integer = 0 To maxDisziplinen(byIndexWerteArray)
-                                If strdisziplin = strSportDisziplin(Erwerber(xAK).byGeschlecht, x1) Then
-                                    If Not strBedingungBronze(Erwerber(xAK).byGeschlecht, x1, alter) = "x" Then
-                                        DaGr_DisziplinDrucken.Rows.Add(xAK, xAK, xAK, xAK, xAK)
+                                If strdisziplin = strSportDisziplin(Erwerber(xDS).byGeschlecht, x1) Then
+                                    If Not strBedingungBronze(Erwerber(xDS).byGeschlecht, x1, alter) = "x" Then
+                                        DaGr_DisziplinDrucken.Rows.Add(xDS, xDS, xDS, xDS, xDS)
                                         Exit For
                                     End If
                                 End If
                             Next
                         Case 4
                             For x1 As Integer = 0 To maxDisziplinen(byIndexWerteArray)
-                                If strdisziplin = strSportDisziplin(Erwerber(xAK).byGeschlecht, x1) Then
-                                    If Not strBedingungBronze(Erwerber(xAK).byGeschlecht, x1, alter) = "x" Then
-                                        DaGr_DisziplinDrucken.Rows.Add(xAK, xAK, xAK, xAK, xAK)
+                                If strdisziplin = strSportDisziplin(Erwerber(xDS).byGeschlecht, x1) Then
+                                    If Not strBedingungBronze(Erwerber(xDS).byGeschlecht, x1, alter) = "x" Then
+                                        DaGr_DisziplinDrucken.Rows.Add(xDS, xDS, xDS, xDS, xDS)
                                         Exit For
                                     End If
                                 End If
@@ -233,7 +233,7 @@ Partial Public Class frm_Ausdrucke
         DruckHandler_löschen()
 
 #Region "Vordruck abfragen"
-        Dim xAK As Integer
+        Dim xDS As Integer
         Dim alter As Integer
         For x2 As Integer = 0 To maxDisziplinen(2)
             If strSportDisziplin(2, x2) = strdisziplin Then
@@ -250,45 +250,45 @@ Partial Public Class frm_Ausdrucke
             DaGr_DisziplinDrucken.Rows.Clear()
 
             For xR = 0 To .RowCount - 1
-                xAK = DaGr_Namen(0, xR).Value
+                xDS = DaGr_Namen(0, xR).Value
                 ' Only participants with int_BJS_PkteBronze above 0 are listed. Here the table is
                 ' indexed by byAK, with no lower clamp.
-                If int_BJS_PkteBronze(xAK) > 0 Then
+                If int_BJS_PkteBronze(xDS) > 0 Then
                     ' Tabellenarray wird mit alter angesprungen
-                    alter = Erwerber(xAK).byAK
+                    alter = Erwerber(xDS).byAK
                     Select Case Gruppe
                         Case 1
                             For x1 As Integer = 0 To maxDisziplinen(byIndexWerteArray)
-                                If strdisziplin = strSportDisziplin(Erwerber(xAK).byGeschlecht, x1) Then
-                                    If Not strBedingungBronze(Erwerber(xAK).byGeschlecht, x1, alter) = "x" Then
-                                        DaGr_DisziplinDrucken.Rows.Add(xAK, xAK, xAK, xAK, xAK)
+                                If strdisziplin = strSportDisziplin(Erwerber(xDS).byGeschlecht, x1) Then
+                                    If Not strBedingungBronze(Erwerber(xDS).byGeschlecht, x1, alter) = "x" Then
+                                        DaGr_DisziplinDrucken.Rows.Add(xDS, xDS, xDS, xDS, xDS)
                                         Exit For
                                     End If
                                 End If
                             Next
                         Case 2
                             For x1 As Integer = 0 To maxDisziplinen(byIndexWerteArray)
-                                If strdisziplin = strSportDisziplin(Erwerber(xAK).byGeschlecht, x1) Then
-                                    If Not strBedingungBronze(Erwerber(xAK).byGeschlecht, x1, alter) = "x" Then
-                                        DaGr_DisziplinDrucken.Rows.Add(xAK, xAK, xAK, xAK, xAK)
+                                If strdisziplin = strSportDisziplin(Erwerber(xDS).byGeschlecht, x1) Then
+                                    If Not strBedingungBronze(Erwerber(xDS).byGeschlecht, x1, alter) = "x" Then
+                                        DaGr_DisziplinDrucken.Rows.Add(xDS, xDS, xDS, xDS, xDS)
                                         Exit For
                                     End If
                                 End If
                             Next
                         Case 3
                             For x1 As Integer = 0 To maxDisziplinen(byIndexWerteArray)
-                                If strdisziplin = strSportDisziplin(Erwerber(xAK).byGeschlecht, x1) Then
-                                    If Not strBedingungBronze(Erwerber(xAK).byGeschlecht, x1, alter) = "x" Then
-                                        DaGr_DisziplinDrucken.Rows.Add(xAK, xAK, xAK, xAK, xAK)
+                                If strdisziplin = strSportDisziplin(Erwerber(xDS).byGeschlecht, x1) Then
+                                    If Not strBedingungBronze(Erwerber(xDS).byGeschlecht, x1, alter) = "x" Then
+                                        DaGr_DisziplinDrucken.Rows.Add(xDS, xDS, xDS, xDS, xDS)
                                         Exit For
                                     End If
                                 End If
                             Next
                         Case 4
                             For x1 As Integer = 0 To maxDisziplinen(byIndexWerteArray)
-                                If strdisziplin = strSportDisziplin(Erwerber(xAK).byGeschlecht, x1) Then
-                                    If Not strBedingungBronze(Erwerber(xAK).byGeschlecht, x1, alter) = "x" Then
-                                        DaGr_DisziplinDrucken.Rows.Add(xAK, xAK, xAK, xAK, xAK)
+                                If strdisziplin = strSportDisziplin(Erwerber(xDS).byGeschlecht, x1) Then
+                                    If Not strBedingungBronze(Erwerber(xDS).byGeschlecht, x1, alter) = "x" Then
+                                        DaGr_DisziplinDrucken.Rows.Add(xDS, xDS, xDS, xDS, xDS)
                                         Exit For
                                     End If
                                 End If

@@ -630,11 +630,11 @@ Partial Public Class frm_Ausdrucke
     End Sub
 
     ''' <summary>
-    ''' vorhandenes Ergebnis von xAK in strDisziplin, sonst ""
+    ''' vorhandenes Ergebnis von xDS in strDisziplin, sonst ""
     ''' </summary>
-    Private Sub SL_erfüllt_setzen(ByVal xAK As Integer)
+    Private Sub SL_erfüllt_setzen(ByVal xDS As Integer)
         SL_Wert_vorhanden = ""
-        With Sportwerte(xAK)
+        With Sportwerte(xDS)
             If .Disziplin1 = strDisziplin Then SL_Wert_vorhanden = .Wert1
             If .Disziplin2 = strDisziplin Then SL_Wert_vorhanden = .Wert2
             If .Disziplin3 = strDisziplin Then SL_Wert_vorhanden = .Wert3
