@@ -629,42 +629,42 @@ Partial Public Class frm_Ausdrucke
 
         If DaGr_Serie.RowCount > 0 Then
 
-            Dim sAA As String = Start.strPI
+            Dim strTitel As String = Start.strPI
             ' No row stays preselected; the user picks the row where the series print begins.
             DaGr_Serie.Rows(0).Selected = False
 
             ' Codes 11 and 12 have no case here and keep the program title as the caption.
             Select Case Start.bySeriendruckDokumente
                 Case 1, 10
-                    sAA = "Laufzettel drucken"
+                    strTitel = "Laufzettel drucken"
                 Case 2
                     If Start.flag_PK_auf_Original = True Then
-                        sAA = "Einzelprüfkarte auf Original PK drucken"
+                        strTitel = "Einzelprüfkarte auf Original PK drucken"
                     Else
-                        sAA = "Einzelprüfkarte auf SW-Grafik drucken"
+                        strTitel = "Einzelprüfkarte auf SW-Grafik drucken"
                     End If
                 Case 3
-                    sAA = "Urkunden drucken"
+                    strTitel = "Urkunden drucken"
                 Case 5
-                    sAA = "Leistungsnachweise drucken"
+                    strTitel = "Leistungsnachweise drucken"
                 Case 6
-                    sAA = "Datenblatt drucken"
+                    strTitel = "Datenblatt drucken"
                 Case 13
-                    sAA = "Teilnehmerurkunde drucken"
+                    strTitel = "Teilnehmerurkunde drucken"
                 Case 14
-                    sAA = "DLV Kinder-Wertungskarte"
+                    strTitel = "DLV Kinder-Wertungskarte"
                 Case 15 'schwimmnachweis
-                    sAA = "Vordruck Schwinnnachweis"
+                    strTitel = "Vordruck Schwinnnachweis"
                 Case 16
-                    sAA = "Startnummern drucken"
+                    strTitel = "Startnummern drucken"
                 Case 17     '2020-10-06
-                    sAA = "MK Urkunde drucken"
+                    strTitel = "MK Urkunde drucken"
             End Select
 
             ' Cancel hides the grid and resets the selection buttons; OK leaves the grid open for
             ' the choice of a start name.
             If MsgBox("Namen wählen, mit dem der Seriendruck beginnen soll.",
-                    vbOKCancel + vbQuestion, sAA) = vbCancel Then
+                    vbOKCancel + vbQuestion, strTitel) = vbCancel Then
                 DaGr_Serie.Visible = False
                 Reset_Schalter_Listenauswahl()
             End If
