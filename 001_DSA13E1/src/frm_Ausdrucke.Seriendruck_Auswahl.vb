@@ -733,7 +733,6 @@ Partial Public Class frm_Ausdrucke
 
         If DaGr_Serie.RowCount > 0 Then
 
-            Dim sAA As String = Start.strPI
             DaGr_Serie.Rows(0).Selected = False
 
 
