@@ -397,7 +397,7 @@ Partial Public Class frm_Auswertungen
         Application.DoEvents()
 
         Dim anzAKDat As Integer
-        Dim mannSchafft As Integer
+        Dim intGesamtpunkte As Integer
         Dim anzPflicht As Integer
         Dim erwerberIsOk As Boolean
 
@@ -411,7 +411,7 @@ Partial Public Class frm_Auswertungen
                 Dim verein As String = DaGr_Vereine(0, a).Value
                 anzAKDat = 0
                 anzPflicht = 0
-                mannSchafft = 0
+                intGesamtpunkte = 0
                 For n As Integer = 0 To DSA.maxDimDaten
                     Dim Sportpunkte As Integer = 0
                     erwerberIsOk = False
@@ -452,7 +452,7 @@ Partial Public Class frm_Auswertungen
                                     Sportpunkte = Sportpunkte + 3
                                 End If
                             End With
-                            mannSchafft += Sportpunkte
+                            intGesamtpunkte += Sportpunkte
                         End If
 
                     End If
@@ -461,7 +461,7 @@ Partial Public Class frm_Auswertungen
                     ' The average is rounded to 4 places. Example: members with 10 points plus
                     ' certificate (13), 8 and 0 give 21 / 3 = 7.0. Groups without members get no
                     ' row, which avoids dividing by zero.
-                    .Rows.Add(Math.Round((mannSchafft / anzAKDat), 4), mannSchafft, verein, anzAKDat, anzPflicht)
+                    .Rows.Add(Math.Round((intGesamtpunkte / anzAKDat), 4), intGesamtpunkte, verein, anzAKDat, anzPflicht)
                     rowMaWertung += 1
                 End If
             Next
