@@ -145,21 +145,21 @@ Partial Public Class frm_Ausdrucke
 
         ClassDSA.DemoDruck(e, True, False)
         Dim Datei As String = ProgVariablen.PfadDaten & "Verbandsabzeichen.csv"
-        Dim obj As StreamReader
+        Dim objReader As StreamReader
 
         Try
-            obj = My.Computer.FileSystem.OpenTextFileReader(Datei, System.Text.Encoding.Default)
-            zeile = obj.ReadLine
+            objReader = My.Computer.FileSystem.OpenTextFileReader(Datei, System.Text.Encoding.Default)
+            zeile = objReader.ReadLine
             Dim strteile() As String
             strteile = Split(zeile, ";")
-            zeile = obj.ReadLine
-            Do Until obj.EndOfStream = True
+            zeile = objReader.ReadLine
+            Do Until objReader.EndOfStream = True
 
-                strteile = Split(obj.ReadLine, ";")
+                strteile = Split(objReader.ReadLine, ";")
                 strProg(k) = strteile(5)
                 k += 1
             Loop
-            obj.Close()
+            objReader.Close()
         Catch ex As Exception
 
         End Try
