@@ -9,7 +9,7 @@ Partial Public Class frm_Bestellungen
     Dim fj As Integer
 
     Sub Artikelliste_drucken(ByVal sender As Object, ByVal e As PrintPageEventArgs)
-        Dim mx1, mias As Integer, Vereinspauschale As String = ""
+        Dim intDS, intAbz As Integer, Vereinspauschale As String = ""
 
         If Start.DSA.Vereinspauschale_erw > 0 Then
             Vereinspauschale = "Vereinspauschale " & Format(Start.DSA.Vereinspauschale_erw, "0.00 €")
@@ -42,34 +42,34 @@ Partial Public Class frm_Bestellungen
                         fj = fj + 1
                         ' Column 1 holds the index into Erwerber, and every other field of this
                         ' row is read through it.
-                        mx1 = DaGr_Bestellungen.Item(1, fh).Value
+                        intDS = DaGr_Bestellungen.Item(1, fh).Value
                         If rdb_Gruppe1.Checked Then
-                            strGruppe = Erwerber(mx1).Gruppe1
+                            strGruppe = Erwerber(intDS).Gruppe1
                         Else
-                            strGruppe = Erwerber(mx1).Gruppe2
+                            strGruppe = Erwerber(intDS).Gruppe2
                         End If
                         pr.Right(fj.ToString, PX, PY + 18, pr.Font8, e)
-                        pr.Right(mx1.ToString, PX + 8, PY + 18, pr.Font8, e)
+                        pr.Right(intDS.ToString, PX + 8, PY + 18, pr.Font8, e)
                         With e.Graphics
-                            If Erwerber(mx1).byBehindert > 0 Then
+                            If Erwerber(intDS).byBehindert > 0 Then
                                 .DrawImage(frm_Status.ImageList1.Images.Item(0), 5, PY + 18)
                             End If
-                            If Erwerber(mx1).flag_Gast Then
+                            If Erwerber(intDS).flag_Gast Then
                                 .DrawString("G", pr.Font8, pr.FColor, 5, PY + 18)
                             End If
-                            .DrawString(Erwerber(mx1).Nachname & ", " & Erwerber(mx1).Vorname, pr.Font8, pr.FColor, PX + 9, PY + 18)
-                            .DrawString(Erwerber(mx1).Sparte, pr.Font7, pr.FColor, PX + 45, PY + 18)
+                            .DrawString(Erwerber(intDS).Nachname & ", " & Erwerber(intDS).Vorname, pr.Font8, pr.FColor, PX + 9, PY + 18)
+                            .DrawString(Erwerber(intDS).Sparte, pr.Font7, pr.FColor, PX + 45, PY + 18)
                             .DrawString(strGruppe, pr.Font7, pr.FColor, PX + 78, PY + 18)
-                            .DrawString(Erwerber(mx1).AK, pr.Font8, pr.FColor, PX + 109, PY + 18)
+                            .DrawString(Erwerber(intDS).AK, pr.Font8, pr.FColor, PX + 109, PY + 18)
                         End With
                         ' byAK below 7 uses the youth count, otherwise the adult count. The
                         ' printed value is one more than the stored count, e.g. 2 stored prints 3.
-                        If Erwerber(mx1).byAK < 7 Then
-                            mias = Erwerber(mx1).byDSAsJug + 1
+                        If Erwerber(intDS).byAK < 7 Then
+                            intAbz = Erwerber(intDS).byDSAsJug + 1
                         Else
-                            mias = Erwerber(mx1).byDSAsErw + 1
+                            intAbz = Erwerber(intDS).byDSAsErw + 1
                         End If
-                        pr.Right(mias.ToString, PX + 125, PY + 18, pr.Font8, e)
+                        pr.Right(intAbz.ToString, PX + 125, PY + 18, pr.Font8, e)
 
                         pr.Right(DaGr_Bestellungen.Item(8, fh).Value.ToString, PX + 147, PY + 18, pr.Font8, e)
                         pr.Right(DaGr_Bestellungen.Item(11, fh).Value.ToString, PX + 164, PY + 18, pr.Font8, e)

@@ -33,7 +33,7 @@ Partial Public Class frm_Bestellungen
         Dim Summe_Abzeichen, Summe_Abzeichen_Jug, SummeGes As Double
         Dim I_wert_Ändern As Single
         Dim G As Graphics
-        Dim fo12 As Font
+        Dim FontCourier10 As Font
 
         flag_StatusBestellungen_Change = False
 
@@ -137,7 +137,7 @@ Partial Public Class frm_Bestellungen
         End If
         pr.LineH(10, PY, 170, e)
 
-        fo12 = New System.Drawing.Font("Courier new", 10, FontStyle.Regular)
+        FontCourier10 = New System.Drawing.Font("Courier new", 10, FontStyle.Regular)
 
         PX = 15 : PY = 25
 
@@ -179,20 +179,20 @@ Partial Public Class frm_Bestellungen
         End If
         G.DrawString("URKUNDEN Erwachsene", pr.Font10B, pr.FColor, PX, PY)
         ' "#00" pads to two digits, so 7 prints as "07".
-        G.DrawString("Bronze:  " & Format(BZU, "#00"), fo12, pr.FColor, PX, PY + 5)
-        G.DrawString("Silber:  " & Format(SIU, "#00"), fo12, pr.FColor, PX, PY + 10)
-        G.DrawString("  Gold:  " & Format(GOU, "#00"), fo12, pr.FColor, PX, PY + 15)
+        G.DrawString("Bronze:  " & Format(BZU, "#00"), FontCourier10, pr.FColor, PX, PY + 5)
+        G.DrawString("Silber:  " & Format(SIU, "#00"), FontCourier10, pr.FColor, PX, PY + 10)
+        G.DrawString("  Gold:  " & Format(GOU, "#00"), FontCourier10, pr.FColor, PX, PY + 15)
         pr.LineH(10, PY + 20, 175, e)
         ' The literal "  =  " is part of the number format, so 3 prints as "03  =  ".
-        G.DrawString(" Summe:  " & Format(Anz_Urkunden_Erw, "#00  =  "), fo12, pr.FColor, PX, PY + 21)
-        pr.Right(Format(Anz_Urkunden_Erw * Preise.Urkunde_Erw, "00.00 €"), PX + 50, PY + 21, fo12, e)
+        G.DrawString(" Summe:  " & Format(Anz_Urkunden_Erw, "#00  =  "), FontCourier10, pr.FColor, PX, PY + 21)
+        pr.Right(Format(Anz_Urkunden_Erw * Preise.Urkunde_Erw, "00.00 €"), PX + 50, PY + 21, FontCourier10, e)
 
         G.DrawString("URKUNDEN Jugend", pr.Font10B, pr.FColor, PX + I_wert_Ändern, PY)
-        G.DrawString("Bronze:  " & Format(BZR, "#00"), fo12, pr.FColor, PX + I_wert_Ändern, PY + 5)
-        G.DrawString("Silber:  " & Format(SIR, "#00"), fo12, pr.FColor, PX + I_wert_Ändern, PY + 10)
-        G.DrawString("  Gold:  " & Format(GOR, "#00"), fo12, pr.FColor, PX + I_wert_Ändern, PY + 15)
-        G.DrawString(" Summe:  " & Format(Anz_Urkunden_Jug, "#00  =  "), fo12, pr.FColor, PX + I_wert_Ändern, PY + 21)
-        pr.Right(Format(Summe_Siegerurkunden_Jug, "00.00 €"), PX + 50 + I_wert_Ändern, PY + 21, fo12, e)
+        G.DrawString("Bronze:  " & Format(BZR, "#00"), FontCourier10, pr.FColor, PX + I_wert_Ändern, PY + 5)
+        G.DrawString("Silber:  " & Format(SIR, "#00"), FontCourier10, pr.FColor, PX + I_wert_Ändern, PY + 10)
+        G.DrawString("  Gold:  " & Format(GOR, "#00"), FontCourier10, pr.FColor, PX + I_wert_Ändern, PY + 15)
+        G.DrawString(" Summe:  " & Format(Anz_Urkunden_Jug, "#00  =  "), FontCourier10, pr.FColor, PX + I_wert_Ändern, PY + 21)
+        pr.Right(Format(Summe_Siegerurkunden_Jug, "00.00 €"), PX + 50 + I_wert_Ändern, PY + 21, FontCourier10, e)
 
         pr.Right(Format(Anz_Urkunden_Erw * Preise.Urkunde_Erw + Summe_Siegerurkunden_Jug, "00.00 €"), PX + 175, PY + 25, pr.Font12B, e)
 
@@ -204,31 +204,31 @@ Partial Public Class frm_Bestellungen
         ' BandschnalleBrSiGo.
         Anz_Schnallen_PREIS = Anz_Schnallen_Br + Anz_Schnallen_Si + Anz_Schnallen_Go
         G.DrawString("Abzeichen Erwachsene", pr.Font10B, pr.FColor, PX, PY)
-        G.DrawString("Bronze:  " & Format(BZA, "#00"), fo12, pr.FColor, PX, PY + 5)
-        G.DrawString("Silber:  " & Format(SIA, "#00"), fo12, pr.FColor, PX, PY + 10)
-        G.DrawString("  Gold:  " & Format(GOA, "#00"), fo12, pr.FColor, PX, PY + 15)
+        G.DrawString("Bronze:  " & Format(BZA, "#00"), FontCourier10, pr.FColor, PX, PY + 5)
+        G.DrawString("Silber:  " & Format(SIA, "#00"), FontCourier10, pr.FColor, PX, PY + 10)
+        G.DrawString("  Gold:  " & Format(GOA, "#00"), FontCourier10, pr.FColor, PX, PY + 15)
         pr.LineH(10, PY + 20, 175, e)
-        G.DrawString(" Summe:  " & Format(AnzAbz_mitBeitrag_Erw, "#00  =  "), fo12, pr.FColor, PX, PY + 21)
-        pr.Right(Format(AnzAbz_mitBeitrag_Erw * Preise.AbzBrSiGo, "00.00 €"), PX + 50, PY + 21, fo12, e)
+        G.DrawString(" Summe:  " & Format(AnzAbz_mitBeitrag_Erw, "#00  =  "), FontCourier10, pr.FColor, PX, PY + 21)
+        pr.Right(Format(AnzAbz_mitBeitrag_Erw * Preise.AbzBrSiGo, "00.00 €"), PX + 50, PY + 21, FontCourier10, e)
 
         G.DrawString("Abzeichen Jugend", pr.Font10B, pr.FColor, PX + I_wert_Ändern, PY)
-        G.DrawString("Bronze:  " & Format(AbzJugBr, "#00"), fo12, pr.FColor, PX + I_wert_Ändern, PY + 5)
-        G.DrawString("Silber:  " & Format(AbzJugSi, "#00"), fo12, pr.FColor, PX + I_wert_Ändern, PY + 10)
-        G.DrawString("  Gold:  " & Format(AbzJugGo, "#00"), fo12, pr.FColor, PX + I_wert_Ändern, PY + 15)
-        G.DrawString(" Summe:  " & Format(AnzAbz_mitBeitrag_Jug, "#00  =  "), fo12, pr.FColor, PX + I_wert_Ändern, PY + 21)
+        G.DrawString("Bronze:  " & Format(AbzJugBr, "#00"), FontCourier10, pr.FColor, PX + I_wert_Ändern, PY + 5)
+        G.DrawString("Silber:  " & Format(AbzJugSi, "#00"), FontCourier10, pr.FColor, PX + I_wert_Ändern, PY + 10)
+        G.DrawString("  Gold:  " & Format(AbzJugGo, "#00"), FontCourier10, pr.FColor, PX + I_wert_Ändern, PY + 15)
+        G.DrawString(" Summe:  " & Format(AnzAbz_mitBeitrag_Jug, "#00  =  "), FontCourier10, pr.FColor, PX + I_wert_Ändern, PY + 21)
 
-        pr.Right(Format(Summe_Abzeichen_Jug, "00.00 €"), PX + 50 + I_wert_Ändern, PY + 21, fo12, e)
+        pr.Right(Format(Summe_Abzeichen_Jug, "00.00 €"), PX + 50 + I_wert_Ändern, PY + 21, FontCourier10, e)
         pr.Right(Format(Summe_Abzeichen + Summe_Abzeichen_Jug, "#00.00 €"), PX + 175, PY + 21, pr.Font12B, e)
 
         I_wert_Ändern = 0
 
         PY = 110
         G.DrawString("Bandschnallen", pr.Font10B, pr.FColor, PX + I_wert_Ändern, PY)
-        G.DrawString("Bronze:  " & Format(Anz_Schnallen_Br, "#00"), fo12, pr.FColor, PX + I_wert_Ändern, PY + 5)
-        G.DrawString("Silber:  " & Format(Anz_Schnallen_Si, "#00"), fo12, pr.FColor, PX + I_wert_Ändern, PY + 10)
-        G.DrawString("  Gold:  " & Format(Anz_Schnallen_Go, "#00"), fo12, pr.FColor, PX + I_wert_Ändern, PY + 15)
-        G.DrawString(" Summe:  " & Format(Anz_Schnallen_PREIS, "#00  *  "), fo12, pr.FColor, PX + I_wert_Ändern, PY + 21)
-        G.DrawString(Format(Preise.BandschnalleBrSiGo, "0.00 €"), fo12, pr.FColor, PX + I_wert_Ändern + 40, PY + 21)
+        G.DrawString("Bronze:  " & Format(Anz_Schnallen_Br, "#00"), FontCourier10, pr.FColor, PX + I_wert_Ändern, PY + 5)
+        G.DrawString("Silber:  " & Format(Anz_Schnallen_Si, "#00"), FontCourier10, pr.FColor, PX + I_wert_Ändern, PY + 10)
+        G.DrawString("  Gold:  " & Format(Anz_Schnallen_Go, "#00"), FontCourier10, pr.FColor, PX + I_wert_Ändern, PY + 15)
+        G.DrawString(" Summe:  " & Format(Anz_Schnallen_PREIS, "#00  *  "), FontCourier10, pr.FColor, PX + I_wert_Ändern, PY + 21)
+        G.DrawString(Format(Preise.BandschnalleBrSiGo, "0.00 €"), FontCourier10, pr.FColor, PX + I_wert_Ändern + 40, PY + 21)
         pr.Right(Format(Anz_Schnallen_PREIS * Preise.BandschnalleBrSiGo, "00.00 €"), PX + 175 + I_wert_Ändern, PY + 21, pr.Font12B, e)
 
         ' ABZEICHEN BICOLOR
@@ -239,8 +239,8 @@ Partial Public Class frm_Bestellungen
         iY = 6
         ' Prints the 16 labels 5 to 80. Label i belongs to array slot i/5 - 1.
         For i = 5 To 80 Step 5
-            G.DrawString("Abz. Bicolor " & i, fo12, pr.FColor, PX, PY + iY)
-            G.DrawString("Bandschnallebicolor " & i, fo12, pr.FColor, PX + 80, PY + iY)
+            G.DrawString("Abz. Bicolor " & i, FontCourier10, pr.FColor, PX, PY + iY)
+            G.DrawString("Bandschnallebicolor " & i, FontCourier10, pr.FColor, PX + 80, PY + iY)
             iY += 6
         Next i
 
@@ -264,21 +264,21 @@ Partial Public Class frm_Bestellungen
         ' version line lands at 282 mm, inside A4's 297 mm.
         pr.LineH(10, PY + iY, 175, e)
 
-        G.DrawString("Summe Abz. Bicolor:", fo12, pr.FColor, PX, PY + iY)
-        pr.Right(Format(AnzAbzBiBr, "#00"), PX + 56, PY + iY, fo12, e)
-        pr.Right(Format(AnzAbzBiBr * Preise.AbzBicolor, "=  00.00 €"), PX + 60, PY + iY + 6, fo12, e)
+        G.DrawString("Summe Abz. Bicolor:", FontCourier10, pr.FColor, PX, PY + iY)
+        pr.Right(Format(AnzAbzBiBr, "#00"), PX + 56, PY + iY, FontCourier10, e)
+        pr.Right(Format(AnzAbzBiBr * Preise.AbzBicolor, "=  00.00 €"), PX + 60, PY + iY + 6, FontCourier10, e)
 
-        G.DrawString("Summe Bandschnalle Bicolor:", fo12, pr.FColor, PX + 70, PY + iY)
-        pr.Right(Format(AnzSchnallenBiBr, "#00"), PX + 145, PY + iY, fo12, e)
-        pr.Right(Format(AnzSchnallenBiBr * Preise.BandschnalleBicolor, "=  00.00 €"), PX + 149, PY + iY + 6, fo12, e)
+        G.DrawString("Summe Bandschnalle Bicolor:", FontCourier10, pr.FColor, PX + 70, PY + iY)
+        pr.Right(Format(AnzSchnallenBiBr, "#00"), PX + 145, PY + iY, FontCourier10, e)
+        pr.Right(Format(AnzSchnallenBiBr * Preise.BandschnalleBicolor, "=  00.00 €"), PX + 149, PY + iY + 6, FontCourier10, e)
         pr.Right(Format(AnzSchnallenBiBr * Preise.BandschnalleBicolor + AnzAbzBiBr * Preise.AbzBicolor, "#0.00 €"), PX + 175, PY + iY + 6, pr.Font12B, e)
 
         ' Youth sums are already 0 here when youth is free of charge.
         SummeGes = Anz_Schnallen_PREIS * Preise.BandschnalleBrSiGo + AnzAbzBiBr * Preise.AbzBicolor + AnzSchnallenBiBr * Preise.BandschnalleBicolor + Summe_Abzeichen + Summe_Abzeichen_Jug + Summe_Siegerurkunden_Erw + Summe_Siegerurkunden_Jug
         pr.Right(Format(SummeGes, "Gesamtsumme =  #0.00 €"), PX + 175, PY + iY + 21, pr.Font12B, e)
 
-        G.DrawString("Version: " & strVersion, fo12, pr.FColor, PX, PY + iY + 40)
-        fo12.Dispose()
+        G.DrawString("Version: " & strVersion, FontCourier10, pr.FColor, PX, PY + iY + 40)
+        FontCourier10.Dispose()
 
         ' Only drops the local reference. The Graphics object belongs to the print event.
         G = Nothing
