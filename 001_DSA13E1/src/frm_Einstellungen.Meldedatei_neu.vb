@@ -14,7 +14,7 @@ Partial Public Class frm_Einstellungen
     ''' </summary>
     Private Sub Sportfest_Meldedatei_neu_einlesen(Organisation As String, strAbkSchule As String, strPfadSource As String, Anzahl As Integer)
         Dim teiler() As String
-        Dim strkompl, strAbgleich, strAbgleichNeu, ZZ As String
+        Dim strkompl, strAbgleich, strPfad_neu, strPfad_vorhanden As String
         Dim reader As StreamReader
         Dim strKopfdaten As String = ""
         ProgBar.Visible = True
@@ -70,12 +70,12 @@ Partial Public Class frm_Einstellungen
         Next i
         ' The three logs (existing, new, errors) are overwritten for each Organisation and written
         ' in the same system code page as the input.
-        ZZ = ProgVariablen.PfadDaten & "Protokoll vorhandene Datensätze Import Sportfest Datei " & Organisation & ".txt"
-        Dim writer1 As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(ZZ, False, System.Text.Encoding.Default)
+        strPfad_vorhanden = ProgVariablen.PfadDaten & "Protokoll vorhandene Datensätze Import Sportfest Datei " & Organisation & ".txt"
+        Dim writer1 As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(strPfad_vorhanden, False, System.Text.Encoding.Default)
         writer1.WriteLine("")
 
-        strAbgleichNeu = ProgVariablen.PfadDaten & "Protokoll neue Datensätze Import Sportfest Datei " & Organisation & ".txt"
-        Dim writer7 As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(strAbgleichNeu, False, System.Text.Encoding.Default)
+        strPfad_neu = ProgVariablen.PfadDaten & "Protokoll neue Datensätze Import Sportfest Datei " & Organisation & ".txt"
+        Dim writer7 As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(strPfad_neu, False, System.Text.Encoding.Default)
         writer7.WriteLine("neue DS " & Organisation)
         writer7.WriteLine()
         Dim strProto_Fehler As String = ProgVariablen.PfadDaten & "Protokoll Fehler Datensätze Import Sportfest Datei " & Organisation & ".txt"
@@ -315,8 +315,8 @@ Partial Public Class frm_Einstellungen
 
                 .Bemerkung = "* Datenimport " & Date.Now.ToShortDateString
 
-                Dim szws1 As String = ""
-                Dim szws2 As String = ""
+                Dim strWert_DSA As String = ""
+                Dim strWert_Datei As String = ""
                 WerteDateienDSA_undAKs_einlesen()
                 ' xx runs in step with ii through DisziplinListe.
                 xx = 1 ' für die 120 Sportdisziplinen in der Tabelle sportwerte
@@ -330,20 +330,20 @@ Partial Public Class frm_Einstellungen
                         For ii = Werteposition To zzahlDisziplinen + Werteposition - 1        'alle Sportdisziplinen durchgehen
                             strkompl = DisziplinListe(xx)                               'Disziplin aus der Liste
                             If strkompl = "Dauer- /Geländelauf" Then strkompl = "Dauer-/Geländelauf"
-                            szws2 = Trim(teiler(ii))
-                            If szws2 <> "" Then 'Wert in der Datei ist vorhanden
+                            strWert_Datei = Trim(teiler(ii))
+                            If strWert_Datei <> "" Then 'Wert in der Datei ist vorhanden
                                 ' Values are normalised to a decimal comma. For example "3:25,40
                                 ' min" becomes "3:25,40", then "3:25", then "3,25"; "12:00"
                                 ' becomes "12".
-                                If szws2.Contains("min") Then szws2 = Trim(Replace(szws2, "min", ""))
-                                If Trim(szws2).Contains(":00") Then szws2 = szws2.Replace(":00", "")
-                                If Trim(szws2).Contains(":") And Trim(szws2).Contains(",") Then
-                                    szws2 = szws2.Split(","c)(0)
-                                    szws2 = szws2.Replace(":", ",")
+                                If strWert_Datei.Contains("min") Then strWert_Datei = Trim(Replace(strWert_Datei, "min", ""))
+                                If Trim(strWert_Datei).Contains(":00") Then strWert_Datei = strWert_Datei.Replace(":00", "")
+                                If Trim(strWert_Datei).Contains(":") And Trim(strWert_Datei).Contains(",") Then
+                                    strWert_Datei = strWert_Datei.Split(","c)(0)
+                                    strWert_Datei = strWert_Datei.Replace(":", ",")
                                 End If
-                                If Trim(szws2).Contains(":") Then szws2 = szws2.Replace(":", ",")
-                                If Not IsNumeric(szws2) Then
-                                    writer2.WriteLine("Fehler bei den Sportwerten in Zeile: " & zeileAnfang & vbLf & "  Disziplin: " & strkompl & " für DSA nicht zulässig  Wert: " & szws2 & "  " & Erwerber(i).Nachname & ", " & Erwerber(i).Vorname & vbLf)
+                                If Trim(strWert_Datei).Contains(":") Then strWert_Datei = strWert_Datei.Replace(":", ",")
+                                If Not IsNumeric(strWert_Datei) Then
+                                    writer2.WriteLine("Fehler bei den Sportwerten in Zeile: " & zeileAnfang & vbLf & "  Disziplin: " & strkompl & " für DSA nicht zulässig  Wert: " & strWert_Datei & "  " & Erwerber(i).Nachname & ", " & Erwerber(i).Vorname & vbLf)
                                     i_Datum += 1
                                 Else
                                     DS = i
@@ -353,17 +353,17 @@ Partial Public Class frm_Einstellungen
                                             ' "x" in strBedingungBronze for gender, discipline and
                                             ' age class means the discipline cannot be chosen;
                                             ' such a value is logged and not taken over.
-                                            If strBedingungBronze(Erwerber(DS).byGeschlecht, y, Erwerber(DS).byAK) = "x" And szws2 <> "" Then
+                                            If strBedingungBronze(Erwerber(DS).byGeschlecht, y, Erwerber(DS).byAK) = "x" And strWert_Datei <> "" Then
                                                 writer2.WriteLine("Fehler bei den Sportwerten in Zeile: " & zeileAnfang & vbLf & " Disziplin: " & strkompl & " nicht wählbar. " & Erwerber(DS).Nachname & ", " & Erwerber(DS).Vorname & vbLf)
                                                 i_Datum += 1
                                             End If
 
-                                            If strBedingungBronze(Erwerber(DS).byGeschlecht, y, Erwerber(DS).byAK) <> "x" And szws2 <> "" Then   'freie Übungen sind erlaubt
+                                            If strBedingungBronze(Erwerber(DS).byGeschlecht, y, Erwerber(DS).byAK) <> "x" And strWert_Datei <> "" Then   'freie Übungen sind erlaubt
                                                 ClassDSA.Daten_Disziplin_setzen(strSportDisziplin(Erwerber(DS).byGeschlecht, y))
-                                                szws1 = ClassDSA.FuncWerteDOSBnachDSAwandeln(szws2, textformat)
+                                                strWert_DSA = ClassDSA.FuncWerteDOSBnachDSAwandeln(strWert_Datei, textformat)
                                                 ' byR now holds the level reached; the competition
                                                 ' count is no longer needed at this point.
-                                                byR = ClassDSA.FuncStufe_Gruppe_erfüllt_prüfen(szws1)
+                                                byR = ClassDSA.FuncStufe_Gruppe_erfüllt_prüfen(strWert_DSA)
                                                 i_Freigabe += 1
                                                 ' A value is stored in the slot of its group only if
                                                 ' its level is at least the stored one, so equal or
@@ -372,7 +372,7 @@ Partial Public Class frm_Einstellungen
                                                     Case 1
                                                         If byR >= .byStufe1 Then
                                                             .Disziplin1 = strkompl
-                                                            .Wert1 = szws1
+                                                            .Wert1 = strWert_DSA
                                                             .Prüfer1 = "DÜ"
                                                             .AbnahmeOrt1 = strOrt
                                                             ' The acceptance date has no year.
@@ -382,7 +382,7 @@ Partial Public Class frm_Einstellungen
                                                     Case 2
                                                         If byR >= .byStufe2 Then
                                                             .Disziplin2 = strkompl
-                                                            .Wert2 = szws1
+                                                            .Wert2 = strWert_DSA
                                                             .Prüfer2 = "DÜ"
                                                             .AbnahmeOrt2 = strOrt
                                                             .Abnahmedatum2 = "01.01."
@@ -391,7 +391,7 @@ Partial Public Class frm_Einstellungen
                                                     Case 3
                                                         If byR >= .byStufe3 Then
                                                             .Disziplin3 = strkompl
-                                                            .Wert3 = szws1
+                                                            .Wert3 = strWert_DSA
                                                             .Prüfer3 = "DÜ"
                                                             .AbnahmeOrt3 = strOrt
                                                             .Abnahmedatum3 = "01.01."
@@ -400,7 +400,7 @@ Partial Public Class frm_Einstellungen
                                                     Case 4
                                                         If byR >= .byStufe4 Then
                                                             .Disziplin4 = strkompl
-                                                            .Wert4 = szws1
+                                                            .Wert4 = strWert_DSA
                                                             .Prüfer4 = "DÜ"
                                                             .AbnahmeOrt4 = strOrt
                                                             .Abnahmedatum4 = "01.01."
@@ -500,7 +500,7 @@ Partial Public Class frm_Einstellungen
 
         ' Counters and log paths are passed on for the result summary.
         Sportfest_Meldedatei_einlesen_Ergebnis(i_Freigabe, Anzahl, i_Datum, strProto_Fehler,
-                                    intNeu, strAbgleichNeu, intVorhanden, ZZ, i_SchwimmNW,
+                                    intNeu, strPfad_neu, intVorhanden, strPfad_vorhanden, i_SchwimmNW,
                                     i_spielfestbesucher, i_KilaBeh, i_GesperrtDigital, i_GesperrtMissbrauch, i_KilaMK, i_Spielfest,
                                     zähler, strAbgleich2)
 
