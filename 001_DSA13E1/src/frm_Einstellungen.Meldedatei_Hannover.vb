@@ -18,9 +18,9 @@ Partial Public Class frm_Einstellungen
     Private Sub Sportfest_Meldedatei_Hannover_einlesen(Organisation As String, strAbkSchule As String,
                                              strPfadSource As String, Anzahl As Integer)
         Dim DSnr As Integer
-        Dim strD1 As String
-        Dim strD2 As String
-        Dim strD3 As String
+        Dim strVergleich1 As String
+        Dim strVergleich2 As String
+        Dim strMW As String
         Dim intDSA_vorhanden As Integer
         Dim intDSA_neu As Integer
         Dim intDSA_Schwimmnachweis As Integer
@@ -142,7 +142,7 @@ Partial Public Class frm_Einstellungen
             Try
                 ' A row with fewer than five fields fails here. The import then stops, and the
                 ' in-memory records changed by earlier rows are saved and read back.
-                strD1 = Trim(strSp(1)) & Trim(strSp(2)) & strSp(3) & UCase(strSp(4)) & Organisation
+                strVergleich1 = Trim(strSp(1)) & Trim(strSp(2)) & strSp(3) & UCase(strSp(4)) & Organisation
             Catch
                 Beep()
                 MsgBox("in Zeile " & Zeile & " ist ein unbekannter Fehler." & lf2 &
@@ -173,7 +173,7 @@ Partial Public Class frm_Einstellungen
             ' The match key is last name, first name, birthday as date, gender letter and
             ' Organisation. The gender letter is M or W as it is stored below, so a row with an
             ' empty gender matches the record it was stored as before.
-            strD1 = Trim(strSp(1)) & Trim(strSp(2)) & CDate(Trim(strSp(3))) & If(UCase(strSp(4)).Contains("M"), "M", "W") & Organisation
+            strVergleich1 = Trim(strSp(1)) & Trim(strSp(2)) & CDate(Trim(strSp(3))) & If(UCase(strSp(4)).Contains("M"), "M", "W") & Organisation
 
             If strSp(4) = "" Then
                 sw_fehler.WriteLine("Fehler: Geschlecht fehlt in Zeile: " & Zeile & vbLf & "  fehlt  " &
@@ -189,10 +189,10 @@ Partial Public Class frm_Einstellungen
             For DSnr = 0 To DSA.maxDimDaten
                 With Erwerber(DSnr)
                     If .Nachname <> "|" Then
-                        strD3 = "M"
-                        If .byGeschlecht = 0 Then strD3 = "W"
-                        strD2 = .Nachname & .Vorname & .dtGeburt & strD3 & .Sparte
-                        If strD2 = strD1 Then
+                        strMW = "M"
+                        If .byGeschlecht = 0 Then strMW = "W"
+                        strVergleich2 = .Nachname & .Vorname & .dtGeburt & strMW & .Sparte
+                        If strVergleich2 = strVergleich1 Then
                             sw_vorhanden.WriteLine("vorhanden: " & DSnr & "  " & .Nachname & ", " & .Vorname & " " &
                                                    .dtGeburt)
                             intDSA_vorhanden = intDSA_vorhanden + 1    'vorhandene Erwerber zählen
@@ -358,8 +358,8 @@ Partial Public Class frm_Einstellungen
                 If ReSu_erf = False Then sw_neu.WriteLine("neu: " & DSnr & "  " & .Nachname & ", " & .Vorname & " " & .dtGeburt)
                 .Bemerkung = "* Datenimport " & Date.Now.ToShortDateString()
 
-                Dim strReCa As String = ""
-                Dim strD4 As String = ""
+                Dim strWert_DSA As String = ""
+                Dim strWert_Datei As String = ""
                 Dim strDis As String
                 Call WerteDateienDSA_undAKs_einlesen()
                 ReCa = 1
@@ -375,28 +375,28 @@ Partial Public Class frm_Einstellungen
                             If strDis = "Dauer- /Geländelauf" Then
                                 strDis = "Dauer-/Geländelauf"
                             End If
-                            strD4 = Trim(strSp(ArrayPos))
-                            If strD4 <> "" Then
+                            strWert_Datei = Trim(strSp(ArrayPos))
+                            If strWert_Datei <> "" Then
                                 ' Times are reduced to the "min,sec" form. For example, "12:30,5
                                 ' min" becomes "12,30" because the hundredths are dropped, "3:45"
                                 ' becomes "3,45", and "4:00" becomes "4".
-                                If strD4.Contains("min") Then
-                                    strD4 = Trim(Replace(strD4, "min", ""))
+                                If strWert_Datei.Contains("min") Then
+                                    strWert_Datei = Trim(Replace(strWert_Datei, "min", ""))
                                 End If
-                                If Trim(strD4).Contains(":00") Then
-                                    strD4 = strD4.Replace(":00", "")
+                                If Trim(strWert_Datei).Contains(":00") Then
+                                    strWert_Datei = strWert_Datei.Replace(":00", "")
                                 End If
-                                If Trim(strD4).Contains(":") And Trim(strD4).Contains(",") Then
-                                    strD4 = strD4.Split(CChar(","))(0)
-                                    strD4 = strD4.Replace(":", ",")
+                                If Trim(strWert_Datei).Contains(":") And Trim(strWert_Datei).Contains(",") Then
+                                    strWert_Datei = strWert_Datei.Split(CChar(","))(0)
+                                    strWert_Datei = strWert_Datei.Replace(":", ",")
                                 End If
-                                If Trim(strD4).Contains(":") Then
-                                    strD4 = strD4.Replace(":", ",")
+                                If Trim(strWert_Datei).Contains(":") Then
+                                    strWert_Datei = strWert_Datei.Replace(":", ",")
                                 End If
-                                If Not IsNumeric(strD4) Then
+                                If Not IsNumeric(strWert_Datei) Then
                                     sw_fehler.WriteLine(
                                         "Fehler bei den Sportwerten in Zeile: " & Zeile & vbLf & "  Disziplin: " &
-                                        strDis & " für DSA nicht zulässig  Wert: " & strD4 & "  " & Erwerber(DSnr).Nachname &
+                                        strDis & " für DSA nicht zulässig  Wert: " & strWert_Datei & "  " & Erwerber(DSnr).Nachname &
                                         ", " &
                                         Erwerber(DSnr).Vorname & vbLf)
                                     intDSA_Geburtstag = intDSA_Geburtstag + 1
@@ -410,7 +410,7 @@ Partial Public Class frm_Einstellungen
                                     For AnzDisziplin As Integer = 0 To maxDisziplinen(Erwerber(DS).byGeschlecht)
                                         If strSportDisziplin(Erwerber(DS).byGeschlecht, AnzDisziplin) = strDis Then
                                             If strBedingungBronze(Erwerber(DS).byGeschlecht, AnzDisziplin,
-                                                                  Erwerber(DS).byAK) = "x" And strD4 <> "" Then
+                                                                  Erwerber(DS).byAK) = "x" And strWert_Datei <> "" Then
                                                 sw_fehler.WriteLine(
                                                     "Fehler bei den Sportwerten in Zeile: " & Zeile & vbLf & " Disziplin: " &
                                                     strDis & " nicht wählbar. " & Erwerber(DS).Nachname & ", " &
@@ -419,11 +419,11 @@ Partial Public Class frm_Einstellungen
                                             End If
 
                                             If strBedingungBronze(Erwerber(DS).byGeschlecht, AnzDisziplin,
-                                                                  Erwerber(DS).byAK) <> "x" And strD4 <> "" Then
+                                                                  Erwerber(DS).byAK) <> "x" And strWert_Datei <> "" Then
                                                 ClassDSA.Daten_Disziplin_setzen(strSportDisziplin(Erwerber(DS).byGeschlecht,
                                                                                                   AnzDisziplin))
-                                                strReCa = ClassDSA.FuncWerteDOSBnachDSAwandeln(strD4, textformat)
-                                                Dim bySt As Byte = ClassDSA.FuncStufe_Gruppe_erfüllt_prüfen(strReCa)
+                                                strWert_DSA = ClassDSA.FuncWerteDOSBnachDSAwandeln(strWert_Datei, textformat)
+                                                Dim bySt As Byte = ClassDSA.FuncStufe_Gruppe_erfüllt_prüfen(strWert_DSA)
                                                 ' This counter rises for every accepted result, not
                                                 ' for swimming proofs.
                                                 intDSA_Schwimmnachweis = intDSA_Schwimmnachweis + 1
@@ -434,7 +434,7 @@ Partial Public Class frm_Einstellungen
                                                     Case 1
                                                         If bySt < .byStufe1 Then Exit Select
                                                         .Disziplin1 = strDis
-                                                        .Wert1 = strReCa
+                                                        .Wert1 = strWert_DSA
                                                         .Prüfer1 = "DÜ"
                                                         .AbnahmeOrt1 = at_Ort
                                                         .Abnahmedatum1 = "01.01."
@@ -442,7 +442,7 @@ Partial Public Class frm_Einstellungen
                                                     Case 2
                                                         If bySt < .byStufe2 Then Exit Select
                                                         .Disziplin2 = strDis
-                                                        .Wert2 = strReCa
+                                                        .Wert2 = strWert_DSA
                                                         .Prüfer2 = "DÜ"
                                                         .AbnahmeOrt2 = at_Ort
                                                         .Abnahmedatum2 = "01.01."
@@ -450,7 +450,7 @@ Partial Public Class frm_Einstellungen
                                                     Case 3
                                                         If bySt < .byStufe3 Then Exit Select
                                                         .Disziplin3 = strDis
-                                                        .Wert3 = strReCa
+                                                        .Wert3 = strWert_DSA
                                                         .Prüfer3 = "DÜ"
                                                         .AbnahmeOrt3 = at_Ort
                                                         .Abnahmedatum3 = "01.01."
@@ -458,7 +458,7 @@ Partial Public Class frm_Einstellungen
                                                     Case 4
                                                         If bySt < .byStufe4 Then Exit Select
                                                         .Disziplin4 = strDis
-                                                        .Wert4 = strReCa
+                                                        .Wert4 = strWert_DSA
                                                         .Prüfer4 = "DÜ"
                                                         .AbnahmeOrt4 = at_Ort
                                                         .Abnahmedatum4 = "01.01."
@@ -518,19 +518,19 @@ Partial Public Class frm_Einstellungen
             End If
             ' Converting through CDate makes the birthday text match the stored date's form.
             Dim at_Date As Date = CDate(Trim(strSp(3)))
-            strD1 = Trim(strSp(1)) & Trim(strSp(2)) & at_Date & UCase(strSp(4)) & Organisation
+            strVergleich1 = Trim(strSp(1)) & Trim(strSp(2)) & at_Date & UCase(strSp(4)) & Organisation
 
             For DS = 0 To DSA.maxDimDaten    'vorhandene Datensätze suche
                 ReSu_erf = False
                 With Erwerber(DS)
                     If Erwerber(DS).Sparte = Organisation Then
                         If .byGeschlecht = 0 Then
-                            strD3 = "W"
+                            strMW = "W"
                         Else
-                            strD3 = "M"
+                            strMW = "M"
                         End If
-                        strD2 = .Nachname & .Vorname & .dtGeburt & strD3 & .Sparte
-                        If UCase(strD2) = UCase(strD1) Then
+                        strVergleich2 = .Nachname & .Vorname & .dtGeburt & strMW & .Sparte
+                        If UCase(strVergleich2) = UCase(strVergleich1) Then
                             Anzahl -= 1
                             Exit For
                         End If
@@ -554,11 +554,11 @@ weiter_zeile:
             If Erwerber(DS).Sparte = Organisation Then
                 With Erwerber(DS)
                     If .byGeschlecht = 0 Then
-                        strD3 = "W"
+                        strMW = "W"
                     Else
-                        strD3 = "M"
+                        strMW = "M"
                     End If
-                    strD1 = .Nachname & .Vorname & .dtGeburt & strD3 & .Sparte
+                    strVergleich1 = .Nachname & .Vorname & .dtGeburt & strMW & .Sparte
 
                     o = My.Computer.FileSystem.OpenTextFileReader(strPfadSource, System.Text.Encoding.Default)
                     strZeile = o.ReadLine    'erste Zeile mit Überschriftenzeile
@@ -575,9 +575,9 @@ weiter_zeile:
                             strSp(3) = "31.12." & DSA.akt_Jahr - 99
                         End If
                         Dim at_Date As Date = CDate(Trim(strSp(3)))
-                        strD2 = Trim(strSp(1)) & Trim(strSp(2)) & at_Date & If(UCase(strSp(4)).Contains("M"), "M", "W") & Organisation
+                        strVergleich2 = Trim(strSp(1)) & Trim(strSp(2)) & at_Date & If(UCase(strSp(4)).Contains("M"), "M", "W") & Organisation
                         ReSu_erf = False
-                        If UCase(strD1) = UCase(strD2) Then
+                        If UCase(strVergleich1) = UCase(strVergleich2) Then
                             ReSu_erf = True    'Wenn vorhanden, dann ReSu_erf = True, Datensatz gefunden
                             Exit Do
                         End If
@@ -589,7 +589,7 @@ weiter_zeile1:
                         intDSA_abgegangen += 1        'Counter
                         With Erwerber(DS)
                             sw_abgegangen.WriteLine("abgegangen: " & DS & " " & .Nachname & ", " & .Vorname & " " &
-                                                    .dtGeburt & " " & strD3)
+                                                    .dtGeburt & " " & strMW)
                             .Klasse = "abgegangen"
                             .Gruppe1 = "abgegangen"
                             .Gruppe2 = "abgegangen"
