@@ -54,7 +54,7 @@ Partial Public Class frm_Einstellungen
                            MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = vbNo Then
             Return
         End If
-        Dim snx As String = ""
+        Dim strZeile As String = ""
         Try
             stmTemp = My.Computer.FileSystem.OpenTextFileReader(dat_Name, System.Text.Encoding.Default)
         Catch ex As Exception
@@ -66,10 +66,10 @@ Partial Public Class frm_Einstellungen
         Dim z As Integer
         With stmTemp
             Do
-                snx = .ReadLine
+                strZeile = .ReadLine
                 ' Counting stops at the first line shorter than 10 characters or at end of file.
                 ' The header is included in z.
-                If Len(snx) < 10 Then
+                If Len(strZeile) < 10 Then
                     Exit Do
                 End If
                 z += 1
@@ -95,7 +95,7 @@ Partial Public Class frm_Einstellungen
         Dim pos_Straße As Integer
         Dim pos_Klasse As Integer
         Dim klasse_aktualisieren As Boolean
-        Dim aSc() As String
+        Dim strZeilenArray() As String
         Dim strVorname As String
         Dim strNachname As String
         Dim strAnschrift As String
@@ -156,10 +156,10 @@ Partial Public Class frm_Einstellungen
         objProt3.WriteLine("zu löschende Schüler")
 
         Dim trenner As String = ";"
-        snx = stmTemp.ReadLine()
+        strZeile = stmTemp.ReadLine()
         ' Only the header decides the separator. A comma in it switches the whole file to comma
         ' splitting.
-        If snx.Contains(",") = True Then
+        If strZeile.Contains(",") = True Then
             trenner = ","
         End If
 
@@ -167,8 +167,8 @@ Partial Public Class frm_Einstellungen
             ' Header cells are matched by substring after upper-casing. One cell can set several
             ' positions, and a later STRASSE or WEG column replaces an earlier one. A keyword with
             ' no column leaves its position at 0, so the first column is read instead.
-            aSc = Split(snx, trenner)
-            For Each wert As String In aSc
+            strZeilenArray = Split(strZeile, trenner)
+            For Each wert As String In strZeilenArray
                 If InStr(UCase(wert), "VORNAME") <> 0 Then
                     pos_Vorname = pos
                 End If
@@ -208,36 +208,36 @@ Partial Public Class frm_Einstellungen
                 ProgBar.Value = z
                 Application.DoEvents()
                 Try
-                    snx = .ReadLine
-                    If Len(snx) < 10 Then
+                    strZeile = .ReadLine
+                    If Len(strZeile) < 10 Then
                         Exit Do
                     End If
-                    aSc = Split(snx, trenner)
-                    z3 = aSc.Length
+                    strZeilenArray = Split(strZeile, trenner)
+                    z3 = strZeilenArray.Length
 
                     ' The birth year is read from character 6 onward, so this field must have the
                     ' form dd.mm.yyyy. A row whose year difference is 5 is skipped and one with 6
                     ' is imported. The skip happens before any other field is parsed.
-                    If DSA.akt_Jahr - CInt(aSc(pos_Gebdatum).Substring(6)) < 6 Then
+                    If DSA.akt_Jahr - CInt(strZeilenArray(pos_Gebdatum).Substring(6)) < 6 Then
                         Continue Do
                     End If
 
-                    strNachname = Trim(aSc(pos_Nachname))
-                    strVorname = Trim(aSc(pos_Vorname))
+                    strNachname = Trim(strZeilenArray(pos_Nachname))
+                    strVorname = Trim(strZeilenArray(pos_Vorname))
 
                     If klasse_aktualisieren = True Then 'also aus der Site zum Classeverwalten
-                        strZusatz = Trim(aSc(pos_Zusatz))
+                        strZusatz = Trim(strZeilenArray(pos_Zusatz))
                         ' A Zusatz of one character is ignored. Anything longer becomes part of
                         ' the first name and therefore part of the match key.
                         If Len(strZusatz) > 1 Then
                             strVorname += " " + strZusatz
                         End If
 
-                        strGruppe = Trim(aSc(pos_Klasse))
+                        strGruppe = Trim(strZeilenArray(pos_Klasse))
 
-                        dtGeb = CDate(aSc(pos_Gebdatum))
+                        dtGeb = CDate(strZeilenArray(pos_Gebdatum))
 
-                        strGeschl = Trim(aSc(pos_Geschl))
+                        strGeschl = Trim(strZeilenArray(pos_Geschl))
 
                         ' An empty gender field makes Substring throw, which ends the import
                         ' through the Catch.
@@ -246,19 +246,19 @@ Partial Public Class frm_Einstellungen
                         ' Weg and Ort are declared outside the loop. A row with 5 or fewer fields
                         ' keeps the address from the previous row that had one.
                         If z3 > 5 Then
-                            Weg = Trim(aSc(pos_Straße))
-                            Ort = Trim(aSc(pos_PLZ)) + " " + Trim(aSc(pos_Ort))
+                            Weg = Trim(strZeilenArray(pos_Straße))
+                            Ort = Trim(strZeilenArray(pos_PLZ)) + " " + Trim(strZeilenArray(pos_Ort))
                         End If
                     Else
-                        strGruppe = Trim(aSc(pos_Klasse))
-                        dtGeb = CDate(aSc(pos_Gebdatum))
+                        strGruppe = Trim(strZeilenArray(pos_Klasse))
+                        dtGeb = CDate(strZeilenArray(pos_Gebdatum))
 
-                        strGeschl = Trim(aSc(pos_Geschl))
+                        strGeschl = Trim(strZeilenArray(pos_Geschl))
                         strGeschl = strGeschl.Substring(0, 1)
 
                         If z3 > 5 Then 'für Dateien ohne PLZ und Ort
-                            Weg = Trim(aSc(pos_Straße))
-                            Ort = Trim(aSc(pos_PLZ)) + " " + Trim(aSc(pos_Ort))
+                            Weg = Trim(strZeilenArray(pos_Straße))
+                            Ort = Trim(strZeilenArray(pos_PLZ)) + " " + Trim(strZeilenArray(pos_Ort))
                         End If
                     End If
 
@@ -380,7 +380,7 @@ Partial Public Class frm_Einstellungen
             objProt2.Close()
             stmTemp = My.Computer.FileSystem.OpenTextFileReader(dat_Name, System.Text.Encoding.Default)
 
-            snx = stmTemp.ReadLine() 'Textüberschrift überlesen
+            strZeile = stmTemp.ReadLine() 'Textüberschrift überlesen
             stmTemp.Close()
             anz_alte = 0
             ' Every used record is reset and then set True only when its key is found. The file is
@@ -390,46 +390,46 @@ Partial Public Class frm_Einstellungen
                 If Erwerber(i).Nachname <> "|" Then
                     Erwerber(i).flag_fürAlles = False
                     stmTemp = My.Computer.FileSystem.OpenTextFileReader(dat_Name, System.Text.Encoding.Default)
-                    snx = stmTemp.ReadLine
+                    strZeile = stmTemp.ReadLine
                     Do
-                        snx = stmTemp.ReadLine
+                        strZeile = stmTemp.ReadLine
                         ' End of file gives Nothing, which has length 0. A line shorter than 10
                         ' characters also ends the scan. Either way the record stays unmatched and
                         ' is logged as possibly leaving.
-                        If Len(snx) < 10 Then
+                        If Len(strZeile) < 10 Then
                             GoTo L0
                         End If
 
-                        aSc = Split(snx, trenner)
-                        strNachname = Trim(aSc(pos_Nachname))
-                        strVorname = Trim(aSc(pos_Vorname))
+                        strZeilenArray = Split(strZeile, trenner)
+                        strNachname = Trim(strZeilenArray(pos_Nachname))
+                        strVorname = Trim(strZeilenArray(pos_Vorname))
 
                         If klasse_aktualisieren = True Then 'Zusatz zum Vornamen, z.B. Inklusion
-                            strZusatz = Trim(aSc(pos_Zusatz))
+                            strZusatz = Trim(strZeilenArray(pos_Zusatz))
                             If Len(strZusatz) > 1 Then
                                 strVorname += " " + strZusatz
                             End If
 
-                            strGruppe = Trim(aSc(pos_Klasse))
-                            dtGeb = CDate(aSc(pos_Gebdatum))
+                            strGruppe = Trim(strZeilenArray(pos_Klasse))
+                            dtGeb = CDate(strZeilenArray(pos_Gebdatum))
 
-                            strGeschl = Trim(aSc(pos_Geschl))
+                            strGeschl = Trim(strZeilenArray(pos_Geschl))
 
 
                             If z3 > 5 Then
-                                Weg = Trim(aSc(pos_Straße))
-                                Ort = Trim(aSc(pos_Ort)) + " " + Weg
+                                Weg = Trim(strZeilenArray(pos_Straße))
+                                Ort = Trim(strZeilenArray(pos_Ort)) + " " + Weg
                             End If
                         Else
-                            strGruppe = Trim(aSc(pos_Klasse))
-                            dtGeb = CDate(aSc(pos_Gebdatum))
+                            strGruppe = Trim(strZeilenArray(pos_Klasse))
+                            dtGeb = CDate(strZeilenArray(pos_Gebdatum))
 
-                            strGeschl = Trim(aSc(pos_Geschl))
+                            strGeschl = Trim(strZeilenArray(pos_Geschl))
 
 
                             If z3 > 5 Then
-                                Weg = Trim(aSc(pos_Straße))
-                                Ort = Trim(aSc(pos_Ort)) + " " + Weg
+                                Weg = Trim(strZeilenArray(pos_Straße))
+                                Ort = Trim(strZeilenArray(pos_Ort)) + " " + Weg
                             End If
                         End If
 
