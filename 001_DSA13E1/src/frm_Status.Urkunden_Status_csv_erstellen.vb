@@ -10,11 +10,11 @@ Partial Public Class frm_Status
         Dim anzahl_Urkunden_csv As Int32
         Dim strOrt As String
         Dim filePath2, strDatei As String
-        Dim Neuwert As Integer
+        Dim intDS As Integer
         Dim myWriter As System.IO.StreamWriter
         Dim strPLZ As String
         Dim bydsa As Byte
-        Dim unr1 As New List(Of System.Int32)
+        Dim listDS As New List(Of System.Int32)
         Dim strGeschlecht, strWeg, strBehindert, strFamilienname As String
         Dim DisziplinNr1, Wert1 As String
         Dim Stufe1 As String
@@ -33,13 +33,13 @@ Partial Public Class frm_Status
                 If Start.flag_Einzelauswahl_Urkundendatei = False Then
                     ' Column 1 holds the index used for Start.Erwerber, Start.Bestellungen and
                     ' Start.Sportwerte. It is also written as the DS field.
-                    Neuwert = DaGr_Erwerber(1, i2).Value
-                    unr1.Add(Neuwert)
+                    intDS = DaGr_Erwerber(1, i2).Value
+                    listDS.Add(intDS)
                 End If
             End If
         Next
         ' Same exit path as Cancel: warn, reset the grid, write nothing.
-        If unr1.Count = 0 Then
+        If listDS.Count = 0 Then
             MessageBox.Show("Es gibt keine Erwerber mit Urkunden zur Speicherung." & Start.lf2 &
                             "Funktion wird abgebrochen", Start.strPI, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Me.btn_Reset_Grid_Erwerber.PerformClick()
@@ -86,7 +86,7 @@ MessageBoxButtons.OKCancel, MessageBoxIcon.Warning, MessageBoxDefaultButton.Butt
                     myWriter.WriteLine(
                         "DS;ID;Nachname;Vorname;Geburt;PLZ;Ort;Weg;Land;Telefon;Geschlecht;DSAs;Behindert;DisziplinNr1;Wert1;Stufe1;DisziplinNr2;Wert2;Stufe2;DisziplinNr3;Wert3;Stufe3;DisziplinNr4;Wert4;Stufe4;FamilienNr;Familienname;AbzJa;AbzBiColorJa;Schwimmnachweis;Titel;")
 
-                    For Each I In unr1
+                    For Each I In listDS
                         anzahl_Urkunden_csv = I
                         With Start.Erwerber(I)
 
