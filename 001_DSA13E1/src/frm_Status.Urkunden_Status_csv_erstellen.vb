@@ -7,7 +7,6 @@ Partial Public Class frm_Status
     ''' Cancelling either dialog or having no rows resets the grid and exits.
     ''' </summary>
     Private Sub Urkunden_Status_csv_erstellen()
-        Dim anzahl_Urkunden_csv As Int32
         Dim strOrt As String
         Dim filePath2, strDatei As String
         Dim intDS As Integer
@@ -87,7 +86,6 @@ MessageBoxButtons.OKCancel, MessageBoxIcon.Warning, MessageBoxDefaultButton.Butt
                         "DS;ID;Nachname;Vorname;Geburt;PLZ;Ort;Weg;Land;Telefon;Geschlecht;DSAs;Behindert;DisziplinNr1;Wert1;Stufe1;DisziplinNr2;Wert2;Stufe2;DisziplinNr3;Wert3;Stufe3;DisziplinNr4;Wert4;Stufe4;FamilienNr;Familienname;AbzJa;AbzBiColorJa;Schwimmnachweis;Titel;")
 
                     For Each I In listDS
-                        anzahl_Urkunden_csv = I
                         With Start.Erwerber(I)
 
                             AbzBiColor = ""
@@ -98,24 +96,24 @@ MessageBoxButtons.OKCancel, MessageBoxIcon.Warning, MessageBoxDefaultButton.Butt
                             ' stays empty.
                             If Start.Erwerber(I).intAlter > 17 Then
                                 bydsa = Start.Erwerber(I).byDSAsErw
-                                If Start.Bestellungen(anzahl_Urkunden_csv).AbzBronzeErw = True Or Start.Bestellungen(anzahl_Urkunden_csv).AbzSilberErw = True Or Start.Bestellungen(anzahl_Urkunden_csv).AbzGoldErw = True Then AbzBronze = "X"
+                                If Start.Bestellungen(I).AbzBronzeErw = True Or Start.Bestellungen(I).AbzSilberErw = True Or Start.Bestellungen(I).AbzGoldErw = True Then AbzBronze = "X"
 
-                                If Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor5 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor10 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor15 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor20 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor25 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor30 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor35 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor40 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor45 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor50 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor55 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor60 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor65 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor70 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor75 = True Or
-    Start.Bestellungen(anzahl_Urkunden_csv).AbzBiColor80 = True Then AbzBiColor = "X"
+                                If Start.Bestellungen(I).AbzBiColor5 = True Or
+    Start.Bestellungen(I).AbzBiColor10 = True Or
+    Start.Bestellungen(I).AbzBiColor15 = True Or
+    Start.Bestellungen(I).AbzBiColor20 = True Or
+    Start.Bestellungen(I).AbzBiColor25 = True Or
+    Start.Bestellungen(I).AbzBiColor30 = True Or
+    Start.Bestellungen(I).AbzBiColor35 = True Or
+    Start.Bestellungen(I).AbzBiColor40 = True Or
+    Start.Bestellungen(I).AbzBiColor45 = True Or
+    Start.Bestellungen(I).AbzBiColor50 = True Or
+    Start.Bestellungen(I).AbzBiColor55 = True Or
+    Start.Bestellungen(I).AbzBiColor60 = True Or
+    Start.Bestellungen(I).AbzBiColor65 = True Or
+    Start.Bestellungen(I).AbzBiColor70 = True Or
+    Start.Bestellungen(I).AbzBiColor75 = True Or
+    Start.Bestellungen(I).AbzBiColor80 = True Then AbzBiColor = "X"
                             Else
                                 bydsa = Start.Erwerber(I).byDSAsJug
                                 AbzBronze = "X"
