@@ -305,11 +305,11 @@ Partial Public Class frm_Status
 
         If DSA.flag_DSA_Modus Then
             With DaGr_Erwerber
-                For or1 = 0 To .Rows.Count - 1
-                    DS = CInt(DaGr_Erwerber(1, or1).Value)
+                For i = 0 To .Rows.Count - 1
+                    DS = CInt(DaGr_Erwerber(1, i).Value)
                     ' Only visible rows are locked. In DSA mode, records flagged as family
                     ' representative are skipped.
-                    If .Rows(or1).Visible = True And Not Erwerber(DS).flag_Familienvertreter = True Then
+                    If .Rows(i).Visible = True And Not Erwerber(DS).flag_Familienvertreter = True Then
                         ' The general lock flag and the flag for the current mode are always set
                         ' together.
                         Erwerber(DS).byGesperrt = 1
@@ -319,9 +319,9 @@ Partial Public Class frm_Status
             End With
         ElseIf DSA.flag_BJS_Modus Then
             With DaGr_BJS
-                For or1 = 0 To .Rows.Count - 1
-                    DS = CInt(DaGr_BJS(1, or1).Value)
-                    If .Rows(or1).Visible = True Then
+                For i = 0 To .Rows.Count - 1
+                    DS = CInt(DaGr_BJS(1, i).Value)
+                    If .Rows(i).Visible = True Then
                         Erwerber(DS).byGesperrt = 1
                         Erwerber(DS).byBJSgesperrt = 1
                     End If
@@ -329,9 +329,9 @@ Partial Public Class frm_Status
             End With
         ElseIf DSA.flag_MK_Modus Then
             With DaGr_MK
-                For or1 = 0 To .Rows.Count - 1
-                    DS = CInt(DaGr_MK.Item(1, or1).Value)
-                    If .Rows(or1).Visible = True Then
+                For i = 0 To .Rows.Count - 1
+                    DS = CInt(DaGr_MK.Item(1, i).Value)
+                    If .Rows(i).Visible = True Then
                         Erwerber(DS).byGesperrt = 1
                         Erwerber(DS).byMKgesperrt = 1
                     End If
@@ -434,8 +434,8 @@ Partial Public Class frm_Status
                 ' After the grid columns follow one marker column and three columns (discipline,
                 ' value, points) per MK discipline 1 to byAnzahl_MK.
                 objWriter.Write("Sportwerte >>;")
-                For myMk = 1 To byAnzahl_MK
-                    objWriter.Write("Disziplin " & myMk & ";Wert " & myMk & ";Pkte. " & myMk & ";")
+                For m = 1 To byAnzahl_MK
+                    objWriter.Write("Disziplin " & m & ";Wert " & m & ";Pkte. " & m & ";")
                 Next
                 objWriter.WriteLine()
                 For zeile As Integer = 0 To grid.RowCount - 1
@@ -469,14 +469,14 @@ Partial Public Class frm_Status
                         Next
                         ' This filler sits under the "Sportwerte >>" marker column.
                         objWriter.Write("   ;")
-                        For mitMK = 1 To byAnzahl_MK
+                        For m = 1 To byAnzahl_MK
                             Dim strsumpunkte As String = ""
-                            If strDisziplinMK(mitMK, DS) <> "" Then
+                            If strDisziplinMK(m, DS) <> "" Then
                                 ' Points of zero or less are written as an empty field.
-                                If intPunkteMK(mitMK, DS) > 0 Then
-                                    strsumpunkte = intPunkteMK(mitMK, DS).ToString
+                                If intPunkteMK(m, DS) > 0 Then
+                                    strsumpunkte = intPunkteMK(m, DS).ToString
                                 End If
-                                objWriter.Write(strDisziplinMK(mitMK, DS) & ";" & strWerteMK(mitMK, DS) & ";" & strsumpunkte & ";")
+                                objWriter.Write(strDisziplinMK(m, DS) & ";" & strWerteMK(m, DS) & ";" & strsumpunkte & ";")
                             Else
                                 objWriter.Write("- ;- ;- ;;")
                             End If
