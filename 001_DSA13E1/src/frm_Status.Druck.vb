@@ -192,13 +192,13 @@ Partial Public Class frm_Status
                 Dim s As Integer = CInt(DaGr_Erwerber.Item("xDSNr", intDruckZeile).Value)
                 If Erwerber(s).Gruppe1 = "KiLa" And Erwerber(s).byDSAgesperrt = 0 Then
                     Dim altersklasse As String = "U 8"
-                    Dim ush As Integer = 3
+                    Dim Anzahl_Disziplinen As Integer = 3
                     If Erwerber(s).AK.Contains("8-9") Then
-                        altersklasse = "U 10" : ush = 4
+                        altersklasse = "U 10" : Anzahl_Disziplinen = 4
                     ElseIf Erwerber(s).AK.Contains("10-11") Then
-                        altersklasse = "U 12" : ush = 5
+                        altersklasse = "U 12" : Anzahl_Disziplinen = 5
                     ElseIf Erwerber(s).AK.Contains("12-13") Then
-                        altersklasse = "U 14" : ush = 6
+                        altersklasse = "U 14" : Anzahl_Disziplinen = 6
                     End If
                     PX = 13
                     pr.Right(Erwerber(s).intStNr.ToString, PX, PY, pr.Font8, e)
@@ -209,7 +209,7 @@ Partial Public Class frm_Status
                     pr.LineV(PX + 28.0!, PY - 8, 13, e)
                     .DrawString(altersklasse, pr.Font8, pr.FColor, PX + 29, PY)
                     pr.LineV(PX + 37.0!, PY - 8, 13, e)
-                    .DrawString(ush.ToString, pr.Font8, pr.FColor, PX + 44, PY)
+                    .DrawString(Anzahl_Disziplinen.ToString, pr.Font8, pr.FColor, PX + 44, PY)
                     pr.LineV(PX + 51.0!, PY - 8, 13, e)
                     .DrawString(Erwerber(s).Nachname & ", " & Erwerber(s).Vorname, pr.Font8, pr.FColor, PX + 52.0!, PY)
                     pr.LineV(PX + 100, PY - 8, 13, e)
