@@ -468,7 +468,7 @@ Partial Public Class frm_Riegen
             PY = 30
 
             For zeile = zeile To DaGr_DSA_Matrix.RowCount
-                Dim test As Integer = 0
+                Dim Summe As Integer = 0
                 Try
                     ' Reading column 0 fails once zeile reaches RowCount, since the loop runs one
                     ' past the last row. It also fails on an empty cell. This Catch is the normal
@@ -490,13 +490,13 @@ Partial Public Class frm_Riegen
                 For Spalte As Integer = Spalte_Beginn To Spalte_Ende
                     If Len(DaGr_DSA_Matrix.Columns(Spalte).HeaderText) > 3 Then
                         Try
-                            test += Convert.ToInt32(DaGr_DSA_Matrix.Item(Spalte, zeile).Value)
+                            Summe += Convert.ToInt32(DaGr_DSA_Matrix.Item(Spalte, zeile).Value)
                         Catch ev As Exception
                         End Try
                     End If
                 Next Spalte
 
-                If test > 0 Then
+                If Summe > 0 Then
                     .DrawString(DaGr_DSA_Matrix.Item(0, zeile).Value.ToString, pr.Font9B, pr.FColor, PX - 2, PY + 0.5)
                     pr.Right(DaGr_DSA_Matrix.Item(1, zeile).Value.ToString, PX + 16, PY + 1, pr.Font9B, e)
                     verschiebung = 27
