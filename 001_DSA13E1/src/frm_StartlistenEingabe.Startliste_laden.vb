@@ -233,7 +233,7 @@ Partial Public Class frm_StartlistenEingabe
     Private Sub DaGr_Erwerber_füllen(strDatei As String)  'vorher: füllen_erwerber
         Dim objReader As System.IO.StreamReader
         Dim strZeile, strVerein, strUrkunde1, strSU As String
-        Dim bysgn As Byte
+        Dim byStufe As Byte
         Dim byPrint As Byte
         Dim intZähler As Integer = 0
 
@@ -384,16 +384,16 @@ Partial Public Class frm_StartlistenEingabe
                     Select Case sGruppe
                         Case 1
                             If .Disziplin1 <> "" Then byPrint = 1
-                            bysgn = .byStufe1
+                            byStufe = .byStufe1
                         Case 2
                             If .Disziplin2 <> "" Then byPrint = 1
-                            bysgn = .byStufe2
+                            byStufe = .byStufe2
                         Case 3
                             If .Disziplin3 <> "" Then byPrint = 1
-                            bysgn = .byStufe3
+                            byStufe = .byStufe3
                         Case 4
                             If .Disziplin4 <> "" Then byPrint = 1
-                            bysgn = .byStufe4
+                            byStufe = .byStufe4
                     End Select
                 End With
 
@@ -401,7 +401,7 @@ Partial Public Class frm_StartlistenEingabe
                     ' The column order must match the designer columns. Column 0 must stay the ID
                     ' because everything else reads DS back from Item(0, row).
                     DaGr_Erwerber.Rows.Add(DS, .intStNr, .AK, strVerein, .Gruppe1, .Gruppe2, .Nachname & ", " & .Vorname, _
-                                           strUrkunde1, strUrkunde(bysgn), strSU, "", byPrint, sGruppe)
+                                           strUrkunde1, strUrkunde(byStufe), strSU, "", byPrint, sGruppe)
                 End With
 
                 intZähler += 1
