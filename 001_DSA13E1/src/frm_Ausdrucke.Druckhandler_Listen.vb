@@ -374,13 +374,13 @@ Partial Public Class frm_Ausdrucke
                 Dim ak As Byte = ClassDSA.ByAK_feststellen(alter)
 
                 Dim altersklasse As String = "U 8"
-                Dim intAnzahl_Disziplinen As Integer = 3
+                Dim Anzahl_Disziplinen As Integer = 3
                 If Erwerber(s).AK.Contains("8-9") = True Then
-                    altersklasse = "U 10" : intAnzahl_Disziplinen = 4
+                    altersklasse = "U 10" : Anzahl_Disziplinen = 4
                 ElseIf Erwerber(s).AK.Contains("10-11") = True Then
-                    altersklasse = "U 12" : intAnzahl_Disziplinen = 5
+                    altersklasse = "U 12" : Anzahl_Disziplinen = 5
                 ElseIf Erwerber(s).AK.Contains("12-13") = True Then
-                    altersklasse = "U 14" : intAnzahl_Disziplinen = 6
+                    altersklasse = "U 14" : Anzahl_Disziplinen = 6
                 End If
 
 
@@ -394,7 +394,7 @@ Partial Public Class frm_Ausdrucke
                 pr.LineV(PX + 28.0!, PY - 8, 13, e)
                 gp.DrawString(altersklasse, pr.Font8, pr.FColor, PX + 29, PY)
                 pr.LineV(PX + 37.0!, PY - 8, 13, e)
-                gp.DrawString(intAnzahl_Disziplinen, pr.Font8, pr.FColor, PX + 44, PY)
+                gp.DrawString(Anzahl_Disziplinen, pr.Font8, pr.FColor, PX + 44, PY)
                 pr.LineV(PX + 51.0!, PY - 8, 13, e)
                 gp.DrawString(Erwerber(s).Nachname & ", " & Erwerber(s).Vorname, pr.Font8, pr.FColor, PX + 52.0!, PY)
                 pr.LineV(PX + 100, PY - 8, 13, e)
