@@ -287,7 +287,7 @@ Partial Public Class ClsDSA
                                 End If
                                 ' A value that starts with a letter is also printed in small type
                                 ' as "value/discipline". An empty value prints nothing extra.
-                                tX = (Sportwerte(DS).Wert1 & " ").Substring(0, 1)
+                                tX = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert1, 1)
                                 If UCase(tX) >= "A" And UCase(tX) <= "Z" Then .DrawString(Sportwerte(DS).Wert1 & "/" & Sportwerte(DS).Disziplin1, pr.Font7, pr.FColor, aPX - 49, Wkm1 + 27)
 
                             End If
@@ -345,7 +345,7 @@ Partial Public Class ClsDSA
                                     .DrawString(strUrkunde(Sportwerte(DS).Wert2), pr.Font10, pr.FColor, aPX - 46, Wkm2 + 22.5)
 
                                 End If
-                                tX = (Sportwerte(DS).Wert2 & " ").Substring(0, 1)
+                                tX = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert2, 1)
                                 If UCase(tX) >= "A" And UCase(tX) <= "Z" Then .DrawString(Sportwerte(DS).Wert2 & "/" & Sportwerte(DS).Disziplin2, pr.Font7, pr.FColor, aPX - 50, Wkm2 + 28)
 
                             End If
@@ -396,7 +396,7 @@ Partial Public Class ClsDSA
                                     .DrawString(strUrkunde(Sportwerte(DS).Wert3), pr.Font10, pr.FColor, aPX - 46, Wkm3 + 13.5)
 
                                 End If
-                                tX = (Sportwerte(DS).Wert3 & " ").Substring(0, 1)
+                                tX = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert3, 1)
                                 ' Group 3 joins the value and the discipline with two spaces in
                                 ' bold, instead of "/".
                                 If UCase(tX) >= "A" And UCase(tX) <= "Z" Then .DrawString(Sportwerte(DS).Wert3 & "  " & Sportwerte(DS).Disziplin3, pr.Font8B, pr.FColor, aPX - 23, Wkm3 + 31)
@@ -452,7 +452,7 @@ Partial Public Class ClsDSA
                                     .DrawString(strUrkunde(Sportwerte(DS).Wert4), pr.Font10, pr.FColor, aPX - 46, Wkm4 + 27)
                                 End If
 
-                                tX = (Sportwerte(DS).Wert4 & " ").Substring(0, 1)
+                                tX = Microsoft.VisualBasic.Left(Sportwerte(DS).Wert4, 1)
                                 If UCase(tX) >= "A" And UCase(tX) <= "Z" Then .DrawString(Sportwerte(DS).Wert4 & "/" & Sportwerte(DS).Disziplin4, pr.Font7, pr.FColor, aPX - 48, Wkm4 + 33)
 
                             End If
