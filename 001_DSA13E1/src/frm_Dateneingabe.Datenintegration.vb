@@ -123,7 +123,7 @@ Partial Public Class frm_Dateneingabe
         End If
         If File.Exists(strBackupPfadAlles & "DSAEinstellungen.txt") Then
             Dim ablagepfad As New FileStream(strBackupPfadAlles & "DSAEinstellungen.txt", FileMode.Open, FileAccess.Read)
-            Dim formatter As New BinaryFormatter
+            Dim formatter As New BinaryFormatter With {.Binder = New ClsDatensicherung_Binder}
             Dim sp As New DSA1
             sp = DirectCast(formatter.Deserialize(ablagepfad), DSA1)
             If sp.akt_Jahr <> DSA.akt_Jahr Then
@@ -136,7 +136,7 @@ Partial Public Class frm_Dateneingabe
         End If
         If File.Exists(strBackupPfadAlles & "Einstellungen.txt") Then
             Dim ablagepfad As New FileStream(strBackupPfadAlles & "Einstellungen.txt", FileMode.Open, FileAccess.Read)
-            Dim formatter As New BinaryFormatter
+            Dim formatter As New BinaryFormatter With {.Binder = New ClsDatensicherung_Binder}
             Dim sp As New Einstellungen1
             sp = DirectCast(formatter.Deserialize(ablagepfad), Einstellungen1)
             If sp.intVersionErwerber <> Einstellungen.intVersionErwerber Then
@@ -156,7 +156,7 @@ Partial Public Class frm_Dateneingabe
         Kundendaten1.Vereinsnummer = "0"
         If File.Exists(strBackupPfadAlles & "Kundendaten.txt") Then
             Dim ablagepfad As New FileStream(strBackupPfadAlles & "Kundendaten.txt", FileMode.Open, FileAccess.Read)
-            Dim formatter As New BinaryFormatter
+            Dim formatter As New BinaryFormatter With {.Binder = New ClsDatensicherung_Binder}
             Try
                 Dim sp As New Kundendaten1
                 sp = DirectCast(formatter.Deserialize(ablagepfad), Kundendaten1)

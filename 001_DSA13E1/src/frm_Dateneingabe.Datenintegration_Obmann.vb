@@ -95,7 +95,7 @@ Partial Public Class frm_Dateneingabe
         'DSA Einstellungen Prüfen
         If File.Exists(Auswahl & "DSAEinstellungen.txt") Then
             Dim fs2 As New FileStream(Auswahl & "DSAEinstellungen.txt", FileMode.Open, FileAccess.Read)
-            Dim formatter2 As New BinaryFormatter
+            Dim formatter2 As New BinaryFormatter With {.Binder = New ClsDatensicherung_Binder}
             Dim Data4 As Start.DSA1 = formatter2.Deserialize(fs2)
             If Data4.akt_Jahr <> Start.DSA.akt_Jahr Then
                 MsgBox("Das Programmm hat DSA-Jahr " & Start.DSA.akt_Jahr & " als aktuelles DSA-Jahr." & Start.lf2 & "Die zu integrierenden Daten haben als aktuelles DSA-Jahr: " & Data4.akt_Jahr & Start.lf2 & "Dies ist nicht möglich. Die Aktion wird abgebrochen.", MsgBoxStyle.Critical, "Datenintegration")
@@ -108,7 +108,7 @@ Partial Public Class frm_Dateneingabe
         ' Erwerber-Version Prüfen
         If File.Exists(Auswahl & "Einstellungen.txt") Then
             Dim fs1 As New FileStream(Auswahl & "Einstellungen.txt", FileMode.Open, FileAccess.Read)
-            Dim formatter1 As New BinaryFormatter
+            Dim formatter1 As New BinaryFormatter With {.Binder = New ClsDatensicherung_Binder}
             Dim Data3 As Start.Einstellungen1 = formatter1.Deserialize(fs1)
             If Data3.intVersionErwerber <> Start.Einstellungen.intVersionErwerber Then
                 MsgBox("Die Erwerberdateien haben unterschiedliche Versionsnummern." & Start.lf2 & "Dies darf nicht sein. Die Aktion wird abgebrochen.", MsgBoxStyle.Critical, "Datenintegration")
@@ -133,7 +133,7 @@ Partial Public Class frm_Dateneingabe
 
         If File.Exists(Auswahl & "Kundendaten.txt") Then
             Dim fs1 As New FileStream(Auswahl & "Kundendaten.txt", FileMode.Open, FileAccess.Read)
-            Dim formatter7 As New BinaryFormatter
+            Dim formatter7 As New BinaryFormatter With {.Binder = New ClsDatensicherung_Binder}
             Try
                 Dim Data7 As Start.Kundendaten1
                 Data7 = formatter7.Deserialize(fs1)

@@ -1,0 +1,20 @@
+Imports System.Runtime.Serialization
+
+''' <summary>
+''' Typprüfung für den BinaryFormatter beim Lesen einer gewählten Datensicherung (Datenintegration):
+''' zugelassen sind nur die eigenen Strukturen DSA1, Einstellungen1 und Kundendaten1 und die
+''' einfachen Typen ihrer Felder; jeder andere Typ in der Datei bricht das Lesen ab.
+''' </summary>
+Public Class ClsDatensicherung_Binder
+    Inherits SerializationBinder
+
+    Private Shared ReadOnly erlaubteTypen As Type() = {GetType(DSA1), GetType(Einstellungen1), GetType(Kundendaten1),
+        GetType(String), GetType(Integer), GetType(Long), GetType(Byte), GetType(Boolean), GetType(Double)}
+
+    Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+        For Each Typ As Type In erlaubteTypen
+            If Typ.FullName = typeName And Typ.Assembly.GetName().Name = New Reflection.AssemblyName(assemblyName).Name Then Return Typ
+        Next
+        Throw New SerializationException("Unzulässiger Datentyp in der Datensicherung: " & typeName)
+    End Function
+End Class
