@@ -1252,7 +1252,7 @@ Partial Public Class frm_Dateneingabe
                 ProgBar1.Value = nr
                 Application.DoEvents()
                 lesen3 = reader5.ReadLine 'Zeile lesen
-                Zeile1 = lesen3
+                Zeile1 = String.Join(";", Split(lesen3, ";"), 0, 8)       'ohne die Bemerkung (9. Feld), wie Zeile3 aus der Tabelle
                 ZeileMitText = Split(lesen3, ";")
                 Gruppe = CByte(ZeileMitText(1))
                 Dim Stufe_Urkunde_Gruppe As String = strUrkunde(CByte(ZeileMitText(2)))
