@@ -1540,7 +1540,6 @@ Partial Public Class frm_Dateneingabe
                             For j = 1 To byAnzahl_MK
                                 For x = 1 To byAnzahl_MK
                                     flag = False
-                                    int_BJS_GesamtPunkte(DS) = 0
                                     If AlleDisziplinen(j, i) = strDisziplinMK(x, i) And Werte(j, i) <> "" Then                ' die Namen der Disziplinen vergleichen
                                         strOperator = ClassDSA.FuncstrOperator_finden(AlleDisziplinen(j, i))
                                         Select Case strOperator
@@ -1561,14 +1560,17 @@ Partial Public Class frm_Dateneingabe
                                             byGruppeMK(x, i) = byGruppe(j, i)
                                             byGewertet(x, i) = byGewertet1(j, i)
                                             intDisziplinMK(x, i) = intSportarten(j, i)
-                                            int_BJS_GesamtPunkte(DS) += intPunkteMK(x, i)
-                                            If int_BJS_GesamtPunkte(DS) >= int_BJS_PkteBronze(DS) Then
-                                                byMKUrkunde(DS) = 1
+                                            int_BJS_GesamtPunkte(DS) = 0                                      ' Summe aller Disziplinen des Teilnehmers
+                                            For k = 1 To byAnzahl_MK
+                                                int_BJS_GesamtPunkte(DS) += intPunkteMK(k, i)
+                                            Next k
+                                            If int_BJS_GesamtPunkte(DS) >= int_BJS_PkteGold(DS) Then           ' die höchste erreichte Stufe zählt
+                                                byMKUrkunde(DS) = 3
                                             ElseIf int_BJS_GesamtPunkte(DS) >= int_BJS_PkteSilber(DS) Then
                                                 byMKUrkunde(DS) = 2
 
-                                            ElseIf int_BJS_GesamtPunkte(DS) >= int_BJS_PkteGold(DS) Then
-                                                byMKUrkunde(DS) = 3
+                                            ElseIf int_BJS_GesamtPunkte(DS) >= int_BJS_PkteBronze(DS) Then
+                                                byMKUrkunde(DS) = 1
                                             End If
                                             GridBJS_füllen()
                                         End If
