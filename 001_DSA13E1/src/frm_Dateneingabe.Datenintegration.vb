@@ -1083,6 +1083,9 @@ Partial Public Class frm_Dateneingabe
                                 .AbzBronzeErw = AbzBronzeErw1
                                 .AbzSilberErw = AbzSilberErw1
                                 .AbzGoldErw = AbzGoldErw1
+                                .AbzBronzeJug = AbzBronzeJug1
+                                .AbzSilberJug = AbzSilberJug1
+                                .AbzGoldJug = AbzGoldJug1
                                 .BandschnalleBronze = BandschnalleBronze1
                                 .BandschnalleSilber = BandschnalleSilber1
                                 .BandschnalleGold = BandschnalleGold1
