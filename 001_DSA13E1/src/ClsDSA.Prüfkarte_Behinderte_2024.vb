@@ -232,12 +232,14 @@ Partial Public Class ClsDSA
                                 ' lookup loop above leaves i on the matched entry through Exit
                                 ' For. Keep that loop directly before this block and do not reuse
                                 ' i in between.
-                                PrüferName = Prüfer(i).Name
-                                Prüferlizenz = Prüfer(i).Lizenz
-                                ' The swimming examiner's signature is kept here so the swimming
-                                ' proof block further down can draw it a second time. For that
-                                ' reason this image is not released after its first use.
-                                Bild_Unterschrift4 = Bild_Unterschrift
+                                If i <= DSA.maxPrüfer Then
+                                    PrüferName = Prüfer(i).Name
+                                    Prüferlizenz = Prüfer(i).Lizenz
+                                    ' The swimming examiner's signature is kept here so the swimming
+                                    ' proof block further down can draw it a second time. For that
+                                    ' reason this image is not released after its first use.
+                                    Bild_Unterschrift4 = Bild_Unterschrift
+                                End If
                             ElseIf Sportwerte(DS).Disziplin1.Contains("Rollstuhl") = True And Sportwerte(DS).Disziplin1.Contains("Dauer") = False Then
                                 pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert1), PX, y1_D1, pr.Font9, e)
                                 pr.Right(Sportwerte(DS).Disziplin1, PX - 38, y1_D1, pr.Font9, e)
@@ -381,9 +383,11 @@ Partial Public Class ClsDSA
                                     ' The same rule as in group 1 applies here. i must still hold
                                     ' the examiner found by the loop above, and the signature
                                     ' image is kept for the swimming proof block.
-                                    PrüferName = Prüfer(i).Name
-                                    Prüferlizenz = Prüfer(i).Lizenz
-                                    Bild_Unterschrift4 = Bild_Unterschrift
+                                    If i <= DSA.maxPrüfer Then
+                                        PrüferName = Prüfer(i).Name
+                                        Prüferlizenz = Prüfer(i).Lizenz
+                                        Bild_Unterschrift4 = Bild_Unterschrift
+                                    End If
                             End Select
 
                             If Sportwerte(DS).Disziplin3.Contains("Laufen") Or Sportwerte(DS).Disziplin3.Contains("Rollstuhl") Then
