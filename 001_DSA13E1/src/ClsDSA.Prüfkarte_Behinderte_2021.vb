@@ -234,12 +234,14 @@ Partial Public Class ClsDSA
                                 End If
                                 pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert1), PX, PosSportart + 17.5, pr.Font9, e)
                                 ' Sportwerte 2 ----------------------------------------------
-                                strPrüfName = Prüfer(i).Name
-                                strPrüfLizenz = Prüfer(i).Lizenz
-                                ' The swim proof signature is the image loaded for this
-                                ' discipline's examiner. If no file exists or signatures are off,
-                                ' it stays Nothing.
-                                bmUnterschrift_BLSV = bmUnterschrift
+                                If i <= DSA.maxPrüfer Then
+                                    strPrüfName = Prüfer(i).Name
+                                    strPrüfLizenz = Prüfer(i).Lizenz
+                                    ' The swim proof signature is the image loaded for this
+                                    ' discipline's examiner. If no file exists or signatures are off,
+                                    ' it stays Nothing.
+                                    bmUnterschrift_BLSV = bmUnterschrift
+                                End If
                             ElseIf Sportwerte(DS).Disziplin1.Contains("Rollstuhl") And Not Sportwerte(DS).Disziplin1.Contains("Dauer") Then
                                 pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert1), PX, PosSportart, pr.Font9, e)
                                 pr.Right(Sportwerte(DS).Disziplin1, PX - 38, PosSportart, pr.Font9, e)
@@ -358,12 +360,14 @@ Partial Public Class ClsDSA
                                     End If
                                     ' Sportwerte 2 ----------------------------------------------
                                     ' Disziplin 2
-                                    strPrüfName = Prüfer(i).Name
-                                    strPrüfLizenz = Prüfer(i).Lizenz
-                                    ' A 25 m swim in discipline 3 runs after discipline 1, so its
-                                    ' examiner and signature replace any taken from a swim in
-                                    ' discipline 1.
-                                    bmUnterschrift_BLSV = bmUnterschrift
+                                    If i <= DSA.maxPrüfer Then
+                                        strPrüfName = Prüfer(i).Name
+                                        strPrüfLizenz = Prüfer(i).Lizenz
+                                        ' A 25 m swim in discipline 3 runs after discipline 1, so its
+                                        ' examiner and signature replace any taken from a swim in
+                                        ' discipline 1.
+                                        bmUnterschrift_BLSV = bmUnterschrift
+                                    End If
                             End Select
 
                             If Sportwerte(DS).Disziplin3.Contains("Laufen") Or Sportwerte(DS).Disziplin3.Contains("Rollstuhl") Then
