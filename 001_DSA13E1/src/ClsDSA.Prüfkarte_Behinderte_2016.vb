@@ -243,8 +243,9 @@ Partial Public Class ClsDSA
                 Case 1
 
                     If Start.Sportwerte(Start.DS).byStufe1 > 0 Then
-                        ' Start.Prüfer(s) is read after this loop with whatever s the loop left,
-                        ' so Prüfer1 has to match a Kürzel in 0..maxPrüfer.
+                        ' Start.Prüfer(s) is read after this loop with the s the loop left; with no
+                        ' matching Kürzel s is past maxPrüfer and the stage gets no examiner,
+                        ' place or date.
                         For s = 0 To Start.DSA.maxPrüfer
 
                             If Start.Sportwerte(Start.DS).Prüfer1 = Start.Prüfer(s).Kürzel Then
@@ -262,15 +263,17 @@ Partial Public Class ClsDSA
                                 Exit For
                             End If
                         Next
-                        Start.pr.Center(Start.Prüfer(s).Name, Start.PX + 20, PY_Stufe_akt, Start.pr.Font8, e)
-                        e.Graphics.DrawString(Start.Prüfer(s).Lizenz, Start.pr.Font8, Start.pr.FColor,
-                                                              (Start.PX), (PY_Stufe_akt + 7))
-                        e.Graphics.DrawString(Start.Sportwerte(Start.DS).AbnahmeOrt1, Start.pr.Font8, Start.pr.FColor,
-                                                              (Start.PX), (PY_Stufe_akt + 11))
-                        ' The year is always the current akt_Jahr, appended directly to the stored
-                        ' date text.
-                        e.Graphics.DrawString(Start.Sportwerte(Start.DS).Abnahmedatum1 + CStr(Start.DSA.akt_Jahr), Start.pr.Font8, Start.pr.FColor,
-                                                              (Start.PX), (PY_Stufe_akt + 15))
+                        If s <= Start.DSA.maxPrüfer Then
+                            Start.pr.Center(Start.Prüfer(s).Name, Start.PX + 20, PY_Stufe_akt, Start.pr.Font8, e)
+                            e.Graphics.DrawString(Start.Prüfer(s).Lizenz, Start.pr.Font8, Start.pr.FColor,
+                                                                  (Start.PX), (PY_Stufe_akt + 7))
+                            e.Graphics.DrawString(Start.Sportwerte(Start.DS).AbnahmeOrt1, Start.pr.Font8, Start.pr.FColor,
+                                                                  (Start.PX), (PY_Stufe_akt + 11))
+                            ' The year is always the current akt_Jahr, appended directly to the stored
+                            ' date text.
+                            e.Graphics.DrawString(Start.Sportwerte(Start.DS).Abnahmedatum1 + CStr(Start.DSA.akt_Jahr), Start.pr.Font8, Start.pr.FColor,
+                                                                  (Start.PX), (PY_Stufe_akt + 15))
+                        End If
                     End If
 
                 Case 2
@@ -288,13 +291,15 @@ Partial Public Class ClsDSA
                                 Exit For
                             End If
                         Next
-                        Start.pr.Center(Start.Prüfer(s).Name, Start.PX + 20, PY_Stufe_akt, Start.pr.Font8, e)
-                        e.Graphics.DrawString(Start.Prüfer(s).Lizenz, Start.pr.Font8, Start.pr.FColor,
-                                                              (Start.PX), (PY_Stufe_akt + 8))
-                        e.Graphics.DrawString(Start.Sportwerte(Start.DS).AbnahmeOrt2, Start.pr.Font8, Start.pr.FColor,
-                                                              (Start.PX), (PY_Stufe_akt + 12))
-                        e.Graphics.DrawString(Start.Sportwerte(Start.DS).Abnahmedatum2 + CStr(Start.DSA.akt_Jahr), Start.pr.Font8, Start.pr.FColor,
-                                                   (Start.PX), (PY_Stufe_akt + 15))
+                        If s <= Start.DSA.maxPrüfer Then
+                            Start.pr.Center(Start.Prüfer(s).Name, Start.PX + 20, PY_Stufe_akt, Start.pr.Font8, e)
+                            e.Graphics.DrawString(Start.Prüfer(s).Lizenz, Start.pr.Font8, Start.pr.FColor,
+                                                                  (Start.PX), (PY_Stufe_akt + 8))
+                            e.Graphics.DrawString(Start.Sportwerte(Start.DS).AbnahmeOrt2, Start.pr.Font8, Start.pr.FColor,
+                                                                  (Start.PX), (PY_Stufe_akt + 12))
+                            e.Graphics.DrawString(Start.Sportwerte(Start.DS).Abnahmedatum2 + CStr(Start.DSA.akt_Jahr), Start.pr.Font8, Start.pr.FColor,
+                                                       (Start.PX), (PY_Stufe_akt + 15))
+                        End If
                     End If
 
                 Case 3
@@ -312,13 +317,15 @@ Partial Public Class ClsDSA
                                 Exit For
                             End If
                         Next
-                        Start.pr.Center(Start.Prüfer(s).Name, Start.PX + 20, PY_Stufe_akt + 3, Start.pr.Font8, e)
-                        e.Graphics.DrawString(Start.Prüfer(s).Lizenz, Start.pr.Font8, Start.pr.FColor,
-                                                              (Start.PX), (PY_Stufe_akt + 8))
-                        e.Graphics.DrawString(Start.Sportwerte(Start.DS).AbnahmeOrt3, Start.pr.Font8, Start.pr.FColor,
-                                                              (Start.PX), (PY_Stufe_akt + 12))
-                        e.Graphics.DrawString(Start.Sportwerte(Start.DS).Abnahmedatum3 + CStr(Start.DSA.akt_Jahr), Start.pr.Font8, Start.pr.FColor,
-                                                              (Start.PX), (PY_Stufe_akt + 15))
+                        If s <= Start.DSA.maxPrüfer Then
+                            Start.pr.Center(Start.Prüfer(s).Name, Start.PX + 20, PY_Stufe_akt + 3, Start.pr.Font8, e)
+                            e.Graphics.DrawString(Start.Prüfer(s).Lizenz, Start.pr.Font8, Start.pr.FColor,
+                                                                  (Start.PX), (PY_Stufe_akt + 8))
+                            e.Graphics.DrawString(Start.Sportwerte(Start.DS).AbnahmeOrt3, Start.pr.Font8, Start.pr.FColor,
+                                                                  (Start.PX), (PY_Stufe_akt + 12))
+                            e.Graphics.DrawString(Start.Sportwerte(Start.DS).Abnahmedatum3 + CStr(Start.DSA.akt_Jahr), Start.pr.Font8, Start.pr.FColor,
+                                                                  (Start.PX), (PY_Stufe_akt + 15))
+                        End If
                     End If
 
                 Case 4
@@ -336,12 +343,14 @@ Partial Public Class ClsDSA
                                 Exit For
                             End If
                         Next
-                        Start.pr.Center(Start.Prüfer(s).Name, Start.PX + 20, PY_Stufe_akt - 2, Start.pr.Font8, e)
-                        e.Graphics.DrawString(Start.Prüfer(s).Lizenz, Start.pr.Font8, Start.pr.FColor, (Start.PX), (PY_Stufe_akt + 5))
-                        e.Graphics.DrawString(Start.Sportwerte(Start.DS).AbnahmeOrt4, Start.pr.Font8, Start.pr.FColor,
-                                                              (Start.PX), (PY_Stufe_akt + 8))
-                        e.Graphics.DrawString(Start.Sportwerte(Start.DS).Abnahmedatum4 + CStr(Start.DSA.akt_Jahr), Start.pr.Font8, Start.pr.FColor,
-                                                              (Start.PX), (PY_Stufe_akt + 12))
+                        If s <= Start.DSA.maxPrüfer Then
+                            Start.pr.Center(Start.Prüfer(s).Name, Start.PX + 20, PY_Stufe_akt - 2, Start.pr.Font8, e)
+                            e.Graphics.DrawString(Start.Prüfer(s).Lizenz, Start.pr.Font8, Start.pr.FColor, (Start.PX), (PY_Stufe_akt + 5))
+                            e.Graphics.DrawString(Start.Sportwerte(Start.DS).AbnahmeOrt4, Start.pr.Font8, Start.pr.FColor,
+                                                                  (Start.PX), (PY_Stufe_akt + 8))
+                            e.Graphics.DrawString(Start.Sportwerte(Start.DS).Abnahmedatum4 + CStr(Start.DSA.akt_Jahr), Start.pr.Font8, Start.pr.FColor,
+                                                                  (Start.PX), (PY_Stufe_akt + 12))
+                        End If
                     End If
             End Select
         Next
