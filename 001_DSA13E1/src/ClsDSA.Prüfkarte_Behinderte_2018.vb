@@ -316,11 +316,13 @@ Partial Public Class ClsDSA
                             ' k still holds the index the examiner search above stopped at, so
                             ' these lines must stay after that loop and k must not be reused in
                             ' between.
-                            strPrüfer_name_fürUnt = Prüfer(k).Name
-                            strPrüfer_lizenz_fürUnt = Prüfer(k).Lizenz
-                            imgUnterschrift_allg = imgUnterschrift
-                            ' das Bild oben ist bereits freigegeben, daher neu einlesen
-                            If imgUnterschrift IsNot Nothing Then imgUnterschrift_allg = Image.FromFile(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(k).Kürzel & ".tif")
+                            If k <= DSA.maxPrüfer Then
+                                strPrüfer_name_fürUnt = Prüfer(k).Name
+                                strPrüfer_lizenz_fürUnt = Prüfer(k).Lizenz
+                                imgUnterschrift_allg = imgUnterschrift
+                                ' das Bild oben ist bereits freigegeben, daher neu einlesen
+                                If imgUnterschrift IsNot Nothing Then imgUnterschrift_allg = Image.FromFile(ProgVariablen.PfadDaten & "Prüfer_Unterschrift_" & Prüfer(k).Kürzel & ".tif")
+                            End If
 
                         ElseIf Sportwerte(DS).Disziplin1.Contains("fahren") Then
 
@@ -444,13 +446,15 @@ Partial Public Class ClsDSA
                             Select Case Sportwerte(DS).Disziplin3
                                 Case "Schwimmen 25m"
                                     pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert3), PX, Y3 + 3, pr.Font9, e)
-                                    strPrüfer_name_fürUnt = Prüfer(k).Name
-                                    strPrüfer_lizenz_fürUnt = Prüfer(k).Lizenz
-                                    ' Group 3 does not dispose its signature image, so the same
-                                    ' image can be handed on to the swimming section without
-                                    ' loading it again.
-                                    If imgUnterschrift_allg IsNot Nothing Then imgUnterschrift_allg.Dispose()
-                                    imgUnterschrift_allg = imgUnterschrift
+                                    If k <= DSA.maxPrüfer Then
+                                        strPrüfer_name_fürUnt = Prüfer(k).Name
+                                        strPrüfer_lizenz_fürUnt = Prüfer(k).Lizenz
+                                        ' Group 3 does not dispose its signature image, so the same
+                                        ' image can be handed on to the swimming section without
+                                        ' loading it again.
+                                        If imgUnterschrift_allg IsNot Nothing Then imgUnterschrift_allg.Dispose()
+                                        imgUnterschrift_allg = imgUnterschrift
+                                    End If
                             End Select
 
                             If Sportwerte(DS).Disziplin3.Contains("Laufen") Then
