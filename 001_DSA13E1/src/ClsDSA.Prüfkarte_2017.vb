@@ -276,9 +276,11 @@ Partial Public Class ClsDSA
                                     ' z is still the index where the examiner loop stopped, so
                                     ' this examiner's name, licence and signature image are kept
                                     ' for the swimming proof block below.
-                                    strPrüferName = Prüfer(z).Name
-                                    strPrüferLizenz = Prüfer(z).Lizenz
-                                    myImage = myImageTemp
+                                    If z <= DSA.maxPrüfer Then
+                                        strPrüferName = Prüfer(z).Name
+                                        strPrüferLizenz = Prüfer(z).Lizenz
+                                        myImage = myImageTemp
+                                    End If
 
                                 ElseIf Sportwerte(DS).Disziplin1.Contains("Radfahren") Then
 
@@ -374,9 +376,11 @@ Partial Public Class ClsDSA
                                     ' swimming proof.
                                     Case "Schwimmen 25m"
                                         pr.Right(FuncWertenach_Prüfkarte_wandeln(Sportwerte(DS).Wert3), aPX, Wkm3 + 4, pr.Font10, e)
-                                        strPrüferName = Prüfer(z).Name
-                                        strPrüferLizenz = Prüfer(z).Lizenz
-                                        myImage = myImageTemp
+                                        If z <= DSA.maxPrüfer Then
+                                            strPrüferName = Prüfer(z).Name
+                                            strPrüferLizenz = Prüfer(z).Lizenz
+                                            myImage = myImageTemp
+                                        End If
 
                                 End Select
                                 If InStr(Sportwerte(DS).Disziplin3, "Laufen") Then
