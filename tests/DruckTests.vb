@@ -476,4 +476,53 @@ Public Class DruckTests
         Assert.Equal(1, Seiten_drucken(AddressOf f.Drucken_DLV_Kinder_Wertungskarte))
     End Sub
 
+    ''' <summary>Druckt eine Seite auf eine Bitmap (A4, mm) und gibt sie als PNG zurück.</summary>
+    Private Shared Function Seite_als_Bild(handler As PrintPageEventHandler) As Byte()
+        Using bmp As New Bitmap(827, 1169)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                handler(Nothing, New PrintPageEventArgs(g, New Rectangle(0, 0, 780, 1100), New Rectangle(0, 0, 827, 1169), New PageSettings()))
+            End Using
+            Using ms As New MemoryStream()
+                bmp.Save(ms, Imaging.ImageFormat.Png)
+                Return ms.ToArray()
+            End Using
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Prüfkarten_Schwimmen_mit_gelöschtem_Prüfer_drucken_keinen_anderen_Prüfer()
+        ' Prüfer CD abgenommen, dann gelöscht und gespeichert: die Liste ist AB, XY,
+        ' der frei gewordene Platz hinter der Liste hält noch XY. Die Karte muss ohne diesen Rest
+        ' gleich aussehen: kein fremder Prüfer bei Schwimmen, Stufe oder Schwimmnachweis.
+        Zwei_Erwerber_anlegen()
+        Start.DS = 0
+        Start.flag_PK_auf_Original = True
+        Start.DSA.flag_PK_als_Laufzettel = False
+        Start.DSA.maxPrüfer = 1
+        With Start.Erwerber(0)
+            .bySchwimmnachweisOK = 1 : .intSchwimmnachweis_bis = 2030 : .Schwimmnachweis_Art = "" : .strID_DOSB = ""
+        End With
+        With Start.Sportwerte(0)
+            .Disziplin1 = "Schwimmen 200m" : .Wert1 = "4:10" : .Prüfer1 = "CD"
+            .Disziplin3 = "Schwimmen 25m" : .Wert3 = "30,5" : .byStufe3 = 2 : .Prüfer3 = "CD"
+            .Prüfer2 = "CD" : .Disziplin4 = "" : .Wert4 = "" : .byStufe4 = 1 : .Prüfer4 = "CD"
+        End With
+        Dim Karten As PrintPageEventHandler() = {
+            AddressOf Start.ClassDSA.PrüfkarteBehinderte_2016_drucken, AddressOf Start.ClassDSA.PrüfkarteBehinderte_2018_drucken,
+            AddressOf Start.ClassDSA.PrüfkarteBehinderte_2021_drucken, AddressOf Start.ClassDSA.PrüfkarteBehinderte_2024_drucken,
+            AddressOf Start.ClassDSA.Prüfkarte_2017_drucken}
+        Try
+            For Each Karte In Karten
+                For Each j In {2, 1}
+                    Start.Prüfer(j).Kürzel = "XY" : Start.Prüfer(j).Name = "Xaver Ypsilon" : Start.Prüfer(j).Lizenz = "L-9"
+                Next
+                Dim mit_Rest = Seite_als_Bild(Karte)
+                Start.Prüfer(2) = Nothing
+                Assert.True(mit_Rest.SequenceEqual(Seite_als_Bild(Karte)), Karte.Method.Name)
+            Next
+        Finally
+            Start.Prüfer(1) = Nothing : Start.Prüfer(2) = Nothing
+        End Try
+    End Sub
+
 End Class
