@@ -294,6 +294,29 @@ Public Class DateneingabeTests
                     End With
                 Next
             End Sub
+
+        ' Familienliste: Bauer ist durch die Suche "Adler" nicht in der Tabelle, dann ändert der Nutzer den Vornamen
+        Szenarien("de_familie_gefiltert") =
+            Sub(args)
+                Daten_anlegen(3, args(0))
+                Erwerber_setzen(0, "Adler")
+                Erwerber_setzen(1, "Bauer")
+                Start.Erwerber(0).byFamilie = 1 : Start.Erwerber(1).byFamilie = 1
+                Start.DS = 0
+                Dim f As New frm_Dateneingabe()
+                f.Show()
+                Application.DoEvents()
+                Start.strSuchbegriff = "Adler"
+                f.GridErwerber_füllen()
+                Dim lst = Ctl(Of ListBox)(f, "lst_Familien")
+                lst.SelectedIndex = 1
+                Aufrufen(f, "lst_Familien_MouseUp", lst, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                Console.WriteLine("TABELLE: " & Ctl(Of DataGridView)(f, "DaGr_Erwerber").Visible & "|" & Start.DS)
+                Dim tb = Ctl(Of TextBox)(f, "tb_Vorname")
+                tb.Text = "Anne"
+                Aufrufen(f, "Personenfeld_Leave", tb, EventArgs.Empty)
+                Console.WriteLine("BAUER: " & Start.Erwerber(1).Nachname & "|" & Start.Erwerber(1).Vorname)
+            End Sub
     End Sub
 
     <Fact>
@@ -375,6 +398,13 @@ Public Class DateneingabeTests
     Public Sub Startliste_trägt_gleichen_Versuch_nur_einmal_in_alle_Disziplinen_ein()
         Dim aus = Starte(Nothing, "sl_gleicher_wert", NeuerOrdner())
         Assert.Contains("ALLE: 1", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Familienliste_mit_ausgefiltertem_Mitglied_lässt_Tabelle_und_Datensatz()
+        Dim aus = Starte(Nothing, "de_familie_gefiltert", NeuerOrdner())
+        Assert.Contains("TABELLE: True|0", aus)
+        Assert.Contains("BAUER: Bauer|VBauer", aus)
     End Sub
 
 End Class

@@ -248,10 +248,11 @@ Partial Class frm_Dateneingabe
         Dim tmp_Arr() As String
         tmp_Arr = Split(lst_Familien.SelectedItem, "-")
         If tmp_Arr.Length = 1 Then Exit Sub
+        Dim zwDS As Integer = DS
         DS = Val(tmp_Arr(1))
         With DaGr_Erwerber
             .ClearSelection()
-            ' The grid stays hidden until a visible row with this record index is found in column
+            ' The grid is hidden while a visible row with this record index is searched in column
             ' 0. Rows hidden by the current filter are not used.
             .Visible = False
             Application.DoEvents()
@@ -276,6 +277,11 @@ Partial Class frm_Dateneingabe
                     End If
                 Next
             End If
+            ' Keine sichtbare Zeile: der angezeigte Datensatz bleibt der aktuelle, die Tabelle wird
+            ' wieder gezeigt.
+            DS = zwDS
+            Zeile_DaGr_Erwerber_wählen()
+            .Visible = True
             Application.DoEvents()
         End With
     End Sub
