@@ -317,6 +317,27 @@ Public Class DateneingabeTests
                 Aufrufen(f, "Personenfeld_Leave", tb, EventArgs.Empty)
                 Console.WriteLine("BAUER: " & Start.Erwerber(1).Nachname & "|" & Start.Erwerber(1).Vorname)
             End Sub
+
+        ' Familie: Adler (Familie 2) bekommt "-3" und "5a" ins Familienfeld
+        Szenarien("de_familie_falsch") =
+            Sub(args)
+                Daten_anlegen(2, args(0))
+                Erwerber_setzen(0, "Adler")
+                Start.Erwerber(0).byFamilie = 2
+                Start.DS = 0
+                Dim f As New frm_Dateneingabe()
+                f.Datensatz_setzen()
+                For Each Eingabe In {"-3", "5a"}
+                    Aufrufen(f, "tb_Famile_MouseUp", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                    Ctl(Of TextBox)(f, "tb_Familie").Text = Eingabe
+                    Try
+                        Aufrufen(f, "tb_Famile_Leave", Nothing, EventArgs.Empty)
+                    Catch ex As Exception
+                        Console.WriteLine("FEHLER: " & ex.GetBaseException().Message)
+                    End Try
+                    Console.WriteLine("FAMILIE " & Eingabe & ": " & Start.Erwerber(0).byFamilie)
+                Next
+            End Sub
     End Sub
 
     <Fact>
@@ -405,6 +426,14 @@ Public Class DateneingabeTests
         Dim aus = Starte(Nothing, "de_familie_gefiltert", NeuerOrdner())
         Assert.Contains("TABELLE: True|0", aus)
         Assert.Contains("BAUER: Bauer|VBauer", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Familie_negativ_oder_mit_Buchstaben_wird_abgewiesen()
+        Dim aus = Starte(Nothing, "de_familie_falsch", NeuerOrdner())
+        Assert.DoesNotContain("FEHLER", aus)
+        Assert.Contains("FAMILIE -3: 2", aus)
+        Assert.Contains("FAMILIE 5a: 2", aus)
     End Sub
 
 End Class

@@ -92,6 +92,12 @@ Partial Class frm_Dateneingabe
                 MsgBox("mehr als 127 Familien können nicht angelegt werden", MsgBoxStyle.Exclamation, strPI)
                 Exit Sub
             End If
+            ' Negative Zahlen und Text, der keine Zahl ist, werden ebenso abgewiesen.
+            If Not IsNumeric(tb_Familie.Text) OrElse CDbl(tb_Familie.Text) < 0 Then
+                Beep()
+                MsgBox("Bitte eine Familien Nr. von 0 bis 127 eingeben", MsgBoxStyle.Exclamation, strPI)
+                Exit Sub
+            End If
             If Not zwby_Familie = Val(tb_Familie.Text) Then
                 Dim bytNeueFamilie As Byte = CByte(tb_Familie.Text)
                 If zwby_Familie = 0 Then ' neue Zuordnung
