@@ -338,6 +338,25 @@ Public Class DateneingabeTests
                     Console.WriteLine("FAMILIE " & Eingabe & ": " & Start.Erwerber(0).byFamilie)
                 Next
             End Sub
+
+        ' Schwimmnachweis: das Datum wird auf ein Jahr geändert, dessen Nachweis nicht mehr gilt
+        Szenarien("de_sn_ungültig") =
+            Sub(args)
+                Daten_anlegen(2, args(0))
+                Erwerber_setzen(0, "Adler")
+                Start.DS = 0
+                Dim f As New frm_Dateneingabe()
+                f.GridErwerber_füllen()
+                f.Datensatz_setzen()
+                Leistung_eingeben(f, 1, "3000m Lauf", "15min 00sec")
+                Leistung_eingeben(f, 2, "Hochsprung", "1,30m")
+                Leistung_eingeben(f, 3, "Seilspringen", "35")
+                Leistung_eingeben(f, 4, "Medizinball", "6,50m")
+                Console.WriteLine("VORHER: " & Start.Erwerber(0).byUrkunde)
+                Ctl(Of MaskedTextBox)(f, "mTB_SchwimmnachweisDatum").Text = "01.06." & (Now.Year - 6)
+                Aufrufen(f, "mTB_SchwimmnachweisDatum_Validating", Nothing, New System.ComponentModel.CancelEventArgs())
+                Console.WriteLine("NACHHER: " & Start.Erwerber(0).bySchwimmnachweisOK & "|" & Start.Erwerber(0).byUrkunde & "|" & Ctl(Of Label)(f, "lbl_Urkunde").Text)
+            End Sub
     End Sub
 
     <Fact>
@@ -434,6 +453,14 @@ Public Class DateneingabeTests
         Assert.DoesNotContain("FEHLER", aus)
         Assert.Contains("FAMILIE -3: 2", aus)
         Assert.Contains("FAMILIE 5a: 2", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Ungültig_gewordener_Schwimmnachweis_ändert_die_Urkunde()
+        Dim aus = Starte(Nothing, "de_sn_ungültig", NeuerOrdner())
+        Assert.Contains("VORHER: 2", aus)
+        ' Silber ohne Schwimmnachweis: 2 + 3
+        Assert.Contains("NACHHER: 0|5|Silber - Schwimmnachweis fehlt", aus)
     End Sub
 
 End Class

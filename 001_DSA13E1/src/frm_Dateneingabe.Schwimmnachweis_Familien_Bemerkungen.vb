@@ -66,9 +66,9 @@ Partial Class frm_Dateneingabe
                 End If
             End If
         End With
-        ' Follow-up work runs only when the proof turns from not valid to valid. A change from
-        ' valid to not valid triggers none of these recalculations.
-        If zwbySchwimmnachweisOK = 0 And Erwerber(DS).bySchwimmnachweisOK = 1 Then
+        ' Folgearbeiten laufen, sobald der Nachweis seine Gültigkeit wechselt: auch ein nicht mehr
+        ' gültiger Nachweis ändert die Urkunde.
+        If zwbySchwimmnachweisOK <> Erwerber(DS).bySchwimmnachweisOK Then
             Urkunde_prüfen(DS)
             frm_Bestellungen.Bestellungen_Urkunden_setzen(DS)
             frm_Bestellungen.Bestellungen_Abzeichen_setzen(DS)
