@@ -109,6 +109,30 @@ Public Class Dateneingabe2Tests
                 Start.ClassProgs.Einstellungen_einlesen()
                 Console.WriteLine("REGNR: " & (nr > 0) & "|" & (Start.Einstellungen.RegCodevoll = nr) & "|" & Start.flag_Vollversion)
             End Sub
+
+        ' "Prüfkarte erstellen (F11)" im DSA-Jahr 2020: im Formularordner liegt nur das Bild, das die Karte zeichnet
+        Szenarien("de2_pk_2020") =
+            Sub(args)
+                DateneingabeTests.Daten_anlegen(1, args(0))
+                DateneingabeTests.Erwerber_setzen(0, "Adler")
+                Start.DS = 0
+                Start.DSA.akt_Jahr = 2020
+                Start.DSA.maxPrüfer = -1
+                Start.ProgVariablen.Pfade_setzen(args(0))
+                Start.ProgVariablen.WebSiteDSA = ""
+                Directory.CreateDirectory(Start.ProgVariablen.PfadFormulare)
+                Using bild As New Bitmap(20, 28)
+                    bild.Save(Start.ProgVariablen.PfadFormulare & "Prüfkarte2023.jpg", Imaging.ImageFormat.Jpeg)
+                End Using
+                Dim f As New frm_Dateneingabe()
+                Aufrufen(f, "Prüfkarte_drucken_vorbereitung")
+                Start.flag_PK_gedruckt = False
+                Using bmp As New Bitmap(827, 1169), g As Graphics = Graphics.FromImage(bmp)
+                    Dim e As New Printing.PrintPageEventArgs(g, New Rectangle(0, 0, 780, 1100), New Rectangle(0, 0, 827, 1169), New Printing.PageSettings())
+                    GetType(Printing.PrintDocument).GetMethod("OnPrintPage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Start.PD, {e})
+                End Using
+                Console.WriteLine("KARTE: " & Start.flag_PK_gedruckt)
+            End Sub
     End Sub
 
     <Fact>
@@ -153,6 +177,13 @@ Public Class Dateneingabe2Tests
     Public Sub Erstinstallation_erzeugt_und_speichert_die_Registriernummer()
         Dim aus = Starte(Umgebung_mit_Datenpfad(), "de2_regnr")
         Assert.Contains("REGNR: True|True|False", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Prüfkarte_im_Jahr_2020_findet_ihr_Formular_und_druckt()
+        Dim aus = Starte(Nothing, "de2_pk_2020", NeuerOrdner())
+        Assert.DoesNotContain("nicht vorhanden", aus)
+        Assert.Contains("KARTE: True" & vbLf, aus)
     End Sub
 
 End Class

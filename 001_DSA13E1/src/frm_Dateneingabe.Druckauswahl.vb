@@ -339,14 +339,15 @@ Partial Public Class frm_Dateneingabe
         If DSA.flag_DSA_Modus Then
             flag_PK_auf_Original = rdb_Prüfkarte_Orginal_bedrucken.Checked
 
-            ' This maps the working year to the form image year. For example, 2018 uses
-            ' Prüfkarte2019.jpg and 2025 uses Prüfkarte2024.jpg.
+            ' This maps the working year to the form image year that the card draws. For example,
+            ' 2018 uses Prüfkarte2017.jpg, 2020 uses Prüfkarte2023.jpg and 2025 uses Prüfkarte2024.jpg.
             Select Case DSA.akt_Jahr
                 Case 2013 : Jahr = 2013
                 Case 2014 : Jahr = 2014
                 Case 2015 : Jahr = 2015
                 Case 2016 : Jahr = 2016
-                Case 2017, 2018, 2019, 2021, 2022, 2023 : Jahr = 2019
+                Case 2017, 2018 : Jahr = 2017
+                Case 2019, 2020, 2021, 2022, 2023 : Jahr = 2023
                 Case Is >= 2024 : Jahr = 2024
             End Select
 
