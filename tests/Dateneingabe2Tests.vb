@@ -133,6 +133,19 @@ Public Class Dateneingabe2Tests
                 End Using
                 Console.WriteLine("KARTE: " & Start.flag_PK_gedruckt)
             End Sub
+
+        ' "Umschlag Adresse drucken" mit leerem Feld "Abstand von Umschlagöffnung"
+        Szenarien("de2_umschlag_leer") =
+            Sub(args)
+                DateneingabeTests.Daten_anlegen(1, args(0))
+                DateneingabeTests.Erwerber_setzen(0, "Adler")
+                Start.Erwerber(0).Ort = "12345 Testdorf"
+                Start.DS = 0
+                Dim f As New frm_Dateneingabe()
+                Ctl(Of ComboBox)(f, "cbo_Drucker").Text = New Printing.PrinterSettings().PrinterName
+                Ctl(Of TextBox)(f, "tb_Umschlag_Rand_oben").Text = ""
+                Aufrufen(f, "btn_Umschlag_C4_Click", Nothing, EventArgs.Empty)
+            End Sub
     End Sub
 
     <Fact>
@@ -184,6 +197,13 @@ Public Class Dateneingabe2Tests
         Dim aus = Starte(Nothing, "de2_pk_2020", NeuerOrdner())
         Assert.DoesNotContain("nicht vorhanden", aus)
         Assert.Contains("KARTE: True" & vbLf, aus)
+    End Sub
+
+    <Fact>
+    Public Sub Umschlag_mit_leerem_Abstand_meldet_es_statt_abzubrechen()
+        Dim aus = Starte(Nothing, "de2_umschlag_leer", NeuerOrdner())
+        Assert.Contains("keine gültigen Abstände", aus)
+        Assert.Contains("SZENARIO-ENDE", aus)
     End Sub
 
 End Class

@@ -45,6 +45,11 @@ Partial Public Class frm_Dateneingabe
             MsgBox("keine gültige Adresse", vbCritical, strPI)
             Exit Sub
         End If
+        ' die Abstände werden erst beim Drucken der Seite in Zahlen gewandelt
+        If Not IsNumeric(tb_Umschlag_Rand_oben.Text) Or Not IsNumeric(tb_Umschlag_Rand_links.Text) Then
+            MsgBox("keine gültigen Abstände", vbCritical, strPI)
+            Exit Sub
+        End If
         flag_Dokumentname_mit_Name = True
         AddHandler PD.PrintPage, AddressOf Druck_Umschlag_C4
         strDruckart = "Umschlag C4"
@@ -61,8 +66,8 @@ Partial Public Class frm_Dateneingabe
 
     ''' <summary>
     ''' Whatever was typed in the two margin boxes is converted to numbers here when the page is
-    ''' drawn, so a box left empty or holding text fails during printing rather than when it is
-    ''' typed. The top margin goes to PX and the left margin goes to PY.
+    ''' drawn; btn_Umschlag_C4_Click prints only when both boxes hold a number. The top margin
+    ''' goes to PX and the left margin goes to PY.
     ''' </summary>
     Private Sub Druck_Umschlag_C4(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
