@@ -222,6 +222,28 @@ Public Class DatenTests
                 Zipper.entzippen(Start.ProgVariablen.PfadSicherung & "Datensicherung-DSA_V13_Test_1.zip", ziel, "falsch", True)
                 Console.WriteLine("FALSCHES PASSWORT: " & Start.flag_schwerer_Datenfehler)
             End Sub
+
+        ' Export der DSA-App mit bezahlt-Zeilen (args: Teilnehmernummern) über den Dateidialog einlesen
+        Szenarien("daten_app_bezahlt") =
+            Sub(args)
+                Pfade_setzen(args(0), 2)
+                Start.Erwerber(0).Nachname = "Muster" : Start.Erwerber(1).Nachname = "Klein"
+                For i As Integer = 0 To 1
+                    Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
+                    Start.ClassDSA.Bestellungen_Default_setzen(i)
+                Next
+                Dim strDatei = Path.Combine(args(0), "TV_Sportabzeichen_export.csv")
+                File.WriteAllLines(strDatei, {"Nr;Status;Datum;;;;Disziplin;Gruppe;Abnahme;Wert"}.
+                                   Concat(args.Skip(1).Select(Function(n) n & ";bezahlt;12.05.2026;;;;;;;")))
+                Dim f As Object = GetType(Start).Assembly.GetType("DSA13_E1.My.MyProject").
+                    GetProperty("Forms", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+                Dim de As frm_Dateneingabe = f.GetType().GetProperty("frm_Dateneingabe").GetValue(f)
+                BestellungenTests.Datei_wählen(strDatei)
+                de.Daten_App_einlesen()
+                For i As Integer = 0 To 1
+                    Console.WriteLine("BEZAHLT" & i & ": " & Start.Bestellungen(i).Bezahlt & " " & Start.Erwerber(i).flag_bezahlt & " " & Start.Bestellungen(i).dtBezahltam.ToShortDateString)
+                Next
+            End Sub
     End Sub
 
     <Fact>
@@ -335,6 +357,15 @@ Public Class DatenTests
         Assert.Contains("DATEI 2026/Sportwerte.txt: Leistung äöü", a)
         Assert.Contains("FEHLER: False", a)
         Assert.Contains("FALSCHES PASSWORT: True", a)
+    End Sub
+
+    <Fact>
+    Public Sub App_Export_bezahlt_mit_Nummer_über_9000_setzt_die_übrigen_Zahlungen()
+        ' eine Nummer über 9000 hat hier keinen Datensatz (die App-Übernahme legt keinen an)
+        Dim a = Starte(Umgebung(), "daten_app_bezahlt", NeuerOrdner(), "0", "9001", "1")
+        Assert.DoesNotContain("Fehler", a)
+        Assert.Contains("BEZAHLT0: True True 12.05.2026", a)
+        Assert.Contains("BEZAHLT1: True True 12.05.2026", a)
     End Sub
 
 End Class

@@ -108,8 +108,13 @@ Partial Public Class frm_Dateneingabe
                         flag_Update = False
                         zeilen = Split(.ReadLine, ";")
                         ' Column 0 holds the participant number. Text that is not a number, or
-                        ' a number outside the arrays, throws and ends the import.
+                        ' a number up to 9000 outside the arrays, throws and ends the import.
                         DS_Nr = zeilen(0)
+                        ' Nummern über 9000 vergibt die App für neue Erwerber; diese Übernahme legt
+                        ' keinen Datensatz dafür an, die Zeile wird übergangen.
+                        If DS_Nr > 9000 Then
+                            Continue While
+                        End If
                         ' Slots whose surname is "|" hold no participant, so their rows are
                         ' skipped.
                         If Erwerber(DS_Nr).Nachname = "|" Then
@@ -658,11 +663,15 @@ Partial Public Class frm_Dateneingabe
                             ' gives the participant number used below.
                             For i = 0 To 100
                                 c = Split(vorher(i), "-")
-                                If c(0) = DS_Nr Then
+                                If c(0) = CStr(DS_Nr) Then
                                     DS_Nr = c(1)
                                     Exit For
                                 End If
                             Next
+                            ' ohne Zuordnung gibt es keinen Datensatz: Zeile übergehen
+                            If DS_Nr > 9000 Then
+                                Continue While
+                            End If
                         End If
 
                         ' A "-" in column 2 marks the order unpaid and resets the payment date
