@@ -71,6 +71,20 @@ Public Class Druck2Tests
                     Console.WriteLine("KARTE" & ds & ": " & Start.flag_PK_gedruckt)
                 Next
             End Sub
+
+        ' Prüferdatei im Format der Version 2, die beim Umschreiben gesperrt ist (von einem anderen Programm geöffnet)
+        Szenarien("pruefer_alte_version_gesperrt") =
+            Sub(args)
+                Dim Datei = args(0) & "/Prüfer_1.txt"
+                File.WriteAllLines(Datei, {"Anna Bauer", "L-1", "ab", "31.12.2027", "2010", "0123", "anna@example.org", "TV Test", "",
+                                           "True", "False", "False", "False", "False", "True"}, System.Text.Encoding.Default)
+                Start.flag_erstInstallation = False
+                Start.Einstellungen.intVersionPrüfer = 2
+                Using sperre As New FileStream(Datei, FileMode.Open, FileAccess.Read, FileShare.Read)
+                    Start.ClassDSA.Prüfer_einlesen(args(0) & "/")
+                End Using
+                Console.WriteLine("PRÜFER: " & Start.DSA.maxPrüfer & " " & Start.Prüfer(0).Kürzel & " " & Start.Prüfer(0).flag_BJS & " V" & Start.Einstellungen.intVersionPrüfer)
+            End Sub
     End Sub
 
     <Fact>
@@ -97,6 +111,15 @@ Public Class Druck2Tests
         Assert.Contains("KNÖPFE1: True|True", aus)
         Assert.Contains("KARTE1: ", aus)
         Assert.DoesNotContain("nicht vorhanden", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Prüfer_alter_Version_bleiben_gelesen_wenn_das_Umschreiben_misslingt()
+        Dim aus = Starte(Nothing, "pruefer_alte_version_gesperrt", NeuerOrdner())
+        ' eine Fehlermeldung, dann geht der Start mit dem gelesenen Prüfer weiter
+        Assert.Equal(1, aus.Split({"Fehler bei Prüfer speichern"}, StringSplitOptions.None).Length - 1)
+        Assert.Contains("PRÜFER: 0 AB True V2", aus)
+        Assert.Contains("SZENARIO-ENDE", aus)
     End Sub
 
 End Class

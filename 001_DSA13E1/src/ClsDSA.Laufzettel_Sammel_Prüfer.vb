@@ -403,21 +403,22 @@ Partial Public Class ClsDSA
     Sub Prüfer_einlesen(source As String)
         If flag_erstInstallation Then Exit Sub
         ' The stored file version selects the reader. Versions 0 to 2 are read with the older
-        ' layout and then written back by Prüfer_speichern, which sets the version to 3. The
-        ' recursive call therefore reads with Prüfer_einlesen_4 and goes no deeper.
+        ' layout and then written back by Prüfer_speichern, which sets the version to 3. Only
+        ' then does the recursive call read with Prüfer_einlesen_4 and go no deeper; if saving
+        ' fails, the examiners read with the older layout stay in use.
         Select Case Einstellungen.intVersionPrüfer
             Case Is = 0
                 Prüfer_einlesen_0(source)
                 Prüfer_speichern(source)
-                Prüfer_einlesen(source)
+                If Einstellungen.intVersionPrüfer = 3 Then Prüfer_einlesen(source)
             Case Is = 1
                 Prüfer_einlesen_2(source)
                 Prüfer_speichern(source)
-                Prüfer_einlesen(source)
+                If Einstellungen.intVersionPrüfer = 3 Then Prüfer_einlesen(source)
             Case Is = 2
                 Prüfer_einlesen_3(source)
                 Prüfer_speichern(source)
-                Prüfer_einlesen(source)
+                If Einstellungen.intVersionPrüfer = 3 Then Prüfer_einlesen(source)
             Case Is = 3
                 Prüfer_einlesen_4(source)
 
