@@ -122,4 +122,39 @@ Public Class Druck2Tests
         Assert.Contains("SZENARIO-ENDE", aus)
     End Sub
 
+    ''' <summary>Eine Seite des Handlers als Bild (A4, weiß).</summary>
+    Private Shared Function Seite_als_Bild(handler As PrintPageEventHandler) As Bitmap
+        Dim bmp As New Bitmap(827, 1169)
+        Using g As Graphics = Graphics.FromImage(bmp)
+            g.Clear(Color.White)
+            handler(Nothing, New PrintPageEventArgs(g, New Rectangle(0, 0, 780, 1100), New Rectangle(0, 0, 827, 1169), New PageSettings()))
+        End Using
+        Return bmp
+    End Function
+
+    Private Shared Function Gleiche_Bilder(a As Bitmap, b As Bitmap) As Boolean
+        For x As Integer = 0 To a.Width - 1
+            For y As Integer = 0 To a.Height - 1
+                If a.GetPixel(x, y) <> b.GetPixel(x, y) Then Return False
+            Next
+        Next
+        Return True
+    End Function
+
+    <Fact>
+    Public Sub Teilnehmerurkunde_Sportitag_ohne_KSB_nennt_den_Ort_der_Organisation()
+        Zwei_Erwerber_anlegen(2024)
+        Start.DS = 0
+        Dim vorher = Start.Kundendaten
+        Start.Kundendaten.Ort = "Marburg"
+        Try
+            Start.Kundendaten.KSB = "07 KSB Marburg"
+            Dim mit_KSB = Seite_als_Bild(AddressOf Start.ClassDSA.Drucken_Teilnehmer_Urkunde_Namen_Sportitag_A4)
+            Start.Kundendaten.KSB = "" ' LSB ohne KSB-Liste: kein KSB gewählt
+            Assert.True(Gleiche_Bilder(mit_KSB, Seite_als_Bild(AddressOf Start.ClassDSA.Drucken_Teilnehmer_Urkunde_Namen_Sportitag_A4)))
+        Finally
+            Start.Kundendaten = vorher
+        End Try
+    End Sub
+
 End Class

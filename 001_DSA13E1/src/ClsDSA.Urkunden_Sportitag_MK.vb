@@ -130,9 +130,10 @@ Partial Public Class ClsDSA
         pr.Center(Erwerber(DS).Sparte, X_Mitte, PY + 30, font_gross, e)
         pr.Center(Erwerber(DS).Klasse, X_Mitte, PY + 37, font_klein, e)
 
-        ' The place is the third space-separated word of KSB. KSB needs at least three words, or
-        ' indexing strAuslegung(2) throws.
+        ' The place is the third space-separated word of KSB. A KSB with fewer than three words
+        ' (for example none chosen) gives the club's own place instead.
         Dim strAuslegung As String() = Split(Kundendaten.KSB, " ")
+        If strAuslegung.Length < 3 Then strAuslegung = {"", "", Kundendaten.Ort}
 
         pr.Center(strAuslegung(2) & ", den " & strDatum_für_Ausdrucke, X_Mitte, PY + 77, font_normal, e)
         '****************************************
