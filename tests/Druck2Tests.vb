@@ -157,4 +157,24 @@ Public Class Druck2Tests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Sammellaufzettel_nur_erweiterter_Leistungskatalog_behält_die_Gruppenköpfe()
+        If PrinterSettings.InstalledPrinters.Count = 0 Then Return ' Drucken_Kopf braucht einen Drucker (siehe DruckTests)
+        ' Tabellen ohne Disziplinen: alle vier Gruppen bleiben in beiden Fällen leer, nur die Köpfe stehen da
+        Dim max = Start.maxDisziplinen(0)
+        Start.maxDisziplinen(0) = -1
+        Dim h As PrintPageEventHandler = AddressOf Start.ClassDSA.Laufzettel_Sammel_Blanko_drucken
+        Try
+            Dim normal = Seite_als_Bild(h)
+            Start.flag_nur_erwLK_drucken = True
+            Dim erwLK = Seite_als_Bild(h)
+            Start.flag_nur_erwLK_drucken = False
+            ' (ein zweites Bild, falls zwischen den beiden die Uhrzeit im Kopf umspringt)
+            Assert.True(Gleiche_Bilder(erwLK, normal) OrElse Gleiche_Bilder(erwLK, Seite_als_Bild(h)))
+        Finally
+            Start.maxDisziplinen(0) = max
+            Start.flag_nur_erwLK_drucken = False
+        End Try
+    End Sub
+
 End Class

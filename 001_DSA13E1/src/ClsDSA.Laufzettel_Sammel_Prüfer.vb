@@ -199,8 +199,8 @@ Partial Public Class ClsDSA
             If flag_nextpage = False Then
                 Select Case intGruppe
                     Case 1
+                        strGruppe = "Grp. 1   Ausdauer"
                         If flag_nur_erwLK_drucken = False Then
-                            strGruppe = "Grp. 1   Ausdauer"
                             For A = xVon To xBis
                                 ' A discipline is added once for each age class that offers it,
                                 ' where "x" in bronze means not offered. The duplicates are
@@ -237,8 +237,8 @@ Partial Public Class ClsDSA
                             Next
                         Next A
                     Case 3
+                        strGruppe = "Grp. 3   Schnelligkeit"
                         If flag_nur_erwLK_drucken = False Then
-                            strGruppe = "Grp. 3   Schnelligkeit"
                             For A = xVon To xBis
                                 For intzähler = 0 To maxDisziplinen(xGS)
                                     If byGruppe(xGS, intzähler) = intGruppe And strSportDisziplin(xGS, intzähler) <> "durch Verband" Then
@@ -250,8 +250,8 @@ Partial Public Class ClsDSA
                             Next A
                         End If
                     Case 4
+                        strGruppe = "Grp. 4   Koordination"
                         If flag_nur_erwLK_drucken = False Then
-                            strGruppe = "Grp. 4   Koordination"
                             For A = xVon To xBis
                                 For intzähler = 0 To maxDisziplinen(xGS)
                                     If byGruppe(xGS, intzähler) = intGruppe And strSportDisziplin(xGS, intzähler) <> "durch Verband" Then
