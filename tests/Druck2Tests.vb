@@ -85,6 +85,18 @@ Public Class Druck2Tests
                 End Using
                 Console.WriteLine("PRÜFER: " & Start.DSA.maxPrüfer & " " & Start.Prüfer(0).Kürzel & " " & Start.Prüfer(0).flag_BJS & " V" & Start.Einstellungen.intVersionPrüfer)
             End Sub
+
+        ' leere Prüferdatei der Version 2 (der letzte Prüfer wurde gelöscht) beim ersten Start nach dem Update
+        Szenarien("pruefer_alte_version_leer") =
+            Sub(args)
+                Start.ProgVariablen.Pfade_setzen(args(0))
+                Directory.CreateDirectory(Start.ProgVariablen.PfadDaten)
+                File.WriteAllText(Start.ProgVariablen.PfadDaten & "Prüfer_1.txt", "")
+                Start.flag_erstInstallation = False
+                Start.Einstellungen.intVersionPrüfer = 2
+                Start.ClassDSA.Prüfer_einlesen(Start.ProgVariablen.PfadDaten)
+                Console.WriteLine("PRÜFER: " & Start.DSA.maxPrüfer & " V" & Start.Einstellungen.intVersionPrüfer)
+            End Sub
     End Sub
 
     <Fact>
@@ -175,6 +187,11 @@ Public Class Druck2Tests
             Start.maxDisziplinen(0) = max
             Start.flag_nur_erwLK_drucken = False
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub Leere_Prüferdatei_alter_Version_wird_umgeschrieben()
+        Assert.Contains("PRÜFER: -1 V3", Starte(Nothing, "pruefer_alte_version_leer", NeuerOrdner()))
     End Sub
 
 End Class

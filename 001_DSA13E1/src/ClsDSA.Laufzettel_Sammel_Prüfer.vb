@@ -464,7 +464,7 @@ Partial Public Class ClsDSA
                 End While
                 .Close()
                 DSA.maxPrüfer = I - 1
-                For I = 0 To CByte(DSA.maxPrüfer)
+                For I = 0 To DSA.maxPrüfer
                     ' The signature is looked up in ProgVariablen.PfadDaten, not in Ziel, and is
                     ' decrypted from Prüfer_Unterschrift_<Kürzel>.dat to a .tif beside it.
                     If System.IO.File.Exists(ProgVariablen.PfadDaten &
@@ -519,7 +519,7 @@ Partial Public Class ClsDSA
                 End While
                 .Close()
                 DSA.maxPrüfer = I - 1
-                For I = 0 To CByte(DSA.maxPrüfer)
+                For I = 0 To DSA.maxPrüfer
                     If System.IO.File.Exists(ProgVariablen.PfadDaten &
                                              "Prüfer_Unterschrift_" & Prüfer(I).Kürzel & ".dat") = True Then
                         ClassDSA.Dateien_entschlüsseln(ProgVariablen.PfadDaten &
