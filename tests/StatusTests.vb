@@ -247,6 +247,40 @@ Public Class StatusTests
                     Console.WriteLine("KONFIG: " & .Name & "|" & .Vereinsname & "|" & .Sportwerte_unten & "|" & .Zusatztext & "|" & .PX_Korrektur_Datum)
                 End With
             End Sub
+
+        ' Erwerber-Datei vom KSB (DSA digital) im Modus "integrieren": Muster, Max ist ohne Ort gespeichert
+        Szenarien("dsa_digital_ort") =
+            Sub(args)
+                Start.Kundendaten.Vereinsnummer = "4711"
+                Start.Kundendaten.Organisation = "TV Musterstadt"
+                Datensätze_anlegen(2, args(0))
+                Start.DSA.akt_Jahr = 2024
+                Start.ProgVariablen.PfadDSA_Jahr = Start.ProgVariablen.PfadDaten & "2024/"
+                Directory.CreateDirectory(Start.ProgVariablen.PfadDSA_Jahr)
+                For i As Integer = 0 To 1
+                    Start.ClassDSA.Erwerber_Default_setzen(i)
+                    Start.ClassDSA.Sportwerte_Default_setzen(i, 9)
+                Next
+                With Start.Erwerber(0)
+                    .Nachname = "Muster" : .Vorname = "Max" : .dtGeburt = #1/1/1980# : .byGeschlecht = 1 : .intAlter = 44 : .Ort = ""
+                End With
+                Dim strDatei As String = Path.Combine(args(0), "Erwerber-4711.csv")
+                File.WriteAllLines(strDatei, {"1;", "Verein", "1234;4711;TV Musterstadt", "Kopf",
+                                   "55;4711;A55;;;M;Weg 1;Max;Muster;0;01.01.1980;;;;12345;Musterort;;1;;01.06.2023"})
+                BestellungenTests.Datei_wählen(strDatei)
+                ' "NEIN" in der Abfrage Ja/Nein/Abbrechen: die Daten werden in den Bestand integriert
+                Dim Antwort As EventHandler =
+                    Sub()
+                        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                            Dim knöpfe = f.Controls.OfType(Of Button).ToDictionary(Function(b) b.Text.Replace("&", ""))
+                            If knöpfe.ContainsKey("Cancel") AndAlso knöpfe.ContainsKey("No") Then knöpfe("No").PerformClick()
+                        Next
+                    End Sub
+                AddHandler Application.Idle, Antwort
+                Start.ClassDSA.Erstbefüllung_DSA_digital("TV Musterstadt", "4711", 1)
+                RemoveHandler Application.Idle, Antwort
+                Console.WriteLine("ORT: " & Start.Erwerber(0).Ort & "|" & Start.Erwerber(0).intID_DOSB)
+            End Sub
     End Sub
 
     ''' <summary>Bindet einen privaten PrintPage-Handler eines Formulars.</summary>
@@ -342,6 +376,12 @@ Public Class StatusTests
         Assert.True(File.Exists(Path.Combine(ordner, "Urkundeneinstellungen.txt")))
         Dim aus = Starte(Nothing, "urkundenkonfig_lesen", ordner)
         Assert.Contains("KONFIG: True|False|True|Vereinsmeister|12" & Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator & "5", aus)
+    End Sub
+
+    <Fact>
+    Public Sub DSA_digital_versieht_gefundenen_Erwerber_mit_ID_und_füllt_leeren_Ort()
+        Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "dsa_digital_ort", NeuerOrdner())
+        Assert.Matches("ORT: .*\|55", aus)
     End Sub
 
 End Class

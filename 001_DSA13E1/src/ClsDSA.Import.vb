@@ -393,6 +393,10 @@ Partial Public Class ClsDSA
                 End If
                 i = 0
                 Start.DS = 0
+                ' Wie beim Vorlauf die vier Kopfzeilen überspringen: die Daten beginnen in Zeile 5 (Zeilennummer lngZeile + 4).
+                strZeile = objStreamReader_Erwerber.ReadLine
+                strZeile = objStreamReader_Erwerber.ReadLine
+                strZeile = objStreamReader_Erwerber.ReadLine
                 strZeile = objStreamReader_Erwerber.ReadLine
                 If flag_PlusVersion = False Then
                     ' The stored DOSB ID is set only when none exists yet; a non-zero number is
