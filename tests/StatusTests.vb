@@ -382,6 +382,7 @@ Public Class StatusTests
     Public Sub DSA_digital_versieht_gefundenen_Erwerber_mit_ID_und_füllt_leeren_Ort()
         Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "dsa_digital_ort", NeuerOrdner())
         Assert.Matches("ORT: .*\|55", aus)
+        Assert.Contains("ORT: 12345 Musterort|", aus)
     End Sub
 
 End Class

@@ -492,7 +492,7 @@ Partial Public Class ClsDSA
                                                     ' Existing address fields are kept; only empty ones
                                                     ' are filled from the file.
                                                     If .Weg = "" Then .Weg = strTeile(6)
-                                                    If .Ort = "" Then .Ort = strTeile(7) & " " & strTeile(8)
+                                                    If .Ort = "" And strTeile(15) <> "" Then .Ort = strTeile(14) & " " & strTeile(15)
                                                     ' A last certificate from the current year that is
                                                     ' already stored is kept; older ones are replaced by
                                                     ' the file's values.
