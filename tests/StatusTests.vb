@@ -248,6 +248,12 @@ Public Class StatusTests
                 End With
             End Sub
 
+        ' Umrechnung Meter in Zentimeter (DSA-digital-Urkundendatei) mit einem Sekundenwert
+        Szenarien("meter_mit_sekunden") =
+            Sub(args)
+                Console.WriteLine("CM: " & Start.ClassDSA.FuncWerte_Meter_nach_Zentimeter_wandeln("12,5sec"))
+            End Sub
+
         ' Erwerber-Datei vom KSB (DSA digital) im Modus "integrieren": Muster, Max ist ohne Ort gespeichert
         Szenarien("dsa_digital_ort") =
             Sub(args)
@@ -376,6 +382,13 @@ Public Class StatusTests
         Assert.True(File.Exists(Path.Combine(ordner, "Urkundeneinstellungen.txt")))
         Dim aus = Starte(Nothing, "urkundenkonfig_lesen", ordner)
         Assert.Contains("KONFIG: True|False|True|Vereinsmeister|12" & Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator & "5", aus)
+    End Sub
+
+    <Fact>
+    Public Sub Meter_in_Zentimeter_meldet_Sekundenwert_und_gibt_0()
+        Dim aus = Starte(Nothing, "meter_mit_sekunden", NeuerOrdner())
+        Assert.Contains("nicht korrekter Wert", aus)
+        Assert.Contains("CM: 0", aus)
     End Sub
 
     <Fact>

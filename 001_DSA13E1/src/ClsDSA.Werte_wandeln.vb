@@ -260,11 +260,12 @@ Partial Public Class ClsDSA
         Dim MeterString() As String
         Dim intZentimeter As Integer
 
-        ' The message does not stop the conversion.
+        ' A seconds value holds no metres: after the message 0 is returned instead of converting it.
         If Wert.Contains("sec") Then
             Beep()
             MsgBox("hier stimmt was nicht...bitte prüfen." + vbLf + "Im Datensatz " & Start.DS & Start.lf2 &
                    "ist in einer Disziplin ein nicht korrekter Wert.", MsgBoxStyle.Critical, Start.strPI)
+            Return 0
         End If
         Wert = Wert.Replace("m", "")
         MeterString = Split(Wert, ",")
