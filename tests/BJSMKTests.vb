@@ -225,6 +225,22 @@ Public Class BJSMKTests
                     Console.WriteLine("URKUNDE: " & Start.byMKUrkunde(0) & "|" & CStr(Ctl(Of DataGridView)(f, "DaGr_BJS").Item("xBJSUrkunde", 0).Value))
                 End If
             End Sub
+
+        ' MK mit Altersfaktoren: Diskus 20,00m eines Mannes in den AK 23, 24 und 25 (Wertedatei mit 26 AK)
+        Szenarien("mk_diskus_altersfaktor") =
+            Sub(args)
+                Daten_anlegen(1, args(0), "MK")
+                IO.Directory.CreateDirectory(args(0) & "/2026")
+                Start.ClassDSA.MODUS_setzen()
+                Start.strMK_Bezeichnung_aus_Listfeld = "5-Kampf - 01.06.2026"
+                Erwerber_setzen(0, "Adler", 80)
+                Start.Erwerber(0).byGeschlecht = 1
+                Start.DS = 0
+                For Each ak As Byte In {23, 24, 25}
+                    Start.Erwerber(0).byAK = ak
+                    Console.WriteLine("PUNKTE " & ak & ": " & frm_Dateneingabe.Func_Punkte_prüfen_International("Diskus 1kg", "20,00m", 1))
+                Next
+            End Sub
     End Sub
 
     <Fact>
@@ -302,6 +318,13 @@ Public Class BJSMKTests
         Assert.Contains("enthält keine Erwerber", aus)
         Assert.Contains("ZEILEN: 0", aus)
         Assert.Contains("SZENARIO-ENDE", aus)
+    End Sub
+
+    <Fact>
+    Public Sub MK_Diskus_Punkte_der_AK_24_liegen_zwischen_AK_23_und_AK_25()
+        Dim aus = Starte(Nothing, "mk_diskus_altersfaktor", NeuerOrdner())
+        Dim punkte = {23, 24, 25}.Select(Function(a) CInt(Text.RegularExpressions.Regex.Match(aus, "PUNKTE " & a & ": (\d+)").Groups(1).Value)).ToArray()
+        Assert.InRange(punkte(1), punkte(2), punkte(0))
     End Sub
 
 End Class

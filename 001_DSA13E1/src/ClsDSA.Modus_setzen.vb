@@ -887,7 +887,7 @@ Partial Public Class ClsDSA
 
             sngMK_AKFaktoren(1, 22, 21) = 1.2781 ' Eventuell 1.3768 Stand 8.2.2016
             sngMK_AKFaktoren(1, 23, 21) = 2 'Eventuell 1.4674 Stand 8.2.2016
-            sngMK_AKFaktoren(1, 24, 21) = 1.0000
+            sngMK_AKFaktoren(1, 24, 21) = 1.9754 ' Mittelwert aus AK 23 und AK 25
             sngMK_AKFaktoren(1, 25, 21) = 1.9508
             sngMK_AKFaktoren(1, 26, 21) = 2.4402
 
