@@ -157,6 +157,29 @@ Public Class BestellungenTests
                 DSA_digital_einlesen("1;", "Verein", "1234;4711;TV Musterstadt", "Kopf",
                                      "55;4711;A55;;;M;Weg 1;Max;Muster;0;01.01.1980;;;;;;;;;01.06.2023", "")
             End Sub
+
+        ' Meldedatei mit Leistungen über die Import-Routine args(0); in der Überschriftenzeile steht
+        ' zwischen zwei Disziplinen eine leere Zelle, die Zeile des Schülers ist args(1)
+        Szenarien("sportfest_leere_ueberschrift") =
+            Sub(args)
+                Start.DSA.flag_DSA_Modus = True
+                Leere_Datensätze_2024(0)
+                Directory.CreateDirectory(Start.ProgVariablen.PfadHistorie)
+                Dim strDatei As String = Path.Combine(NeuerOrdner(), "Meldung.csv")
+                File.WriteAllLines(strDatei, {
+                    "Meldedatei;Sportfest",
+                    "Sportfest;GS Musterort;Schulweg 1;Musterort;2024;;GS;;4711;;;;;min,sec",
+                    "Nr;Name;Vorname;Geburtsdatum;Geschlecht;Beh;Klasse;Sperre;Schwimmen;DSA;MK;KiLa;Spielfest;Standweitsprung;;Laufen 50m",
+                    args(1)})
+                Start.flag_Intialisierung = True
+                Dim fe = Standardform("frm_Einstellungen")
+                Start.flag_Intialisierung = False
+                Aufrufen(fe, args(0), "GS Musterort", "GS", strDatei, 1)
+                With Start.Sportwerte(0)
+                    Console.WriteLine("GRUPPE2: " & .Disziplin2 & " " & .Wert2)
+                    Console.WriteLine("GRUPPE3: " & .Disziplin3 & " " & .Wert3)
+                End With
+            End Sub
     End Sub
 
     ' Meldedatei mit Musterzeile und zwei Schülern (und den Zeilen args) in drei leere Datensätze einlesen
@@ -474,6 +497,16 @@ Public Class BestellungenTests
             Start.ProgVariablen.WebSiteDSA = alteWebsite
             Start.ProgVariablen.PfadDaten = alteDaten
         End Try
+    End Sub
+
+    <Theory>
+    <InlineData("Sportfest_Meldedatei_neu_einlesen", "1;Klein;Karl;03.03.2016;M;;1a;;;X;;;;1,40;;10,00")>
+    <InlineData("Sportfest_Meldedatei_Hannover_einlesen", "1;Klein;Karl;03.03.2016;M;;1a;;;X;;;;1,40;;10,00")>
+    <InlineData("Sportfest_Meldedatei_Osnabrück_einlesen", "1;Klein;Karl;03.03.2016;M;;1a;X;;;;;;1,40;;10,00")>
+    Public Sub Sportfest_Meldedatei_mit_leerer_Überschrift_ordnet_die_Werte_den_richtigen_Disziplinen_zu(routine As String, zeile As String)
+        Dim aus = Starte(New Dictionary(Of String, String) From {{"DSA13_DATENPFAD", NeuerOrdner()}}, "sportfest_leere_ueberschrift", routine, zeile)
+        Assert.Contains("GRUPPE2: Standweitsprung 1,40", aus)
+        Assert.Contains("GRUPPE3: Laufen 50m 10,00", aus)
     End Sub
 
 End Class

@@ -92,7 +92,7 @@ Partial Public Class frm_Einstellungen
         strSp = Split(strZeile, ";")
         For ArrayPos = ColAdd To strSp.Length - 1
             If strSp(ArrayPos) <> "" Then
-                Spalte = Spalte + 1
+                Spalte = ArrayPos - ColAdd + 1
                 strWettArray(Spalte) = strSp(ArrayPos)
                 If strWettArray(Spalte) = "Dauer- /Geländelauf" Then
                     strWettArray(Spalte) = "Dauer-/Geländelauf"
@@ -367,9 +367,8 @@ Partial Public Class frm_Einstellungen
                 If Erwerber(DSnr).Gruppe1 = "DSA" Then
                     ReCa = 1
                     With Sportwerte(DSnr)
-                        ' Column ColAdd + k pairs with strWettArray(k + 1) through ReCa. This
-                        ' holds only while the competition header cells from ColAdd have no empty
-                        ' gaps.
+                        ' Column ColAdd + k pairs with strWettArray(k + 1) through ReCa; an
+                        ' empty competition header cell leaves its place empty.
                         For ArrayPos = ColAdd To Spalte + ColAdd - 1
                             strDis = strWettArray(ReCa)
                             If strDis = "Dauer- /Geländelauf" Then

@@ -51,11 +51,10 @@ Partial Public Class frm_Einstellungen
 
         Next iZeile
 
-        ' sum starts one below the first result column, so the first discipline name lands at
-        ' strErwerber(iInhaltZehntel). Names are packed without gaps, so they line up with their
-        ' result columns only while the name line has no empty cell from iInhaltZehntel on. If no
-        ' header cell contains "min,sec", iInhaltZehntel stays 0 and every cell from column 0
-        ' counts as a discipline.
+        ' sum starts one below the first result column. Each discipline name lands at
+        ' strErwerber of its own result column, so an empty cell leaves its place empty, and sum
+        ' ends at the last named column. If no header cell contains "min,sec", iInhaltZehntel
+        ' stays 0 and every cell from column 0 counts as a discipline.
         sum = iInhaltZehntel - 1
 
         Zeile = reader.ReadLine
@@ -63,7 +62,7 @@ Partial Public Class frm_Einstellungen
 
         For iZeile = iInhaltZehntel To LeseZeile.Length - 1
             If LeseZeile(iZeile) <> "" Then
-                sum += 1
+                sum = iZeile
                 strErwerber(sum) = LeseZeile(iZeile)
             End If
         Next iZeile

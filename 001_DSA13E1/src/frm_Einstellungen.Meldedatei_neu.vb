@@ -54,12 +54,12 @@ Partial Public Class frm_Einstellungen
         strKopfdaten = reader.ReadLine              'dritte Zeile: darin erste und letzte Überschrift
 
         teiler = Split(strKopfdaten, ";")
-        ' Non-empty headings from Werteposition on are stored from index 1, so column
-        ' Werteposition + k maps to DisziplinListe(k + 1); the array holds at most 120
-        ' disciplines.
+        ' Non-empty headings from Werteposition on are stored by their column, so column
+        ' Werteposition + k maps to DisziplinListe(k + 1) and an empty heading leaves its place
+        ' empty; zzahlDisziplinen is the place of the last heading, at most 120.
         For i = Werteposition To teiler.Length - 1
             If teiler(i) <> "" Then
-                zzahlDisziplinen += 1
+                zzahlDisziplinen = i - Werteposition + 1
                 DisziplinListe(zzahlDisziplinen) = teiler(i)
                 ' The spelling with a blank is changed to the one used in strSportDisziplin,
                 ' otherwise the discipline would never match.
