@@ -248,7 +248,7 @@ Partial Public Class ClsDSA
         ' Only the first two characters of LSB and KSB are kept; for LSB 5 the first word of KSB
         ' (the four-digit code) is mapped first.
         SSB = LSB.Substring(0, 2)
-        If Start.LSBNr = Start.LSB.NRW Then KSB = Split(KSB, " ")(0) Else KSB = KSB.Substring(0, 2)
+        If Start.LSBNr = Start.LSB.NRW Then KSB = Split(KSB, " ")(0) Else KSB = Left(KSB, 2)
         If Start.LSBNr = Start.LSB.NRW Then '---------------------------------------------- Nur für NRW!!!!!!!!!!
             With Start.Kundendaten
                 If KSB = "1001" Then KSB = "1"

@@ -1,7 +1,7 @@
 Imports System.Runtime.Serialization
 
 ''' <summary>
-''' Typprüfung für den BinaryFormatter beim Lesen einer gewählten Datensicherung (Datenintegration):
+''' Typprüfung für den BinaryFormatter beim Lesen einer gewählten Datensicherung (Datenintegration, Wiederherstellung):
 ''' zugelassen sind nur die eigenen Strukturen DSA1, Einstellungen1 und Kundendaten1 und die
 ''' einfachen Typen ihrer Felder; jeder andere Typ in der Datei bricht das Lesen ab.
 ''' </summary>

@@ -920,7 +920,7 @@ Partial Public Class frm_Hauptmenü
         ' die Einstellungen der Sicherung übernehmen und die Wiederherstellung vermerken
         If File.Exists(ProgVariablen.PfadDaten & "Einstellungen.txt") Then
             Using fs As New FileStream(ProgVariablen.PfadDaten & "Einstellungen.txt", FileMode.Open, FileAccess.Read)
-                Einstellungen = CType(New BinaryFormatter().Deserialize(fs), Einstellungen1)
+                Einstellungen = CType((New BinaryFormatter With {.Binder = New ClsDatensicherung_Binder}).Deserialize(fs), Einstellungen1)
             End Using
         End If
         Einstellungen.LetzeDatenrestauration = Path.GetFileName(strQuelle.TrimEnd("\"c)) & " (" & Now.ToString("dd.MM.yyyy HH:mm") & ")"
