@@ -1415,11 +1415,11 @@ Partial Public Class frm_Dateneingabe
                                         strOperator = ClassDSA.FuncstrOperator_finden(AlleDisziplinen(j, i))
                                         Select Case strOperator
                                             Case ">"
-                                                If Werte(j, i) > strWerteMK(x, i) Or strWerteMK(x, i) = "" Then
+                                                If FuncWerte_vergleichen(Werte(j, i), strWerteMK(x, i)) > 0 Or strWerteMK(x, i) = "" Then
                                                     flag = True
                                                 End If
                                             Case "<"
-                                                If Werte(j, i) < strWerteMK(x, i) Or strWerteMK(x, i) = "" Then
+                                                If FuncWerte_vergleichen(Werte(j, i), strWerteMK(x, i)) < 0 Or strWerteMK(x, i) = "" Then
                                                     flag = True
                                                 End If
                                         End Select
@@ -1547,11 +1547,11 @@ Partial Public Class frm_Dateneingabe
                                         strOperator = ClassDSA.FuncstrOperator_finden(AlleDisziplinen(j, i))
                                         Select Case strOperator
                                             Case ">"
-                                                If Werte(j, i) > strWerteMK(x, i) Or strWerteMK(x, i) = "" Then
+                                                If FuncWerte_vergleichen(Werte(j, i), strWerteMK(x, i)) > 0 Or strWerteMK(x, i) = "" Then
                                                     flag = True
                                                 End If
                                             Case "<"
-                                                If Werte(j, i) < strWerteMK(x, i) Or strWerteMK(x, i) = "" Then
+                                                If FuncWerte_vergleichen(Werte(j, i), strWerteMK(x, i)) < 0 Or strWerteMK(x, i) = "" Then
                                                     flag = True
                                                 End If
                                         End Select
