@@ -10,7 +10,7 @@ Partial Public Class ClsDSA
     Sub DSAEinstellungen_einlesen()
         If File.Exists(ProgVariablen.PfadDaten & "DSAEinstellungen.txt") Then
             Dim FS = New FileStream(ProgVariablen.PfadDaten & "DSAEinstellungen.txt", FileMode.Open, FileAccess.Read)
-            Dim BF = New BinaryFormatter
+            Dim BF = New BinaryFormatter With {.Binder = New ClsDatensicherung_Binder}
 
             Try
                 DSA = CType(BF.Deserialize(FS), DSA1)

@@ -1,15 +1,16 @@
 Imports System.Runtime.Serialization
 
 ''' <summary>
-''' Typprüfung für den BinaryFormatter beim Lesen einer gewählten Datensicherung (Datenintegration, Wiederherstellung):
-''' zugelassen sind nur die eigenen Strukturen DSA1, Einstellungen1 und Kundendaten1 und die
-''' einfachen Typen ihrer Felder; jeder andere Typ in der Datei bricht das Lesen ab.
+''' Typprüfung für den BinaryFormatter beim Lesen einer gewählten Datensicherung (Datenintegration,
+''' Wiederherstellung) und der Einstellungen im Datenordner, in den eine Wiederherstellung sie kopiert:
+''' zugelassen sind nur die eigenen Strukturen DSA1, Einstellungen1, Kundendaten1 und Urkkonfig1 und
+''' die einfachen Typen ihrer Felder; jeder andere Typ in der Datei bricht das Lesen ab.
 ''' </summary>
 Public Class ClsDatensicherung_Binder
     Inherits SerializationBinder
 
-    Private Shared ReadOnly erlaubteTypen As Type() = {GetType(DSA1), GetType(Einstellungen1), GetType(Kundendaten1),
-        GetType(String), GetType(Integer), GetType(Long), GetType(Byte), GetType(Boolean), GetType(Double)}
+    Private Shared ReadOnly erlaubteTypen As Type() = {GetType(DSA1), GetType(Einstellungen1), GetType(Kundendaten1), GetType(Urkkonfig1),
+        GetType(String), GetType(Integer), GetType(Long), GetType(Byte), GetType(Boolean), GetType(Double), GetType(Single)}
 
     Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
         For Each Typ As Type In erlaubteTypen

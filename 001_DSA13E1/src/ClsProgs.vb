@@ -122,7 +122,7 @@ Public Class ClsProgs
     Private Function Objekt_einlesen(Datei As String) As Object
         If Not File.Exists(Datei) Then Return Nothing
         Dim FS = New FileStream(Datei, FileMode.Open, FileAccess.Read)
-        Dim BF = New BinaryFormatter
+        Dim BF = New BinaryFormatter With {.Binder = New ClsDatensicherung_Binder}
         Try
             Return BF.Deserialize(FS)
         Catch ex As Exception

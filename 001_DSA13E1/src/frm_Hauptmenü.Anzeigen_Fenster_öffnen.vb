@@ -215,7 +215,7 @@ Partial Public Class frm_Hauptmenü
         '======= Abholen der Urkundeneinstellungen=============================================================
         If (File.Exists(ProgVariablen.PfadDaten & "Urkundeneinstellungen.txt") = True) Then 'Abzeichenprogramm
             Dim stream As New FileStream(ProgVariablen.PfadDaten & "Urkundeneinstellungen.txt", FileMode.Open, FileAccess.Read) 'Kopieren
-            Dim formatter As New BinaryFormatter
+            Dim formatter As New BinaryFormatter With {.Binder = New ClsDatensicherung_Binder}
             Try
                 Urkundeneinstellung = CType(formatter.Deserialize(stream), Urkkonfig1)
                 frm_Urkundenkonfig.Einstellungen_setzen()
